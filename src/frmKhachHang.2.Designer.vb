@@ -1,0 +1,50 @@
+Partial Class frmKhachHang
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents txtNganHang As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtChuTK As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSoTK As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtMST As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtMail As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtDiaChi As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtFax As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtDienThoai As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtTenKH As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtMaKH As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblMaKH As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblTenKH As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblDienthoai As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblFax As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblDiachi As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblMail As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblMST As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblSTK As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblChuTK As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblNganHang As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmdDongLai As System.Windows.Forms.Button
+    Friend WithEvents cmdSua As System.Windows.Forms.Button
+    Friend WithEvents cmdXoa As System.Windows.Forms.Button
+    Friend WithEvents cmdBoQua As System.Windows.Forms.Button
+    Friend WithEvents cmdLuu As System.Windows.Forms.Button
+    Friend WithEvents cmdMoi As System.Windows.Forms.Button
+    Friend WithEvents gv1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents cmdChon As System.Windows.Forms.Button
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents chkMacDinh As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents cmdInDS As System.Windows.Forms.Button
+    Friend WithEvents cmdImport As DevExpress.XtraEditors.DropDownButton
+    Friend WithEvents PopupMenu1 As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents mnImport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnMauchuan As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+End Class

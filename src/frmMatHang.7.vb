@@ -1,0 +1,158 @@
+Imports UsbLicence.Usb
+Imports System.IO
+Imports System
+Imports Excel = Microsoft.Office.Interop.Excel
+Partial Public Class frmMatHang
+    Inherits System.Windows.Forms.Form
+
+    Private Sub DocExcel(ByVal path As String)
+        nhanflash = "Đang nạp dữ liệu..."
+        frmFlash.Show()
+        Application.DoEvents()
+        Dim Dua_Du_Lieu As New ClsDuLieu
+        Dim alstmh As List(Of List(Of Object))
+        Dim Fo As String
+        'mở tài liệu excel
+        Dim oExcel As Excel.Application = Nothing
+        Dim oBooks As Excel.Workbooks = Nothing
+        Dim oBook As Excel.Workbook = Nothing
+        Dim oSheets As Excel.Sheets = Nothing
+        Dim oSheet As Excel.Worksheet = Nothing
+        Dim oRng As Excel.Range = Nothing
+        Dim UsRage3 As Excel.Range = Nothing
+        Dim UsRage4 As Excel.Range = Nothing
+
+        'Start EXCEL and get Application object
+        oExcel = New Excel.Application
+
+        'Nap toan bo du lieu excel vao 1 list
+        alstmh = New List(Of List(Of Object))
+
+        Try
+            oExcel.DisplayAlerts = False
+            oBooks = oExcel.Workbooks
+            'Open file Excel
+            oBook = oBooks.Open(path)
+            oExcel.Visible = False
+            oSheets = oBook.Sheets
+            ' The workbook must have a sheet named "Mat_hang", or the error path runs.
+            oSheet = oSheets.Item("Mat_hang")
+            UsRage4 = oSheet.UsedRange.CurrentRegion
+            Dim luachonmh As Boolean = (MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo))
+            ' Yes deletes every existing product before any spreadsheet row is checked.
+            If luachonmh = True Then
+                Fo = "delete from tbl_mathang"
+                Dua_Du_Lieu.ExeCuteNonquery(Fo)
+            End If
+            ' Row 1 holds the column headers, so data starts at row 2; the row count comes from
+            ' the block of cells around the used range.
+            For i As Integer = 2 To UsRage4.Rows.Count Step 1
+                Dim all As New List(Of Object)
+                ' A row with any of columns 1, 2, 4, 10, 11 or 12 blank stops the whole import.
+                ' Rows before it stay inserted, and with Yes the old list is already deleted.
+                Dim kiemtra1 As Boolean = (UsRage4.Cells(i, 1).Value = Nothing) Or _
+                                        (UsRage4.Cells(i, 2).Value = Nothing) Or _
+                                        (UsRage4.Cells(i, 4).Value = Nothing) Or _
+                                        (UsRage4.Cells(i, 10).Value = Nothing) Or _
+                                        (UsRage4.Cells(i, 11).Value = Nothing) Or _
+                                        (UsRage4.Cells(i, 12).Value = Nothing)
+                If kiemtra1 = True Then
+                    frmFlash.Close()
+                    Application.DoEvents()
+                    MsgBox("Dữ liệu cột 1, 2, 4, 10, 11, 12 trong file dữ liệu không thể rổng")
+                    releaseObject(oRng)
+                    releaseObject(UsRage3)
+                    releaseObject(UsRage4)
+                    oBook.Close()
+                    oExcel.Quit()
+                    releaseObject(oSheets)
+                    releaseObject(oSheet)
+                    releaseObject(oBook)
+                    releaseObject(oBooks)
+                    releaseObject(oExcel)
+
+                    Exit Sub
+
+                End If
+                ' Single quotes are doubled so text ends its SQL literal only where intended. N
+                ' keeps Unicode text. Columns 5-9 go through Val, so "12abc" gives 12 and plain
+                ' text gives 0.
+                Fo = "insert into tbl_mathang values(N'" & Replace(Trim(UsRage4.Cells(i, 1).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 2).value), "'", "''") & "',N'" & _
+                        Replace(Trim(UsRage4.Cells(i, 3).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 4).value), "'", "''") & "'," & Val(UsRage4.Cells(i, 5).value) & "," & _
+                        Val(UsRage4.Cells(i, 6).value) & "," & Val(UsRage4.Cells(i, 7).value) & "," & Val(UsRage4.Cells(i, 8).value) & "," & _
+                        Val(UsRage4.Cells(i, 9).value) & ",N'" & Replace(Trim(UsRage4.Cells(i, 10).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 11).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 12).value), "'", "''") & "')"
+                Dua_Du_Lieu.ExeCuteNonquery(Fo)
+                'insert du lieu vao bang bang vat hang
+            Next
+
+            ' Ranges are released before the workbook closes and Excel quits; the rest are
+            ' released afterwards.
+            releaseObject(oRng)
+            releaseObject(UsRage3)
+            releaseObject(UsRage4)
+            oBook.Close()
+            oExcel.Quit()
+            releaseObject(oSheets)
+            releaseObject(oSheet)
+            releaseObject(oBook)
+            releaseObject(oBooks)
+            releaseObject(oExcel)
+
+        Catch
+            frmFlash.Close()
+            Application.DoEvents()
+            releaseObject(oRng)
+            releaseObject(UsRage3)
+            releaseObject(UsRage4)
+            ' Open may have failed, leaving oBook as Nothing.
+            If oBook IsNot Nothing Then oBook.Close()
+            oExcel.Quit()
+            releaseObject(oSheets)
+            releaseObject(oSheet)
+            releaseObject(oBook)
+            releaseObject(oBooks)
+            releaseObject(oExcel)
+
+            MsgBox("Lỗi import!")
+            Exit Sub
+        End Try
+        ' Only reached after a full pass, since the error path exits early.
+        frmFlash.Close()
+        Application.DoEvents()
+        LoadMatHang()
+        MsgBox("Import thành công")
+
+    End Sub
+    Private Sub mnImport_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnImport.ItemClick
+
+        OpenFileDialog1.Title = "Chọn file dữ liệu import"
+        OpenFileDialog1.Filter = "Excel files (*.xls)|*.xls|Excel files (*.xlsx)|*.xlsx"
+        If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        DocExcel(OpenFileDialog1.FileName)
+    End Sub
+
+    Private Sub mnMauchuan_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnMauchuan.ItemClick
+        nhanflash = "Đang xuất dữ liệu..."
+        frmFlash.Show()
+        Application.DoEvents()
+        Dim languagelocal As System.Globalization.CultureInfo
+        languagelocal = System.Threading.Thread.CurrentThread.CurrentCulture
+        ' The current culture is kept and put back once Excel is shown.
+        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
+        Dim xlsApp As Object
+        Dim xlsBooks As Object
+        Dim xlsBook As Object
+        Dim xlsSheets As Object
+        xlsApp = CreateObject("Excel.Application")
+        xlsBooks = xlsApp.Workbooks
+        xlsBook = xlsBooks.Open(Application.StartupPath & "\Import.xlsx")
+        xlsSheets = xlsBook.Worksheets("Mat_hang")
+        xlsSheets.select()
+        frmFlash.Close()
+        Application.DoEvents()
+        ' The template is left open and visible for the user to fill in; this Excel is not closed
+        ' here.
+        xlsSheets.application.visible = True
+        System.Threading.Thread.CurrentThread.CurrentCulture = languagelocal
+    End Sub
+End Class

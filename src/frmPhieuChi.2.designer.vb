@@ -1,0 +1,56 @@
+Partial Class frmPhieuChi
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LayoutControl2 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents txtSoCTGoc As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents dNgayLap As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtNoiDung As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LayoutControlGroup1 As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblNoiDung As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblNgayLap As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblSoCTGoc As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtSoPhieu As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblSoPhieu As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents gv1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents chkTruNo As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmdXoa As System.Windows.Forms.Button
+    Friend WithEvents cmdLuu As System.Windows.Forms.Button
+    Friend WithEvents cmdMoi As System.Windows.Forms.Button
+    Friend WithEvents cmdDong As System.Windows.Forms.Button
+    Friend WithEvents cmdSua As System.Windows.Forms.Button
+    Friend WithEvents cmdBoQua As System.Windows.Forms.Button
+    Friend WithEvents txtTenNCC As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtMaNCC As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblNguoiNop As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem14 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtDiaChi As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblDiaChi As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents txtSoTien As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblSoTien As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents chkThang As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lblTuThang As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblDenThang As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dDenThang As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dTuThang As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmdXem As System.Windows.Forms.Button
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents cmdIn As DevExpress.XtraEditors.DropDownButton
+    Friend WithEvents PopupMenuIn As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents cmdMauThuong As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdMau01TT As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents txtSophieuTN As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents grp2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents grp1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lblSophieuTN As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents gv2 As DevExpress.XtraGrid.GridControl
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmPhieuGiaoHang
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dNgayLap As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtMaXe As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtSoPhieu As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents gv1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents gv2 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmdXoa As System.Windows.Forms.Button
+    Friend WithEvents cmdLuu As System.Windows.Forms.Button
+    Friend WithEvents cmdMoi As System.Windows.Forms.Button
+    Friend WithEvents cmdDong As System.Windows.Forms.Button
+    Friend WithEvents cmdSua As System.Windows.Forms.Button
+    Friend WithEvents cmdBoQua As System.Windows.Forms.Button
+    Friend WithEvents dDenthang As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dTuthang As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents chkThang As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cmdXem As System.Windows.Forms.Button
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents lblTuThang As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents lblDenThang As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PopupMenu1 As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents cmdInA5 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdInA4 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents txtTenXe As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cmdIn As System.Windows.Forms.Button
+    Friend WithEvents lblSoPhieu As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmdChonNV2 As System.Windows.Forms.Button
+    Friend WithEvents cmdChonNV1 As System.Windows.Forms.Button
+    Friend WithEvents lblXeTai As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblNgayLap As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblNhanVien2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblNhanVien1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNhanVien2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtNhanVien1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cmdChonPhieu As System.Windows.Forms.Button
+    Friend WithEvents cmdChonTX As System.Windows.Forms.Button
+    Friend WithEvents lblTaixe As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtTaixe As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtTLXe As DevExpress.XtraEditors.TextEdit
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmThongKeXuat
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblThang As System.Windows.Forms.Label
+    Friend WithEvents gv1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lblLoai As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmdThoat As System.Windows.Forms.Button
+    Friend WithEvents cmdIn As System.Windows.Forms.Button
+    Friend WithEvents cmdXem As System.Windows.Forms.Button
+    Friend WithEvents lblQuy As System.Windows.Forms.Label
+    Friend WithEvents dDenThang As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dTuThang As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblDenThang As System.Windows.Forms.Label
+    Friend WithEvents lblTuThang As System.Windows.Forms.Label
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabGrupPhieu As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gv2 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents tabTheoHoaDon As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tabTheoHang As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents gv3 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents cobLoai As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cobQuy As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents chkHuy As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents lblNhanvien As System.Windows.Forms.Label
+    Friend WithEvents cobMaBP As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cobTenBP As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblBoPhan As System.Windows.Forms.Label
+    Friend WithEvents cobThanhToan As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblThanhToan As System.Windows.Forms.Label
+    Friend WithEvents grLoai As System.Windows.Forms.GroupBox
+    Friend WithEvents rdoDichVu As System.Windows.Forms.RadioButton
+    Friend WithEvents lblLoaiHang As System.Windows.Forms.Label
+    Friend WithEvents rdoTatCa As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoHangHoa As System.Windows.Forms.RadioButton
+    Friend WithEvents rdoKM As System.Windows.Forms.RadioButton
+    Friend WithEvents dNam As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents RepositoryItemMemoEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents dThang As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblKhachHang As System.Windows.Forms.Label
+    Friend WithEvents cobKhachHang As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cobMaKH As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cobMaloai As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cobTenLoai As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cobMaNV As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cobTenNV As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents RepositoryItemMemoEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents RepositoryItemMemoEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents lblNhanVienSell As System.Windows.Forms.Label
+    Friend WithEvents cobMaNVSell As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cobNhanVienSel As DevExpress.XtraEditors.ComboBoxEdit
+End Class

@@ -1,0 +1,32 @@
+Imports DevExpress.XtraReports.UI
+Public Class rpDanhSachBoPhan
+
+    Private Sub xtrDanhSachPhieuDuyet_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        ' With no configured font name, the Tahoma fonts set in the designer stay.
+        If ts_fontNamerp <> "" Then
+
+
+            ' Titles print two points larger, e.g. size 10 gives 12.
+            lblDonVi.Font = New Font(ts_fontNamerp, ts_fontsizerp + 2, FontStyle.Bold)
+            lblDiaChi.Font = ts_myFontrp
+            lblDienThoai.Font = ts_myFontrp
+
+            lblTuade.Font = New Font(ts_fontNamerp, ts_fontsizerp + 2, FontStyle.Bold)
+            tblTuDe.Font = ts_myFontrp
+            tblDetaile.Font = ts_myFontrp
+
+            lblNgayin.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Italic)
+            lblLapBang.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
+        End If
+
+        lblVersion.Text = "Phần mềm " & tenphanmem & " version: " & String.Format("{0}.{1:0}", My.Application.Info.Version.Major, My.Application.Info.Version.Minor)
+        lblTaikhoan.Text = "Tài khoản in: " & tennvdn
+        If ts_pathlogo <> "" Then
+            ' A missing file keeps the logo embedded at design time, so printing does not fail.
+            If System.IO.File.Exists(ts_pathlogo) Then
+                plogo.Image = System.Drawing.Image.FromFile(ts_pathlogo)
+            End If
+        End If
+    End Sub
+
+End Class
