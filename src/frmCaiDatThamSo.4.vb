@@ -216,4 +216,79 @@ Partial Public Class frmCaiDatThamSo
     End Function
 
 
+    Private Sub frmCaiDatThamSo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        SetFont()
+        LoadDulieu()
+    End Sub
+
+    Private Sub frmCaiDatThamSo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+
+    Private Sub cmdThoat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdThoat.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Enter moves to the next field in tab order. The number flag is set for any key that is not
+    ''' a digit, Backspace or Delete; txtSole_KeyPress then swallows that character in the three
+    ''' numeric boxes.
+    ''' </summary>
+    Private Sub txtTenViettat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTenViettat.KeyDown, txtDiachi.KeyDown, txtDienthoai.KeyDown, txtDiadanh.KeyDown, txtMST.KeyDown, txtSoTK.KeyDown, txtDiachiMail.KeyDown, txtWebsite.KeyDown, txtTenBH.KeyDown, txtTenTT.KeyDown, _
+            txtTKHD.KeyDown, txtMKHD.KeyDown, txtTKPH.KeyDown, txtMKPH.KeyDown, txtServicepublish.KeyDown, txtServiceProtalcal.KeyDown, txtServiceBusiness.KeyDown, txtChuKS.KeyDown, txtMauHD.KeyDown, txtKHHD.KeyDown, _
+            pathHinhnen.KeyDown, btFontHT.KeyDown, btFontRP.KeyDown, pathHinhlogo.KeyDown, pMauGrid.KeyDown, pMauText.KeyDown, txtPTrp.KeyDown, txtSole.KeyDown, txtLenMaMH.KeyDown, cobDinhdang.KeyDown, cobKieusort.KeyDown, pathSaoluu.KeyDown, _
+            chkHienMST.KeyDown, chkHienSTK.KeyDown, chkHTBH.KeyDown, chkHTTT.KeyDown, chkTrukhohang.KeyDown, chkTrukhoHD.KeyDown, chkNhapSoLo.KeyDown, chkNhapHanDung.KeyDown, chkChonNgayNX.KeyDown, chkNhapgia.KeyDown, chkDangnhap.KeyDown, _
+            chkTinhtruoc.KeyDown, chkTinhsau.KeyDown, chkXuatChuavat.KeyDown, chkXuatCoVat.KeyDown, chkRangBuotTienMat.KeyDown, chkHDDT.KeyDown, txtVatMD.KeyDown, cobHTTTMD.KeyDown, _
+            chkTrunoTheophieu.KeyDown, chkAmkho.KeyDown, chkTinhGiaBQ.KeyDown, chkTinhgiaTheoTongTien.KeyDown, chkDuyetPhieu.KeyDown, txtThangDau.KeyDown
+        number = e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < 48 Or (e.KeyCode > 57 And e.KeyCode < 96) Or e.KeyCode > 105)
+        If e.KeyCode = Keys.Enter Then Me.SelectNextControl(sender, True, True, False, True)
+    End Sub
+
+    Private Sub txtSole_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSole.KeyPress, txtPTrp.KeyPress, txtLenMaMH.KeyPress
+        If number = True Then
+            e.Handled = True
+            number = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The two rounding boxes, and the two sale-price boxes, act as one choice: checking one
+    ''' unchecks the other (the same pairing LoadDulieu and cmdCapnhat_Click use).
+    ''' </summary>
+    Private Sub chkTinhtruoc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTinhtruoc.CheckedChanged, chkTinhsau.CheckedChanged
+        If sender Is chkTinhtruoc Then chkTinhsau.Checked = Not chkTinhtruoc.Checked Else chkTinhtruoc.Checked = Not chkTinhsau.Checked
+    End Sub
+
+    Private Sub chkXuatChuavat_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkXuatChuavat.CheckedChanged, chkXuatCoVat.CheckedChanged
+        If sender Is chkXuatChuavat Then chkXuatCoVat.Checked = Not chkXuatChuavat.Checked Else chkXuatChuavat.Checked = Not chkXuatCoVat.Checked
+    End Sub
+
+    ''' <summary>
+    ''' The font buttons show the chosen font name and the size box beside each one gets its size,
+    ''' which cmdCapnhat_Click reads back with CInt.
+    ''' </summary>
+    Private Sub btFontHT_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles btFontHT.ButtonClick
+        If FontDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        btFontHT.Text = FontDialog1.Font.Name
+        txtCochuHT.Text = CInt(FontDialog1.Font.Size)
+    End Sub
+
+    Private Sub btFontRP_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles btFontRP.ButtonClick
+        If FontDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        btFontRP.Text = FontDialog1.Font.Name
+        txtCochuRP.Text = CInt(FontDialog1.Font.Size)
+    End Sub
+
+    Private Sub pathHinhnen_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles pathHinhnen.ButtonClick, pathHinhlogo.ButtonClick
+        OpenFileDialog1.Title = "Chọn hình"
+        OpenFileDialog1.Filter = "Hình ảnh|*.jpg;*.jpeg;*.png;*.bmp;*.gif|Tất cả|*.*"
+        OpenFileDialog1.FileName = ""
+        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        sender.Text = OpenFileDialog1.FileName
+    End Sub
+
+    Private Sub pathSaoluu_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles pathSaoluu.ButtonClick
+        If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then pathSaoluu.Text = FolderBrowserDialog1.SelectedPath
+    End Sub
+
 End Class

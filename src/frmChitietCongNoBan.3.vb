@@ -215,7 +215,7 @@ Partial Public Class frmChitietCongNoBan
     ''' KeyUp fires after the focus has moved, so arrow-key navigation picks up the newly focused
     ''' row. Negative handles mean no data row is focused and are ignored.
     ''' </summary>
-    Private Sub GridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView1.KeyUp, GridView5.KeyUp
+    Private Sub GridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView1.KeyUp
         If GridView1.FocusedRowHandle >= 0 Then
             indext = GridView1.FocusedRowHandle
             idphieu = Me.GridView1.GetRowCellValue(indext, "ID")
@@ -237,7 +237,7 @@ Partial Public Class frmChitietCongNoBan
     ''' A click and a key release read the same fields, so the remembered details match whichever
     ''' way the row was chosen.
     ''' </summary>
-    Private Sub GridView1_RowClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) Handles GridView1.RowClick, GridView5.RowClick
+    Private Sub GridView1_RowClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) Handles GridView1.RowClick
         If GridView1.FocusedRowHandle >= 0 Then
             indext = GridView1.FocusedRowHandle
             idphieu = Me.GridView1.GetRowCellValue(indext, "ID")

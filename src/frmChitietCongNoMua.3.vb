@@ -136,7 +136,7 @@ Partial Public Class frmChitietCongNoMua
     ''' KeyUp repeats the RowClick logic so that moving the selection with the keyboard also
     ''' refreshes the detail grid and print fields.
     ''' </summary>
-    Private Sub GridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView1.KeyUp, GridView5.KeyUp
+    Private Sub GridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView1.KeyUp
         If GridView1.FocusedRowHandle >= 0 Then
             indext = GridView1.FocusedRowHandle
             ' The column names read here must match the aliases in the grid's query exactly,
@@ -155,7 +155,7 @@ Partial Public Class frmChitietCongNoMua
         End If
     End Sub
 
-    Private Sub GridView1_RowClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) Handles GridView1.RowClick, GridView5.RowClick
+    Private Sub GridView1_RowClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) Handles GridView1.RowClick
         If GridView1.FocusedRowHandle >= 0 Then
             indext = GridView1.FocusedRowHandle
             idphieu = GridView1.GetRowCellValue(indext, "ID")

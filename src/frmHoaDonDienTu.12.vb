@@ -19,7 +19,7 @@ Partial Public Class frmHoaDonDienTu
             ' 100 at 10% is shown as 110.
             If ts_tinhgiaxuat = 1 Then ns = ns + ns * vat
             ' The value 1 is MidpointRounding.AwayFromZero.
-            txtDonGia.EditValue = Math.Round(ns, ts_sole, 1)
+            txtDonGia.EditValue = Math.Round(ns, ts_sole, MidpointRounding.AwayFromZero)
             txtTT.Text = txtSL.EditValue * Val(Replace(txtDonGia.EditValue, ",", "."))
             txtTT.EditValue = txtSL.EditValue * Val(Replace(txtDonGia.EditValue, ",", "."))
             loaidvsua = GridView2.GetRowCellValue(indextct, "DV")

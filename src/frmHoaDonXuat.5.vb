@@ -27,10 +27,10 @@ Partial Public Class frmHoaDonXuat
         Dim trathangs As Integer
         If cobHTTT.Text = "Công nợ" Then trathangs = 1 Else trathangs = 0
 
-        If Day(dNgayHD.DateTime) < 10 Then
-            tams = "0" & Day(dNgayHD.DateTime)
+        If DateAndTime.Day(dNgayHD.DateTime) < 10 Then
+            tams = "0" & DateAndTime.Day(dNgayHD.DateTime)
         Else
-            tams = Day(dNgayHD.DateTime)
+            tams = DateAndTime.Day(dNgayHD.DateTime)
         End If
 
         If Month(dNgayHD.DateTime) < 10 Then

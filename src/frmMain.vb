@@ -3,7 +3,6 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraTabbedMdi
 Imports DevExpress.Utils.Menu
 Imports System.Data.SqlClient
-Imports System.IO.FileInfo
 Imports System.IO
 Imports System.Net
 

@@ -324,9 +324,9 @@ Public Class frmNhaCungCap
     Public Function ngaythaotac() As String
         Dim str, tn, tg As String
         If Now.Day < 10 Then
-            tn = "0" & Day(Date.Now)
+            tn = "0" & DateAndTime.Day(Date.Now)
         Else
-            tn = Day(Date.Now)
+            tn = DateAndTime.Day(Date.Now)
         End If
         If Month(Date.Now) < 10 Then
             tg = "0" & Month(Date.Now)

@@ -358,7 +358,7 @@ Public Class frmNhapXuatTon
         If e.Column.FieldName = "Hạn dùng" And e.RowHandle >= 0 And GridView1.GetRowCellValue(e.RowHandle, "CBHD") > 0 Then
             Dim th As Integer = 4
             Dim sl As Double = GridView1.GetRowCellValue(e.RowHandle, "CBHD")
-            Dim d As DateTime = DateAdd(th, sl, Now.Date)
+            Dim d As DateTime = DateAdd(CType(th, DateInterval), sl, Now.Date)
             If d.Year > Val(Microsoft.VisualBasic.Right(GridView1.GetRowCellValue(e.RowHandle, "Hạn dùng"), 4)) Then
                 e.Appearance.BackColor = System.Drawing.Color.Red
             Else

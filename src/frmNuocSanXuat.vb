@@ -716,7 +716,7 @@ Public Class frmNuocSanXuat
         xlRange3 = Nothing
         xlRange2 = Nothing
         Dim so_dong As Integer
-        Dim _comclass As Type = Type.GetTypeFromCLSID(New Guid("00024500-0000-0000-C000-000000000046"))
+        Dim _comclass As Type = GetType(Excel.Application)
         xlApp = CType(Activator.CreateInstance(_comclass), Excel.Application)
         Try
             ' With alerts off, Excel shows no dialogs from this hidden instance.

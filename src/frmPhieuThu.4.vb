@@ -315,19 +315,4 @@ Partial Public Class frmPhieuThu
         End If
     End Sub
 
-    ''' <summary>
-    ''' The amount goes into the SQL text as a literal, so it is rebuilt with a dot decimal point
-    ''' whatever the machine culture is. For example, "1500,5" becomes 1500.5 and is written as
-    ''' "1500.5". "R" keeps every digit of the double.
-    ''' </summary>
-    Private Function SoTienSql() As String
-        Dim giaTri As Double = Double.Parse(Replace(CStr(txtSoTien.EditValue), ",", "."), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture)
-        ' NaN and infinity would be written as words, not as a number SQL can read, so they stop
-        ' the posting here.
-        If Double.IsNaN(giaTri) OrElse Double.IsInfinity(giaTri) Then
-            Throw New FormatException()
-        End If
-        Return giaTri.ToString("R", Globalization.CultureInfo.InvariantCulture)
-    End Function
-
 End Class

@@ -895,7 +895,7 @@ Public Class frmTonDauKy
         Dim myCell As Excel.Range = Nothing
         Dim i As Integer = 2
         Try
-            Dim excelType As Type = Type.GetTypeFromCLSID(New Guid("00024500-0000-0000-C000-000000000046"))
+            Dim excelType As Type = GetType(Excel.Application)
             mApp = CType(Activator.CreateInstance(excelType), Excel.Application)
             mApp.DisplayAlerts = False
             mWorkbooks = mApp.Workbooks

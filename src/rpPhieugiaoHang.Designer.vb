@@ -73,6 +73,10 @@ Partial Class rpPhieugiaoHang
         Me.lblDaidienKH = New DevExpress.XtraReports.UI.XRLabel()
         Me.lblDieukienBH = New DevExpress.XtraReports.UI.XRLabel()
         Me.lblLapBang = New DevExpress.XtraReports.UI.XRLabel()
+        Me.lblTaikhoan = New DevExpress.XtraReports.UI.XRLabel()
+        Me.lblTenxe = New DevExpress.XtraReports.UI.XRLabel()
+        Me.lblTaixe = New DevExpress.XtraReports.UI.XRLabel()
+        Me.lblBangchu = New DevExpress.XtraReports.UI.XRLabel()
         Me.PageFooter = New DevExpress.XtraReports.UI.PageFooterBand()
         CType(Me.tableDetail, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.tableTuaDe, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -536,6 +540,19 @@ Partial Class rpPhieugiaoHang
         '
         Me.ReportFooter.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.lblDaidienKH, Me.lblDieukienBH, Me.lblLapBang})
         Me.ReportFooter.HeightF = 59.45835!
+        ' The delivery-dispatch labels that frmPhieuGiaoHang fills: truck, driver, amount in words, who made it.
+        Me.lblTenxe.LocationFloat = New DevExpress.Utils.PointFloat(10.0!, 296.7917!)
+        Me.lblTenxe.SizeF = New System.Drawing.SizeF(361.999!, 25.0!)
+        Me.lblTaixe.LocationFloat = New DevExpress.Utils.PointFloat(386.9998!, 296.7917!)
+        Me.lblTaixe.SizeF = New System.Drawing.SizeF(361.999!, 25.0!)
+        Me.ReportHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.lblTenxe, Me.lblTaixe})
+        Me.ReportHeader.HeightF = 346.7918!
+        Me.lblBangchu.LocationFloat = New DevExpress.Utils.PointFloat(10.0!, 0.0!)
+        Me.lblBangchu.SizeF = New System.Drawing.SizeF(738.999!, 23.0!)
+        Me.lblTaikhoan.LocationFloat = New DevExpress.Utils.PointFloat(482.3748!, 59.45835!)
+        Me.lblTaikhoan.SizeF = New System.Drawing.SizeF(266.6226!, 23.0!)
+        Me.ReportFooter.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.lblBangchu, Me.lblTaikhoan})
+        Me.ReportFooter.HeightF = 82.45835!
         Me.ReportFooter.Name = "ReportFooter"
         '
         'lblDaidienKH
@@ -635,6 +652,10 @@ Partial Class rpPhieugiaoHang
     Friend WithEvents lblTaikho As DevExpress.XtraReports.UI.XRLabel
     Friend WithEvents lblDieukienBH As DevExpress.XtraReports.UI.XRLabel
     Friend WithEvents lblNhanvien As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents lblTaikhoan As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents lblTenxe As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents lblTaixe As DevExpress.XtraReports.UI.XRLabel
+    Friend WithEvents lblBangchu As DevExpress.XtraReports.UI.XRLabel
     Friend WithEvents lblDiachiKH As DevExpress.XtraReports.UI.XRLabel
     Friend WithEvents lblDaidienKH As DevExpress.XtraReports.UI.XRLabel
     Friend WithEvents lblSerial As DevExpress.XtraReports.UI.XRTableCell

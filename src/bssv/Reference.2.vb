@@ -701,23 +701,6 @@ Namespace bssv
         End Sub
     End Class
     
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
-     System.ServiceModel.MessageContractAttribute(IsWrapped:=false)>  _
-    Partial Public Class GetInvbyFkeyRequest
-        
-        <System.ServiceModel.MessageBodyMemberAttribute(Name:="GetInvbyFkey", Namespace:="http://tempuri.org/", Order:=0)>  _
-        Public Body As bssv.GetInvbyFkeyRequestBody
-        
-        Public Sub New()
-            MyBase.New
-        End Sub
-        
-        Public Sub New(ByVal Body As bssv.GetInvbyFkeyRequestBody)
-            MyBase.New
-            Me.Body = Body
-        End Sub
-    End Class
-    
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _

@@ -1,0 +1,104 @@
+' Test support: starts the SQL Server and e-invoice stand-ins when they are not listening yet, creates a new
+' test database from src/Database, connects the program to it the way frmMain.Ketnoidulieu does, and
+' answers the message boxes the forms show (each answered box's text is kept in Messages).
+Imports System.IO
+Imports System.Net.Sockets
+
+Public Module Support
+    Public Const TestDb As String = "qlbh_test"
+    Public Const SqlUser As String = "sa"
+    Public Const SqlPass As String = "Sa123456"
+    Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    Private ready As Boolean
+    Private WithEvents boxTimer As Timer
+
+    Public ReadOnly Property Root As String
+        Get
+            Return Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Support).Assembly.Location), "..", "..", "..", ".."))
+        End Get
+    End Property
+
+    ' Connects the program to a new test database (once per run).
+    Public Sub Init()
+        If ready Then Return
+        If Not Listening(1433) Then StartProcess("dotnet", Q(Path.Combine(Root, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")), 1433)
+        If Not Listening(8090) Then StartProcess("mono", Q(Path.Combine(Root, "stubs", "EInvoice", "bin", "Debug", "net48", "EInvoice.exe")) & " 8090 hddt hddt123", 8090)
+        Dim scripts = Directory.GetFiles(Path.Combine(Root, "src", "Database"), "*.sql").OrderBy(Function(f) f).Select(Function(f) Q(f))
+        Dim create = Process.Start(New ProcessStartInfo("dotnet", Q(Path.Combine(Root, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")) &
+            " --create " & TestDb & " --user " & SqlUser & " --password " & SqlPass & " " & String.Join(" ", scripts)) With {.UseShellExecute = False})
+        create.WaitForExit()
+        If create.ExitCode <> 0 Then Throw New Exception("creating the test database failed")
+        servername = "127.0.0.1" : databasename = TestDb : taikhoankn = SqlUser : matkhaukn = SqlPass
+        If Not New ClsDuLieu().CheckConnect(servername, databasename, taikhoankn, matkhaukn) Then Throw New Exception("no connection")
+        New ClsDuLieu().LoadConfig()
+        ready = True
+    End Sub
+
+    Private Function Q(s As String) As String
+        Return """" & s & """"
+    End Function
+
+    Private Sub StartProcess(file As String, args As String, port As Integer)
+        Dim p = Process.Start(New ProcessStartInfo(file, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not p.HasExited Then p.Kill()
+        For i = 1 To 100
+            If Listening(port) Then Return
+            Threading.Thread.Sleep(200)
+        Next
+        Throw New Exception(file & " " & args & " did not start")
+    End Sub
+
+    Private Function Listening(port As Integer) As Boolean
+        Try
+            Using c As New TcpClient("127.0.0.1", port)
+                Return True
+            End Using
+        Catch ex As SocketException
+            Return False
+        End Try
+    End Function
+
+    ' Reads one value through the program's own data class.
+    Public Function Scalar(sql As String) As Object
+        Using r = New ClsDuLieu().ExeCuteReader(sql)
+            If r.Read() Then Return r.GetValue(0)
+            Return Nothing
+        End Using
+    End Function
+
+    ' Lets the message boxes that the next actions show be answered: queued answers first, else Yes/OK.
+    Public Sub AnswerBoxes(ParamArray answers As DialogResult())
+        For Each a In answers
+            Support.Answers.Enqueue(a)
+        Next
+        If boxTimer Is Nothing Then boxTimer = New Timer With {.Interval = 100}
+        boxTimer.Start()
+    End Sub
+
+    Private Sub boxTimer_Tick(sender As Object, e As EventArgs) Handles boxTimer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name <> "MessageBoxForm" OrElse Not f.Visible Then Continue For
+            Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Messages.Add(If(field Is Nothing, f.Text, CStr(field.GetValue(f))))
+            Dim want = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Yes)
+            Dim buttons = AllControls(f).OfType(Of Button)().ToList()
+            Dim b = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = want.ToString())
+            If b Is Nothing Then b = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = "OK" OrElse x.Text.Replace("&", "") = "Yes")
+            If b Is Nothing Then b = buttons.FirstOrDefault()
+            If b IsNot Nothing Then b.PerformClick() Else f.Close()
+        Next
+    End Sub
+
+    Private Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    ' Shows a form and lets it finish loading.
+    Public Function Open(Of T As Form)(f As T) As T
+        AnswerBoxes()
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+End Module
