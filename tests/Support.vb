@@ -5,7 +5,10 @@ Imports System.IO
 Imports System.Net.Sockets
 
 Public Module Support
-    Public Const TestDb As String = "qlbh_test"
+    ' TEST_DB and TEST_SQL_PORT let several test runs share this machine.
+    Public ReadOnly TestDb As String = If(Environment.GetEnvironmentVariable("TEST_DB"), "qlbh_test")
+    Public ReadOnly SqlPort As Integer = CInt(If(Environment.GetEnvironmentVariable("TEST_SQL_PORT"), "1433"))
+    Public ReadOnly Server As String = If(SqlPort = 1433, "127.0.0.1", "127.0.0.1," & SqlPort)
     Public Const SqlUser As String = "sa"
     Public Const SqlPass As String = "Sa123456"
     Public ReadOnly Messages As New List(Of String)
@@ -22,16 +25,16 @@ Public Module Support
     ' Connects the program to a new test database (once per run).
     Public Sub Init()
         If ready Then Return
-        If Not Listening(1433) Then StartProcess("dotnet", Q(Path.Combine(Root, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")), 1433)
+        If Not Listening(SqlPort) Then StartProcess("dotnet", Q(Path.Combine(Root, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")) & " --port " & SqlPort, SqlPort)
         If Not Listening(8090) Then StartProcess("mono", Q(Path.Combine(Root, "stubs", "EInvoice", "bin", "Debug", "net48", "EInvoice.exe")) & " 8090 hddt hddt123", 8090)
         Dim scripts = Directory.GetFiles(Path.Combine(Root, "src", "Database"), "*.sql").OrderBy(Function(f) f).Select(Function(f) Q(f))
         Dim create = Process.Start(New ProcessStartInfo("dotnet", Q(Path.Combine(Root, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")) &
             " --create " & TestDb & " --user " & SqlUser & " --password " & SqlPass & " " & String.Join(" ", scripts)) With {.UseShellExecute = False})
         create.WaitForExit()
         If create.ExitCode <> 0 Then Throw New Exception("creating the test database failed")
-        servername = "127.0.0.1" : databasename = TestDb : taikhoankn = SqlUser : matkhaukn = SqlPass
+        servername = Server : databasename = TestDb : taikhoankn = SqlUser : matkhaukn = SqlPass
         If Not New ClsDuLieu().CheckConnect(servername, databasename, taikhoankn, matkhaukn) Then Throw New Exception("no connection")
-        New ClsDuLieu().LoadConfig()
+        Call New ClsDuLieu().LoadConfig()
         ready = True
     End Sub
 
