@@ -610,7 +610,14 @@ Module ModuleBien
 
             Dim CPU As String
             CPU = ""
-            Dim objWMIService As Object = GetObject("winmgmts:")
+            Dim objWMIService As Object
+            Try
+                objWMIService = GetObject("winmgmts:")
+            Catch ex As Exception
+                ' No WMI (not Windows): the machine id stands in for the processor id.
+                If IO.File.Exists("/etc/machine-id") Then CPU = UCase(Left(Trim(IO.File.ReadAllText("/etc/machine-id")), 16))
+                Return CPU
+            End Try
             Dim Item As Object
             For Each Item In objWMIService.InstancesOf("Win32_Processor")
                 ' Takes the first processor whose ProcessorID is not blank, or an empty string

@@ -94,6 +94,8 @@ Partial Public Class frmBaoGia
 
 
                 ' Val returns 0 for text that is not numeric, so the statement then targets id=0.
+                strsql = "delete tbl_ctbaogia where id=" & Val(txtID.Text)
+                cd.ExeCuteNonquery(strsql)
                 strsql = "delete tbl_baogia where id=" & Val(txtID.Text)
 
                 cd.ExeCuteNonquery(strsql)

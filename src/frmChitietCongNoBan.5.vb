@@ -27,7 +27,7 @@ Partial Public Class frmChitietCongNoBan
         ' columns in this order (0 = Số phiếu … 15 = Mã NV). Reordering or adding a column shifts
         ' every index used for hiding, formatting and width. kieusort is appended after "order by
         ' p.stt", and an empty value gives SQL Server's default ascending order.
-        str = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], p.sotien AS [Tổng tiền], kh.tenkh AS [Người nộp], kh.diachi AS [Địa chỉ], p.noidung AS [Nội dung], p.soctgoc AS [Số CT Gốc], p.idphieuxuat AS [Số phiếu trừ nợ], strtien as [Tiền từng phiếu], p.makh, p.thang AS Tháng, p.nam AS Năm, CASE WHEN p.thukhac = 1 THEN N'Thu khác' ELSE N'' END AS [Thu khác], CASE WHEN p.truno = 1 THEN N'Trừ nợ' ELSE N'' END AS [Trừ nợ], CASE WHEN p.tiengui = 1 THEN N'Tiền gửi' ELSE N'Tiền mặt' END AS [Loại tiền], p.manv AS [Mã NV] FROM dbo.tbl_phieuthu AS p CROSS JOIN dbo.tbl_khachhang AS kh where kh.makh=p.makh and p.ngaylap = CONVERT(nvarchar(10), @ngaycongno, 102) and p.makh=@makhcongno order by p.stt " & kieusort
+        str = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], p.sotien AS [Tổng tiền], kh.tenkh AS [Người nộp], kh.diachi AS [Địa chỉ], p.noidung AS [Nội dung], p.soctgoc AS [Số CT Gốc], p.idphieuxuat AS [Số phiếu trừ nợ], strtien as [Tiền từng phiếu], p.makh, p.thang AS Tháng, p.nam AS Năm, CASE WHEN p.thukhac = 1 THEN N'Thu khác' ELSE N'' END AS [Thu khác], CASE WHEN p.truno = 1 THEN N'Trừ nợ' ELSE N'' END AS [Trừ nợ], CASE WHEN p.tiengui = 1 THEN N'Tiền gửi' ELSE N'Tiền mặt' END AS [Loại tiền], p.manv AS [Mã NV] FROM dbo.tbl_phieuthu AS p CROSS JOIN dbo.tbl_khachhang AS kh where kh.makh=p.makh and CONVERT(VARCHAR(10), p.ngaylap, 101) = @ngaycongno and p.makh=@makhcongno order by p.stt " & kieusort
         dt_adapter = New SqlDataAdapter(str, connectstring)
         ' A null value becomes an empty string, because an ADO.NET parameter whose value is
         ' Nothing is not sent and the query fails with a missing-parameter error.
@@ -86,8 +86,8 @@ Partial Public Class frmChitietCongNoBan
             makhs = GridView5.GetRowCellValue(indext, "makh")
             strphieutruno = GridView5.GetRowCellValue(indext, "Số phiếu trừ nợ")
             strtientruno = GridView5.GetRowCellValue(indext, "Tiền từng phiếu")
-            sophieu = GridView5.GetRowCellValue(indext, "Số phiếu")
-            ngaylap = GridView5.GetRowCellValue(indext, "Ngày lập")
+            sophieuthu = GridView5.GetRowCellValue(indext, "Số phiếu")
+            ngaylapthu = GridView5.GetRowCellValue(indext, "Ngày lập")
             sotien = GridView5.GetRowCellValue(indext, "Tổng tiền")
             noidung = GridView5.GetRowCellValue(indext, "Nội dung")
             soctgoc = GridView5.GetRowCellValue(indext, "Số CT Gốc")
@@ -108,8 +108,8 @@ Partial Public Class frmChitietCongNoBan
             makhs = GridView5.GetRowCellValue(indext, "makh")
             strphieutruno = GridView5.GetRowCellValue(indext, "Số phiếu trừ nợ")
             strtientruno = GridView5.GetRowCellValue(indext, "Tiền từng phiếu")
-            sophieu = GridView5.GetRowCellValue(indext, "Số phiếu")
-            ngaylap = GridView5.GetRowCellValue(indext, "Ngày lập")
+            sophieuthu = GridView5.GetRowCellValue(indext, "Số phiếu")
+            ngaylapthu = GridView5.GetRowCellValue(indext, "Ngày lập")
             sotien = GridView5.GetRowCellValue(indext, "Tổng tiền")
             noidung = GridView5.GetRowCellValue(indext, "Nội dung")
             soctgoc = GridView5.GetRowCellValue(indext, "Số CT Gốc")
@@ -128,8 +128,8 @@ Partial Public Class frmChitietCongNoBan
             makhs = GridView5.GetRowCellValue(indext, "makh")
             strphieutruno = GridView5.GetRowCellValue(indext, "Số phiếu trừ nợ")
             strtientruno = GridView5.GetRowCellValue(indext, "Tiền từng phiếu")
-            sophieu = GridView5.GetRowCellValue(indext, "Số phiếu")
-            ngaylap = GridView5.GetRowCellValue(indext, "Ngày lập")
+            sophieuthu = GridView5.GetRowCellValue(indext, "Số phiếu")
+            ngaylapthu = GridView5.GetRowCellValue(indext, "Ngày lập")
             sotien = GridView5.GetRowCellValue(indext, "Tổng tiền")
             noidung = GridView5.GetRowCellValue(indext, "Nội dung")
             soctgoc = GridView5.GetRowCellValue(indext, "Số CT Gốc")
@@ -280,7 +280,7 @@ Partial Public Class frmChitietCongNoBan
     Private Sub cmdMauThuong_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles cmdMauThuong.ItemClick
         ' In VB an unset string (Nothing) equals "", so this message also appears before any
         ' receipt has been picked.
-        If sophieu = "" Then
+        If sophieuthu = "" Then
             MsgBox("Vui lòng chọn dữ liệu cần in")
         Else
             'Bật nạp dữ liệu trong khi load form
@@ -306,9 +306,9 @@ Partial Public Class frmChitietCongNoBan
 
             rpt.lblTuaDe.Text = "PHIẾU THU"
             rpt.lblTaikhoanTao.Text = "Tài khoản tạo: " & xl.Laytendangnhap(manv)
-            rpt.lblNgayLap.Text = "Ngày lập " & ngaylap
+            rpt.lblNgayLap.Text = "Ngày lập " & ngaylapthu
             rpt.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay2 & " tháng " & thang2 & " năm " & Now.Year
-            rpt.lblSoPhieu.Text = "Số phiếu: " & sophieu
+            rpt.lblSoPhieu.Text = "Số phiếu: " & sophieuthu
             rpt.lblTenNguoiNop.Text = "Họ tên người nộp: " & txtKH.Text
             rpt.lblDiaChiNop.Text = "Địa chỉ: " & txtDiachi.Text
             rpt.lblDienThoai.Text = "Điện thoại: " & txtDienthoai.Text

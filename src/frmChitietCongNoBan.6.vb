@@ -9,7 +9,7 @@ Partial Public Class frmChitietCongNoBan
     ''' report is built.
     ''' </summary>
     Private Sub cmdMauBTC_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles cmdMauBTC.ItemClick
-        If sophieu = "" Then
+        If sophieuthu = "" Then
             MsgBox("Vui lòng chọn dữ liệu cần in")
             Exit Sub
         End If
@@ -34,9 +34,9 @@ Partial Public Class frmChitietCongNoBan
         End If
         rp.lblTaikhoanTao.Text = "Tài khoản tạo: " & duLieu.Laytendangnhap(manv)
         rp.lblTuaDe.Text = "PHIẾU THU"
-        rp.lblNgayLap.Text = "Ngày lập " & ngaylap
+        rp.lblNgayLap.Text = "Ngày lập " & ngaylapthu
         rp.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Now.Year
-        rp.lblSoPhieu.Text = "Số phiếu: " & sophieu
+        rp.lblSoPhieu.Text = "Số phiếu: " & sophieuthu
         rp.lblTenNguoiNop.Text = "Họ tên người nộp: " & txtKH.Text
         rp.lblDiaChiNop.Text = "Địa chỉ: " & txtDiachi.Text
         rp.lblDienThoai.Text = "Địện thoại: " & txtDienthoai.Text

@@ -29,6 +29,7 @@ Partial Public Class frmChitietCongNoBan
     Dim idphieu As Integer
     Dim sophieu As String
     Dim ngaylap As String
+    Dim sophieuthu, ngaylapthu As String
     Dim httt As String
     Dim nguoimua As String
     Dim makh As String

@@ -294,7 +294,7 @@ Partial Public Class frmChitietCongNoMua
             dt_table = New DataTable("tbl_phieuxuat")
             dt_adapter.Fill(dt_table)
             dt_view = New DataView(dt_table)
-            gv2.DataSource = dt_view
+            gv6.DataSource = dt_view
             For i = 0 To 6
                 GridView6.Columns(i).OptionsFilter.AutoFilterCondition = AutoFilterCondition.Contains
             Next

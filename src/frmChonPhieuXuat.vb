@@ -46,11 +46,30 @@ Public Class frmChonPhieuXuat
         Dim sldem As Double
         Dim tldem As Double
         Dim chon As String = bienchon
+        ' Các phiếu xuất được đánh dấu vào phiếu giao hàng, mỗi phiếu một dòng, bỏ qua phiếu đã có
+        If chon = "phieugiaohang" Then
+            For Each r As Integer In GridView1.GetSelectedRows()
+                idphieu = GridView1.GetRowCellValue(r, "ID phiếu")
+                If FindIDGrid(idphieu) Then Continue For
+                With frmPhieuGiaoHang.GridView2
+                    .AddNewRow()
+                    Dim dong As Integer = .GetRowHandle(.DataRowCount)
+                    For Each cot As String In {"ID phiếu", "Số phiếu", "Ngày lập", "Khách hàng", "Địa chỉ", "Điện thoại", "Tổng tiền", "TL"}
+                        .SetRowCellValue(dong, cot, GridView1.GetRowCellValue(r, cot))
+                    Next
+                    .UpdateCurrentRow()
+                    .UpdateSummary()
+                End With
+            Next
+        End If
         Me.Close()
     End Sub
 
     Private Function FindIDGrid(ByVal idphieu As Integer) As Boolean
         Dim i As Integer
+        For i = 0 To frmPhieuGiaoHang.GridView2.RowCount - 1
+            If Val(frmPhieuGiaoHang.GridView2.GetRowCellValue(i, "ID phiếu")) = idphieu Then Return True
+        Next
         Return False
     End Function
 

@@ -40,6 +40,7 @@ Public NotInheritable Class frmGioiThieu
         Else
             Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/ClientCheckUpdate.txt", _
             Application.StartupPath & "\ClientCheckUpdate.txt")
+            If Not File.Exists(Application.StartupPath & "\ClientCheckUpdate.txt") OrElse File.ReadAllText(Application.StartupPath & "\ClientCheckUpdate.txt") = "" Then Exit Sub
             Dim fileUpdate As String() = File.ReadAllLines(Application.StartupPath & "\ClientCheckUpdate.txt")
             Dim captionversion As String = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & _
                  My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
@@ -68,6 +69,7 @@ Public NotInheritable Class frmGioiThieu
         Else
             Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/ClientCheckUpdate.txt", _
             Application.StartupPath & "\ClientCheckUpdate.txt")
+            If Not File.Exists(Application.StartupPath & "\ClientCheckUpdate.txt") OrElse File.ReadAllText(Application.StartupPath & "\ClientCheckUpdate.txt") = "" Then Exit Sub
             Dim fileUpdate As String() = File.ReadAllLines(Application.StartupPath & "\ClientCheckUpdate.txt")
             If fileUpdate(1) = 1 Then
                 If MsgBoxResult.Yes = MsgBox("Bạn muốn cập nhật cấu trúc cơ sở dữ liệu không?", MsgBoxStyle.YesNo) Then

@@ -64,7 +64,7 @@ Partial Public Class frmHoaDonDienTu
         End If
         ngayps_c = thanhtoan_C & "/" & ngaypss_c & "/" & dNgayHD.DateTime.Year
 
-        ' ngays_c is today's date with the day first (dd/MM/yyyy): day 5, month 3 gives "05/03/"
+        ' ngays_c is today's date in the same MM/dd/yyyy form: day 5, month 3 gives "03/05/"
         ' plus the year. The thanhtoan_C and ngaypss_c temporaries are reused from the block
         ' above.
         If Date.Now.Day < 10 Then
@@ -77,7 +77,7 @@ Partial Public Class frmHoaDonDienTu
         Else
             thanhtoan_C = Date.Now.Month
         End If
-        ngays_c = ngaypss_c & "/" & thanhtoan_C & "/" & Date.Now.Year
+        ngays_c = thanhtoan_C & "/" & ngaypss_c & "/" & Date.Now.Year
 
         If moi = True Then
             ' The save stops if the typed ID already exists. The next free ID is put in the box,
@@ -135,10 +135,10 @@ Partial Public Class frmHoaDonDienTu
                 Application.DoEvents()
                 Exit Sub
             End If
-            ' This check matches the whole exception text from SignTokenCore exactly, so any other
-            ' wording falls through. Only the listed replies stop the save. Any other reply is
+            ' SignTokenCore returns "ERR:-3 " followed by the exception text for any failure of the
+            ' token or the call. Only the listed replies stop the save. Any other reply is
             ' parsed for a number below.
-            If sign = "ERR:-3 System.NullReferenceException: Object reference not set to an instance of an object.    at SignTokenCore.VNPTEInvoiceSignToken.signHashCert(String hashValue, String serial)" Then
+            If sign.StartsWith("ERR:-3") Then
                 MsgBox("Lỗi phát hành hoá đơn: Hoá đơn chưa được ký điện tử bởi USB Token")
                 frmFlash.Close()
                 Application.DoEvents()
@@ -319,7 +319,7 @@ Partial Public Class frmHoaDonDienTu
                         MsgBox("Lỗi phát hành hoá đơn: Mẫu hoá đơn và ký hiệu không phù hợp, hoặc không tồn tại hóa đơn đã đăng kí có sử dụng Mẫu và ký hiệu truyền vào")
                         Exit Sub
                     End If
-                    If sign = "ERR:-3 System.NullReferenceException: Object reference not set to an instance of an object.    at SignTokenCore.VNPTEInvoiceSignToken.signHashCert(String hashValue, String serial)" Then
+                    If sign.StartsWith("ERR:-3") Then
                         MsgBox("Lỗi phát hành hoá đơn: Hoá đơn chưa được ký điện tử bởi USB Token")
                         frmFlash.Close()
                         Application.DoEvents()
@@ -450,7 +450,7 @@ Partial Public Class frmHoaDonDienTu
                     MsgBox("Lỗi phát hành hoá đơn: Mẫu hoá đơn và ký hiệu không phù hợp, hoặc không tồn tại hóa đơn đã đăng kí có sử dụng Mẫu và ký hiệu truyền vào")
                     Exit Sub
                 End If
-                If sign = "ERR:-3 System.NullReferenceException: Object reference not set to an instance of an object.    at SignTokenCore.VNPTEInvoiceSignToken.signHashCert(String hashValue, String serial)" Then
+                If sign.StartsWith("ERR:-3") Then
                     MsgBox("Lỗi phát hành hoá đơn: Hoá đơn chưa được ký điện tử bởi USB Token")
                     frmFlash.Close()
                     Application.DoEvents()

@@ -5,8 +5,8 @@ Partial Public Class frmHoaDonDienTu
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Pads the number to seven characters only when it is below 100: 5 gives 0000005 and 42 gives
-    ''' 0000042. Larger numbers still get five zeros, so 123 gives 00000123.
+    ''' Pads the number with zeros to seven characters: 5 gives 0000005, 42 gives 0000042 and 123
+    ''' gives 0000123.
     ''' </summary>
     Public Function Ghepsohoadon(ByVal sohd As Integer) As String
 
@@ -27,7 +27,7 @@ Partial Public Class frmHoaDonDienTu
             sKyHieu = sDien & sKyHieu
         Else
             sDien = ""
-            For iM = 1 To 7 - Len(ihieu.ToString)
+            For iM = 1 To 7 - Len(sKyHieu)
                 sDien = sDien & "0"
             Next
             sKyHieu = sDien & sKyHieu
@@ -112,7 +112,7 @@ Partial Public Class frmHoaDonDienTu
             xml = xml & "<ProdPrice>" & Math.Round(GridView2.GetRowCellValue(i, "Đơn giá"), ts_sole) & "</ProdPrice>"
             xml = xml & "<Amount>" & Amount & "</Amount>"
             xml = xml & "<Total>" & Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) & "</Total>"
-            If txtVat.EditValue = "" Then
+            If txtVat.Text = "" Then
                 xml = xml & "<VATRate>" & vc & "</VATRate>"
                 xml = xml & "<VATAmount>0</VATAmount>"
             Else
@@ -174,9 +174,9 @@ Partial Public Class frmHoaDonDienTu
                         "<AmountInWords>" & DoiDonVi.TienBangChu(tttientext) & "</AmountInWords>" & _
                         "<GrossValue0/><GrossValue5>" & GrossValue5 & "</GrossValue5>" & _
                         "<GrossValue8>" & GrossValue8 & "</GrossValue8>" & _
-                        "<GrossValue10 /><VatAmount0 /><VatAmount5>" & VatAmount5 & "</VatAmount5>" & _
+                        "<GrossValue10>" & GrossValue10 & "</GrossValue10><VatAmount0 /><VatAmount5>" & VatAmount5 & "</VatAmount5>" & _
                         "<VatAmount8>" & VatAmount8 & "</VatAmount8>" & _
-                        "<VatAmount10 /><ArisingDate>" & dNgayHD.Text & "</ArisingDate>" & _
+                        "<VatAmount10>" & VatAmount10 & "</VatAmount10><ArisingDate>" & dNgayHD.Text & "</ArisingDate>" & _
                         "<PaymentStatus>1</PaymentStatus>" & _
                     "</Invoice>" & _
                 "</Inv>" & _

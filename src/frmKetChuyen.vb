@@ -141,7 +141,7 @@ Public Class frmKetChuyen
         ElseIf Val(Microsoft.VisualBasic.Right(dThang1.Text, 4)) < Val(Microsoft.VisualBasic.Right(ts_thangdausd, 4)) Then
             MsgBox("Tháng bắt đầu kết chuyển không được < tháng đầu sử dụng phần mềm")
             dThang1.Focus()
-        ElseIf Val(Microsoft.VisualBasic.Left(dThang1.Text, 2)) < Val(Microsoft.VisualBasic.Left(ts_thangdausd, 2)) Then
+        ElseIf Val(Microsoft.VisualBasic.Right(dThang1.Text, 4)) = Val(Microsoft.VisualBasic.Right(ts_thangdausd, 4)) And Val(Microsoft.VisualBasic.Left(dThang1.Text, 2)) < Val(Microsoft.VisualBasic.Left(ts_thangdausd, 2)) Then
             MsgBox("Tháng bắt đầu kết chuyển không được < tháng đầu sử dụng phần mềm")
             dThang1.Focus()
         Else

@@ -120,6 +120,7 @@ Partial Public Class frmMain
         Dim cls As New ClsDuLieu
         If cls.IsConnectionAvailable() Then
             DownloadFile("http://updates.example/Update/Valdetia_sales/Client/ClientCheckUpdate.txt", Application.StartupPath & "\ClientCheckUpdate.txt")
+            If Not File.Exists(Application.StartupPath & "\ClientCheckUpdate.txt") OrElse File.ReadAllText(Application.StartupPath & "\ClientCheckUpdate.txt") = "" Then Exit Sub
             Dim mString() As String = File.ReadAllLines(Application.StartupPath & "\ClientCheckUpdate.txt")
             Dim capnhat As String = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
             If mString(0) <> capnhat Then

@@ -54,7 +54,7 @@ Partial Public Class frmMatHang
             ' The query returns a row only if this code appears in at least one of the six detail
             ' tables, since every subquery filters on the same code. Any match refuses the delete,
             ' and a code not in tbl_mathang returns no row.
-            sql = "select mamh from tbl_mathang as mh where mamh in (select mamh from tbl_cthdnhap where mamh=N'" & mamh & "') or mamh in (select mamh from tbl_ctpnhap  where mamh=N'" & mamh & "') or mamh in (select mamh from tbl_cthdxuat where mamh=N'" & mamh & "') or mamh in (select mamh from tbl_ctpxuat where mamh=N'" & mamh & "') or mamh in (select mamh from tbl_cthđientu where mamh=N'" & mamh & "') or mamh in (select mamh from tbl_ctbaogia where mamh=N'" & mamh & "')"
+            sql = "select mamh from tbl_mathang as mh where mamh in (select mamh from tbl_cthdnhap where mamh=N'" & mamh & "') or mamh in (select mamh from tbl_ctpnhap  where mamh=N'" & mamh & "') or mamh in (select mamh from tbl_cthdxuat where mamh=N'" & mamh & "') or mamh in (select mamh from tbl_ctpxuat where mamh=N'" & mamh & "') or mamh in (select mamh from tbl_cthddientu where mamh=N'" & mamh & "') or mamh in (select mamh from tbl_ctbaogia where mamh=N'" & mamh & "')"
             Dim Check_tk As SqlDataReader = cn.ExeCuteReader(sql)
             If Check_tk.Read() = True Then
                 MsgBox("Mặt hàng đã sử dụng trong các trường hợp sau: Hoá đơn nhập, hoá đơn xuất, phiếu nhập, phiếu xuất, không thể xóa")

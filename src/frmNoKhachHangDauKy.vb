@@ -63,9 +63,8 @@ Public Class frmNoKhachHangDauKy
         Dim cotToal As Integer
         Dim sqlstr As String = ""
         ' The column aliases are the names GetRowCellValue uses elsewhere, and the five columns
-        ' are also used by index 0 to 4. ORDER BY CONVERT(int, makh) only works while every
-        ' customer code is numeric; any other code makes the query fail.
-        sqlstr = "SELECT kh.makh AS [Mã KH], kh.tenkh AS [Tên khách hàng], kh.diachi AS [Địa chỉ], kh.dienthoai AS [Điện thoại], cn.dauky AS [Đầu kỳ] FROM dbo.tbl_CongNoBan AS cn INNER JOIN dbo.tbl_KhachHang AS kh ON cn.makh = kh.makh WHERE cn.thang = " & thang & " And cn.nam = " & nam & " and cn.dauky>0 order by CONVERT(int, kh.makh)"
+        ' are also used by index 0 to 4. Shorter codes sort first, so numeric codes keep their order.
+        sqlstr = "SELECT kh.makh AS [Mã KH], kh.tenkh AS [Tên khách hàng], kh.diachi AS [Địa chỉ], kh.dienthoai AS [Điện thoại], cn.dauky AS [Đầu kỳ] FROM dbo.tbl_CongNoBan AS cn INNER JOIN dbo.tbl_KhachHang AS kh ON cn.makh = kh.makh WHERE cn.thang = " & thang & " And cn.nam = " & nam & " and cn.dauky>0 order by len(kh.makh), kh.makh"
         dt_adapter = New SqlDataAdapter(sqlstr, connectstring)
         dt_table = New DataTable("tbl_congban")
         dt_adapter.Fill(dt_table)
@@ -678,7 +677,7 @@ Public Class frmNoKhachHangDauKy
         rp.lblTuaDe.Text = "CÔNG NỢ KHÁCH HÀNG ĐẦU KỲ"
         ' Report rows come from vNoKhachHangDK in the database. Grid changes not yet saved do not
         ' appear in them.
-        Dim sqlstr As String = "select * FROM vNoKhachHangDK where thang = " & Val(Strings.Left(dThang.Text, 2)) & " And nam = " & Val(Strings.Right(dThang.Text, 4)) & " order by CONVERT(int,makh)"
+        Dim sqlstr As String = "select * FROM vNoKhachHangDK where thang = " & Val(Strings.Left(dThang.Text, 2)) & " And nam = " & Val(Strings.Right(dThang.Text, 4)) & " order by len(makh), makh"
         ' The total in words is taken from the grid footer sum, rounded to whole units, not from
         ' the report query. It matches the report rows only once the grid is saved.
         rp.lblBangChu.Text = "Số tiền bằng chữ: " & DoiDonVi.TienBangChu(Math.Round(GridView1.Columns(4).SummaryItem.SummaryValue, 0))

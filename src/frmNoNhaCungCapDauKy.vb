@@ -48,8 +48,8 @@ Public Class frmNoNhaCungCapDauKy
     End Sub
 
     ''' <summary>
-    ''' Loads only suppliers whose opening balance for the month is above zero. Sorting converts
-    ''' mancc to int, so every code must be numeric or the query fails. The grid columns are read by
+    ''' Loads only suppliers whose opening balance for the month is above zero. Shorter codes sort
+    ''' first, so numeric codes keep their order. The grid columns are read by
     ''' position 0 to 4 below, so the SELECT column order must stay as it is.
     ''' </summary>
     Private Sub LoadTonDauKy(ByVal thang As Int16, ByVal nam As Integer)
@@ -61,7 +61,7 @@ Public Class frmNoNhaCungCapDauKy
         sqlstr = "SELECT cc.mancc AS [Mã NCC], cc.tenncc AS [Tên nhà cung cấp], cc.diachi AS [Địa chỉ], " & _
                 "cc.dienthoai AS [Điện thoại], cn.dauky AS [Đầu kỳ] FROM dbo.tbl_CongNoMua AS cn INNER JOIN " & _
                 "dbo.tbl_NhaCungCap AS cc ON cn.mancc = cc.mancc WHERE cn.thang = " & _
-                thang & " And cn.nam = " & nam & " and cn.dauky>0 order by CONVERT(int, cc.mancc)"
+                thang & " And cn.nam = " & nam & " and cn.dauky>0 order by len(cc.mancc), cc.mancc"
         dt_adapter = New SqlDataAdapter(sqlstr, connectstring)
         dt_table = New DataTable("tbl_congnomua")
         dt_adapter.Fill(dt_table)
@@ -728,7 +728,7 @@ Public Class frmNoNhaCungCapDauKy
         Dim rp As New rpNoNhaCungCapDK
         rp.lblTuaDe.Text = "CÔNG NỢ NHÀ CUNG CẤP ĐẦU KỲ"
         ' Create a SQL data source and specify a SQL query to it.
-        Dim sqlstr As String = "select * FROM vNoNhaCungCapDK where thang = " & Val(Strings.Left(dThang.Text, 2)) & " And nam = " & Val(Strings.Right(dThang.Text, 4)) & " order by CONVERT(int,mancc)"
+        Dim sqlstr As String = "select * FROM vNoNhaCungCapDK where thang = " & Val(Strings.Left(dThang.Text, 2)) & " And nam = " & Val(Strings.Right(dThang.Text, 4)) & " order by len(mancc), mancc"
         ' The amount in words comes from the grid footer sum, while the report rows come from
         ' vNoNhaCungCapDK. The two agree only after the grid's changes are saved. Math.Round uses
         ' banker's rounding, so 1234.5 becomes 1234.

@@ -292,7 +292,7 @@ Partial Public Class frmPhieuGiaoHang
         Dim i, ss As Integer
         Dim sql As String
 
-        sql = "SELECT ct.idphieuxuat AS [ID phiếu], ct.sophieugiaohang AS [Số phiếu], ct.ngaylap AS [Ngày lập], " & _
+        sql = "SELECT ct.idphieuxuat AS [ID phiếu], ct.sophieu AS [Số phiếu], ct.ngaylap AS [Ngày lập], " & _
                                            "ct.khachhang AS [Khách hàng], ct.diachi AS [Địa chỉ], ct.dienthoai AS [Điện thoại], " & _
                                            "ct.tongtien AS [Tổng tiền], ct.tl AS TL " & _
                                            "from dbo.tbl_ctpgiaohang AS ct " & _

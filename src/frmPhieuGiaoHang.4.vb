@@ -77,6 +77,8 @@ Partial Public Class frmPhieuGiaoHang
                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & taikhoan & "',N'Xoá phiếu giao hàng',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
                 cls.ExeCuteNonquery(sql)
 
+                sql = "delete tbl_ctpgiaohang where sophieugiaohang=N'" & Replace(txtSoPhieu.Text, "'", "''") & "'"
+                cls.ExeCuteNonquery(sql)
                 sql = "delete tbl_phieugiaohang where sophieu=N'" & Replace(txtSoPhieu.Text, "'", "''") & "'"
                 cls.ExeCuteNonquery(sql)
                 MoButtonP(True, False, False, False, False, False)

@@ -35,7 +35,7 @@ Partial Public Class frmPhieuThu
                 If txtMaKH.Text <> "" Then
                     If txtSoPhieuTN.Text <> "" Then
                         Str = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tiencovat as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from " _
-                      + " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh= N'" + txtMaKH.Text.Replace("'", "''") + "' and px.sophieu not in (" + txtSoPhieuTN.Text + ") and conno>0 and px.httt=N'Công nợ' and xuathuy=0 order by px.id  " + str1
+                      + " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh= N'" + txtMaKH.Text.Replace("'", "''") + "' and px.sophieu not in (" + DanhSachSoPhieu(txtSoPhieuTN.Text) + ") and conno>0 and px.httt=N'Công nợ' and xuathuy=0 order by px.id  " + str1
                     Else
                         Str = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tiencovat as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from " _
                           + " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh= N'" + txtMaKH.Text.Replace("'", "''") + "' and conno>0 and px.httt=N'Công nợ' and xuathuy=0  order by px.id  " + str1
@@ -43,7 +43,7 @@ Partial Public Class frmPhieuThu
                 Else
                     If txtSoPhieuTN.Text <> "" Then
                         Str = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tiencovat as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from " _
-                      + " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh= N'' and px.sophieu not in (" + txtSoPhieuTN.Text + ") and conno>0 and px.httt=N'Công nợ' and xuathuy=0  order by px.id  " + str1
+                      + " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh= N'' and px.sophieu not in (" + DanhSachSoPhieu(txtSoPhieuTN.Text) + ") and conno>0 and px.httt=N'Công nợ' and xuathuy=0  order by px.id  " + str1
                     Else
                         Str = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tiencovat as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from " _
                           + " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh= N'' and conno>0 and px.httt=N'Công nợ' and xuathuy=0 order by px.id  " + str1
@@ -80,7 +80,7 @@ Partial Public Class frmPhieuThu
                 If sua = True Then
                     If txtSoPhieuTN.Text <> "" Then
                         Str = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from " _
-                                                 + " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh= N'" + txtMaKH.Text.Replace("'", "''") + "' and px.sophieu in (" + txtSoPhieuTN.Text + ") order by px.id  " + str1
+                                                 + " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh= N'" + txtMaKH.Text.Replace("'", "''") + "' and px.sophieu in (" + DanhSachSoPhieu(txtSoPhieuTN.Text) + ") order by px.id  " + str1
                         Dim reader As SqlDataReader = data.ExeCuteReader(Str)
                         Dim sokytu As Integer = GridView2.RowCount
                         Dim b As Integer
@@ -110,7 +110,7 @@ Partial Public Class frmPhieuThu
 
                     If txtSoPhieuTN.Text <> "" Then
                         Str = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from " _
-                                                               + " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh= N'" + txtMaKH.Text.Replace("'", "''") + "' and px.sophieu in (" + txtSoPhieuTN.Text + ") order by px.id  " + str1
+                                                               + " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh= N'" + txtMaKH.Text.Replace("'", "''") + "' and px.sophieu in (" + DanhSachSoPhieu(txtSoPhieuTN.Text) + ") order by px.id  " + str1
                     Else
                         Str = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from " _
                           + " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh= N'' order by px.id  " + str1

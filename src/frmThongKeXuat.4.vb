@@ -139,8 +139,7 @@ Partial Public Class frmThongKeXuat
         ' Whether the filter applies depends on the name box, but the value sent is the code from
         ' cobMaloai.
         If cobTenLoai.Text = "" Then strloaihang = "" Else strloaihang = " and mh.maloai=N'" & Replace(cobMaloai.Text, "'", "''") & "'"
-        ' Likewise, the customer name box enables the filter and cobMaKH supplies the code. This
-        ' clause is added only in the month branch below.
+        ' Likewise, the customer name box enables the filter and cobMaKH supplies the code.
         If cobKhachHang.Text = "" Then strkhachhang = "" Else strkhachhang = " and hd.makh=N'" & Replace(cobMaKH.Text, "'", "''") & "'"
 
         Select Case cobLoai.Text
@@ -173,7 +172,7 @@ Partial Public Class frmThongKeXuat
                 End If
                 ' The range covers whole days, from the start of the first day to the last second
                 ' of the final day.
-                dk = " WHERE hd.ngaylap BETWEEN '" & tungay2 & " 00:00:00 AM' and '" & denngay2 & " 23:59:59 PM'" & strhuy & strnhanvien & strthanhtoan & strloaihang & strdv
+                dk = " WHERE hd.ngaylap BETWEEN '" & tungay2 & " 00:00:00 AM' and '" & denngay2 & " 23:59:59 PM'" & strhuy & strnhanvien & strthanhtoan & strloaihang & strkhachhang & strdv
                 gd = "Từ ngày " & dTuThang.Text & " đến ngày " & dDenThang.Text
             Case "Quý"
                 ' Val returns 0 for non-numeric text, so that case is rejected here. Numbers above
@@ -191,16 +190,16 @@ Partial Public Class frmThongKeXuat
                 ' Quarter n covers months 3n-2 through 3n.
                 Select Case Val(cobQuy.Text)
                     Case 1
-                        dk = " WHERE (hd.thang>=1 and hd.thang<= 3) and hd.nam=" & Val(dNam.Text) & strhuy & strnhanvien & strthanhtoan & strloaihang & strdv
+                        dk = " WHERE (hd.thang>=1 and hd.thang<= 3) and hd.nam=" & Val(dNam.Text) & strhuy & strnhanvien & strthanhtoan & strloaihang & strkhachhang & strdv
                         gd = "Quý 1 năm " & dNam.Text
                     Case 2
-                        dk = " WHERE (hd.thang>=4 and hd.thang<= 6) and hd.nam=" & Val(dNam.Text) & strhuy & strnhanvien & strthanhtoan & strloaihang & strdv
+                        dk = " WHERE (hd.thang>=4 and hd.thang<= 6) and hd.nam=" & Val(dNam.Text) & strhuy & strnhanvien & strthanhtoan & strloaihang & strkhachhang & strdv
                         gd = "Quý 2 năm " & dNam.Text
                     Case 3
-                        dk = " WHERE (hd.thang>=7 and hd.thang<= 9) and hd.nam=" & Val(dNam.Text) & strhuy & strnhanvien & strthanhtoan & strloaihang & strdv
+                        dk = " WHERE (hd.thang>=7 and hd.thang<= 9) and hd.nam=" & Val(dNam.Text) & strhuy & strnhanvien & strthanhtoan & strloaihang & strkhachhang & strdv
                         gd = "Quý 3 năm " & dNam.Text
                     Case 4
-                        dk = " WHERE (hd.thang>=10 and hd.thang<= 12) and hd.nam=" & Val(dNam.Text) & strhuy & strnhanvien & strthanhtoan & strloaihang & strdv
+                        dk = " WHERE (hd.thang>=10 and hd.thang<= 12) and hd.nam=" & Val(dNam.Text) & strhuy & strnhanvien & strthanhtoan & strloaihang & strkhachhang & strdv
                         gd = "Quý 4 năm " & dNam.Text
                 End Select
             Case "Năm"
@@ -209,7 +208,7 @@ Partial Public Class frmThongKeXuat
                     dNam.Focus()
                     Exit Sub
                 End If
-                dk = " WHERE hd.nam=" & Val(dNam.Text) & strhuy & strnhanvien & strthanhtoan & strloaihang & strdv
+                dk = " WHERE hd.nam=" & Val(dNam.Text) & strhuy & strnhanvien & strthanhtoan & strloaihang & strkhachhang & strdv
                 gd = "Năm " & dNam.Text
         End Select
     End Sub

@@ -271,6 +271,10 @@ Public Class frmTonDauKy
     End Function
 
     Private Sub LuuTonDK()
+        If GridView2.FilterPanelText <> "" Then
+            MsgBox("Vui lòng xóa dữ liệu tìm kiếm trước khi lưu")
+            Exit Sub
+        End If
         nhanflash = "Đang thực hiện..."
         frmFlash.Show()
         Application.DoEvents()
@@ -283,11 +287,6 @@ Public Class frmTonDauKy
         dtv.ExeCuteNonquery(s)
         s = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0"
         dtv.ExeCuteNonquery(s)
-
-        If GridView2.FilterPanelText <> "" Then
-            MsgBox("Vui lòng xóa dữ liệu tìm kiếm trước khi lưu")
-            Exit Sub
-        End If
 
         Dim reader As SqlDataReader
         For rows = 0 To GridView2.RowCount - 1

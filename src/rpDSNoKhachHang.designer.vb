@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class rpDSNoKhachHang
     Inherits DevExpress.XtraReports.UI.XtraReport
 

@@ -43,9 +43,51 @@ Public Class OpeningTests
         Application.DoEvents()
     End Sub
 
+    ' The program's main window (the My.Forms default instance the forms open their previews in), made the
+    ' MDI container its Load makes it.
+    Private Shared Function MainIsMdi() As Form
+        Dim forms = GetType(frmMain).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
+        Dim main = CType(forms.frmMain, Form)
+        main.IsMdiContainer = True
+        Return main
+    End Function
+
+    ' A copy of the Import.xlsx template beside the program, with rows written on one sheet through the Excel
+    ' stand-in the program reads it with.
+    Private Shared Function Workbook(sheet As String, rows As Object()()) As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "opening_" & sheet & ".xlsx")
+        IO.File.Copy(IO.Path.Combine(Application.StartupPath, "Import.xlsx"), path, True)
+        Dim app As New Microsoft.Office.Interop.Excel.Application
+        Dim book = app.Workbooks.Open(path)
+        Dim ws = book.Sheets(sheet)
+        For r = 0 To rows.Length - 1
+            For c = 0 To rows(r).Length - 1
+                ws.Cells(r + 2, c + 1).Value = rows(r)(c)
+            Next
+        Next
+        book.Save()
+        book.Close()
+        app.Quit()
+        Return path
+    End Function
+
+    ' Picks the file in the form's open-file dialog as soon as it shows, by typing its name and pressing Open.
+    Private Shared Sub AnswerFileDialog(dialog As FileDialog, path As String)
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim open = CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button)
+                               If open Is Nothing OrElse Not open.Visible Then Return
+                               t.Stop()
+                               CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = path
+                               open.PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
     ' The print preview the last print opened, with the report it shows; both are closed by the caller.
     Private Shared Function PrintedReport() As XtraReport
-        Dim f = Application.OpenForms.OfType(Of frmIn)().Last()
+        Dim f = Application.OpenForms.OfType(Of frmIn)().Concat(MainIsMdi().MdiChildren.OfType(Of frmIn)()).Last()
         Dim rp = CType(f.DocumentViewer1.DocumentSource, XtraReport)
         f.Close()
         f.Dispose()
@@ -70,8 +112,175 @@ Public Class OpeningTests
             f.cmdXem.PerformClick()
             Assert.Equal(1, f.GridView2.RowCount)
             Assert.Equal("OMHA", f.GridView2.GetRowCellValue(0, "Mã MH"))
+            MainIsMdi()
             f.cmdIn.PerformClick()
             Assert.Equal(1, PrintedReport().DisplayableRowCount)
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact> Public Sub InvoiceStockIsEnteredSavedListedAndPrinted()
+        Dim f = Support.Open(New frmTonHĐauky)
+        Try
+            f.dThang.Text = ThangText
+            f.cmdXem.PerformClick()
+            EnterCode(f.txtMaMH1, "OMHHD", f.txtSL1)
+            Assert.Equal("Thùng", f.txtDVT1.Text)
+            f.txtSL1.Text = "4"
+            f.txtDonGia1.Text = "30000"
+            f.cmdAdd1.PerformClick()
+            f.cmdLuu.PerformClick()
+            Assert.Equal(120000.0, CDbl(Support.Scalar("select tientondau from tbl_tonkhohd where mamh='OMHHD' and thang=" & Thang & " and nam=" & Nam)))
+            f.cmdXem.PerformClick()
+            Assert.Equal(1, f.GridView1.RowCount)
+            Assert.Equal(4.0, CDbl(f.GridView1.GetRowCellValue(0, "Tồn đầu")))
+            MainIsMdi()
+            f.cmdIn.PerformClick()
+            Assert.Equal(1, PrintedReport().DisplayableRowCount)
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact> Public Sub CashAndDepositAreEnteredSavedListedAndPrinted()
+        Dim f = Support.Open(New frmTienMatDauKy)
+        Try
+            f.dThang.EditValue = New Date(Nam, Thang, 1)
+            f.cmdXem.PerformClick()
+            f.cmdThem.PerformClick()
+            f.txtTienMat.Text = "7000000"
+            f.cmdLuu.PerformClick()
+            f.cmdThem.PerformClick()
+            f.txtTienMat.Text = "3000000"
+            f.chkTienGui.Checked = True
+            f.cmdLuu.PerformClick()
+            Assert.Equal(7000000.0, CDbl(Support.Scalar("select cuoiky from tbl_soquytienmat where tiengui=0 and thang=" & Thang & " and nam=" & Nam)))
+            Assert.Equal(3000000.0, CDbl(Support.Scalar("select dauky from tbl_soquytienmat where tiengui=1 and thang=" & Thang & " and nam=" & Nam)))
+            f.cmdXem.PerformClick()
+            Assert.Equal(2, f.GridView1.RowCount)
+            ' The preview is a dialog here: it is read and closed once it shows.
+            Dim rp As XtraReport = Nothing
+            Dim t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   If Application.OpenForms.OfType(Of frmIn)().Any() Then t.Stop() : rp = PrintedReport()
+                               End Sub
+            t.Start()
+            f.cmdIn.PerformClick()
+            Dim r = CType(rp, rpTienMatDauKy)
+            Assert.Contains("7,000,000", r.lblTienDauky.Text)
+            Assert.Contains("3,000,000", r.lblTiengui.Text)
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact> Public Sub CustomerDebtIsEnteredSavedListedAndPrinted()
+        Dim f = Support.Open(New frmNoKhachHangDauKy)
+        Try
+            f.dThang.Text = ThangText
+            f.cmdXem.PerformClick()
+            EnterCode(f.txtMaKH, "OKHA", f.txtTienNo)
+            Assert.Equal("Khách O", f.txtTenKH.Text)
+            f.txtTienNo.Text = "450000"
+            f.cmdAdd.PerformClick()
+            f.cmdLuu.PerformClick()
+            Assert.Equal(450000.0, CDbl(Support.Scalar("select cuoiky from tbl_congnoban where makh='OKHA' and thang=" & Thang & " and nam=" & Nam)))
+            f.cmdXem.PerformClick()
+            Assert.Equal(1, f.GridView1.RowCount)
+            Assert.Equal("OKHA", f.GridView1.GetRowCellValue(0, "Mã KH"))
+            MainIsMdi()
+            f.cmdIn.PerformClick()
+            Assert.Equal(1, PrintedReport().DisplayableRowCount)
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact> Public Sub SupplierDebtIsEnteredSavedListedAndPrinted()
+        Dim f = Support.Open(New frmNoNhaCungCapDauKy)
+        Try
+            f.dThang.Text = ThangText
+            f.cmdXem.PerformClick()
+            EnterCode(f.txtMaNCC, "ONCCA", f.txtTienNo)
+            Assert.Equal("Nhà cung cấp O", f.txtTenNCC.Text)
+            f.txtTienNo.Text = "820000"
+            f.cmdAdd.PerformClick()
+            f.cmdLuu.PerformClick()
+            Assert.Equal(820000.0, CDbl(Support.Scalar("select dauky from tbl_congnomua where mancc='ONCCA' and thang=" & Thang & " and nam=" & Nam)))
+            f.cmdXem.PerformClick()
+            Assert.Equal(1, f.GridView1.RowCount)
+            MainIsMdi()
+            f.cmdIn.PerformClick()
+            Assert.Equal(1, PrintedReport().DisplayableRowCount)
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact> Public Sub OpeningStockIsImportedFromTheTemplateIntoTheGrid()
+        Dim path = Workbook("Ton_dau", {New Object() {"OMHB", "Hàng O thứ hai", "Cái", "L7", "12/31/2030", 7, 5000, 35000},
+                                        New Object() {"OMHA", "Hàng O thứ nhất", "Hộp", "L8", "", 2, 12000, 24000}})
+        Dim f = Support.Open(New frmTonDauKy)
+        Try
+            f.dThang.Text = "11/" & Nam
+            f.cmdXem.PerformClick()
+            f.mnMauChuan.PerformClick()
+            AnswerFileDialog(f.OpenFileDialog1, path)
+            f.mnImportTD.PerformClick()
+            Assert.Equal("Import thành công", Support.Messages.Last())
+            Assert.Equal(2, f.GridView2.RowCount)
+            Assert.Equal("OMHB", f.GridView2.GetRowCellValue(0, "Mã MH"))
+            Assert.Equal(7.0, CDbl(f.GridView2.GetRowCellValue(0, "Tồn đầu")))
+            f.cmdLuu.PerformClick()
+            Assert.Equal(35000.0, CDbl(Support.Scalar("select tientondau from tbl_tonkho where mamh='OMHB' and solo='L7' and thang=11 and nam=" & Nam)))
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact> Public Sub InvoiceOpeningStockIsImportedFromTheTemplateIntoTheGrid()
+        Dim path = Workbook("Ton_dau_HD", {New Object() {"OMHHD", "Hàng O hoá đơn", "Thùng", 3, 30000, 90000}})
+        Dim f = Support.Open(New frmTonHĐauky)
+        Try
+            f.dThang.Text = "11/" & Nam
+            f.cmdXem.PerformClick()
+            AnswerFileDialog(f.OpenFileDialog1, path)
+            f.mnImportTD.PerformClick()
+            Assert.Equal("Import thành công", Support.Messages.Last())
+            Assert.Equal(1, f.GridView1.RowCount)
+            Assert.Equal(90000.0, CDbl(f.GridView1.GetRowCellValue(0, "Thành tiền")))
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
+    ' Saving on leaving the month is refused while the grid is filtered (the hidden rows would be lost): the
+    ' month's saved opening stock must then stay as it was.
+    <Fact> Public Sub SavingAFilteredStockGridOnLeavingTheMonthKeepsTheSavedStock()
+        Dim f = Support.Open(New frmTonDauKy)
+        Try
+            f.dThang.Text = "12/" & Nam
+            f.cmdXem.PerformClick()
+            EnterCode(f.txtMaMH, "OMHA", f.txtSL)
+            f.txtSL.Text = "9"
+            f.cmdAdd.PerformClick()
+            f.cmdLuu.PerformClick()
+            EnterCode(f.txtMaMH, "OMHB", f.txtSL)
+            f.txtSL.Text = "1"
+            f.cmdAdd.PerformClick()
+            f.GridView2.ActiveFilterString = "[Mã MH] = 'OMHB'"
+            Support.AnswerBoxes(DialogResult.Yes)
+            f.cmdXem.PerformClick()
+            Assert.Contains("Vui lòng xóa dữ liệu tìm kiếm trước khi lưu", Support.Messages)
+            Assert.Equal(9.0, CDbl(Support.Scalar("select tondau from tbl_tonkho where mamh='OMHA' and thang=12 and nam=" & Nam)))
         Finally
             f.Close()
             f.Dispose()

@@ -12,6 +12,7 @@ Public Module Runner
         t.SetApartmentState(Threading.ApartmentState.STA)
         t.Start()
         t.Join()
+        Support.StopStandIns()
         Console.WriteLine(passed & " passed, " & failed & " failed")
         Return If(failed = 0 AndAlso passed > 0, 0, 1)
     End Function

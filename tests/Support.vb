@@ -14,6 +14,7 @@ Public Module Support
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
     Private ready As Boolean
+    Private ReadOnly started As New List(Of Process)
     Private WithEvents boxTimer As Timer
 
     Public ReadOnly Property Root As String
@@ -44,12 +45,20 @@ Public Module Support
 
     Private Sub StartProcess(file As String, args As String, port As Integer)
         Dim p = Process.Start(New ProcessStartInfo(file, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not p.HasExited Then p.Kill()
+        p.BeginOutputReadLine()
+        started.Add(p)
         For i = 1 To 100
             If Listening(port) Then Return
             Threading.Thread.Sleep(200)
         Next
         Throw New Exception(file & " " & args & " did not start")
+    End Sub
+
+    ' Ends the stand-ins this run started.
+    Public Sub StopStandIns()
+        For Each p In started
+            If Not p.HasExited Then p.Kill()
+        Next
     End Sub
 
     Private Function Listening(port As Integer) As Boolean

@@ -4,9 +4,10 @@
 -- dangnhap = 1: đăng nhập bằng tài khoản admin bên dưới, rồi tự cập nhật thông tin đơn vị.
 -- Các tham số chỉ được đặt một lần (trukhohang, trukhohd, rangbuottienmat, sdhddt,
 -- trunotheophieu, amkho, tinhgiabinhquan, thangdausd) lấy giá trị thông dụng.
+-- Địa chỉ dịch vụ hoá đơn điện tử trỏ về máy này (127.0.0.1:8090); hoá đơn điện tử tắt (sdhddt = 0).
 INSERT INTO tbl_confighethong VALUES (N'', N'', N'', N'', N'', N'', N'', N'',
     N'', N'', N'', N'',
-    N'', N'', N'', N'',
+    N'http://127.0.0.1:8090/publishservice.asmx', N'http://127.0.0.1:8090/portalservice.asmx', N'http://127.0.0.1:8090/businessservice.asmx', N'',
     N'', N'', N'', N'', 9, N'',
     9, N'', N'255,255,255,192', N'255,204,229,255', 100,
     0, 5, N'Bình thường', N'Tăng dần', N'', 1, 1, 1, 1, 1, 1, 0, 0, 1, 1, 1,

@@ -21,16 +21,37 @@ Namespace My
             End Get
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("<?xml version=""1.0"" encoding=""utf-16""?>" & vbCrLf & "<ArrayOfString xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:xsd=""http://www.w3.org/2001/XMLSchema"">" & vbCrLf & "  <string>127.0.0.1</string>" & vbCrLf & "</ArrayOfString>")> _
+        Private servers As Global.System.Collections.Specialized.StringCollection
+
+        ' The servers used, the last one current. Saved as one line each in servernames, since Mono saves
+        ' a StringCollection setting empty.
         Public Property servername() As Global.System.Collections.Specialized.StringCollection
             Get
-                Return CType(Me("servername"), Global.System.Collections.Specialized.StringCollection)
+                If servers Is Nothing Then
+                    servers = New Global.System.Collections.Specialized.StringCollection
+                    servers.AddRange(servernames.Split(New String() {vbLf}, Global.System.StringSplitOptions.RemoveEmptyEntries))
+                End If
+                Return servers
             End Get
             Set(value As Global.System.Collections.Specialized.StringCollection)
-                Me("servername") = value
+                servers = value
             End Set
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")> _
+        Public Property servernames() As String
+            Get
+                Return CType(Me("servernames"), String)
+            End Get
+            Set(value As String)
+                Me("servernames") = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnSettingsSaving(sender As Object, e As Global.System.ComponentModel.CancelEventArgs)
+            If servers IsNot Nothing Then Me("servernames") = String.Join(vbLf, servers.Cast(Of String)().ToArray())
+            MyBase.OnSettingsSaving(sender, e)
+        End Sub
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")> _
         Public Property databasename() As String

@@ -82,10 +82,26 @@ Public Module CauHinh
     ' One Npgsql data source (pool + type cache) per login and database.
     Private ReadOnly nguon As New System.Collections.Concurrent.ConcurrentDictionary(Of String, (Db As String, Nguon As NpgsqlDataSource))
 
+    Private ReadOnly oidCSDL As New System.Collections.Concurrent.ConcurrentDictionary(Of String, Long)
+
     Public Function MoPg(user As String, pass As String, db As String) As NpgsqlConnection
         Dim k = ChuoiKetNoi(user, pass, db)
         Dim n = nguon.GetOrAdd(k, Function(x) (db, NpgsqlDataSource.Create(x)))
-        Return n.Nguon.OpenConnection()
+        Dim cn = n.Nguon.OpenConnection()
+        ' A database recreated by another process (--create) has a new oid: drop the stale type cache.
+        Dim oid As Long
+        Using c As New NpgsqlCommand("select oid::int8 from pg_database where datname = current_database()", cn)
+            oid = CLng(c.ExecuteScalar())
+        End Using
+        Dim cu As Long
+        If oidCSDL.TryGetValue(k, cu) AndAlso cu <> oid Then
+            cn.Dispose()
+            QuenCSDL(db)
+            oidCSDL(k) = oid
+            Return MoPg(user, pass, db)
+        End If
+        oidCSDL(k) = oid
+        Return cn
     End Function
 
     ' The database is being dropped/created/restored: close its pooled sessions and forget its

@@ -462,7 +462,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If dc.Tag Is c Then
                     InSync = True
                     Try
-                        dc.Width = c.Width
+                        dc.Width = Math.Max(c.Width, dc.MinimumWidth)
                         dc.FillWeight = Math.Max(c.Width, 1)
                     Finally
                         InSync = False
@@ -683,6 +683,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 End If
                 PlaceCurrentCell()
             Catch ex As InvalidOperationException
+            Catch ex As ArgumentOutOfRangeException
+                ' Mono's DataGridView cannot take a current cell while it has no room yet (a grid on a tab page not shown).
             Finally
                 InSync = False
             End Try

@@ -1,0 +1,429 @@
+' Purchases, supplier debt and payments: goods receipts (frmPhieuNhap), purchase invoices (frmHoaDonNhap),
+' edit/delete requests and their approval, cash payments (frmPhieuChi), supplier debt (frmNoNhaCungCap)
+' and customer returns (frmPhieuNhapTra), driven through the program's own forms.
+Public Class PurchaseTests
+    Implements IDisposable
+
+    Private Shared seeded As Boolean
+
+    Public Sub New()
+        Support.Init()
+        If Not seeded Then
+            Exec("insert into tbl_nhacungcap (mancc, tenncc, diachi, dienthoai) values (N'PNCC1', N'Nhà cung cấp P1', N'Số 1 phố P', N'0900000001')")
+            Exec("insert into tbl_nhacungcap (mancc, tenncc) values (N'PNCC2', N'Nhà cung cấp P2')")
+            Exec("insert into tbl_nhacungcap (mancc, tenncc) values (N'PNCC3', N'Nhà cung cấp P3')")
+            Exec("insert into tbl_nhacungcap (mancc, tenncc) values (N'PNCC4', N'Nhà cung cấp P4')")
+            Exec("insert into tbl_nhacungcap (mancc, tenncc) values (N'PNCC5', N'Nhà cung cấp P5')")
+            Exec("insert into tbl_nhanvien (manv, hoten, taikhoan) values (N'PNV1', N'Nhân viên P1', N'puser')")
+            For i = 1 To 7
+                Exec("insert into tbl_mathang (mamh, tenmh, dvt, giamuavao, giabanra) values (N'PMH" & i & "', N'Hàng P" & i & "', N'Hộp', " & (1000 * i) & ", " & (1500 * i) & ")")
+            Next
+            Exec("insert into tbl_khachhang (makh, tenkh) values (N'PKH1', N'Khách hàng P1')")
+            seeded = True
+        End If
+        manvdn = "PNV1" : taikhoan = "admin"
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Assembly Is GetType(ClsDuLieu).Assembly AndAlso f.GetType().Name <> "frmMain" Then f.Close() : f.Dispose()
+        Next
+        Application.DoEvents()
+        Support.Answers.Clear()
+        Support.Messages.Clear()
+    End Sub
+
+    Private Shared Sub Exec(sql As String)
+        Call New ClsDuLieu().ExeCuteNonquery(sql)
+    End Sub
+
+    Private Shared Function Num(sql As String) As Double
+        Dim v = Support.Scalar(sql)
+        Return If(v Is Nothing OrElse IsDBNull(v), 0, CDbl(v))
+    End Function
+
+    ' Raises a control's Leave event, as moving the focus on does (the form under test need not be the active
+    ' window).
+    Private Shared Sub Leave(c As Control)
+        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' Clicks a button that must be on.
+    Private Shared Sub Click(b As Button)
+        Assert.True(b.Enabled, b.Name & " is off")
+        b.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ' Types one line into the goods receipt's line boxes and adds it.
+    Private Shared Sub AddLine(f As frmPhieuNhap, mamh As String, sl As Double, dg As Double, Optional solo As String = "")
+        f.txtMaMH.Text = mamh
+        Leave(f.txtMaMH)
+        f.txtSoLo.Text = solo
+        f.dHanDung.EditValue = New Date(2030, 6, 30)
+        f.txtSL.EditValue = sl
+        f.txtDonGia.EditValue = dg
+        Click(f.cmdAdd)
+    End Sub
+
+    <Fact> Public Sub GoodsReceiptOnCreditUpdatesStockAndDebtAndPrints()
+        Dim f = Open(Of frmPhieuNhap)()
+        Click(f.cmdMoi)
+        f.txtMaNCC.Text = "PNCC1"
+        f.txtMaNV.Text = "PNV1"
+        f.cobHTTT.Text = "Công nợ"
+        f.cobVat.Text = "10"
+        AddLine(f, "PMH1", 10, 1000, "L1")
+        AddLine(f, "PMH2", 5, 2000, "L2")
+        Assert.Equal("Hàng P2", "" & f.GridView2.GetRowCellValue(1, "Tên mặt hàng"))
+        Dim id = CInt(f.txtID.Text)
+        Click(f.cmdLuu)
+        Assert.Contains("Lưu thành công", Support.Messages)
+        Assert.Equal(2, Num("select count(*) from tbl_ctpnhap where id=" & id))
+        Assert.Equal(22000, Num("select tiencovat from tbl_phieunhap where id=" & id))
+        Assert.Equal(10, Num("select sum(toncuoi) from tbl_tonkho where mamh=N'PMH1' and solo=N'L1'"))
+        Assert.Equal(22000, Num("select sum(cuoiky) from tbl_congnomua where mancc=N'PNCC1'"))
+
+        PickRow(f.GridView1, "ID", id)
+        f.cmdInA4.PerformClick()
+        Dim rp = ShownReport(Of rpPhieuNhap)()
+        Assert.Equal(2, rp.DisplayableRowCount)
+        Assert.Equal("Đơn vị bán hàng: Nhà cung cấp P1", rp.lblDonViBan.Text)
+        f.cmdInA5.PerformClick()
+        Assert.Equal(2, ShownReport(Of rpPhieuNhapA5)().DisplayableRowCount)
+
+        ' Edit: the second line becomes 8 x 2,000; the stock and debt follow (10,000 + 16,000 + 10% VAT).
+        Click(f.cmdSua)
+        PickRow(f.GridView2, "Mã MH", "PMH2")
+        Click(f.cmdUpdate)
+        f.txtSL.EditValue = 8
+        Click(f.cmdDelete)
+        Click(f.cmdLuu)
+        Assert.Contains("Sửa thành công", Support.Messages)
+        Assert.Equal(28600, Num("select tiencovat from tbl_phieunhap where id=" & id))
+        Assert.Equal(8, Num("select sum(toncuoi) from tbl_tonkho where mamh=N'PMH2'"))
+        Assert.Equal(10, Num("select sum(toncuoi) from tbl_tonkho where mamh=N'PMH1'"))
+        Assert.Equal(28600, Num("select sum(cuoiky) from tbl_congnomua where mancc=N'PNCC1'"))
+
+        ' Delete: the lines leave the stock, the debt goes back to nothing.
+        PickRow(f.GridView1, "ID", id)
+        Support.AnswerBoxes(DialogResult.Yes)
+        Click(f.cmdXoa)
+        Assert.Equal(0, Num("select count(*) from tbl_phieunhap where id=" & id))
+        Assert.Equal(0, Num("select count(*) from tbl_ctpnhap where id=" & id))
+        Assert.Equal(0, Num("select coalesce(sum(toncuoi), 0) from tbl_tonkho where mamh in (N'PMH1', N'PMH2')"))
+        Assert.Equal(0, Num("select coalesce(sum(cuoiky), 0) from tbl_congnomua where mancc=N'PNCC1'"))
+    End Sub
+
+    ' Runs an action on a modal dialog of type T as soon as it shows; a failure closes the dialog and is
+    ' kept in DialogError.
+    Private Shared DialogError As Exception
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        DialogError = Nothing
+        Dim tm As New Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim b = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                If b Is Nothing Then Return
+                                tm.Stop()
+                                Try
+                                    act(b)
+                                Catch ex As Exception
+                                    DialogError = ex
+                                    b.Close()
+                                End Try
+                            End Sub
+        tm.Start()
+    End Sub
+
+    ' A purchase invoice whose lines are copied from a goods receipt (frmImportPhieuNhap); on credit it adds
+    ' to the invoice stock and the supplier debt, and prints.
+    <Fact> Public Sub PurchaseInvoiceFromAGoodsReceiptUpdatesInvoiceStockAndDebt()
+        Dim p = Open(Of frmPhieuNhap)()
+        Dim idpn = NewReceipt(p, "PNCC3", "Tiền mặt", "PMH4", 6, 4000)
+        p.Close()
+
+        Dim f = Open(Of frmHoaDonNhap)()
+        Click(f.cmdMoi)
+        f.txtKyHieuHD.Text = "PK/26"
+        f.txtMaNCC.Text = "PNCC3"
+        f.cobHTTT.Text = "Công nợ"
+        f.txtVat.Text = "10"
+        WhenShown(Of frmImportPhieuNhap)(Sub(d)
+                                              PickRow(d.GridView1, "ID", idpn)
+                                              d.cmdChon.PerformClick()
+                                          End Sub)
+        Click(f.cmdImportPhieu)
+        If DialogError IsNot Nothing Then Throw DialogError
+        Assert.Contains("Import thành công", Support.Messages)
+        Assert.Equal("PMH4", "" & f.GridView2.GetRowCellValue(0, "Mã MH"))
+        Assert.Equal(26400, CDbl(f.txtTongTienP.EditValue))
+        Dim id = CInt(f.txtID.Text)
+        Click(f.cmdLuu)
+        Assert.Contains("Lưu thành công", Support.Messages)
+        Assert.Equal(26400, Num("select tiencov from tbl_hoadonnhap where id=" & id))
+        Assert.Equal(6, Num("select sum(sl) from tbl_cthdnhap where id=" & id))
+        Assert.Equal(6, Num("select sum(toncuoi) from tbl_tonkhohd where mamh=N'PMH4'"))
+        Assert.Equal(26400, Num("select sum(cuoiky) from tbl_congnomua where mancc=N'PNCC3'"))
+
+        PickRow(f.GridView1, "ID", id)
+        Click(f.cmdIn)
+        Dim rp = ShownReport(Of rpHoaDonNhap)()
+        Assert.Equal(1, rp.DisplayableRowCount)
+        Assert.Equal("Đơn vị bán hàng: Nhà cung cấp P3", rp.lblDonViBan.Text)
+    End Sub
+
+    ' A cash payment to a supplier that settles a goods receipt bought on credit: the receipt is marked paid,
+    ' the debt falls, the cash book pays out; then a payment for something else; both print (01-TT, plain,
+    ' list).
+    <Fact> Public Sub CashPaymentSettlesAReceiptAndPaysOutOfTheCashBook()
+        Dim saved = {ts_rangbuottienmat, ts_trunotheophieu}
+        ts_rangbuottienmat = 0 : ts_trunotheophieu = 1
+        Try
+            Dim p = Open(Of frmPhieuNhap)()
+            Dim idpn = NewReceipt(p, "PNCC4", "Công nợ", "PMH5", 3, 1000)
+            Dim sopn = p.txtSoPhieu.Text
+            p.Close()
+            Assert.Equal(3000, Num("select sum(cuoiky) from tbl_congnomua where mancc=N'PNCC4'"))
+            Dim cashOut = "select coalesce(sum(chi), 0) from tbl_soquytienmat where tiengui=0 and thang=" & Now.Month & " and nam=" & Now.Year
+            Dim chi0 = Num(cashOut)
+
+            Dim f = Open(Of frmPhieuChi)()
+            Click(f.cmdMoi)
+            f.txtMaNCC.Text = "PNCC4"
+            Leave(f.txtMaNCC)
+            f.txtNoiDung.Text = "Trả tiền hàng P"
+            f.chkTruNo.Checked = True
+            PickRow(f.GridView2, "Số phiếu", sopn)
+            f.GridView2.SelectRow(f.GridView2.FocusedRowHandle)
+            Assert.Equal(3000, Val(f.txtSoTien.EditValue))
+            Dim sopc = f.txtSoPhieu.Text
+            Click(f.cmdLuu)
+            Assert.Contains("Lưu thành công", Support.Messages)
+            Assert.Equal(3000, Num("select sotien from tbl_phieuchi where sophieu=N'" & sopc & "'"))
+            Assert.Equal(1, Num("select truno from tbl_phieunhap where id=" & idpn))
+            Assert.Equal(0, Num("select conno from tbl_phieunhap where id=" & idpn))
+            Assert.Equal(0, Num("select coalesce(sum(cuoiky), 0) from tbl_congnomua where mancc=N'PNCC4'"))
+            Assert.Equal(chi0 + 3000, Num(cashOut))
+
+            PickRow(f.GridView1, "Số phiếu", sopc)
+            f.cmdMau01TT.PerformClick()
+            Assert.NotNull(ShownReport(Of rpPhieuChi)())
+            f.cmdMauThuong.PerformClick()
+            Assert.NotNull(ShownReport(Of rpPhieuChiThuong)())
+
+            ' Another expense: no receipt, no debt, only the cash book.
+            Click(f.cmdMoi)
+            f.txtMaNCC.Text = "PNCC4"
+            Leave(f.txtMaNCC)
+            f.chkChiKhac.Checked = True
+            f.txtNoiDung.Text = "Chi khác P"
+            f.txtSoTien.EditValue = 500
+            Click(f.cmdLuu)
+            Assert.Equal(chi0 + 3500, Num(cashOut))
+            Assert.Equal(0, Num("select coalesce(sum(psco), 0) - 3000 from tbl_congnomua where mancc=N'PNCC4'"))
+            Click(f.cmdDanhSach)
+            Assert.True(ShownReport(Of rpDanhSachThuChi)().DisplayableRowCount >= 2)
+        Finally
+            ts_rangbuottienmat = saved(0) : ts_trunotheophieu = saved(1)
+        End Try
+    End Sub
+
+    ' The supplier debt list for the month shows a credit receipt's debt; it prints, and its detail prints
+    ' (overall and per receipt); a movement opens frmChitietCongNoMua, which reprints the receipt.
+    <Fact> Public Sub SupplierDebtListsAndDetailsAMonthsCreditPurchases()
+        Dim p = Open(Of frmPhieuNhap)()
+        Dim idpn = NewReceipt(p, "PNCC5", "Công nợ", "PMH6", 7, 1000)
+        Dim sopn = p.txtSoPhieu.Text
+        p.Close()
+
+        Dim f = Open(Of frmNoNhaCungCap)()
+        f.cobLoai.Text = "Tháng"
+        f.cobThang.Text = CStr(Now.Month)
+        f.cobNam.Text = CStr(Now.Year)
+        Click(f.cmdXem)
+        Dim h = Enumerable.Range(0, f.GridView1.RowCount).First(Function(r) "" & f.GridView1.GetRowCellValue(r, "Mã NCC") = "PNCC5")
+        Assert.Equal(7000, CDbl(f.GridView1.GetRowCellValue(h, "Phát sinh nợ")))
+        Assert.Equal(7000, CDbl(f.GridView1.GetRowCellValue(h, "Cuối kỳ")))
+        Click(f.cmdInDS)
+        Assert.True(ShownReport(Of rpDSNoNhaCungCap)().DisplayableRowCount >= 1)
+
+        PickRow(f.GridView1, "Mã NCC", "PNCC5")
+        Assert.Equal(7000, CDbl(f.GridView2.GetRowCellValue(0, "Phát sinh nợ")))
+        f.XtraTabControl1.SelectedTabPageIndex = 0
+        Click(f.cmdInCT)
+        Assert.Equal(1, ShownReport(Of rpCTNoNhaCungCap)().DisplayableRowCount)
+        f.XtraTabControl1.SelectedTabPageIndex = 1
+        Assert.True(f.GridView3.RowCount >= 1)
+        Click(f.cmdInCT)
+        Assert.True(ShownReport(Of rpCTNoNhaCungCapTungPhieu)().DisplayableRowCount >= 1)
+
+        Dim reprinted As rpPhieuNhap = Nothing
+        WhenShown(Of frmChitietCongNoMua)(Sub(d)
+                                               PickRow(d.GridView1, "Số phiếu", sopn)
+                                               ' Here the viewer opens modally.
+                                               WhenShown(Of frmIn)(Sub(v)
+                                                                       reprinted = CType(v.DocumentViewer1.DocumentSource, rpPhieuNhap)
+                                                                       v.Close()
+                                                                   End Sub)
+                                               d.cmdInA4.PerformClick()
+                                               d.Close()
+                                           End Sub)
+        PickRow(f.GridView2, "Phát sinh nợ", 7000)
+        If DialogError IsNot Nothing Then Throw DialogError
+        Assert.NotNull(reprinted)
+        Assert.Equal(1, reprinted.DisplayableRowCount)
+    End Sub
+
+    ' Customer returns: nothing in the program opens frmPhieuNhapTra, so it is opened directly; a return puts
+    ' the goods back into stock and prints.
+    <Fact> Public Sub CustomerReturnPutsGoodsBackIntoStock()
+        Dim f = Support.Open(New frmPhieuNhapTra)
+        Click(f.cmdMoi)
+        f.txtMaKH.Text = "PKH1"
+        Leave(f.txtMaKH)
+        f.txtMaMH.Text = "PMH7"
+        Leave(f.txtMaMH)
+        f.txtSL.EditValue = 2
+        f.txtDonGia.EditValue = 7000
+        Click(f.cmdAdd)
+        Assert.Equal(1, f.GridView2.RowCount)
+        Dim id = CInt(f.txtID.Text)
+        Click(f.cmdLuu)
+        Assert.Contains("Lưu thành công", Support.Messages)
+        Assert.Equal(14000, Num("select tongtien from tbl_phieunhaptra where id=" & id))
+        Assert.Equal(2, Num("select sum(toncuoi) from tbl_tonkho where mamh=N'PMH7'"))
+        PickRow(f.GridView1, "ID", id)
+        f.cmdInA4.PerformClick()
+        Assert.Equal(1, ShownReport(Of rpPhieuNhapTra)().DisplayableRowCount)
+        f.cmdInA5.PerformClick()
+        Assert.Equal(1, ShownReport(Of rpPhieuNhapTraA5)().DisplayableRowCount)
+    End Sub
+
+    ' A goods receipt is refused while a required field is empty: a line without its lot when lots are
+    ' required, a slip without a supplier or without lines; nothing is saved.
+    <Fact> Public Sub GoodsReceiptRefusesEmptyRequiredFields()
+        Dim saved = ts_bbnhapsolo
+        ts_bbnhapsolo = 1
+        Try
+            Dim f = Open(Of frmPhieuNhap)()
+            Click(f.cmdMoi)
+            Dim id = CInt(f.txtID.Text)
+            f.txtMaNV.Text = "PNV1"
+            f.txtMaNCC.Text = ""
+            AddLine(f, "PMH1", 1, 1000)
+            Assert.Equal("Chưa có số lô", Support.Messages.Last())
+            Assert.Equal(0, f.GridView2.RowCount)
+            Click(f.cmdLuu)
+            Assert.Equal("Chưa có mã nhà cung cấp", Support.Messages.Last())
+            f.txtMaNCC.Text = "PNCC1"
+            Click(f.cmdLuu)
+            Assert.Equal("Không có dữ liệu để lưu", Support.Messages.Last())
+            Assert.Equal(0, Num("select count(*) from tbl_phieunhap where id=" & id))
+            Click(f.cmdBoQua)
+        Finally
+            ts_bbnhapsolo = saved
+        End Try
+    End Sub
+
+    ' Makes a cash goods receipt of one line through the form, and returns its id.
+    Private Shared Function NewReceipt(f As frmPhieuNhap, mancc As String, httt As String, mamh As String, sl As Double, dg As Double) As Integer
+        Click(f.cmdMoi)
+        f.txtMaNCC.Text = mancc
+        f.txtMaNV.Text = "PNV1"
+        f.cobHTTT.Text = httt
+        f.cobVat.Text = "0"
+        AddLine(f, mamh, sl, dg)
+        Dim id = CInt(f.txtID.Text)
+        Click(f.cmdLuu)
+        PickRow(f.GridView1, "ID", id)
+        Return id
+    End Function
+
+    ' Writes the reason into the request box (frmInButBox, shown modally) as soon as it opens, and sends it.
+    Private Shared Sub AnswerRequest(reason As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim b = Application.OpenForms.OfType(Of frmInButBox)().FirstOrDefault(Function(x) x.Visible)
+                               If b Is Nothing Then Return
+                               t.Stop()
+                               b.txtNoiDung.Text = reason
+                               b.cmdDongy.PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
+    ' With approval on, a user (not admin) may edit or delete a goods receipt only after sending a request
+    ' that an approver then approves; the approver's list prints.
+    <Fact> Public Sub EditOfAGoodsReceiptWaitsForAnApprovedRequest()
+        Dim saved = {ts_dangnhap, ts_duyetphieu}
+        Dim savedLogo = ts_pathlogo
+        ts_dangnhap = 1 : ts_duyetphieu = 1 : taikhoan = "puser"
+        ' The list prints only when the logo folder exists.
+        ts_pathlogo = IO.Path.GetTempPath()
+        Try
+            Dim f = Open(Of frmPhieuNhap)()
+            Dim id = NewReceipt(f, "PNCC2", "Tiền mặt", "PMH3", 4, 3000)
+            Click(f.cmdSua)
+            Assert.Equal("Phiếu nhập chưa gửi yêu cầu sửa", Support.Messages.Last())
+            Assert.False(f.cmdLuu.Enabled)
+
+            AnswerRequest("Sai số lượng P")
+            f.cmdGuiSua.PerformClick()
+            Assert.Equal(2, Num("select duyetsua from tbl_phieunhap where id=" & id))
+            Click(f.cmdSua)
+            Assert.Equal("Phiếu nhập đang chờ duyệt sửa", Support.Messages.Last())
+
+            Dim d = Open(Of frmDuyetPhieuNhap)()
+            d.rdoYCSua.Checked = True
+            Click(d.cmdXem)
+            Dim h = Enumerable.Range(0, d.GridView1.RowCount).First(Function(r) CInt(d.GridView1.GetRowCellValue(r, "ID phiếu")) = id)
+            Assert.Equal("Sai số lượng P", d.GridView1.GetRowCellValue(h, "Nội dung yêu cầu"))
+            d.GridView1.SelectRow(h)
+            Click(d.cmdDuyet)
+            Assert.Equal(1, Num("select duyetsua from tbl_phieunhap where id=" & id))
+            d.chkDaDuyet.Checked = True
+            Click(d.cmdInDS)
+            Dim rp = ShownReport(Of rpDanhSachPhieuDuyet)()
+            Assert.Equal("PHIẾU NHẬP GỬI YÊU CẦU SỬA ĐÃ ĐƯỢC DUYỆT", rp.lblTuaDe1.Text)
+            Assert.True(rp.DisplayableRowCount >= 1)
+
+            Click(f.cmdSua)
+            Assert.True(f.cmdLuu.Enabled)
+            Click(f.cmdBoQua)
+        Finally
+            ts_dangnhap = saved(0) : ts_duyetphieu = saved(1) : ts_pathlogo = savedLogo
+        End Try
+    End Sub
+
+    ' Clicks the row of a grid whose column holds a value (the row click loads it into the form's boxes).
+    Private Shared Sub PickRow(v As DevExpress.XtraGrid.Views.Grid.GridView, column As String, value As Object)
+        Dim h = Enumerable.Range(0, v.RowCount).First(Function(r) ("" & v.GetRowCellValue(r, column)) = ("" & value))
+        v.FocusedRowHandle = h
+        Dim d = CType(GetType(DevExpress.XtraGrid.Views.Grid.GridView).GetField("RowClickEvent", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(v), [Delegate])
+        d.DynamicInvoke(v, New DevExpress.XtraGrid.Views.Grid.RowClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), h, Nothing))
+    End Sub
+
+    ' The program's default instance of a form (My.Forms.X in the program), which its forms use to reach each other.
+    Private Shared Function Instance(Of T As Form)() As T
+        Dim my = GetType(ClsDuLieu).Assembly.GetType("My.MyProject")
+        Dim forms = my.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
+        Return CType(forms.GetType().GetProperty(GetType(T).Name).GetValue(forms), T)
+    End Function
+
+    ' Shows the program's own instance of a form (the one its menu item opens and the other forms reach), on
+    ' its own: the main window, the MDI parent, stays hidden behind the licence check.
+    Private Shared Function Open(Of T As Form)() As T
+        ' frmMain_Load makes the main window the MDI parent the forms' previews open in.
+        Instance(Of frmMain)().IsMdiContainer = True
+        Return Support.Open(Instance(Of T)())
+    End Function
+
+    ' The report a print button last showed in a viewer (frmIn).
+    Private Shared Function ShownReport(Of T)() As T
+        Application.DoEvents()
+        Dim v = Application.OpenForms.OfType(Of frmIn)().LastOrDefault()
+        If v Is Nothing Then v = Instance(Of frmMain)().MdiChildren.OfType(Of frmIn)().LastOrDefault()
+        Assert.NotNull(v)
+        Return CType(v.DocumentViewer1.DocumentSource, T)
+    End Function
+End Class

@@ -1,0 +1,347 @@
+' Receipts, customer debt and approvals: receipts settling credit sales slips, other and bank receipts
+' (frmPhieuThu with rpPhieuThuThuong and the cash book), edit/delete requests (frmInButBox) and their
+' approval (frmDuyetPhieuThu, frmDuyetPhieuXuat), and customer debt (frmNoKhachHang, frmChitietCongNoBan with
+' rpCTNoKhachHang, rpDSNoKhachHang and the slip reprint), on customers and documents with codes starting with R.
+Imports System.Reflection
+
+Public Class ReceiptTests
+    Implements IDisposable
+
+    Private ReadOnly trunotheophieu As Integer = ts_trunotheophieu
+    Private ReadOnly duyetphieu As Integer = ts_duyetphieu
+    Private ReadOnly dangnhap As Integer = ts_dangnhap
+
+    Public Sub New()
+        Support.Init()
+        taikhoan = "admin" : manvdn = "00001"
+        My.Forms.frmMain.IsMdiContainer = True ' as frmMain.setFont does at start-up, after the licence check
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Name <> "" AndAlso f.GetType().Assembly Is GetType(frmPhieuThu).Assembly Then f.Dispose()
+        Next
+        ts_trunotheophieu = trunotheophieu : ts_duyetphieu = duyetphieu : ts_dangnhap = dangnhap
+        taikhoan = "admin" : manvdn = "00001"
+        Support.Answers.Clear()
+    End Sub
+
+    ' ---------- small helpers ----------
+
+    Private Shared Sub Exec(sql As String, ParamArray v() As Object)
+        Using cn = New ClsDuLieu().GetConnect()
+            cn.Open()
+            Using cm As New SqlCommand(sql, cn)
+                For i = 0 To v.Length - 1
+                    cm.Parameters.AddWithValue("@p" & i, v(i))
+                Next
+                cm.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Function Num(sql As String) As Double
+        Dim o = Support.Scalar(sql)
+        Return If(o Is Nothing OrElse IsDBNull(o), 0, CDbl(o))
+    End Function
+
+    Private Shared Sub Khach(ma As String)
+        Exec("insert into tbl_khachhang(makh,tenkh,diachi,dienthoai,mst) values(@p0,@p1,N'2 Đường R',N'0911',N'0202')", ma, "Khách " & ma)
+    End Sub
+
+    ' A credit sales slip with one line, written as frmPhieuXuat.cmdLuu_Click and CapNhatCongNo write it
+    ' (slip, line, the month's debt row and the day's debt row). Returns the slip id.
+    Private Shared Function Slip(sophieu As String, makh As String, tien As Double) As Integer
+        Dim id = New ClsDuLieu().NextIdNum("tbl_phieuxuat", "id")
+        Dim ngay = Now.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
+        Exec("insert into tbl_phieuxuat values(@p0,@p1,@p2,@p3,@p4,N'Công nợ',@p5,@p6,@p7,N'00001',0,0,0,0,0,@p5,N'Bán chịu',0,0,@p5,N'00001')", id, sophieu, Now, "Người " & makh, makh, tien, Now.Month, Now.Year)
+        Exec("if not exists(select 1 from tbl_mathang where mamh=N'RM1') insert into tbl_mathang(mamh,tenmh,dvt) values(N'RM1',N'Hàng R',N'Cái')")
+        Exec("insert into tbl_ctpxuat(id,mamh,dvt,serial,sl,dg,tt,dv,km,idtk,stt) values(@p0,N'RM1',N'Cái',N'',1,@p1,@p1,0,0,0,1)", id, tien)
+        If Num("select count(*) from tbl_congnoban where makh=N'" & makh & "'") = 0 Then
+            Exec("insert into tbl_congnoban values(@p0,@p1,@p2,0,0,0,0,@p3)", Now.Month, Now.Year, makh, New ClsDuLieu().MaxStt("tbl_congnoban"))
+        End If
+        Dim stt = Num("select stt from tbl_congnoban where makh=N'" & makh & "'")
+        Exec("update tbl_congnoban set psno=psno+@p0, cuoiky=cuoiky+@p0 where makh=@p1", tien, makh)
+        If Num("select count(*) from tbl_ctcnban where makh=N'" & makh & "'") = 0 Then
+            Exec("insert into tbl_ctcnban values(@p0,@p1,'" & ngay & "',@p2,0,@p3,@p4)", Now.Month, Now.Year, tien, makh, CInt(stt))
+        Else
+            Exec("update tbl_ctcnban set psno=psno+@p0 where makh=@p1", tien, makh)
+        End If
+        Return id
+    End Function
+
+    ' Raises a control's own event (Leave, Enter …) as the focus change would.
+    Private Shared Sub Raise(c As Control, name As String)
+        GetType(Control).GetMethod("On" & name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ' A click on a grid row: focuses it and raises the view's RowClick as the table does.
+    Private Shared Sub ClickRow(v As DevExpress.XtraGrid.Views.Grid.GridView, handle As Integer)
+        v.FocusedRowHandle = handle
+        Dim ev = CType(GetType(DevExpress.XtraGrid.Views.Grid.GridView).GetField("RowClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(v), [Delegate])
+        If ev IsNot Nothing Then ev.DynamicInvoke(v, New DevExpress.XtraGrid.Views.Grid.RowClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), handle, Nothing))
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function RowOf(v As DevExpress.XtraGrid.Views.Grid.GridView, col As String, value As Object) As Integer
+        For i = 0 To v.RowCount - 1
+            If CStr(v.GetRowCellValue(i, col)) = CStr(value) Then Return i
+        Next
+        Return -1
+    End Function
+
+    ' Runs action on the modal form of type T once it shows and has loaded (ShowDialog blocks the caller;
+    ' a Load that pumps messages must not be entered half-way).
+    Private Shared Sub WhenShown(Of T As Form)(action As Action(Of T))
+        Dim tm As New Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                If f Is Nothing OrElse New Diagnostics.StackTrace().GetFrames().Any(Function(fr) fr.GetMethod()?.Name = "OnLoad") Then Return
+                                tm.Stop() : tm.Dispose()
+                                Application.DoEvents()
+                                action(f)
+                            End Sub
+        tm.Start()
+    End Sub
+
+    ' The texts of the report the last print opened in a viewer (frmIn); the viewers are closed.
+    Private Shared Function Printed() As String
+        Application.DoEvents()
+        Dim v = Application.OpenForms.OfType(Of frmIn)().LastOrDefault()
+        If v Is Nothing Then v = My.Forms.frmMain.MdiChildren.OfType(Of frmIn)().LastOrDefault()
+        Assert.NotNull(v)
+        Dim text = ReportText(v.DocumentViewer1.DocumentSource)
+        For Each x In Application.OpenForms.OfType(Of frmIn)().Concat(My.Forms.frmMain.MdiChildren.OfType(Of frmIn)()).ToList()
+            x.Close() : x.Dispose()
+        Next
+        Return text
+    End Function
+
+    Private Shared Function ReportText(rp As Object) As String
+        Dim pages = CType(rp.GetType().GetProperty("Pages", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(rp), IEnumerable)
+        Dim sb As New Text.StringBuilder
+        For Each p In pages
+            For Each it In CType(p.GetType().GetField("Items").GetValue(p), IEnumerable)
+                sb.Append(it.GetType().GetField("Text").GetValue(it)).Append("|")
+            Next
+        Next
+        Return sb.ToString()
+    End Function
+
+    Private Shared Function SoQuy(tiengui As Integer) As Double
+        Return Num("select sum(thu) from tbl_soquytienmat where tiengui=" & tiengui & " and thang=" & Now.Month & " and nam=" & Now.Year)
+    End Function
+
+    ' A new receipt typed into frmPhieuThu for customer makh (the slips to settle are picked afterwards).
+    Private Shared Sub NewReceipt(f As frmPhieuThu, sophieu As String, makh As String, noidung As String)
+        f.cmdMoi.PerformClick()
+        f.txtSoPhieu.Text = sophieu
+        f.txtMaKH.Text = makh
+        Raise(f.txtMaKH, "Leave")
+        f.txtNoiDung.Text = noidung
+    End Sub
+
+    ' ---------- 5. cash receipt ----------
+
+    <Fact> Public Sub ReceiptSettlingAChosenSlipLowersItsDebtFillsTheCashBookAndPrints()
+        ts_trunotheophieu = 1
+        Khach("RK5")
+        Slip("RPX51", "RK5", 300000) : Slip("RPX52", "RK5", 200000)
+        Dim tienmat = SoQuy(0), tiengui = SoQuy(1)
+        Dim f = Support.Open(My.Forms.frmPhieuThu)
+        NewReceipt(f, "RPT51", "RK5", "Thu nợ phiếu RPX52")
+        Assert.Equal("Khách RK5", f.txtTenKH.Text)
+        Assert.Equal(2, f.GridView2.RowCount)
+        f.chkTruNo.Checked = True
+        f.GridView2.SelectRow(RowOf(f.GridView2, "Số phiếu", "RPX52"))
+        Assert.Equal("RPX52", f.txtSoPhieuTN.Text)
+        Assert.Equal(200000.0, CDbl(f.txtSoTien.EditValue))
+        f.cmdLuu.PerformClick()
+        Assert.Contains("Lưu thành công", Support.Messages)
+        Assert.Equal(200000.0, Num("select sotien from tbl_phieuthu where sophieu='RPT51' and truno=1 and idphieuxuat='RPX52'"))
+        Assert.Equal(0.0, Num("select conno from tbl_phieuxuat where sophieu='RPX52'"))
+        Assert.Equal(1.0, Num("select truno from tbl_phieuxuat where sophieu='RPX52'"))
+        Assert.Equal(300000.0, Num("select conno from tbl_phieuxuat where sophieu='RPX51'"))
+        Assert.Equal(300000.0, Num("select cuoiky from tbl_congnoban where makh='RK5'"))
+        Assert.Equal(200000.0, Num("select psco from tbl_ctcnban where makh='RK5'"))
+        Assert.Equal(tienmat + 200000, SoQuy(0))
+        ' print the receipt just saved (normal layout)
+        f.cmdInMauThuong.PerformClick()
+        Dim text = Printed()
+        Assert.Contains("Số phiếu: RPT51", text)
+        Assert.Contains("Họ tên người nộp: Khách RK5", text)
+        ' other receipt into the bank: no debt change, bank book only
+        NewReceipt(f, "RPT52", "RK5", "Thu tiền thuê kho")
+        f.chkThukhac.Checked = True
+        f.chkTienGui.Checked = True
+        f.txtSoTien.Text = "50000"
+        f.cmdLuu.PerformClick()
+        Assert.Equal(50000.0, Num("select sotien from tbl_phieuthu where sophieu='RPT52' and thukhac=1 and tiengui=1 and truno=0"))
+        Assert.Equal(300000.0, Num("select cuoiky from tbl_congnoban where makh='RK5'"))
+        Assert.Equal(tienmat + 200000, SoQuy(0))
+        Assert.Equal(tiengui + 50000, SoQuy(1))
+    End Sub
+
+    ' ---------- 4. edit/delete requests and their approval ----------
+
+    <Fact> Public Sub ReceiptEditWaitsForARequestThatTheApprovalScreenApproves()
+        ts_dangnhap = 1 : ts_duyetphieu = 1
+        Khach("RK4")
+        Dim f = Support.Open(My.Forms.frmPhieuThu)
+        NewReceipt(f, "RPT41", "RK4", "Thu tiền mặt")
+        f.txtSoTien.Text = "80000"
+        f.cmdLuu.PerformClick()
+        taikhoan = "rnv4" ' a staff account, not the administrator
+        f.cmdSua.PerformClick()
+        Assert.Contains("Phiếu thu chưa gửi yêu cầu sửa", Support.Messages)
+        Assert.False(f.cmdLuu.Enabled)
+        WhenShown(Of frmInButBox)(Sub(b)
+                                      b.txtNoiDung.Text = "Sai số tiền"
+                                      b.cmdDongy.PerformClick()
+                                  End Sub)
+        f.cmdGuiSua.PerformClick()
+        Assert.Equal(2.0, Num("select duyetsua from tbl_phieuthu where sophieu='RPT41'"))
+        Assert.Equal(80000.0, Num("select sotien from tbl_duyetphieuthu where sophieu='RPT41' and yeucau=1 and duyet=0"))
+        taikhoan = "admin"
+        Dim d = Support.Open(My.Forms.frmDuyetPhieuThu)
+        d.rdoYCSua.PerformClick()
+        d.GridView1.SelectRow(RowOf(d.GridView1, "Số phiếu", "RPT41"))
+        d.cmdDuyet.PerformClick()
+        Assert.Equal(1.0, Num("select duyet from tbl_duyetphieuthu where sophieu='RPT41'"))
+        Assert.Equal(1.0, Num("select duyetsua from tbl_phieuthu where sophieu='RPT41'"))
+        d.Close()
+        taikhoan = "rnv4"
+        f.cmdSua.PerformClick()
+        Assert.True(f.cmdLuu.Enabled)
+        f.txtSoTien.Text = "90000"
+        f.cmdLuu.PerformClick()
+        Assert.Contains("Sửa thành công", Support.Messages)
+        Assert.Equal(90000.0, Num("select sotien from tbl_phieuthu where sophieu='RPT41'"))
+        Assert.Equal(0.0, Num("select duyetsua from tbl_phieuthu where sophieu='RPT41'"))
+    End Sub
+
+    <Fact> Public Sub SlipDeleteRequestIsApprovedThenWithdrawn()
+        Khach("RK7")
+        Dim id = Slip("RPX71", "RK7", 120000)
+        ' the request as frmInButBox writes it for a sales slip ("guixoaphieuxuat")
+        Exec("insert into tbl_duyetphieuxuat values(@p0,N'RPX71',@p1,120000,@p1,N'Khách trả hàng',0,0)", id, Now.Date)
+        Exec("update tbl_phieuxuat set duyetxoa=2 where id=@p0", id)
+        Dim d = Support.Open(My.Forms.frmDuyetPhieuXuat)
+        Dim r = RowOf(d.GridView1, "Số phiếu", "RPX71")
+        Assert.Equal("Khách trả hàng", CStr(d.GridView1.GetRowCellValue(r, "Nội dung yêu cầu")))
+        d.GridView1.SelectRow(r)
+        d.cmdDuyet.PerformClick()
+        Assert.Equal(1.0, Num("select duyetxoa from tbl_phieuxuat where sophieu='RPX71'"))
+        Assert.Equal(1.0, Num("select duyet from tbl_duyetphieuxuat where sophieu='RPX71'"))
+        Assert.Equal(-1, RowOf(d.GridView1, "Số phiếu", "RPX71"))
+        d.chkDaDuyet.Checked = True
+        d.GridView1.SelectRow(RowOf(d.GridView1, "Số phiếu", "RPX71"))
+        d.cmdBoDuyet.PerformClick()
+        Assert.Equal(0.0, Num("select duyetxoa from tbl_phieuxuat where sophieu='RPX71'"))
+        Assert.Equal(0.0, Num("select duyet from tbl_duyetphieuxuat where sophieu='RPX71'"))
+    End Sub
+
+    ' ---------- 6. customer debt ----------
+
+    <Fact> Public Sub CustomerDebtListsBalancesDetailAndReprintsTheSlip()
+        ts_trunotheophieu = 1
+        Khach("RK6")
+        Slip("RPX61", "RK6", 500000)
+        Dim f = Support.Open(My.Forms.frmPhieuThu)
+        NewReceipt(f, "RPT61", "RK6", "Trả bớt nợ")
+        f.chkTruNo.Checked = True
+        f.GridView2.SelectRow(0)
+        f.txtSoTien.Text = "200000"
+        Raise(f.txtSoTien, "Leave")
+        f.cmdLuu.PerformClick()
+        f.Close()
+        Assert.Equal(300000.0, Num("select conno from tbl_phieuxuat where sophieu='RPX61'"))
+        Dim n = Support.Open(My.Forms.frmNoKhachHang)
+        n.cmdXem.PerformClick()
+        Dim r = RowOf(n.GridView1, "Mã KH", "RK6")
+        Assert.Equal(500000.0, CDbl(n.GridView1.GetRowCellValue(r, "Phát sinh nợ")))
+        Assert.Equal(200000.0, CDbl(n.GridView1.GetRowCellValue(r, "Phát sinh có")))
+        Assert.Equal(300000.0, CDbl(n.GridView1.GetRowCellValue(r, "Cuối kỳ")))
+        ClickRow(n.GridView1, r)
+        Assert.Equal("Khách RK6", n.txtTenKH.Text)
+        Assert.Equal(1, n.GridView2.RowCount)
+        Assert.Equal(2, n.GridView3.RowCount)
+        Assert.Equal(300000.0, CDbl(n.GridView3.GetRowCellValue(1, "Dư cuối")))
+        n.cmdInCT.PerformClick()
+        Assert.Contains("Khách hàng: Khách RK6", Printed())
+        n.cmdInDS.PerformClick()
+        Assert.Contains("Khách RK6", Printed())
+        ' the day's detail row opens the documents behind it; the slip is reprinted from there
+        Dim slips = 0, lines = 0, receipts = 0
+        Dim reprint = "", rereceipt = ""
+        WhenShown(Of frmChitietCongNoBan)(Sub(c)
+                                               slips = c.GridView1.RowCount : lines = c.GridView2.RowCount : receipts = c.GridView5.RowCount
+                                               WhenShown(Of frmIn)(Sub(v)
+                                                                       reprint = ReportText(v.DocumentViewer1.DocumentSource)
+                                                                       v.Close()
+                                                                   End Sub)
+                                               c.cmdInA5.PerformClick()
+                                               WhenShown(Of frmIn)(Sub(v)
+                                                                       rereceipt = ReportText(v.DocumentViewer1.DocumentSource)
+                                                                       v.Close()
+                                                                   End Sub)
+                                               c.cmdMauThuong.PerformClick()
+                                               c.Close()
+                                           End Sub)
+        ClickRow(n.GridView2, 0)
+        Assert.Equal(1, slips)
+        Assert.Equal(1, lines)
+        Assert.Equal(1, receipts)
+        Assert.Contains("Số: RPX61", reprint)
+        Assert.Contains("Số phiếu: RPT61", rereceipt)
+    End Sub
+
+    ' ---------- rules the jobs rest on ----------
+
+    ' A debt receipt may not exceed the customer's closing debt; deleting one gives the debt, the slip and
+    ' the cash book their amounts back.
+    <Fact> Public Sub DebtReceiptIsCappedByTheDebtAndDeletingItRestoresEverything()
+        ts_trunotheophieu = 1
+        Khach("RK8")
+        Slip("RPX81", "RK8", 100000)
+        Dim tienmat = SoQuy(0)
+        Dim f = Support.Open(My.Forms.frmPhieuThu)
+        NewReceipt(f, "RPT81", "RK8", "Thu quá nợ")
+        f.chkTruNo.Checked = True
+        f.txtSoTien.Text = "150000"
+        f.cmdLuu.PerformClick()
+        Assert.Contains(Support.Messages, Function(m) m.StartsWith("Số tiền khách hàng còn nợ: 100"))
+        Assert.Equal(0.0, Num("select count(*) from tbl_phieuthu where sophieu='RPT81'"))
+        f.GridView2.SelectRow(0)
+        f.cmdLuu.PerformClick()
+        Assert.Equal(0.0, Num("select cuoiky from tbl_congnoban where makh='RK8'"))
+        Assert.Equal(0.0, Num("select conno from tbl_phieuxuat where sophieu='RPX81'"))
+        ClickRow(f.GridView1, RowOf(f.GridView1, "Số phiếu", "RPT81"))
+        Support.AnswerBoxes(DialogResult.Yes)
+        f.cmdXoa.PerformClick()
+        Assert.Equal(0.0, Num("select count(*) from tbl_phieuthu where sophieu='RPT81'"))
+        Assert.Equal(100000.0, Num("select cuoiky from tbl_congnoban where makh='RK8'"))
+        Assert.Equal(100000.0, Num("select conno from tbl_phieuxuat where sophieu='RPX81'"))
+        Assert.Equal(0.0, Num("select truno from tbl_phieuxuat where sophieu='RPX81'"))
+        Assert.Equal(tienmat, SoQuy(0))
+    End Sub
+
+    ' SoTienSql writes the amount as an invariant number, whatever the culture the amount was typed in.
+    <Fact> Public Sub ReceiptAmountTypedWithADecimalCommaIsStoredExactly()
+        Khach("RK9")
+        Dim tienmat = SoQuy(0)
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Dim f = Support.Open(My.Forms.frmPhieuThu)
+            NewReceipt(f, "RPT91", "RK9", "Thu lẻ")
+            f.txtSoTien.Text = "1500,5"
+            f.cmdLuu.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal(1500.5, Num("select sotien from tbl_phieuthu where sophieu='RPT91'"))
+        Assert.Equal(tienmat + 1500.5, SoQuy(0))
+    End Sub
+End Class

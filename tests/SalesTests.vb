@@ -1,0 +1,409 @@
+' Sales documents: sales slips (frmPhieuXuat with frmImportBaogia and its A4/A5 and delivery-note prints),
+' quotations (frmBaoGia), paper VAT invoices (frmHoaDonXuat with frmImportPhieuXuat and rpHoaDonXuat) and
+' delivery dispatch (frmPhieuGiaoHang with frmChonPhieuXuat and frmXeTai), on goods and customers with codes
+' starting with X.
+Imports System.Reflection
+
+Public Class SalesTests
+    Implements IDisposable
+
+    Private ReadOnly trukho As Integer = ts_trukhohang
+    Private ReadOnly trukhohd As Integer = ts_trukhohd
+    Private ReadOnly nhapgia As Integer = ts_nhapgia
+
+    Public Sub New()
+        Support.Init()
+        taikhoan = "admin" : manvdn = "00001"
+        Exec("if not exists(select 1 from tbl_nhanvien where manv=N'XNV1') insert into tbl_nhanvien(manv,hoten,taikhoan,mabp) values(N'XNV1',N'Nhân viên X',N'xuser',N'01')")
+        ' frmMain_Load (behind the licence check) makes the main window the MDI parent of the forms.
+        MacDinh(Of frmMain)().IsMdiContainer = True
+        Support.Messages.Clear()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Assembly Is GetType(frmPhieuXuat).Assembly AndAlso Not TypeOf f Is frmMain Then f.Close() : f.Dispose()
+        Next
+        Application.DoEvents()
+        ts_trukhohang = trukho : ts_trukhohd = trukhohd : ts_nhapgia = nhapgia
+        Support.Answers.Clear()
+        Support.Messages.Clear()
+    End Sub
+
+    ' ---------- small helpers ----------
+
+    Private Shared Sub Exec(sql As String, ParamArray v() As Object)
+        Using cn = New ClsDuLieu().GetConnect()
+            cn.Open()
+            Using cm As New SqlCommand(sql, cn)
+                For i = 0 To v.Length - 1
+                    cm.Parameters.AddWithValue("@p" & i, v(i))
+                Next
+                cm.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Function Num(sql As String) As Double
+        Dim o = Support.Scalar(sql)
+        Return If(o Is Nothing OrElse IsDBNull(o), 0, CDbl(o))
+    End Function
+
+    ' Goods of a stock category with this month's stock row (toncuoi = ton at giaton each).
+    Private Shared Sub Hang(ma As String, gia As Double, ton As Double, Optional giaton As Double = 0)
+        Exec("if not exists(select 1 from tbl_loaihang where maloai=N'XL') insert into tbl_loaihang(maloai,tenloai,dichvu,macdinh) values(N'XL',N'Hàng X',0,0)")
+        Exec("insert into tbl_mathang(mamh,tenmh,dvt,giabanra,maloai,trongluong) values(@p0,@p1,N'Cái',@p2,N'XL',2)", ma, "Hàng " & ma, gia)
+        Exec("insert into tbl_tonkho(thang,nam,mamh,dongia,tondau,toncuoi,giatoncuoi,tientoncuoi) values(@p0,@p1,@p2,@p3,@p4,@p4,@p3,@p5)", Now.Month, Now.Year, ma, giaton, ton, ton * giaton)
+        Exec("insert into tbl_tonkhohd(thang,nam,mamh,dongia,tondau,toncuoi,giatoncuoi,tientoncuoi) values(@p0,@p1,@p2,@p3,@p4,@p4,@p3,@p5)", Now.Month, Now.Year, ma, giaton, ton, ton * giaton)
+    End Sub
+
+    Private Shared Sub Khach(ma As String)
+        Exec("insert into tbl_khachhang(makh,tenkh,diachi,dienthoai,mst) values(@p0,@p1,N'1 Đường X',N'0900',N'0101')", ma, "Khách " & ma)
+    End Sub
+
+    ' Raises a control's own event (Leave, Enter …) as the focus change would.
+    Private Shared Sub Raise(c As Control, name As String)
+        GetType(Control).GetMethod("On" & name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ' A click on a grid row: focuses it and raises the view's RowClick as the table does.
+    Private Shared Sub ClickRow(v As DevExpress.XtraGrid.Views.Grid.GridView, handle As Integer)
+        v.FocusedRowHandle = handle
+        Dim ev = CType(GetType(DevExpress.XtraGrid.Views.Grid.GridView).GetField("RowClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(v), [Delegate])
+        If ev IsNot Nothing Then ev.DynamicInvoke(v, New DevExpress.XtraGrid.Views.Grid.RowClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), handle, Nothing))
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function RowOf(v As DevExpress.XtraGrid.Views.Grid.GridView, col As String, value As Object) As Integer
+        For i = 0 To v.RowCount - 1
+            If CStr(v.GetRowCellValue(i, col)) = CStr(value) Then Return i
+        Next
+        Return -1
+    End Function
+
+    ' Runs action on the modal form of type T once it shows (ShowDialog blocks the caller).
+    Private Shared Sub WhenShown(Of T As Form)(action As Action(Of T))
+        Dim tm As New Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                If f Is Nothing Then Return
+                                tm.Stop() : tm.Dispose()
+                                Application.DoEvents()
+                                action(f)
+                            End Sub
+        tm.Start()
+    End Sub
+
+    ' The report each print button put in a new frmIn viewer; the viewers are closed.
+    Private Shared Function Printed(click As Action) As DevExpress.XtraReports.UI.XtraReport
+        Dim viewers = Function() Application.OpenForms.OfType(Of frmIn)().Concat(MacDinh(Of frmMain)().MdiChildren.OfType(Of frmIn)()).Distinct().ToList()
+        Dim before = viewers()
+        click()
+        Application.DoEvents()
+        Dim v = viewers().Except(before).Single()
+        Dim rp = CType(v.DocumentViewer1.DocumentSource, DevExpress.XtraReports.UI.XtraReport)
+        v.Close() : v.Dispose()
+        Return rp
+    End Function
+
+    ' The program's default instance of a form (what frmMain and the pick dialogs use).
+    Private Shared Function MacDinh(Of T As Form)() As T
+        Dim forms = GetType(frmPhieuXuat).Assembly.GetType("My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
+        Return CType(forms.GetType().GetProperty(GetType(T).Name).GetValue(forms), T)
+    End Function
+
+    ' ---------- 1. sales slip ----------
+
+    Private Shared Sub AddLine(f As frmPhieuXuat, ma As String, sl As Integer, Optional km As Boolean = False)
+        f.txtMaMH.Text = ma
+        Raise(f.txtMaMH, "Leave")
+        f.chkKM.Checked = km
+        f.txtSL.Text = sl.ToString()
+        f.cmdAdd.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    <Fact> Public Sub SalesSlipOnCreditUpdatesStockAndDebtThenEditPrintAndDelete()
+        ts_trukhohang = 1
+        Hang("XA1", 1000, 10, 600) : Hang("XA2", 500, 10, 300) : Khach("XK1")
+        Dim f = Support.Open(MacDinh(Of frmPhieuXuat)())
+        f.cmdMoi.PerformClick()
+        f.txtMaKH.Text = "XK1"
+        f.txtMaNV.Text = "XNV1"
+        f.cobHTTT.Text = "Công nợ"
+        f.cobVat.Text = "10"
+        AddLine(f, "XA1", 3)
+        Assert.Equal(3.0, Num("select choxuat from tbl_tonkho where mamh='XA1'"))
+        AddLine(f, "XA2", 2, km:=True)
+        ' a third line from today's quotation for the customer (frmImportBaogia)
+        Hang("XA3", 800, 10)
+        Exec("insert into tbl_baogia values(9501,N'XBG1',@p0,N'XK1',2800,@p1,@p2,N'')", Now, Now.Month, Now.Year)
+        Exec("insert into tbl_ctbaogia values(9501,N'XA3',N'Cái',N'',4,700,2800,1)")
+        WhenShown(Of frmImportBaogia)(Sub(d)
+                                           ClickRow(d.GridView1, RowOf(d.GridView1, "ID", 9501))
+                                           d.cmdChon.PerformClick()
+                                       End Sub)
+        f.cmdImport.PerformClick()
+        Assert.Equal(3, f.GridView2.RowCount)
+        Assert.Equal(4.0, Num("select choxuat from tbl_tonkho where mamh='XA3'"))
+        f.cmdLuu.PerformClick()
+        Dim id = Num("select id from tbl_phieuxuat where makh='XK1'")
+        Assert.Equal(5800.0, Num("select tongtien from tbl_phieuxuat where makh='XK1'"))
+        Assert.Equal(6380.0, Num("select tiencovat from tbl_phieuxuat where makh='XK1'"))
+        Assert.Equal(700.0, Num("select dg from tbl_ctpxuat where mamh='XA3'"))
+        Assert.Equal(6.0, Num("select toncuoi from tbl_tonkho where mamh='XA3'"))
+        Assert.Equal(0.0, Num("select tt from tbl_ctpxuat where mamh='XA2'"))
+        Assert.Equal(7.0, Num("select toncuoi from tbl_tonkho where mamh='XA1'"))
+        Assert.Equal(0.0, Num("select choxuat from tbl_tonkho where mamh='XA1'"))
+        Assert.Equal(8.0, Num("select toncuoi from tbl_tonkho where mamh='XA2'"))
+        Assert.Equal(6380.0, Num("select cuoiky from tbl_congnoban where makh='XK1'"))
+
+        ' print A4/A5 and the delivery note A4/A5 of the saved slip
+        ClickRow(f.GridView1, RowOf(f.GridView1, "ID", id))
+        For Each b In {f.cmdInA4, f.cmdInA5, f.cmdGiaohangA4, f.cmdGiaoHangA5}
+            Dim rp = Printed(Sub() b.PerformClick())
+            Assert.Equal(3, rp.DisplayableRowCount)
+        Next
+
+        ' edit: paid in cash now, so the debt goes; stock stays as it was
+        f.cmdSua.PerformClick()
+        f.cobHTTT.Text = "Tiền mặt"
+        f.cmdLuu.PerformClick()
+        Assert.Equal(0.0, Num("select count(*) from tbl_congnoban where makh='XK1'"))
+        Assert.Equal(5800.0, Num("select datra from tbl_phieuxuat where makh='XK1'"))
+        Assert.Equal(7.0, Num("select toncuoi from tbl_tonkho where mamh='XA1'"))
+        Assert.Equal(0.0, Num("select choxuat+xuattam from tbl_tonkho where mamh='XA1'"))
+
+        ' delete: stock comes back
+        ClickRow(f.GridView1, RowOf(f.GridView1, "ID", id))
+        Support.AnswerBoxes(DialogResult.Yes)
+        f.cmdXoa.PerformClick()
+        Assert.Equal(0.0, Num("select count(*) from tbl_phieuxuat where makh='XK1'"))
+        Assert.Equal(10.0, Num("select toncuoi from tbl_tonkho where mamh='XA1'"))
+        Assert.Equal(10.0, Num("select toncuoi from tbl_tonkho where mamh='XA3'"))
+        f.Close()
+    End Sub
+
+    ' ---------- 2. quotation ----------
+
+    <Fact> Public Sub QuotationAddEditPrintDelete()
+        Hang("XB1", 1000, 0) : Hang("XB2", 250, 0) : Khach("XK2")
+        Dim f = Support.Open(MacDinh(Of frmBaoGia)())
+        f.cmdMoi.PerformClick()
+        f.txtMaKH.Text = "XK2"
+        For Each l In {("XB1", 2), ("XB2", 4)}
+            f.txtMaMH.Text = l.Item1
+            Raise(f.txtMaMH, "Leave")
+            f.txtSL.Text = l.Item2.ToString()
+            f.cmdAdd.PerformClick()
+        Next
+        f.cmdLuu.PerformClick()
+        Dim id = Num("select id from tbl_baogia where makh='XK2'")
+        Assert.Equal(3000.0, Num("select tongtien from tbl_baogia where makh='XK2'"))
+        Assert.Equal(2.0, Num("select count(*) from tbl_ctbaogia where id=" & id))
+
+        ' edit: the first line becomes 5 pieces
+        ClickRow(f.GridView1, RowOf(f.GridView1, "ID", id))
+        f.cmdSua.PerformClick()
+        ClickRow(f.GridView2, RowOf(f.GridView2, "Mã MH", "XB1"))
+        f.cmdUpdate.PerformClick()
+        f.txtSL.Text = "5"
+        f.cmdDelete.PerformClick()
+        f.cmdLuu.PerformClick()
+        Assert.Equal(6000.0, Num("select tongtien from tbl_baogia where makh='XK2'"))
+        Assert.Equal(5000.0, Num("select tt from tbl_ctbaogia where mamh='XB1'"))
+
+        ClickRow(f.GridView1, RowOf(f.GridView1, "ID", id))
+        Dim rp = Printed(Sub() f.cmdIn.PerformClick())
+        Assert.IsType(Of rpBaoGia)(rp)
+        Assert.Equal(2, rp.DisplayableRowCount)
+
+        Support.AnswerBoxes(DialogResult.Yes)
+        f.cmdXoa.PerformClick()
+        Assert.Equal(0.0, Num("select count(*) from tbl_baogia where makh='XK2'"))
+        Assert.Equal(0.0, Num("select count(*) from tbl_ctbaogia where id=" & id))
+        f.Close()
+    End Sub
+
+    ' ---------- 3. paper VAT invoice ----------
+
+    <Fact> Public Sub PaperInvoiceFromSalesSlipListPrintAndDelete()
+        ts_trukhohd = 1
+        Call New ClsDuLieu().LoadConfigHD()
+        Hang("XC1", 400, 10, 200) : Hang("XC2", 300, 10, 100) : Khach("XK3")
+        Exec("insert into tbl_phieuxuat(id,sophieu,ngaylap,makh,httt,tongtien,thang,nam,manv) values(9601,N'XPX1',@p0,N'XK3',N'Tiền mặt',2000,@p1,@p2,N'00001')", Now, Now.Month, Now.Year)
+        Exec("insert into tbl_ctpxuat(id,mamh,dvt,sl,dg,tt,stt) values(9601,N'XC1',N'Cái',5,400,2000,1)")
+        Dim f = Support.Open(MacDinh(Of frmHoaDonXuat)())
+        f.cmdMoi.PerformClick()
+        f.txtKHHD.Text = "XA/26P"
+        f.txtMaKH.Text = "XK3"
+        f.cobHTTT.Text = "Công nợ"
+        f.txtVat.Text = "10"
+        WhenShown(Of frmImportPhieuXuat)(Sub(d)
+                                              ClickRow(d.GridView1, RowOf(d.GridView1, "ID", 9601))
+                                              d.cmdChon.PerformClick()
+                                          End Sub)
+        f.cmdImport.PerformClick()
+        f.txtMaMH.Text = "XC2"
+        Raise(f.txtMaMH, "Leave")
+        f.txtSL.Text = "2"
+        f.cmdAdd.PerformClick()
+        Assert.Equal(2, f.GridView2.RowCount)
+        Dim id = CInt(f.txtID.Text)
+        f.cmdLuu.PerformClick()
+        Assert.Equal(2600.0, Num("select tienchuav from tbl_hoadonxuat where id=" & id))
+        Assert.Equal(260.0, Num("select tienv from tbl_hoadonxuat where id=" & id))
+        Assert.Equal(2860.0, Num("select tiencov from tbl_hoadonxuat where id=" & id))
+        Assert.Equal(5.0, Num("select toncuoi from tbl_tonkhohd where mamh='XC1'"))
+        Assert.Equal(2200.0, Num("select tienxuat from tbl_tonkhohd where mamh='XC1'"))
+        Assert.Equal(8.0, Num("select toncuoi from tbl_tonkhohd where mamh='XC2'"))
+        Assert.Equal(10.0, Num("select toncuoi from tbl_tonkho where mamh='XC1'"))
+        Assert.Equal(2860.0, Num("select cuoiky from tbl_congnoban where makh='XK3'"))
+
+        ' list by month (from the 1st to today), then today's list; pick the invoice
+        f.chkThang.Checked = False
+        Assert.Equal(New Date(Now.Year, Now.Month, 1), f.dTuthang.DateTime)
+        f.cmdXem.PerformClick()
+        Assert.True(RowOf(f.GridView1, "ID", id) >= 0)
+        f.chkThang.Checked = True
+        f.cmdXem.PerformClick()
+        ClickRow(f.GridView1, RowOf(f.GridView1, "ID", id))
+        Assert.Equal(id, CInt(f.txtID.Text))
+        Assert.Equal(2, f.GridView2.RowCount)
+
+        ' print on the configured layout
+        Dim rp = CType(Printed(Sub() f.cmdIn.PerformClick()), rpHoaDonXuat)
+        Assert.Equal(2, rp.DisplayableRowCount)
+        Assert.Equal(CSng(ts_nguoimuaTop), rp.lblnguoimua.TopF)
+        Assert.Equal(CSng(ts_header), rp.ReportHeader.HeightF)
+
+        ' delete: first cancels (stock and debt back, kept as cancelled), then removes it
+        Support.AnswerBoxes(DialogResult.Yes)
+        f.cmdXoa.PerformClick()
+        Assert.Equal(1.0, Num("select xoa from tbl_hoadonxuat where id=" & id))
+        Assert.Equal(10.0, Num("select toncuoi from tbl_tonkhohd where mamh='XC1'"))
+        Assert.Equal(0.0, Num("select tienxuat from tbl_tonkhohd where mamh='XC1'"))
+        Assert.Equal(0.0, Num("select count(*) from tbl_congnoban where makh='XK3'"))
+        f.chkHuy.Checked = True
+        f.cmdXem.PerformClick()
+        ClickRow(f.GridView1, RowOf(f.GridView1, "ID", id))
+        Support.AnswerBoxes(DialogResult.Yes)
+        f.cmdXoa.PerformClick()
+        Assert.Equal(0.0, Num("select count(*) from tbl_hoadonxuat where id=" & id))
+        Assert.Equal(0.0, Num("select count(*) from tbl_cthdxuat where id=" & id))
+        f.Close()
+    End Sub
+
+    ' ---------- 7. delivery dispatch ----------
+
+    <Fact> Public Sub DeliveryNoteFromTwoSlipsWithANewTruckSavedPrintedAndDeleted()
+        Hang("XD1", 100, 50) : Khach("XK4")
+        For Each px In {9701, 9702}
+            Exec("insert into tbl_phieuxuat(id,sophieu,ngaylap,makh,httt,tongtien,thang,nam,manv) values(@p0,@p1,@p2,N'XK4',N'Tiền mặt',500,@p3,@p4,N'00001')", px, "XPX" & px, Now, Now.Month, Now.Year)
+            Exec("insert into tbl_ctpxuat(id,mamh,dvt,sl,dg,tt,stt) values(@p0,N'XD1',N'Cái',5,100,500,1)", px)
+        Next
+        Dim f = Support.Open(MacDinh(Of frmPhieuGiaoHang)())
+        f.cmdMoi.PerformClick()
+        ' Enter on an empty truck code opens frmXeTai: a new truck is added there and picked
+        WhenShown(Of frmXeTai)(Sub(d)
+                                    d.cmdMoi.PerformClick()
+                                    d.txtTenXe.Text = "Xe X"
+                                    d.txtBienSo.Text = "29X-001"
+                                    d.txtTaiTrong.Text = "1500"
+                                    d.cmdLuu.PerformClick()
+                                    ClickRow(d.GridView1, RowOf(d.GridView1, "Tên xe", "Xe X"))
+                                    d.cmdChon.PerformClick()
+                                End Sub)
+        f.txtMaXe.Text = ""
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtMaXe, {New KeyEventArgs(Keys.Enter)})
+        Dim maxe = CStr(Support.Scalar("select maxe from tbl_xetai where tenxe=N'Xe X'"))
+        Assert.Equal(maxe, f.txtMaXe.Text)
+        f.txtTaixe.Text = "Tài xế X"
+        WhenShown(Of frmChonPhieuXuat)(Sub(d)
+                                            d.GridView1.SelectRow(RowOf(d.GridView1, "ID phiếu", 9701))
+                                            d.GridView1.SelectRow(RowOf(d.GridView1, "ID phiếu", 9702))
+                                            d.cmdChapNhan.PerformClick()
+                                        End Sub)
+        f.cmdChonPhieu.PerformClick()
+        Assert.Equal(2, f.GridView2.RowCount)
+        Dim so = f.txtSoPhieu.Text
+        f.cmdLuu.PerformClick()
+        Assert.Equal(maxe, CStr(Support.Scalar("select maxe from tbl_phieugiaohang where sophieu=N'" & so & "'")))
+        Assert.Equal(1000.0, Num("select tongtien from tbl_phieugiaohang where sophieu=N'" & so & "'"))
+        Assert.Equal(4.0, Num("select trongluong from tbl_phieugiaohang where sophieu=N'" & so & "'"))
+        Assert.Equal(2.0, Num("select count(*) from tbl_ctpgiaohang where sophieugiaohang=N'" & so & "' and sophieu like 'XPX97%'"))
+
+        ClickRow(f.GridView1, RowOf(f.GridView1, "Số phiếu", so))
+        Assert.StartsWith("XPX97", CStr(f.GridView2.GetRowCellValue(0, "Số phiếu")))
+        Dim rp = CType(Printed(Sub() f.cmdIn.PerformClick()), rpPhieugiaoHang)
+        Assert.Equal(2, rp.DisplayableRowCount)
+        Assert.Equal("Xe tải: Xe X", rp.lblTenxe.Text)
+
+        Support.AnswerBoxes(DialogResult.Yes)
+        f.cmdXoa.PerformClick()
+        Assert.Equal(0.0, Num("select count(*) from tbl_phieugiaohang where sophieu=N'" & so & "'"))
+        Assert.Equal(0.0, Num("select count(*) from tbl_ctpgiaohang where sophieugiaohang=N'" & so & "'"))
+        f.Close()
+    End Sub
+
+    ' ---------- rules the jobs rest on ----------
+
+    <Fact> Public Sub SalesSlipChecksFieldsAndStockAndReleasesTheReservationOnCancel()
+        ts_trukhohang = 1
+        Hang("XE1", 1000, 3) : Khach("XK5")
+        Dim f = Support.Open(MacDinh(Of frmPhieuXuat)())
+        f.cmdMoi.PerformClick()
+        f.txtMaKH.Text = ""
+        f.cmdLuu.PerformClick()
+        f.txtMaKH.Text = "XK5"
+        f.txtMaNV.Text = ""
+        f.cmdLuu.PerformClick()
+        f.txtMaNV.Text = "XNV1"
+        f.cmdLuu.PerformClick()
+        Assert.Equal({"Chưa có mã khách hàng", "Chưa có nhân viên", "Không có dữ liệu để lưu"}, Support.Messages.ToArray())
+        Support.Messages.Clear()
+        AddLine(f, "XNONE", 1)
+        Assert.Equal({"Không tìm thấy mặt hàng có mã số: XNONE", "Chưa có mặt hàng cần thêm"}, Support.Messages.ToArray())
+        AddLine(f, "XE1", 5)
+        Assert.Contains("chỉ còn 3", Support.Messages.Last())
+        Assert.Equal(0, f.GridView2.RowCount)
+        Assert.Equal(0.0, Num("select choxuat from tbl_tonkho where mamh='XE1'"))
+        AddLine(f, "XE1", 3)
+        Assert.Equal(3.0, Num("select choxuat from tbl_tonkho where mamh='XE1'"))
+        ' nothing left for a second line of the same goods
+        AddLine(f, "XE1", 1)
+        Assert.Contains(Support.Messages, Function(m) m.Contains("XE1 không có tồn kho"))
+        f.cmdBoQua.PerformClick()
+        Assert.Equal(0.0, Num("select choxuat from tbl_tonkho where mamh='XE1'"))
+        Assert.Equal(3.0, Num("select toncuoi from tbl_tonkho where mamh='XE1'"))
+        Assert.Equal(0.0, Num("select count(*) from tbl_phieuxuat where makh='XK5'"))
+        f.Close()
+    End Sub
+
+    <Fact> Public Sub VatIsRoundedHalfAwayFromZeroAndCreditSlipsOfADayAddUpInTheDebt()
+        ts_trukhohang = 0
+        Hang("XF1", 125, 0) : Khach("XK6")
+        Dim f = Support.Open(MacDinh(Of frmPhieuXuat)())
+        For i = 1 To 2
+            f.cmdMoi.PerformClick()
+            f.txtMaKH.Text = "XK6" : f.txtMaNV.Text = "XNV1"
+            f.cobHTTT.Text = "Công nợ" : f.cobVat.Text = "10"
+            AddLine(f, "XF1", 1)
+            ' 10 % of 125 is 12.5: rounded to 13, total 138
+            Assert.Equal(13.0, CDbl(f.txtTienVat.EditValue))
+            Assert.Equal(138.0, CDbl(f.txtTongtien.EditValue))
+            f.cmdLuu.PerformClick()
+        Next
+        Assert.Equal(276.0, Num("select cuoiky from tbl_congnoban where makh='XK6'"))
+        Assert.Equal(276.0, Num("select psno from tbl_ctcnban where makh='XK6'"))
+        Assert.Equal(1.0, Num("select count(*) from tbl_ctcnban where makh='XK6'"))
+        ' deleting one of them takes its amount off the same rows
+        ClickRow(f.GridView1, RowOf(f.GridView1, "Mã KH", "XK6"))
+        Support.AnswerBoxes(DialogResult.Yes)
+        f.cmdXoa.PerformClick()
+        Assert.Equal(138.0, Num("select cuoiky from tbl_congnoban where makh='XK6'"))
+        Assert.Equal(138.0, Num("select psno from tbl_ctcnban where makh='XK6'"))
+        f.Close()
+    End Sub
+End Class
