@@ -388,8 +388,10 @@ Public Class frmDuyetPhieuNhap
     ''' instead of using the grid's rows.
     ''' </summary>
     Private Sub cmdInDS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdInDS.Click
+        Dim fs As Object
+        fs = CreateObject("Scripting.FileSystemObject")
         ' Printing stops if the logo folder is missing.
-        If IO.Directory.Exists(ts_pathlogo) = False Then
+        If fs.folderexists(ts_pathlogo) = False Then
             MsgBox("Không tìm thấy đường dẫn logo", MsgBoxStyle.OkOnly)
             Exit Sub
         End If

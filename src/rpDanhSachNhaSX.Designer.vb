@@ -3,6 +3,7 @@ Imports System.Linq
 Imports Microsoft.VisualBasic
 Imports DevExpress.XtraReports.UI
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class rpDanhSachNhaSX
     Inherits DevExpress.XtraReports.UI.XtraReport
 
