@@ -448,15 +448,15 @@ Public Class frmDuyetPhieuChi
 
         If chkDaDuyet.Checked = True Then ' da duyet
             If rdoYCXoa.Checked = True Then ' Yeu cau xoa
-                danhsachDV.lblTuaDe1.Text = "PHIẾU THU GỬI YÊU CẦU XÓA ĐÃ ĐƯỢC DUYỆT"
+                danhsachDV.lblTuaDe1.Text = "PHIẾU CHI GỬI YÊU CẦU XÓA ĐÃ ĐƯỢC DUYỆT"
             Else
-                danhsachDV.lblTuaDe1.Text = "PHIẾU THU GỬI YÊU CẦU SỬA ĐÃ ĐƯỢC DUYỆT"
+                danhsachDV.lblTuaDe1.Text = "PHIẾU CHI GỬI YÊU CẦU SỬA ĐÃ ĐƯỢC DUYỆT"
             End If
         Else ' chua duyet
             If rdoYCXoa.Checked = True Then ' Yeu cau xoa
-                danhsachDV.lblTuaDe1.Text = "PHIẾU THU GỬI YÊU CẦU XÓA CHƯA ĐƯỢC DUYỆT"
+                danhsachDV.lblTuaDe1.Text = "PHIẾU CHI GỬI YÊU CẦU XÓA CHƯA ĐƯỢC DUYỆT"
             Else
-                danhsachDV.lblTuaDe1.Text = "PHIẾU THU GỬI YÊU CẦU SỬA CHƯA ĐƯỢC DUYỆT"
+                danhsachDV.lblTuaDe1.Text = "PHIẾU CHI GỬI YÊU CẦU SỬA CHƯA ĐƯỢC DUYỆT"
             End If
         End If
 

@@ -217,6 +217,7 @@ Public Class SystemTests
         Finally
             main.Dispose()
             bienchon = ""
+            loibanquyen = False : hetbanquyen = False ' the other tests start behind the check
         End Try
     End Sub
 
