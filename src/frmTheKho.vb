@@ -378,6 +378,7 @@ Public Class frmTheKho
         Set_Range_Value(objSheets, "A", 2, "Tháng " & dThang.Text)
 
         objBook.Save()
+        System.Threading.Thread.CurrentThread.CurrentCulture = culture
         frmFlash.Close()
         MsgBox("Export excel thành công")
         objSheets.application.visible = True

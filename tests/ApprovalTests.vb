@@ -16,6 +16,9 @@ Public Class ApprovalTests
         Support.Init()
         taikhoan = "admin"
         My.Forms.frmMain.IsMdiContainer = True ' as frmMain does at start-up, after the licence check
+        For Each v In Viewers() ' previews other tests left open
+            v.Close() : v.Dispose()
+        Next
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

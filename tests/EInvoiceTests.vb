@@ -75,6 +75,7 @@ Public Class EInvoiceTests
     ' licence check), and a tab of a hidden window cannot be clicked, so the form is then opened on its own.
     Private Shared Function OpenForm() As frmHoaDonDienTu
         Support.AnswerBoxes()
+        Instance(Of frmMain)().barHoaDonDienTu.Enabled = True ' as admin's rights leave it (other tests log in other users)
         Instance(Of frmMain)().barHoaDonDienTu.PerformClick()
         Application.DoEvents()
         Dim tab = Instance(Of frmHoaDonDienTu)()

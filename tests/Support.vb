@@ -25,6 +25,10 @@ Public Module Support
 
     ' Connects the program to a new test database (once per run).
     Public Sub Init()
+        ' Report viewers left open by an earlier test would be taken for the next test's viewer.
+        For Each v In Application.OpenForms.OfType(Of frmIn)().ToList()
+            v.Close()
+        Next
         If ready Then Return
         If Not Listening(SqlPort) Then StartProcess("dotnet", Q(Path.Combine(Root, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")) & " --port " & SqlPort, SqlPort)
         If Not Listening(8090) Then StartProcess("mono", Q(Path.Combine(Root, "stubs", "EInvoice", "bin", "Debug", "net48", "EInvoice.exe")) & " 8090 hddt hddt123", 8090)
