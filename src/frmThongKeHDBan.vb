@@ -916,7 +916,7 @@ Public Class frmThongKeHDBan
                     Dim currentCulture As System.Globalization.CultureInfo
                     currentCulture = System.Threading.Thread.CurrentThread.CurrentCulture
                     ' The thread culture is set to en-US before the late-bound Excel calls below
-                    ' and stays so after this handler returns.
+                    ' and set back once the workbook is saved.
                     System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
 
                     Dim ExcelApp, MyWorkbook, MyWorksheet As Object
@@ -933,6 +933,7 @@ Public Class frmThongKeHDBan
                     MyWorksheet.Rows(2).Resize(1).insert
                     Set_Range_Value(MyWorksheet, "A", 2, gd)
                     MyWorkbook.Save()
+                    System.Threading.Thread.CurrentThread.CurrentCulture = currentCulture
 
                     frmFlash.Close()
                     MsgBox("Export excel thành công")
@@ -969,6 +970,7 @@ Public Class frmThongKeHDBan
                     MyWorksheet.Rows(2).Resize(1).insert
                     Set_Range_Value(MyWorksheet, "A", 2, gd)
                     MyWorkbook.Save()
+                    System.Threading.Thread.CurrentThread.CurrentCulture = currentCulture
 
                     frmFlash.Close()
                     MsgBox("Export excel thành công")
@@ -1005,6 +1007,7 @@ Public Class frmThongKeHDBan
                     MyWorksheet.Rows(2).Resize(1).insert
                     Set_Range_Value(MyWorksheet, "A", 2, gd)
                     MyWorkbook.Save()
+                    System.Threading.Thread.CurrentThread.CurrentCulture = currentCulture
 
                     frmFlash.Close()
                     MsgBox("Export excel thành công")

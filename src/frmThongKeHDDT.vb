@@ -910,6 +910,7 @@ Public Class frmThongKeHDDT
                     Set_Range_Value(oWS, "A", 2, gd)
 
                     oWB.Save()
+                    System.Threading.Thread.CurrentThread.CurrentCulture = _cultureInfo
                     frmFlash.Close()
                     MsgBox("Export excel thành công")
                     ' Excel is left open and shown with the saved workbook; it is not closed here.
@@ -949,6 +950,7 @@ Public Class frmThongKeHDDT
                     Set_Range_Value(oWS, "A", 2, gd)
 
                     oWB.Save()
+                    System.Threading.Thread.CurrentThread.CurrentCulture = _cultureInfo
                     frmFlash.Close()
                     MsgBox("Export excel thành công")
                     oWS.application.visible = True
@@ -986,6 +988,7 @@ Public Class frmThongKeHDDT
                     Set_Range_Value(oWS, "A", 2, gd)
 
                     oWB.Save()
+                    System.Threading.Thread.CurrentThread.CurrentCulture = _cultureInfo
                     frmFlash.Close()
                     MsgBox("Export excel thành công")
                     oWS.application.visible = True

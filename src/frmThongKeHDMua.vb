@@ -799,6 +799,7 @@ Public Class frmThongKeHDMua
                         Call Set_Range_Value(objWorkSheet, "A", 2, gd)
                         '  Save the active workbook. 
                         objWorkBook.Save()
+                        System.Threading.Thread.CurrentThread.CurrentCulture = bkCultureInfo
                         frmFlash.Close()
                         MsgBox("Export excel thành công")
                         '  Finished with the application. 
@@ -833,6 +834,7 @@ Public Class frmThongKeHDMua
                         Call Set_Range_Value(objWorkSheet1, "A", 2, gd)
                         '  Save the active workbook. 
                         objWorkBook1.Save()
+                        System.Threading.Thread.CurrentThread.CurrentCulture = bkCultureInfo1
                         frmFlash.Close()
                         MsgBox("Export excel thành công")
                         '  Finished with the application. 
@@ -867,6 +869,7 @@ Public Class frmThongKeHDMua
                         Call Set_Range_Value(objWorkSheet2, "A", 2, gd)
                         '  Save the active workbook. 
                         objWorkBook2.Save()
+                        System.Threading.Thread.CurrentThread.CurrentCulture = bkCultureInfo2
                         frmFlash.Close()
                         MsgBox("Export excel thành công")
                         '  Finished with the application. 

@@ -226,7 +226,9 @@ Public Class StatisticsTests
         Next
         c("XtraTabControl1").SelectedTabPageIndex = 0
         Dim file = NewXls()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture.Name
         AnswerSave(c("SaveFileDialog1"), file, Sub() c("cmdExcel").PerformClick())
+        Assert.Equal(culture, Threading.Thread.CurrentThread.CurrentCulture.Name) ' the Excel calls' en-US is set back
         Assert.Equal(title, Cell(file, "A1"))
         Assert.Equal("Năm 2025", Cell(file, "A2"))
         ' The check lists the invoice whose total differs from its lines, not the one that agrees.
