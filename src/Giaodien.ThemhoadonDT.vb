@@ -51,9 +51,9 @@ Partial Public Class frmHoaDonDienTu
         ' case adds the row without touching tbl_tonkhohd.
         If ts_trukhohd = 1 Then
             If ts_loaidv = 0 Then
-                ' Column 1 is the available quantity: closing stock minus what is already pending
-                ' export. Apostrophes are doubled so the item code stays one SQL literal.
-                str = "select id,toncuoi-choxuat,mamh,dongia,choxuat from tbl_tonkhohd where mamh=N'" & txtMaMH.Text.Replace("'", "''") & "' and thang=" & dNgayHD.DateTime.Month & " and nam=" & dNgayHD.DateTime.Year & " and id=" & idchon
+                ' Column 1 is the available quantity, toncuoi+xuattam-choxuat, as in cmdDelete_Click.
+                ' Apostrophes are doubled so the item code stays one SQL literal.
+                str = "select id,toncuoi+xuattam-choxuat,mamh,dongia,choxuat from tbl_tonkhohd where mamh=N'" & txtMaMH.Text.Replace("'", "''") & "' and thang=" & dNgayHD.DateTime.Month & " and nam=" & dNgayHD.DateTime.Year & " and id=" & idchon
                 Dim rdro As SqlClient.SqlDataReader = cnn.ExeCuteReader(str)
                 If rdro.Read = True Then
                     ' An equal quantity passes. With toncuoi 10 and choxuat 4, 6 are available, so

@@ -87,9 +87,9 @@ Partial Public Class frmHoaDonDienTu
 
 
             Else
-                ' Both bounds are built month-first like style 101 and are compared against the
-                ' converted text of hd.ngayhd, not against a date value.
-                str_query = "SELECT hd.sohd AS [Số HĐ], hd.khhd AS KHHĐ, hd.ngayhd AS [Ngày HĐ], hd.ngayph AS [Ngày PH], hd.vat as [Vat], hd.httt AS [Hình thức TT], hd.tennguoimua AS [Người mua], kh.tenkh AS [Đơn vị mua], hd.tienchuav AS [Tiền chưa vat], hd.tienv AS [Tiền vat],  hd.tiencov AS [Tổng tiền], hd.thang AS Tháng, hd.nam AS Năm, hd.makh as [Mã KH], hd.id AS ID, hd.manv AS [Mã NV], hd.thanhtoan as [Thanh toán], hd.phathanh as [Phát hành], hd.xoa as [Xoá], hd.ghichu as [Ghi chú] FROM dbo.tbl_hoadondientu AS hd INNER JOIN dbo.tbl_khachhang AS kh ON hd.makh = kh.makh and CONVERT (VARCHAR(10), hd.ngayhd, 101) BETWEEN '" & str_queryTu & " 00:00:00 AM' and '" & str_queryDen & " 23:59:59 PM '" & str_xoa & " order by hd.id desc"
+                ' Both bounds are built month-first like style 101 and are compared against
+                ' hd.ngayhd as a date value.
+                str_query = "SELECT hd.sohd AS [Số HĐ], hd.khhd AS KHHĐ, hd.ngayhd AS [Ngày HĐ], hd.ngayph AS [Ngày PH], hd.vat as [Vat], hd.httt AS [Hình thức TT], hd.tennguoimua AS [Người mua], kh.tenkh AS [Đơn vị mua], hd.tienchuav AS [Tiền chưa vat], hd.tienv AS [Tiền vat],  hd.tiencov AS [Tổng tiền], hd.thang AS Tháng, hd.nam AS Năm, hd.makh as [Mã KH], hd.id AS ID, hd.manv AS [Mã NV], hd.thanhtoan as [Thanh toán], hd.phathanh as [Phát hành], hd.xoa as [Xoá], hd.ghichu as [Ghi chú] FROM dbo.tbl_hoadondientu AS hd INNER JOIN dbo.tbl_khachhang AS kh ON hd.makh = kh.makh and hd.ngayhd BETWEEN '" & str_queryTu & " 00:00:00 AM' and '" & str_queryDen & " 23:59:59 PM '" & str_xoa & " order by hd.id desc"
 
             End If
         End If

@@ -119,8 +119,8 @@ Partial Public Class frmHoaDonDienTu
                     Exit Sub
                 End If
             Else
-                ' Only the month numbers are compared; the year is not checked.
-                If Date.Now.Month <> dNgayHD.DateTime.Month Then
+                ' The month and the year are compared with today.
+                If Date.Now.Month <> dNgayHD.DateTime.Month Or Date.Now.Year <> dNgayHD.DateTime.Year Then
                     MsgBox("Không chỉnh được hoá đơn chưa phát hành khác tháng hiện tại")
                     Exit Sub
                 End If

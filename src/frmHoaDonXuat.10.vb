@@ -196,9 +196,9 @@ Partial Public Class frmHoaDonXuat
                     End If
 
                     thanhtien = slf * dongiaf
-                    ' Columns 3 and 5 are found by their position in the column collection, so
+                    ' Columns 4 (Đơn giá) and 5 are found by their position in the column collection, so
                     ' reordering that collection changes what is written.
-                    GridView2.SetRowCellValue(i, GridView2.Columns(3), dongiaf)
+                    GridView2.SetRowCellValue(i, GridView2.Columns(4), dongiaf)
                     GridView2.SetRowCellValue(i, GridView2.Columns(5), thanhtien)
                 Next i
             End If

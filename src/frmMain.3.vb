@@ -106,11 +106,10 @@ Partial Public Class frmMain
                     cls.ExeCuteNonquery(qr)
                 End If
             Else
-                ' With no departments at all, department '01' is created first. The new user still
-                ' gets an empty department code, because phongban stays "".
+                ' With no departments at all, department '01' is created first and the new user is put in it.
                 rs.Close()
                 Dim phongban As String
-                phongban = ""
+                phongban = "01"
                 qr = "insert into tbl_bophan values(N'01',N'Ban giám đốc',0)"
                 cls.ExeCuteNonquery(qr)
                 manvdn = cls.NextId("tbl_nhanvien", "manv", 5)

@@ -673,48 +673,48 @@ Public Class frmNhapXuatTon
                     Case "Quý"
                         Select Case Val(cobQuy.Text)
                             Case 1
-                                sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and [Tháng]>=1 and [Tháng]<= 3 and [Năm]=" & dNam.Text
+                                sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=1 and thang<= 3 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkho set choxuat=0, xuattam=0 where [Tháng]>=1 and [Tháng]<= 3 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkho set choxuat=0, xuattam=0 where thang>=1 and thang<= 3 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where [Tháng]>=1 and [Tháng]<= 3 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=1 and thang<= 3 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 1 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                             Case 2
-                                sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and [Tháng]>=4 and [Tháng]<= 6 and [Năm]=" & dNam.Text
+                                sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=4 and thang<= 6 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkho set choxuat=0, xuattam=0 where [Tháng]>=4 and [Tháng]<= 6 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkho set choxuat=0, xuattam=0 where thang>=4 and thang<= 6 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where [Tháng]>=4 and [Tháng]<= 6 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=4 and thang<= 6 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 2 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                             Case 3
-                                sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and [Tháng]>=7 and [Tháng]<= 9 and [Năm]=" & dNam.Text
+                                sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=7 and thang<= 9 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkho set choxuat=0, xuattam=0 where [Tháng]>=7 and [Tháng]<= 9 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkho set choxuat=0, xuattam=0 where thang>=7 and thang<= 9 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where [Tháng]>=7 and [Tháng]<= 9 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=7 and thang<= 9 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 3 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                             Case 4
-                                sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and [Tháng]>=10 and [Tháng]<= 12 and [Năm]=" & dNam.Text
+                                sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=10 and thang<= 12 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkho set choxuat=0, xuattam=0 where [Tháng]>=10 and [Tháng]<= 12 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkho set choxuat=0, xuattam=0 where thang>=10 and thang<= 12 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where [Tháng]>=10 and [Tháng]<= 12 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=10 and thang<= 12 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 4 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                         End Select
                     Case "Năm"
-                        sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and [Năm]=" & dNam.Text
+                        sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and nam=" & dNam.Text
                         data.ExeCuteNonquery(sql)
-                        sql = "update tbl_tonkho set choxuat=0, xuattam=0 where [Năm]=" & dNam.Text
+                        sql = "update tbl_tonkho set choxuat=0, xuattam=0 where nam=" & dNam.Text
                         data.ExeCuteNonquery(sql)
-                        sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where [Năm]=" & dNam.Text
+                        sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where nam=" & dNam.Text
                         data.ExeCuteNonquery(sql)
                         sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá năm " & dNam.Text & "',N'',N'')"
                         data.ExeCuteNonquery(sql)
@@ -734,48 +734,48 @@ Public Class frmNhapXuatTon
                     Case "Quý"
                         Select Case Val(cobQuy.Text)
                             Case 1
-                                sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and [Tháng]>=1 and [Tháng]<= 3 and [Năm]=" & dNam.Text
+                                sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=1 and thang<= 3 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where [Tháng]>=1 and [Tháng]<= 3 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where thang>=1 and thang<= 3 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where [Tháng]>=1 and [Tháng]<= 3 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=1 and thang<= 3 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 1 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                             Case 2
-                                sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and [Tháng]>=4 and [Tháng]<= 6 and [Năm]=" & dNam.Text
+                                sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=4 and thang<= 6 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where [Tháng]>=4 and [Tháng]<= 6 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where thang>=4 and thang<= 6 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where [Tháng]>=4 and [Tháng]<= 6 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=4 and thang<= 6 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 2 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                             Case 3
-                                sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and [Tháng]>=7 and [Tháng]<= 9 and [Năm]=" & dNam.Text
+                                sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=7 and thang<= 9 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where [Tháng]>=7 and [Tháng]<= 9 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where thang>=7 and thang<= 9 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where [Tháng]>=7 and [Tháng]<= 9 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=7 and thang<= 9 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 3 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                             Case 4
-                                sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and [Tháng]>=10 and [Tháng]<= 12 and [Năm]=" & dNam.Text
+                                sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=10 and thang<= 12 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where [Tháng]>=10 and [Tháng]<= 12 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where thang>=10 and thang<= 12 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where [Tháng]>=10 and [Tháng]<= 12 and [Năm]=" & dNam.Text
+                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=10 and thang<= 12 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 4 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                         End Select
                     Case "Năm"
-                        sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and [Năm]=" & dNam.Text
+                        sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and nam=" & dNam.Text
                         data.ExeCuteNonquery(sql)
-                        sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where [Năm]=" & dNam.Text
+                        sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where nam=" & dNam.Text
                         data.ExeCuteNonquery(sql)
-                        sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where [Năm]=" & dNam.Text
+                        sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where nam=" & dNam.Text
                         data.ExeCuteNonquery(sql)
                         sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn năm " & dNam.Text & "',N'',N'')"
                         data.ExeCuteNonquery(sql)

@@ -21,13 +21,13 @@ Partial Public Class frmNoKhachHang
         ' label.
         Select Case cobLoai.Text
             Case "Tháng"
-                If dTungay.Text = "" Then
+                If cobThang.Text = "" Then
                     MsgBox("Chưa chọn tháng thống kê")
-                    dTungay.Focus()
+                    cobThang.Focus()
                     Exit Sub
                 End If
                 ' Val drops the leading zero of the first two characters, so "03" gives "Tháng 3".
-                Doanhthuthuchi = "Tháng " & Val(Strings.Left(dTungay.Text, 2)) & " năm " & Val(Strings.Right(dTungay.Text, 4))
+                Doanhthuthuchi = "Tháng " & Val(Strings.Left(cobThang.Text, 2)) & " năm " & Val(Strings.Right(cobNam.Text, 4))
             Case "Quý"
                 If Trim(cobQuy.Text) = "" Then
                     MsgBox("Chưa chọn quý thống kê")

@@ -52,10 +52,10 @@ Partial Public Class frmPhieuNhapTra
         Next
         GridView1.Columns(1).DisplayFormat.FormatString = "dd/MM/yyyy"
         GridView1.Columns(1).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
-        GridView1.Columns(5).DisplayFormat.FormatString = "n0"
-        GridView1.Columns(5).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
-        GridView1.Columns(5).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
-        GridView1.Columns(5).SummaryItem.DisplayFormat = "{0:n0}"
+        GridView1.Columns(3).DisplayFormat.FormatString = "n0"
+        GridView1.Columns(3).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+        GridView1.Columns(3).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
+        GridView1.Columns(3).SummaryItem.DisplayFormat = "{0:n0}"
         GridView1.BestFitColumns()
 
         ' indext survives reloads, so the same row position stays focused. If it is out of range,

@@ -56,8 +56,16 @@ Public Class EInvoiceTests
         Support.Messages.Clear()
     End Sub
 
-    Private Shared Sub Exec(sql As String)
-        Call New ClsDuLieu().ExeCuteNonquery(sql)
+    Private Shared Sub Exec(sql As String, ParamArray v() As Object)
+        Using cn = New ClsDuLieu().GetConnect()
+            cn.Open()
+            Using cm As New SqlCommand(sql, cn)
+                For i = 0 To v.Length - 1
+                    cm.Parameters.AddWithValue("@p" & i, v(i))
+                Next
+                cm.ExecuteNonQuery()
+            End Using
+        End Using
     End Sub
 
     Private Shared Function Num(sql As String) As Double
@@ -227,6 +235,11 @@ Public Class EInvoiceTests
         Dim page = PortalPage(sohd)
         Assert.Contains("Công ty E Một", page)
         Assert.Contains("Hộp E2", page)
+        ' The list for a range of dates (today to today) shows it.
+        f.chkThang.Checked = False
+        f.dTuthang.EditValue = Today : f.dDenthang.EditValue = Today
+        f.cmdXem.PerformClick()
+        Assert.Contains(sohd, Enumerable.Range(0, f.GridView1.RowCount).Select(Function(r) CStr(f.GridView1.GetRowCellValue(r, "Số HĐ"))))
     End Sub
 
     ' Saves a new invoice with one setting spoilt, and expects the refusal message.
@@ -257,6 +270,8 @@ Public Class EInvoiceTests
     End Sub
 
     <Fact> Public Sub EditOfPaidInvoiceCancelsAndReissuesAndDeleteCancels()
+        ' Little EMH2 in stock: while the invoice is edited its own 4 are held back again, and 2 more still fit.
+        Exec("update tbl_tonkhohd set toncuoi=8, tientoncuoi=240000 where mamh=N'EMH2'")
         Dim f = OpenForm()
         Dim id = CreateInvoice(f)
         Dim oldNo = f.txtSoHD.Text
@@ -274,7 +289,7 @@ Public Class EInvoiceTests
         Assert.NotEqual(oldNo, newNo)
         Assert.Equal(660000.0, Num("select tiencov from tbl_hoadondientu where id=" & newId))
         Assert.Equal(3.0, Num("select count(*) from tbl_cthddientu where id=" & newId))
-        Assert.Equal(44.0, Num("select toncuoi from tbl_tonkhohd where mamh=N'EMH2'"))
+        Assert.Equal(2.0, Num("select toncuoi from tbl_tonkhohd where mamh=N'EMH2'"))
         Assert.Equal(97.0, Num("select toncuoi from tbl_tonkhohd where mamh=N'EMH1'"))
         Assert.Equal(0.0, Num("select sum(choxuat+xuattam) from tbl_tonkhohd where mamh in (N'EMH1', N'EMH2')"))
         Assert.Equal(660000.0, Num("select sum(cuoiky) from tbl_congnoban where makh=N'EKH1'"))
@@ -286,9 +301,22 @@ Public Class EInvoiceTests
         f.cmdXoa.PerformClick()
         Assert.Equal(1.0, Num("select xoa from tbl_hoadondientu where id=" & newId))
         Assert.Equal(100.0, Num("select toncuoi from tbl_tonkhohd where mamh=N'EMH1'"))
-        Assert.Equal(50.0, Num("select toncuoi from tbl_tonkhohd where mamh=N'EMH2'"))
+        Assert.Equal(8.0, Num("select toncuoi from tbl_tonkhohd where mamh=N'EMH2'"))
         Assert.Equal(0.0, Num("select count(*) from tbl_congnoban where makh=N'EKH1' and cuoiky<>0"))
         Assert.Contains("ĐÃ BỊ HỦY", PortalPage(newNo))
+        ' An unissued invoice of this month a year ago is not of the current month, so it cannot be edited.
+        Dim oldId = New ClsDuLieu().NextIdNum("tbl_hoadondientu", "id")
+        Exec("insert into tbl_hoadondientu (id, sohd, khhd, ngayhd, ngayph, makh, httt, vat, thang, nam, manv) values (@p0, N'0000000', N'EE/24E', @p1, @p1, N'EKH1', N'Tiền mặt', 10, @p2, @p3, N'00001')",
+             oldId, Today.AddYears(-1), Today.Month, Today.Year - 1)
+        f.chkThang.Checked = False
+        f.dTuthang.Text = "" : f.dDenthang.Text = ""
+        f.cmdXem.PerformClick()
+        Assert.Equal(oldId, CInt(f.txtID.Text))
+        Support.Messages.Clear()
+        f.cmdSua.PerformClick()
+        Assert.Contains("Không chỉnh được hoá đơn chưa phát hành khác tháng hiện tại", Support.Messages)
+        Assert.False(f.cmdLuu.Enabled)
+        Exec("delete from tbl_hoadondientu where id=@p0", oldId)
     End Sub
 
     <Fact> Public Sub PrintFetchesThePortalPageAlsoFromCustomerDebt()

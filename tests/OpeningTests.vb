@@ -165,7 +165,12 @@ Public Class OpeningTests
             Dim rp As XtraReport = Nothing
             Dim t As New Timer With {.Interval = 200}
             AddHandler t.Tick, Sub()
-                                   If Application.OpenForms.OfType(Of frmIn)().Any() Then t.Stop() : rp = PrintedReport()
+                                   Dim v = Application.OpenForms.OfType(Of frmIn)().FirstOrDefault(Function(x) TypeOf x.DocumentViewer1.DocumentSource Is rpTienMatDauKy)
+                                   If v Is Nothing Then Return
+                                   t.Stop()
+                                   rp = CType(v.DocumentViewer1.DocumentSource, XtraReport)
+                                   v.Close()
+                                   v.Dispose()
                                End Sub
             t.Start()
             f.cmdIn.PerformClick()

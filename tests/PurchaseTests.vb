@@ -292,6 +292,9 @@ Public Class PurchaseTests
         Assert.Contains("Lưu thành công", Support.Messages)
         Assert.Equal(14000, Num("select tongtien from tbl_phieunhaptra where id=" & id))
         Assert.Equal(2, Num("select sum(toncuoi) from tbl_tonkho where mamh=N'PMH7'"))
+        ' The list's footer sums the amounts (not the years).
+        Dim listed = Enumerable.Range(0, f.GridView1.RowCount).Sum(Function(r) CDbl(f.GridView1.GetRowCellValue(r, "Tổng tiền")))
+        Assert.Equal(listed, CDbl(f.GridView1.Columns("Tổng tiền").SummaryItem.SummaryValue))
         PickRow(f.GridView1, "ID", id)
         f.cmdInA4.PerformClick()
         Assert.Equal(1, ShownReport(Of rpPhieuNhapTra)().DisplayableRowCount)

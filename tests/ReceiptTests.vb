@@ -295,6 +295,12 @@ Public Class ReceiptTests
         Assert.Equal(1, receipts)
         Assert.Contains("Số: RPX61", reprint)
         Assert.Contains("Số phiếu: RPT61", rereceipt)
+        ' the month list prints the chosen month and year, not the parts of the (disabled) start date
+        n.cobLoai.Text = "Tháng" : n.cobThang.Text = Now.Month.ToString("00") : n.cobNam.Text = CStr(Now.Year)
+        n.dTungay.EditValue = New Date(2001, 1, 28)
+        n.cmdXem.PerformClick()
+        n.cmdInDS.PerformClick()
+        Assert.Contains("Tháng " & Now.Month & " năm " & Now.Year, Printed())
     End Sub
 
     ' ---------- rules the jobs rest on ----------

@@ -10,6 +10,7 @@ Public Class SalesTests
     Private ReadOnly trukho As Integer = ts_trukhohang
     Private ReadOnly trukhohd As Integer = ts_trukhohd
     Private ReadOnly nhapgia As Integer = ts_nhapgia
+    Private ReadOnly tinhgiaxuat As Integer = ts_tinhgiaxuat
 
     Public Sub New()
         Support.Init()
@@ -25,7 +26,7 @@ Public Class SalesTests
             If f.GetType().Assembly Is GetType(frmPhieuXuat).Assembly AndAlso Not TypeOf f Is frmMain Then f.Close() : f.Dispose()
         Next
         Application.DoEvents()
-        ts_trukhohang = trukho : ts_trukhohd = trukhohd : ts_nhapgia = nhapgia
+        ts_trukhohang = trukho : ts_trukhohd = trukhohd : ts_nhapgia = nhapgia : ts_tinhgiaxuat = tinhgiaxuat
         Support.Answers.Clear()
         Support.Messages.Clear()
     End Sub
@@ -260,6 +261,14 @@ Public Class SalesTests
         Assert.Equal(8.0, Num("select toncuoi from tbl_tonkhohd where mamh='XC2'"))
         Assert.Equal(10.0, Num("select toncuoi from tbl_tonkho where mamh='XC1'"))
         Assert.Equal(2860.0, Num("select cuoiky from tbl_congnoban where makh='XK3'"))
+        ' prices with VAT: a new rate keeps the quantity and re-bases the unit price (400 × 1.1 / 1.05)
+        ts_tinhgiaxuat = 1
+        Raise(f.txtVat, "Enter")
+        f.txtVat.Text = "5"
+        Raise(f.txtVat, "Leave")
+        Dim r1 = RowOf(f.GridView2, "Mã MH", "XC1")
+        Assert.Equal(5.0, CDbl(f.GridView2.GetRowCellValue(r1, "SL")))
+        Assert.InRange(CDbl(f.GridView2.GetRowCellValue(r1, "Đơn giá")), 419.0, 419.1)
 
         ' list by month (from the 1st to today), then today's list; pick the invoice
         f.chkThang.Checked = False

@@ -315,6 +315,16 @@ Public Class StatisticsTests
         Assert.Equal(-5.0, Stock("S1", "toncuoi"))
         Assert.Equal(0.0, Stock("S1", "choxuat"))
         Assert.Equal(0, CInt(Support.Scalar("select count(*) from tbl_tonkho where mamh='TMH2' and solo='S0'")))
+        ' The same clean-up over a quarter (Q4 2025: a stale row of 11/2025 and an empty one).
+        Exec("insert into tbl_tonkho (thang, nam, mamh, dongia, solo, tondau, nhap, xuat, toncuoi, giatoncuoi, choxuat) values (11, 2025, 'TMH2', 2000, 'Q4', 1, 4, 2, 50, 2000, 1)")
+        Exec("insert into tbl_tonkho (thang, nam, mamh, dongia, solo) values (11, 2025, 'TMH2', 2000, 'Q0')")
+        f.cobLoai.Text = "Quý" : f.cobQuy.Text = "4" : f.dNam.Text = "2025"
+        Support.AnswerBoxes(DialogResult.Yes)
+        f.cmdDonSoLieu.PerformClick()
+        Assert.Equal(3.0, Stock("Q4", "toncuoi"))
+        Assert.Equal(0.0, Stock("Q4", "choxuat"))
+        Assert.Equal(0, CInt(Support.Scalar("select count(*) from tbl_tonkho where mamh='TMH2' and solo='Q0'")))
+        f.cobLoai.Text = "Tháng" : f.dThang.Text = "05/2025"
         ' A mouse click ticks the box and raises Click.
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.chkAmKho, {EventArgs.Empty})
         Assert.True(f.chkAmKho.Checked)

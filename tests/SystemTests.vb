@@ -257,6 +257,34 @@ Public Class SystemTests
         End Try
     End Sub
 
+    ' Start with login off on a database with no department: Khoidong makes department 01 and a default
+    ' user in it (frmNhanVien lists employees joined to their department).
+    <Fact> Public Sub StartWithLoginOffAndNoDepartmentPutsTheDefaultUserInTheNewDepartment()
+        Dim row = ConfigRow()
+        Dim departments As New DataTable
+        Using da As New SqlDataAdapter("select mabp, tenbp, macdinh from tbl_bophan", connectstring)
+            da.Fill(departments)
+        End Using
+        Dim flags = {loibanquyen, hetbanquyen}
+        Dim main As New frmMain
+        Try
+            Exec("update tbl_confighethong set dangnhap=0")
+            Exec("delete from tbl_bophan")
+            CallPrivate(main, "Khoidong")
+            Assert.Equal("01", Support.Scalar("select mabp from tbl_nhanvien where manv=N'" & manvdn & "'"))
+            Assert.Equal(1, Count("select count(*) from tbl_bophan where mabp=N'01'"))
+        Finally
+            main.Dispose()
+            Exec("delete from tbl_nhanvien where manv=@p0", manvdn)
+            Exec("delete from tbl_bophan")
+            For Each d As DataRow In departments.Rows
+                Exec("insert into tbl_bophan (mabp, tenbp, macdinh) values (@p0, @p1, @p2)", d(0), d(1), d(2))
+            Next
+            loibanquyen = flags(0) : hetbanquyen = flags(1)
+            RestoreConfig(row)
+        End Try
+    End Sub
+
     <Fact> Public Sub SettingsRefuseEmptyRequiredFieldsAndAChangedOneTimeOption()
         Dim f = Support.Open(New frmCaiDatThamSo)
         Try
