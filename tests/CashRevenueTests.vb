@@ -22,15 +22,9 @@ Public Class CashRevenueTests
         Support.Answers.Clear()
     End Sub
 
-    ' The program's default instance of a form (My.Forms.X in the program).
-    Private Shared Function Instance(Of T As Form)() As T
-        Dim forms = GetType(ClsDuLieu).Assembly.GetType("My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
-        Return CType(forms.GetType().GetProperty(GetType(T).Name).GetValue(forms), T)
-    End Function
-
     ' Shows a form under test with the main window as the MDI container the print viewers need.
     Private Shared Function Open(Of T As Form)(f As T) As T
-        Instance(Of frmMain)().IsMdiContainer = True
+        DefaultForm(Of frmMain)().IsMdiContainer = True
         Return Support.Open(f)
     End Function
 
@@ -95,7 +89,7 @@ Public Class CashRevenueTests
     ' The report of the viewer the last print opened (the viewers are closed).
     Private Shared Function TakeReport() As Object
         Application.DoEvents()
-        Dim viewers = Instance(Of frmMain)().MdiChildren.OfType(Of frmIn)().Concat(Application.OpenForms.OfType(Of frmIn)()).Distinct().ToList()
+        Dim viewers = DefaultForm(Of frmMain)().MdiChildren.OfType(Of frmIn)().Concat(Application.OpenForms.OfType(Of frmIn)()).Distinct().ToList()
         Assert.NotEmpty(viewers)
         Dim rp = viewers.Last().DocumentViewer1.DocumentSource
         For Each x In viewers

@@ -40,7 +40,7 @@ Public Class EInvoiceTests
         Exec("insert into tbl_tonkhohd (thang, nam, mamh, toncuoi, giatoncuoi, tientoncuoi) values (" & Today.Month & ", " & Today.Year & ", N'EMH2', 50, 30000, 1500000)")
         Exec("delete from tbl_congnoban where makh=N'EKH1'")
         Exec("delete from tbl_ctcnban where makh=N'EKH1'")
-        Instance(Of frmMain)().IsMdiContainer = True
+        DefaultForm(Of frmMain)().IsMdiContainer = True
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -73,21 +73,16 @@ Public Class EInvoiceTests
         Return If(v Is Nothing OrElse IsDBNull(v), 0, CDbl(v))
     End Function
 
-    Private Shared Function Instance(Of T As Form)() As T
-        Dim my = GetType(ClsDuLieu).Assembly.GetType("My.MyProject")
-        Dim forms = my.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
-        Return CType(forms.GetType().GetProperty(GetType(T).Name).GetValue(forms), T)
-    End Function
 
     ' The main window's tool bar opens the e-invoice form as its tab. The main window is not shown (its start runs the
     ' licence check), and a tab of a hidden window cannot be clicked, so the form is then opened on its own.
     Private Shared Function OpenForm() As frmHoaDonDienTu
         Support.AnswerBoxes()
-        Instance(Of frmMain)().barHoaDonDienTu.Enabled = True ' as admin's rights leave it (other tests log in other users)
-        Instance(Of frmMain)().barHoaDonDienTu.PerformClick()
+        DefaultForm(Of frmMain)().barHoaDonDienTu.Enabled = True ' as admin's rights leave it (other tests log in other users)
+        DefaultForm(Of frmMain)().barHoaDonDienTu.PerformClick()
         Application.DoEvents()
-        Dim tab = Instance(Of frmHoaDonDienTu)()
-        Assert.Same(Instance(Of frmMain)(), tab.MdiParent)
+        Dim tab = DefaultForm(Of frmHoaDonDienTu)()
+        Assert.Same(DefaultForm(Of frmMain)(), tab.MdiParent)
         tab.Close() : tab.Dispose()
         Return Support.Open(New frmHoaDonDienTu)
     End Function

@@ -46,8 +46,7 @@ Public Class OpeningTests
     ' The program's main window (the My.Forms default instance the forms open their previews in), made the
     ' MDI container its Load makes it.
     Private Shared Function MainIsMdi() As Form
-        Dim forms = GetType(frmMain).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
-        Dim main = CType(forms.frmMain, Form)
+        Dim main = DefaultForm(Of frmMain)()
         main.IsMdiContainer = True
         Return main
     End Function

@@ -406,26 +406,19 @@ Public Class PurchaseTests
         d.DynamicInvoke(v, New DevExpress.XtraGrid.Views.Grid.RowClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), h, Nothing))
     End Sub
 
-    ' The program's default instance of a form (My.Forms.X in the program), which its forms use to reach each other.
-    Private Shared Function Instance(Of T As Form)() As T
-        Dim my = GetType(ClsDuLieu).Assembly.GetType("My.MyProject")
-        Dim forms = my.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
-        Return CType(forms.GetType().GetProperty(GetType(T).Name).GetValue(forms), T)
-    End Function
-
     ' Shows the program's own instance of a form (the one its menu item opens and the other forms reach), on
     ' its own: the main window, the MDI parent, stays hidden behind the licence check.
     Private Shared Function Open(Of T As Form)() As T
         ' frmMain_Load makes the main window the MDI parent the forms' previews open in.
-        Instance(Of frmMain)().IsMdiContainer = True
-        Return Support.Open(Instance(Of T)())
+        DefaultForm(Of frmMain)().IsMdiContainer = True
+        Return Support.Open(DefaultForm(Of T)())
     End Function
 
     ' The report a print button last showed in a viewer (frmIn).
     Private Shared Function ShownReport(Of T)() As T
         Application.DoEvents()
         Dim v = Application.OpenForms.OfType(Of frmIn)().LastOrDefault()
-        If v Is Nothing Then v = Instance(Of frmMain)().MdiChildren.OfType(Of frmIn)().LastOrDefault()
+        If v Is Nothing Then v = DefaultForm(Of frmMain)().MdiChildren.OfType(Of frmIn)().LastOrDefault()
         Assert.NotNull(v)
         Return CType(v.DocumentViewer1.DocumentSource, T)
     End Function

@@ -17,7 +17,7 @@ Public Class SalesTests
         taikhoan = "admin" : manvdn = "00001"
         Exec("if not exists(select 1 from tbl_nhanvien where manv=N'XNV1') insert into tbl_nhanvien(manv,hoten,taikhoan,mabp) values(N'XNV1',N'Nhân viên X',N'xuser',N'01')")
         ' frmMain_Load (behind the licence check) makes the main window the MDI parent of the forms.
-        MacDinh(Of frmMain)().IsMdiContainer = True
+        DefaultForm(Of frmMain)().IsMdiContainer = True
         Support.Messages.Clear()
     End Sub
 
@@ -98,7 +98,7 @@ Public Class SalesTests
 
     ' The report each print button put in a new frmIn viewer; the viewers are closed.
     Private Shared Function Printed(click As Action) As DevExpress.XtraReports.UI.XtraReport
-        Dim viewers = Function() Application.OpenForms.OfType(Of frmIn)().Concat(MacDinh(Of frmMain)().MdiChildren.OfType(Of frmIn)()).Distinct().ToList()
+        Dim viewers = Function() Application.OpenForms.OfType(Of frmIn)().Concat(DefaultForm(Of frmMain)().MdiChildren.OfType(Of frmIn)()).Distinct().ToList()
         Dim before = viewers()
         click()
         Application.DoEvents()
@@ -106,12 +106,6 @@ Public Class SalesTests
         Dim rp = CType(v.DocumentViewer1.DocumentSource, DevExpress.XtraReports.UI.XtraReport)
         v.Close() : v.Dispose()
         Return rp
-    End Function
-
-    ' The program's default instance of a form (what frmMain and the pick dialogs use).
-    Private Shared Function MacDinh(Of T As Form)() As T
-        Dim forms = GetType(frmPhieuXuat).Assembly.GetType("My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
-        Return CType(forms.GetType().GetProperty(GetType(T).Name).GetValue(forms), T)
     End Function
 
     ' ---------- 1. sales slip ----------
@@ -128,7 +122,7 @@ Public Class SalesTests
     <Fact> Public Sub SalesSlipOnCreditUpdatesStockAndDebtThenEditPrintAndDelete()
         ts_trukhohang = 1
         Hang("XA1", 1000, 10, 600) : Hang("XA2", 500, 10, 300) : Khach("XK1")
-        Dim f = Support.Open(MacDinh(Of frmPhieuXuat)())
+        Dim f = Support.Open(DefaultForm(Of frmPhieuXuat)())
         f.cmdMoi.PerformClick()
         f.txtMaKH.Text = "XK1"
         f.txtMaNV.Text = "XNV1"
@@ -190,7 +184,7 @@ Public Class SalesTests
 
     <Fact> Public Sub QuotationAddEditPrintDelete()
         Hang("XB1", 1000, 0) : Hang("XB2", 250, 0) : Khach("XK2")
-        Dim f = Support.Open(MacDinh(Of frmBaoGia)())
+        Dim f = Support.Open(DefaultForm(Of frmBaoGia)())
         f.cmdMoi.PerformClick()
         f.txtMaKH.Text = "XK2"
         For Each l In {("XB1", 2), ("XB2", 4)}
@@ -235,7 +229,7 @@ Public Class SalesTests
         Hang("XC1", 400, 10, 200) : Hang("XC2", 300, 10, 100) : Khach("XK3")
         Exec("insert into tbl_phieuxuat(id,sophieu,ngaylap,makh,httt,tongtien,thang,nam,manv) values(9601,N'XPX1',@p0,N'XK3',N'Tiền mặt',2000,@p1,@p2,N'00001')", Now, Now.Month, Now.Year)
         Exec("insert into tbl_ctpxuat(id,mamh,dvt,sl,dg,tt,stt) values(9601,N'XC1',N'Cái',5,400,2000,1)")
-        Dim f = Support.Open(MacDinh(Of frmHoaDonXuat)())
+        Dim f = Support.Open(DefaultForm(Of frmHoaDonXuat)())
         f.cmdMoi.PerformClick()
         f.txtKHHD.Text = "XA/26P"
         f.txtMaKH.Text = "XK3"
@@ -312,7 +306,7 @@ Public Class SalesTests
             Exec("insert into tbl_phieuxuat(id,sophieu,ngaylap,makh,httt,tongtien,thang,nam,manv) values(@p0,@p1,@p2,N'XK4',N'Tiền mặt',500,@p3,@p4,N'00001')", px, "XPX" & px, Now, Now.Month, Now.Year)
             Exec("insert into tbl_ctpxuat(id,mamh,dvt,sl,dg,tt,stt) values(@p0,N'XD1',N'Cái',5,100,500,1)", px)
         Next
-        Dim f = Support.Open(MacDinh(Of frmPhieuGiaoHang)())
+        Dim f = Support.Open(DefaultForm(Of frmPhieuGiaoHang)())
         f.cmdMoi.PerformClick()
         ' Enter on an empty truck code opens frmXeTai: a new truck is added there and picked
         WhenShown(Of frmXeTai)(Sub(d)
@@ -361,7 +355,7 @@ Public Class SalesTests
     <Fact> Public Sub SalesSlipChecksFieldsAndStockAndReleasesTheReservationOnCancel()
         ts_trukhohang = 1
         Hang("XE1", 1000, 3) : Khach("XK5")
-        Dim f = Support.Open(MacDinh(Of frmPhieuXuat)())
+        Dim f = Support.Open(DefaultForm(Of frmPhieuXuat)())
         f.cmdMoi.PerformClick()
         f.txtMaKH.Text = ""
         f.cmdLuu.PerformClick()
@@ -393,7 +387,7 @@ Public Class SalesTests
     <Fact> Public Sub VatIsRoundedHalfAwayFromZeroAndCreditSlipsOfADayAddUpInTheDebt()
         ts_trukhohang = 0
         Hang("XF1", 125, 0) : Khach("XK6")
-        Dim f = Support.Open(MacDinh(Of frmPhieuXuat)())
+        Dim f = Support.Open(DefaultForm(Of frmPhieuXuat)())
         For i = 1 To 2
             f.cmdMoi.PerformClick()
             f.txtMaKH.Text = "XK6" : f.txtMaNV.Text = "XNV1"

@@ -22,16 +22,10 @@ Public Class StatisticsTests
         Support.Answers.Clear()
     End Sub
 
-    ' The program's default instance of a form (My.Forms.X in the program).
-    Private Shared Function Instance(Of T As Form)() As T
-        Dim forms = GetType(ClsDuLieu).Assembly.GetType("My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
-        Return CType(forms.GetType().GetProperty(GetType(T).Name).GetValue(forms), T)
-    End Function
-
     ' Shows a form under test; the main window is made the MDI container its start-up makes it (the
     ' viewers the print buttons open are its children).
     Private Shared Function Open(Of T As Form)(f As T) As T
-        Instance(Of frmMain)().IsMdiContainer = True
+        DefaultForm(Of frmMain)().IsMdiContainer = True
         Return Support.Open(f)
     End Function
 
@@ -127,7 +121,7 @@ Public Class StatisticsTests
     ' The report of the viewer the last print opened (the viewer is closed).
     Private Shared Function TakeReport() As Object
         Application.DoEvents()
-        Dim viewers = Instance(Of frmMain)().MdiChildren.OfType(Of frmIn)().Concat(Application.OpenForms.OfType(Of frmIn)()).Distinct().ToList()
+        Dim viewers = DefaultForm(Of frmMain)().MdiChildren.OfType(Of frmIn)().Concat(Application.OpenForms.OfType(Of frmIn)()).Distinct().ToList()
         Assert.NotEmpty(viewers)
         Dim rp = viewers.Last().DocumentViewer1.DocumentSource
         For Each x In viewers

@@ -75,6 +75,13 @@ Public Module Support
         End Try
     End Function
 
+    ' The program's own default instance of a form (My.Forms.X in the program), the one its menu handlers open
+    ' and its forms use to reach each other.
+    Public Function DefaultForm(Of T As Form)() As T
+        Dim forms = GetType(ClsDuLieu).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
+        Return CType(forms.GetType().GetProperty(GetType(T).Name).GetValue(forms), T)
+    End Function
+
     ' Reads one value through the program's own data class.
     Public Function Scalar(sql As String) As Object
         Using r = New ClsDuLieu().ExeCuteReader(sql)
