@@ -61,7 +61,7 @@ Public Class ClsDuLieu
         Return ExeCuteReader(sql, Nothing)
     End Function
 
-    Private Function ExeCuteReader(ByVal sql As String, ByVal thamso As SqlClient.SqlParameter()) As SqlClient.SqlDataReader
+    Public Function ExeCuteReader(ByVal sql As String, ByVal thamso As SqlClient.SqlParameter()) As SqlClient.SqlDataReader
         Dim cn As SqlClient.SqlConnection = GetConnect()
         Try
             cn.Open()

@@ -15,13 +15,11 @@ Partial Public Class frmHoaDonXuat
     ''' connection when it is closed.
     ''' </summary>
     Private Function DocSql(ByVal sql As String, ByVal ParamArray giatri() As Object) As SqlDataReader
-        Dim cn As SqlConnection = New ClsDuLieu().GetConnect()
-        cn.Open()
-        Dim cm As New SqlCommand(sql, cn)
+        Dim thamso(giatri.Length - 1) As SqlParameter
         For i As Integer = 0 To giatri.Length - 1
-            cm.Parameters.AddWithValue("@p" & i, giatri(i))
+            thamso(i) = New SqlParameter("@p" & i, giatri(i))
         Next
-        Return cm.ExecuteReader(CommandBehavior.CloseConnection)
+        Return New ClsDuLieu().ExeCuteReader(sql, thamso)
     End Function
 
     Private Sub ChaySql(ByVal sql As String, ByVal ParamArray giatri() As Object)
