@@ -216,7 +216,7 @@ Partial Public Class frmChitietCongNoBan
             dt_table = New DataTable("tbl_phieuxuat")
             dt_adapter.Fill(dt_table)
             dt_view = New DataView(dt_table)
-            gv2.DataSource = dt_view
+            gv6.DataSource = dt_view
             For j = 0 To 6
                 GridView6.Columns(j).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
             Next

@@ -6,14 +6,15 @@ Imports System.Reflection
 Public Class ApprovalTests
     Implements IDisposable
 
-    Private ReadOnly dangnhap As Integer = ts_dangnhap
-    Private ReadOnly duyetphieu As Integer = ts_duyetphieu
-    Private ReadOnly rangbuot As Integer = ts_rangbuottienmat
-    Private ReadOnly pathlogo As String = ts_pathlogo
-    Private ReadOnly nvdn As String = manvdn
+    Private ReadOnly dangnhap As Integer
+    Private ReadOnly duyetphieu As Integer
+    Private ReadOnly rangbuot As Integer
+    Private ReadOnly pathlogo As String
+    Private ReadOnly nvdn As String
 
     Public Sub New()
         Support.Init()
+        dangnhap = ts_dangnhap : duyetphieu = ts_duyetphieu : rangbuot = ts_rangbuottienmat : pathlogo = ts_pathlogo : nvdn = manvdn ' the program's settings as loaded, to be put back after each test
         taikhoan = "admin"
         My.Forms.frmMain.IsMdiContainer = True ' as frmMain does at start-up, after the licence check
         For Each v In Viewers() ' previews other tests left open

@@ -332,6 +332,7 @@ Public Class EInvoiceTests
             Dim d = Support.Open(New frmChitietCongNoBan)
             Dim rows = Enumerable.Range(0, d.GridView3.RowCount).Select(Function(r) CStr(d.GridView3.GetRowCellValue(r, "Số HĐ"))).ToList()
             Assert.Contains(sohd, rows)
+            Assert.Equal(1, d.XtraTabControl1.SelectedTabPageIndex) ' no slips that day: the invoices' tab
             Dim chosen = CStr(d.GridView3.GetRowCellValue(Math.Max(d.GridView3.FocusedRowHandle, 0), "Số HĐ"))
             Dim before = rec.Requests.Count
             Print(Sub() d.cmdIn1.PerformClick())

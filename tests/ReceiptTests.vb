@@ -7,12 +7,13 @@ Imports System.Reflection
 Public Class ReceiptTests
     Implements IDisposable
 
-    Private ReadOnly trunotheophieu As Integer = ts_trunotheophieu
-    Private ReadOnly duyetphieu As Integer = ts_duyetphieu
-    Private ReadOnly dangnhap As Integer = ts_dangnhap
+    Private ReadOnly trunotheophieu As Integer
+    Private ReadOnly duyetphieu As Integer
+    Private ReadOnly dangnhap As Integer
 
     Public Sub New()
         Support.Init()
+        trunotheophieu = ts_trunotheophieu : duyetphieu = ts_duyetphieu : dangnhap = ts_dangnhap ' the program's settings as loaded, to be put back after each test
         taikhoan = "admin" : manvdn = "00001"
         My.Forms.frmMain.IsMdiContainer = True ' as frmMain.setFont does at start-up, after the licence check
     End Sub

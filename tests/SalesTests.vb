@@ -7,13 +7,14 @@ Imports System.Reflection
 Public Class SalesTests
     Implements IDisposable
 
-    Private ReadOnly trukho As Integer = ts_trukhohang
-    Private ReadOnly trukhohd As Integer = ts_trukhohd
-    Private ReadOnly nhapgia As Integer = ts_nhapgia
-    Private ReadOnly tinhgiaxuat As Integer = ts_tinhgiaxuat
+    Private ReadOnly trukho As Integer
+    Private ReadOnly trukhohd As Integer
+    Private ReadOnly nhapgia As Integer
+    Private ReadOnly tinhgiaxuat As Integer
 
     Public Sub New()
         Support.Init()
+        trukho = ts_trukhohang : trukhohd = ts_trukhohd : nhapgia = ts_nhapgia : tinhgiaxuat = ts_tinhgiaxuat ' the program's settings as loaded, to be put back after each test
         taikhoan = "admin" : manvdn = "00001"
         Exec("if not exists(select 1 from tbl_nhanvien where manv=N'XNV1') insert into tbl_nhanvien(manv,hoten,taikhoan,mabp) values(N'XNV1',N'Nhân viên X',N'xuser',N'01')")
         ' frmMain_Load (behind the licence check) makes the main window the MDI parent of the forms.
