@@ -299,6 +299,29 @@ Public Class SalesTests
         f.Close()
     End Sub
 
+    <Fact> Public Sub InvoiceWithLinesRefusesAnotherMonthAndShowsTheOldDateAgain()
+        Dim chophep = ts_chopepnhapngay : ts_chopepnhapngay = 1 ' the date can be typed in
+        Hang("XC3", 400, 10)
+        Dim f = Support.Open(DefaultForm(Of frmHoaDonXuat)())
+        f.cmdMoi.PerformClick()
+        f.txtMaMH.Text = "XC3"
+        Raise(f.txtMaMH, "Leave")
+        f.txtSL.Text = "1"
+        f.cmdAdd.PerformClick()
+        Dim ngay = f.dNgayHD.Text
+        ' last month's date typed in, then on to the next field
+        f.dNgayHD.Focus()
+        f.dNgayHD.Text = f.dNgayHD.DateTime.AddMonths(-1).ToString("dd/MM/yyyy")
+        f.txtVat.Focus()
+        Application.DoEvents()
+        Assert.Equal({"Tháng, năm lập hoá đơn xuất không được đổi khi mặt hàng trong hoá đơn xuất đang tồn tại"}, Support.Messages.ToArray())
+        Assert.Equal(ngay, f.dNgayHD.Text)
+        Assert.Equal(Now.Date, f.dNgayHD.DateTime)
+        ts_chopepnhapngay = chophep
+        f.cmdBoQua.PerformClick()
+        f.Close()
+    End Sub
+
     ' ---------- 7. delivery dispatch ----------
 
     <Fact> Public Sub DeliveryNoteFromTwoSlipsWithANewTruckSavedPrintedAndDeleted()

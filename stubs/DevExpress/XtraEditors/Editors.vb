@@ -96,6 +96,7 @@ Namespace DevExpress.XtraEditors
 
         Private ReadOnly _props As RepositoryItemTextEdit
         Private _editValue As Object
+        Private _undoValue As Object
         Private _settingText As Boolean
         Private _focusBack As Boolean
         Private _toolTip As String = ""
@@ -245,6 +246,7 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overrides Sub OnEnter(e As EventArgs)
+            _undoValue = _editValue
             If Not _props.AppearanceFocused.BackColor.IsEmpty Then
                 _focusBack = True
                 BackColor = _props.AppearanceFocused.BackColor
@@ -259,6 +261,11 @@ Namespace DevExpress.XtraEditors
             End If
             ShowText()
             MyBase.OnLeave(e)
+        End Sub
+
+        ' Puts back the value the editor held before the current edit (when it got the focus).
+        Public Shadows Sub Undo()
+            EditValue = _undoValue
         End Sub
     End Class
 
