@@ -11,10 +11,11 @@ Public Class SalesTests
     Private ReadOnly trukhohd As Integer
     Private ReadOnly nhapgia As Integer
     Private ReadOnly tinhgiaxuat As Integer
+    Private ReadOnly chopepnhapngay As Integer
 
     Public Sub New()
         Support.Init()
-        trukho = ts_trukhohang : trukhohd = ts_trukhohd : nhapgia = ts_nhapgia : tinhgiaxuat = ts_tinhgiaxuat ' the program's settings as loaded, to be put back after each test
+        trukho = ts_trukhohang : trukhohd = ts_trukhohd : nhapgia = ts_nhapgia : tinhgiaxuat = ts_tinhgiaxuat : chopepnhapngay = ts_chopepnhapngay ' the program's settings as loaded, to be put back after each test
         taikhoan = "admin" : manvdn = "00001"
         Exec("if not exists(select 1 from tbl_nhanvien where manv=N'XNV1') insert into tbl_nhanvien(manv,hoten,taikhoan,mabp) values(N'XNV1',N'Nhân viên X',N'xuser',N'01')")
         ' frmMain_Load (behind the licence check) makes the main window the MDI parent of the forms.
@@ -27,7 +28,7 @@ Public Class SalesTests
             If f.GetType().Assembly Is GetType(frmPhieuXuat).Assembly AndAlso Not TypeOf f Is frmMain Then f.Close() : f.Dispose()
         Next
         Application.DoEvents()
-        ts_trukhohang = trukho : ts_trukhohd = trukhohd : ts_nhapgia = nhapgia : ts_tinhgiaxuat = tinhgiaxuat
+        ts_trukhohang = trukho : ts_trukhohd = trukhohd : ts_nhapgia = nhapgia : ts_tinhgiaxuat = tinhgiaxuat : ts_chopepnhapngay = chopepnhapngay
         Support.Answers.Clear()
         Support.Messages.Clear()
     End Sub
@@ -300,7 +301,7 @@ Public Class SalesTests
     End Sub
 
     <Fact> Public Sub InvoiceWithLinesRefusesAnotherMonthAndShowsTheOldDateAgain()
-        Dim chophep = ts_chopepnhapngay : ts_chopepnhapngay = 1 ' the date can be typed in
+        ts_chopepnhapngay = 1 ' the date can be typed in
         Hang("XC3", 400, 10)
         Dim f = Support.Open(DefaultForm(Of frmHoaDonXuat)())
         f.cmdMoi.PerformClick()
@@ -317,7 +318,6 @@ Public Class SalesTests
         Assert.Equal({"Tháng, năm lập hoá đơn xuất không được đổi khi mặt hàng trong hoá đơn xuất đang tồn tại"}, Support.Messages.ToArray())
         Assert.Equal(ngay, f.dNgayHD.Text)
         Assert.Equal(Now.Date, f.dNgayHD.DateTime)
-        ts_chopepnhapngay = chophep
         f.cmdBoQua.PerformClick()
         f.Close()
     End Sub
