@@ -195,7 +195,7 @@ Partial Public Class frmHoaDonNhap
         End If
         ' The unit price uses ts_sole decimal places. For example, ts_sole = 2 gives "{0:n2}",
         ' which prints 1,234.50.
-        rptInHoaDonNhap.txtDongia.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "CustomSqlQuery.Đơn giá", "{0:n" & ts_sole & "}")})
+        rptInHoaDonNhap.txtSL.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "CustomSqlQuery.Đơn giá", "{0:n" & ts_sole & "}")})
         rptInHoaDonNhap.txtTongTien.Text = txtTongTienP.Text
         ' The total is rounded to a whole amount before it is written in words.
         Dim tien As String = (Math.Round(txtTongTienP.EditValue, 0))

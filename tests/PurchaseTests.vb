@@ -170,6 +170,8 @@ Public Class PurchaseTests
         Dim rp = ShownReport(Of rpHoaDonNhap)()
         Assert.Equal(1, rp.DisplayableRowCount)
         Assert.Equal("Đơn vị bán hàng: Nhà cung cấp P3", rp.lblDonViBan.Text)
+        ' Quantity and unit price print in their own columns: 6 x 4,000 = 24,000.
+        Assert.Contains("|6|" & FormatNumber(4000, 0) & "|" & FormatNumber(24000, 0) & "|", String.Join("|", LaidOut(rp).Select(Function(i) i.Text)))
     End Sub
 
     ' A cash payment to a supplier that settles a goods receipt bought on credit: the receipt is marked paid,
@@ -229,12 +231,15 @@ Public Class PurchaseTests
     End Sub
 
     ' The supplier debt list for the month shows a credit receipt's debt; it prints, and its detail prints
-    ' (overall and per receipt); a movement opens frmChitietCongNoMua, which reprints the receipt.
+    ' (overall and per receipt); a movement opens frmChitietCongNoMua, which reprints the receipt and an invoice.
     <Fact> Public Sub SupplierDebtListsAndDetailsAMonthsCreditPurchases()
         Dim p = Open(Of frmPhieuNhap)()
         Dim idpn = NewReceipt(p, "PNCC5", "Công nợ", "PMH6", 7, 1000)
         Dim sopn = p.txtSoPhieu.Text
         p.Close()
+        ' A credit purchase invoice of the same day, 3 x 2,000, for the invoice reprint.
+        Exec("insert into tbl_hoadonnhap (id, sohd, ngayhd, ngaynhap, mancc, httt, manv) values (8901, N'P0008901', getdate(), getdate(), N'PNCC5', N'Công nợ', N'PNV1')")
+        Exec("insert into tbl_cthdnhap (id, mamh, sl, dg, tt) values (8901, N'PMH6', 3, 2000, 6000)")
 
         Dim f = Open(Of frmNoNhaCungCap)()
         f.cobLoai.Text = "Tháng"
@@ -257,7 +262,7 @@ Public Class PurchaseTests
         Click(f.cmdInCT)
         Assert.True(ShownReport(Of rpCTNoNhaCungCapTungPhieu)().DisplayableRowCount >= 1)
 
-        Dim reprinted As rpPhieuNhap = Nothing
+        Dim reprinted As rpPhieuNhap = Nothing, invoice = ""
         WhenShown(Of frmChitietCongNoMua)(Sub(d)
                                                PickRow(d.GridView1, "Số phiếu", sopn)
                                                ' Here the viewer opens modally.
@@ -266,12 +271,20 @@ Public Class PurchaseTests
                                                                        v.Close()
                                                                    End Sub)
                                                d.cmdInA4.PerformClick()
+                                               d.XtraTabControl1.SelectedTabPageIndex = 1
+                                               PickRow(d.GridView3, "ID", 8901)
+                                               WhenShown(Of frmIn)(Sub(v)
+                                                                       invoice = String.Join("|", LaidOut(v.DocumentViewer1.DocumentSource).Select(Function(i) i.Text))
+                                                                       v.Close()
+                                                                   End Sub)
+                                               d.cmdIn1.PerformClick()
                                                d.Close()
                                            End Sub)
         PickRow(f.GridView2, "Phát sinh nợ", 7000)
         If DialogError IsNot Nothing Then Throw DialogError
         Assert.NotNull(reprinted)
         Assert.Equal(1, reprinted.DisplayableRowCount)
+        Assert.Contains("|3|" & FormatNumber(2000, 0) & "|" & FormatNumber(6000, 0) & "|", invoice)
     End Sub
 
     ' Customer returns: nothing in the program opens frmPhieuNhapTra, so it is opened directly; a return puts

@@ -90,6 +90,18 @@ Public Module Support
         End Using
     End Function
 
+    ' What a report laid out on its pages: each printed item's page, text and place (hundredths of an inch).
+    Public Function LaidOut(rp As Object) As List(Of (Page As Integer, Text As String, Bounds As RectangleF))
+        Dim items As New List(Of (Page As Integer, Text As String, Bounds As RectangleF))
+        Dim pages = CType(GetType(DevExpress.XtraReports.UI.XtraReport).GetProperty("Pages", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(rp), IList)
+        For n = 0 To pages.Count - 1
+            For Each it In CType(pages(n).GetType().GetField("Items").GetValue(pages(n)), IEnumerable)
+                items.Add((n, CStr(it.GetType().GetField("Text").GetValue(it)), CType(it.GetType().GetField("Bounds").GetValue(it), RectangleF)))
+            Next
+        Next
+        Return items
+    End Function
+
     ' Lets the message boxes that the next actions show be answered: queued answers first, else Yes/OK.
     Public Sub AnswerBoxes(ParamArray answers As DialogResult())
         For Each a In answers
