@@ -245,6 +245,7 @@ Partial Public Class frmPhieuThu
         rep.lblDaidien.Text = "Đại diện " & tenviettat
         rep.lblNgayIn.Text = ts_diadanh & ", ngày " & day1 & " tháng " & month1 & " năm " & Now.Year
         rep.lblTaikhoan.Text = "Người lập: " & objDuLieu.Laytendangnhap(manv)
+        rep.txtBH.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "CustomSqlQuery.Người nộp")})
         ' The list rows come from running sqlIn on a new connection with SQL Server
         ' authentication, not from GridView1. GridView1 only decides whether there is anything to
         ' print.

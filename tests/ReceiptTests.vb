@@ -182,6 +182,9 @@ Public Class ReceiptTests
         Assert.Equal(300000.0, Num("select cuoiky from tbl_congnoban where makh='RK5'"))
         Assert.Equal(tienmat + 200000, SoQuy(0))
         Assert.Equal(tiengui + 50000, SoQuy(1))
+        ' the list print names the payer
+        f.cmdDanhSach.PerformClick()
+        Assert.Contains("|Khách RK5|", Printed())
     End Sub
 
     ' ---------- 4. edit/delete requests and their approval ----------
