@@ -36,6 +36,7 @@ Partial Public Class frmPhieuGiaoHang
         ' Math.Round rounds halves to even, so 1234.5 gives 1234 and 1235.5 gives 1236.
         Dim tien As String = Math.Round(GridView2.Columns(6).SummaryItem.SummaryValue, 0)
         report.lblBangchu.Text = DoiDonVi.TienBangChu(tien)
+        report.XrTableCell5.DataBindings.AddRange(New XRBinding() {New XRBinding("Text", Nothing, "CustomSqlQuery.Tên mặt hàng")})
         '-------------------------------
         Dim connectionParams = New MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, MsSqlAuthorizationType.SqlServer)
         Dim dataSource = New SqlDataSource(connectionParams)

@@ -541,18 +541,18 @@ Partial Class rpPhieugiaoHang
         Me.ReportFooter.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.lblDaidienKH, Me.lblDieukienBH, Me.lblLapBang})
         Me.ReportFooter.HeightF = 59.45835!
         ' The delivery-dispatch labels that frmPhieuGiaoHang fills: truck, driver, amount in words, who made it.
-        Me.lblTenxe.LocationFloat = New DevExpress.Utils.PointFloat(10.0!, 296.7917!)
+        Me.lblTenxe.LocationFloat = New DevExpress.Utils.PointFloat(10.0!, 321.7918!)
         Me.lblTenxe.SizeF = New System.Drawing.SizeF(361.999!, 25.0!)
-        Me.lblTaixe.LocationFloat = New DevExpress.Utils.PointFloat(386.9998!, 296.7917!)
+        Me.lblTaixe.LocationFloat = New DevExpress.Utils.PointFloat(386.9998!, 321.7918!)
         Me.lblTaixe.SizeF = New System.Drawing.SizeF(361.999!, 25.0!)
         Me.ReportHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.lblTenxe, Me.lblTaixe})
         Me.ReportHeader.HeightF = 346.7918!
-        Me.lblBangchu.LocationFloat = New DevExpress.Utils.PointFloat(10.0!, 0.0!)
+        Me.lblBangchu.LocationFloat = New DevExpress.Utils.PointFloat(10.0!, 82.45835!)
         Me.lblBangchu.SizeF = New System.Drawing.SizeF(738.999!, 23.0!)
         Me.lblTaikhoan.LocationFloat = New DevExpress.Utils.PointFloat(482.3748!, 59.45835!)
         Me.lblTaikhoan.SizeF = New System.Drawing.SizeF(266.6226!, 23.0!)
         Me.ReportFooter.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.lblBangchu, Me.lblTaikhoan})
-        Me.ReportFooter.HeightF = 82.45835!
+        Me.ReportFooter.HeightF = 105.45835!
         Me.ReportFooter.Name = "ReportFooter"
         '
         'lblDaidienKH

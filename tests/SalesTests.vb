@@ -343,6 +343,11 @@ Public Class SalesTests
         Dim rp = CType(Printed(Sub() f.cmdIn.PerformClick()), rpPhieugiaoHang)
         Assert.Equal(2, rp.DisplayableRowCount)
         Assert.Equal("Xe tải: Xe X", rp.lblTenxe.Text)
+        ' The goods are named, and nothing prints over anything else.
+        Dim items = LaidOut(rp)
+        Assert.Contains(items, Function(i) i.Text = "Hàng XD1")
+        Assert.Empty(From i In Enumerable.Range(0, items.Count), j In Enumerable.Range(0, i) Let r = RectangleF.Intersect(items(i).Bounds, items(j).Bounds)
+                     Where items(i).Page = items(j).Page AndAlso r.Width > 1 AndAlso r.Height > 1 Select items(j).Text & " / " & items(i).Text)
 
         Support.AnswerBoxes(DialogResult.Yes)
         f.cmdXoa.PerformClick()
