@@ -285,6 +285,27 @@ Public Class CatalogueTests
         End Try
     End Sub
 
+    ' Import on Nhà cung cấp and Khách hàng: the button opens its menu, Import dữ liệu asks for the file and
+    ' appends its rows to the table and the grid.
+    <Fact> Public Sub ImportOfSuppliersAndCustomersFromTheButtonsMenu()
+        Dim s = Support.Open(New frmNhaCungCap), k = Support.Open(New frmKhachHang)
+        For Each c In {New With {.Button = s.cmdImport, .Menu = s.PopupMenu1, .Dialog = s.OpenFileDialog1, .Grid = s.GridView1, .Sheet = "Nha_cung_cap", .Table = "tbl_nhacungcap where mancc"},
+                       New With {.Button = k.cmdImport, .Menu = k.PopupMenu1, .Dialog = k.OpenFileDialog1, .Grid = k.GridView1, .Sheet = "Khach_hang", .Table = "tbl_khachhang where makh"}}
+            Dim path = ImportFile(c.Sheet, {New Object() {"C-MI1", "C nhập 1", "C địa chỉ 1"}, New Object() {"C-MI2", "C nhập 2", "C địa chỉ 2"}})
+            Try
+                c.Button.PerformClick()
+                Support.AnswerFileDialog(c.Dialog, path)
+                Support.AnswerBoxes(DialogResult.No)
+                Support.PickFromMenu(c.Menu, "Import dữ liệu")
+                Assert.Equal(2, Count("select count(*) from " & c.Table & " in (N'C-MI1',N'C-MI2')"))
+                Assert.Contains("C-MI2", Enumerable.Range(0, c.Grid.RowCount).Select(Function(i) CStr(c.Grid.GetRowCellValue(i, "Mã số"))))
+            Finally
+                Exec("delete from " & c.Table & " in (N'C-MI1',N'C-MI2')")
+                IO.File.Delete(path)
+            End Try
+        Next
+    End Sub
+
     ' Import from Excel: a row with a blank required cell (the customer's address) stops the import there;
     ' rows before it stay, rows after it are not read.
     <Fact> Public Sub ImportStopsAtABlankRequiredCell()

@@ -70,20 +70,6 @@ Public Class OpeningTests
         Return path
     End Function
 
-    ' Picks the file in the form's open-file dialog as soon as it shows, by typing its name and pressing Open.
-    Private Shared Sub AnswerFileDialog(dialog As FileDialog, path As String)
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim open = CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button)
-                               If open Is Nothing OrElse Not open.Visible Then Return
-                               t.Stop()
-                               CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = path
-                               open.PerformClick()
-                           End Sub
-        t.Start()
-    End Sub
-
     ' The print preview the last print opened, with the report it shows; both are closed by the caller.
     Private Shared Function PrintedReport() As XtraReport
         Dim f = Application.OpenForms.OfType(Of frmIn)().Concat(MainIsMdi().MdiChildren.OfType(Of frmIn)()).Last()

@@ -184,6 +184,37 @@ Public Class ReceiptTests
         Assert.Equal(tiengui + 50000, SoQuy(1))
     End Sub
 
+    ' "In phiếu" opens its menu on a click; its item prints the receipt, and on frmPhieuChi the payment voucher.
+    <Fact> Public Sub InPhieuMenuPrintsTheReceiptAndThePaymentVoucher()
+        Khach("RK10")
+        Dim f = Support.Open(My.Forms.frmPhieuThu)
+        NewReceipt(f, "RPT101", "RK10", "Thu tiền cọc")
+        f.txtSoTien.Text = "75000"
+        f.cmdLuu.PerformClick()
+        f.cmdIn.PerformClick()
+        Support.PickFromMenu(f.PopupMenuIn, "Mẫu thường")
+        Dim text = Printed()
+        Assert.Contains("Số phiếu: RPT101", text)
+        Assert.Contains("Họ tên người nộp: Khách RK10", text)
+        Assert.Contains("Số tiền: " & FormatNumber(75000, 0), text)
+        Exec("insert into tbl_nhacungcap(mancc,tenncc,diachi,dienthoai,stk,nganhang) values(N'RNCC1',N'Nhà cung cấp R1',N'',N'',N'',N'')")
+        Dim c = Support.Open(My.Forms.frmPhieuChi)
+        c.cmdMoi.PerformClick()
+        c.txtMaNCC.Text = "RNCC1"
+        Raise(c.txtMaNCC, "Leave")
+        c.chkChiKhac.Checked = True
+        c.txtNoiDung.Text = "Chi tiền cọc"
+        c.txtSoTien.Text = "42000"
+        Dim sopc = c.txtSoPhieu.Text
+        c.cmdLuu.PerformClick()
+        c.cmdIn.PerformClick()
+        Support.PickFromMenu(c.PopupMenuIn, "Mẫu 01-TT")
+        text = Printed()
+        Assert.Contains("Số phiếu: " & sopc, text)
+        Assert.Contains("Họ tên người nhận: Nhà cung cấp R1", text)
+        Assert.Contains("Số tiền: " & FormatNumber(42000, 0), text)
+    End Sub
+
     ' ---------- 4. edit/delete requests and their approval ----------
 
     <Fact> Public Sub ReceiptEditWaitsForARequestThatTheApprovalScreenApproves()

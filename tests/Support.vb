@@ -124,4 +124,26 @@ Public Module Support
         Application.DoEvents()
         Return f
     End Function
+
+    ' Clicks the item with this caption in the popup menu shown now (as a drop-down button shows it).
+    Public Sub PickFromMenu(menu As DevExpress.XtraBars.PopupMenu, caption As String)
+        Dim shown = CType(GetType(DevExpress.XtraBars.PopupMenu).GetField("_menu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(menu), ContextMenuStrip)
+        Assert.True(shown IsNot Nothing AndAlso shown.Visible, "the menu is not shown")
+        shown.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = caption).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ' Picks the file in the form's open-file dialog as soon as it shows, by typing its name and pressing Open.
+    Public Sub AnswerFileDialog(dialog As FileDialog, path As String)
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim open = CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button)
+                               If open Is Nothing OrElse Not open.Visible Then Return
+                               t.Stop()
+                               CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = path
+                               open.PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
 End Module

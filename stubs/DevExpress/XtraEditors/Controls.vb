@@ -189,7 +189,8 @@ Namespace DevExpress.XtraEditors
         End Property
     End Class
 
-    ' A button whose arrow part opens its drop-down (a popup menu of the bars).
+    ' A button whose arrow part opens its drop-down (a popup menu of the bars); with the arrow hidden, a click
+    ' anywhere on it does.
     Public Class DropDownButton
         Inherits SimpleButton
 
@@ -220,7 +221,7 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overrides Sub OnClick(e As EventArgs)
-            If _arrowPressed Then
+            If _arrowPressed OrElse (_arrowStyle = DropDownArrowStyle.Hide AndAlso DropDownControl IsNot Nothing) Then
                 _arrowPressed = False
                 ShowDropDown()
             Else
