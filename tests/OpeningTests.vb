@@ -12,9 +12,9 @@ Public Class OpeningTests
     Public Sub New()
         Support.Init()
         Exec("delete from tbl_mathang where mamh in (@p0, @p1, @p2)", "OMHA", "OMHB", "OMHHD")
-        Exec("insert into tbl_mathang (mamh, tenmh, dvt, dvtle, giamuavao) values (@p0, @p1, @p2, @p2, @p3)", "OMHA", "Hàng O thứ nhất", "Hộp", 12000)
-        Exec("insert into tbl_mathang (mamh, tenmh, dvt, dvtle, giamuavao) values (@p0, @p1, @p2, @p2, @p3)", "OMHB", "Hàng O thứ hai", "Cái", 5000)
-        Exec("insert into tbl_mathang (mamh, tenmh, dvt, dvtle, giamuavao) values (@p0, @p1, @p2, @p2, @p3)", "OMHHD", "Hàng O hoá đơn", "Thùng", 30000)
+        Exec("insert into tbl_mathang (mamh, tenmh, dvt, giamuavao) values (@p0, @p1, @p2, @p3)", "OMHA", "Hàng O thứ nhất", "Hộp", 12000)
+        Exec("insert into tbl_mathang (mamh, tenmh, dvt, giamuavao) values (@p0, @p1, @p2, @p3)", "OMHB", "Hàng O thứ hai", "Cái", 5000)
+        Exec("insert into tbl_mathang (mamh, tenmh, dvt, giamuavao) values (@p0, @p1, @p2, @p3)", "OMHHD", "Hàng O hoá đơn", "Thùng", 30000)
         Exec("delete from tbl_khachhang where makh = @p0", "OKHA")
         Exec("insert into tbl_khachhang (makh, tenkh, diachi, dienthoai) values (@p0, @p1, @p2, @p3)", "OKHA", "Khách O", "Số 1 phố O", "0901")
         Exec("delete from tbl_nhacungcap where mancc = @p0", "ONCCA")
@@ -114,6 +114,23 @@ Public Class OpeningTests
             MainIsMdi()
             f.cmdIn.PerformClick()
             Assert.Equal(1, PrintedReport().DisplayableRowCount)
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
+    ' A typed (not picked) goods code fills the goods' unit, so 'Thêm' adds the line.
+    <Fact> Public Sub ATypedGoodsCodeFillsItsUnitAndIsAdded()
+        Dim f = Support.Open(New frmTonDauKy)
+        Try
+            f.dThang.Text = "08/" & Nam
+            f.cmdXem.PerformClick()
+            EnterCode(f.txtMaMH, "OMHB", f.txtSL)
+            Assert.Equal("Cái", f.txtDVT.Text)
+            f.txtSL.Text = "3"
+            f.cmdAdd.PerformClick()
+            Assert.Equal(1, f.GridView2.RowCount)
         Finally
             f.Close()
             f.Dispose()

@@ -197,7 +197,7 @@ GO
 
 -- Các insert ghi 12 giá trị. chiphi, gianhap, dvtle, trongluong chỉ được đọc
 -- (frmPhieuNhapTra.7 đọc gianhap bằng GetString, frmTonDauKy/frmTonH_auky đọc dvtle,
--- frmChonPhieuXuat cộng trongluong) nên đứng sau, có mặc định.
+-- frmChonPhieuXuat cộng trongluong) nên đứng sau, có mặc định; dvtle là đơn vị tính dvt của hàng (cột tính).
 CREATE TABLE tbl_mathang (
     mamh nvarchar(50) NOT NULL DEFAULT '',
     tenmh nvarchar(255) NOT NULL DEFAULT '',
@@ -213,7 +213,7 @@ CREATE TABLE tbl_mathang (
     manuocsx nvarchar(50) NOT NULL DEFAULT '',
     chiphi float NOT NULL DEFAULT 0,
     gianhap nvarchar(50) NOT NULL DEFAULT '0',
-    dvtle nvarchar(50) NOT NULL DEFAULT '',
+    dvtle AS dvt,
     trongluong float NOT NULL DEFAULT 0,
     stt int IDENTITY(1,1) NOT NULL
 )
