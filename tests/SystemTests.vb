@@ -307,6 +307,27 @@ Public Class SystemTests
         End Try
     End Sub
 
+    ' Esc closes the settings dialog the menu opens while one of its fields has the focus (the key message goes to
+    ' the field, as the message loop hands it on).
+    <Fact> Public Sub SettingsCloseOnEscFromAField()
+        Dim main As New frmMain
+        Dim closed As Boolean
+        Try
+            WhenOpen(Of frmCaiDatThamSo)(Sub(f)
+                                              f.txtTenDV.Focus()
+                                              Dim m = Message.Create(f.txtTenDV.Handle, &H100, New IntPtr(CInt(Keys.Escape)), IntPtr.Zero)
+                                              If Not f.txtTenDV.PreProcessMessage(m) Then GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtTenDV, {m})
+                                              closed = Not f.Visible
+                                              f.Close()
+                                          End Sub)
+            main.mnCaiDatThamSo.Enabled = True
+            main.mnCaiDatThamSo.PerformClick()
+            Assert.True(closed)
+        Finally
+            main.Dispose()
+        End Try
+    End Sub
+
     ' ---------- 4. login and rights ----------
 
     <Fact> Public Sub LoginRefusesAWrongPasswordAndSignsInWithTheRightOne()
