@@ -86,6 +86,7 @@ Public Class OpeningTests
             f.cmdXem.PerformClick()
             EnterCode(f.txtMaMH, "OMHA", f.txtSL)
             Assert.Equal("Hàng O thứ nhất", f.txtTenMH.Text)
+            Assert.Equal("Hộp", f.txtDVT.Text) ' the typed code's unit (tbl_mathang.dvtle)
             f.txtSoLo.Text = "L1"
             f.txtSL.Text = "5"
             f.txtDonGia.Text = "12000"
@@ -100,23 +101,6 @@ Public Class OpeningTests
             MainIsMdi()
             f.cmdIn.PerformClick()
             Assert.Equal(1, PrintedReport().DisplayableRowCount)
-        Finally
-            f.Close()
-            f.Dispose()
-        End Try
-    End Sub
-
-    ' A typed (not picked) goods code fills the goods' unit, so 'Thêm' adds the line.
-    <Fact> Public Sub ATypedGoodsCodeFillsItsUnitAndIsAdded()
-        Dim f = Support.Open(New frmTonDauKy)
-        Try
-            f.dThang.Text = "08/" & Nam
-            f.cmdXem.PerformClick()
-            EnterCode(f.txtMaMH, "OMHB", f.txtSL)
-            Assert.Equal("Cái", f.txtDVT.Text)
-            f.txtSL.Text = "3"
-            f.cmdAdd.PerformClick()
-            Assert.Equal(1, f.GridView2.RowCount)
         Finally
             f.Close()
             f.Dispose()

@@ -328,6 +328,23 @@ Public Class SystemTests
         End Try
     End Sub
 
+    ' README's one-time installation step on the database, then the start's rights loading: e-invoices are on.
+    <Fact> Public Sub ReadmeInstallationStepSwitchesTheEInvoiceButtonOn()
+        Dim row = ConfigRow()
+        Dim main As New frmMain
+        Try
+            Dim command = File.ReadAllLines(Path.Combine(Support.Root, "README.md")).Single(Function(l) l.Contains("psql") AndAlso l.Contains("sdhddt = 1")).Replace(" -d qlbh ", " -d " & TestDb & " ")
+            Process.Start("bash", "-c '" & command.Trim().Replace("'", "'\''") & "'").WaitForExit()
+            Call New ClsDuLieu().LoadConfig()
+            main.Loadquyen("00001")
+            Assert.True(main.barHoaDonDienTu.Enabled)
+            Assert.False(main.barHoaDonXuat.Enabled)
+        Finally
+            main.Dispose()
+            RestoreConfig(row)
+        End Try
+    End Sub
+
     ' ---------- 4. login and rights ----------
 
     <Fact> Public Sub LoginRefusesAWrongPasswordAndSignsInWithTheRightOne()
