@@ -168,6 +168,7 @@ Partial Public Class frmMain
             If DialogResult.Yes = MessageBox.Show("Tài khoản kết nối dữ liệu không hợp lệ" & vbCr & "Anh (chị có muốn cấu hình lại không?(Y/N))", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Question) Then
                 Dim frm As New frmCauHinhKetNoi
                 frm.ShowDialog()
+                frm.Dispose()
             Else
                 End
             End If
@@ -179,6 +180,7 @@ Partial Public Class frmMain
             If DialogResult.Yes = MessageBox.Show("Tài khoản kết nối dữ liệu không hợp lệ" & vbCr & "Anh (chị có muốn cấu hình lại không?(Y/N))", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Question) Then
                 Dim frm As New frmCauHinhKetNoi
                 frm.ShowDialog()
+                frm.Dispose()
             Else
                 End
             End If

@@ -142,12 +142,10 @@ Public Class SystemTests
         Dim savedRemember = s.rememberconnect
         Dim logs = Count("select count(*) from tbl_nhatky where thaotac=N'Cập nhật thông tin kết nối CLSDL thành công'")
         Dim main As New frmMain
-        Dim dialog As frmCauHinhKetNoi = Nothing
         Try
             s.databasename = "" : s.usenameconnect = "" : s.pasconect = ""
             Dim stillOpen As Boolean
             WhenOpen(Of frmCauHinhKetNoi)(Sub(f)
-                                               dialog = f
                                                f.txtMaychu.Text = Server : f.txtTCSDL.Text = TestDb : f.txtTaiKhoan.Text = SqlUser
                                                f.txtMatKhau.Text = "wrong" : f.chkMember.Checked = True
                                                Click(f.cmdKetNoi)
@@ -171,12 +169,49 @@ Public Class SystemTests
             Assert.Empty(Support.Messages)
             Assert.Equal(TestDb, databasename)
         Finally
-            If dialog IsNot Nothing Then dialog.Dispose() ' the program leaves its dialog to the finalizer, which under Mono can fault
             main.Dispose()
             s.databasename = saved(0) : s.usenameconnect = saved(1) : s.pasconect = saved(2) : s.rememberconnect = savedRemember
             s.servername.Clear()
             s.servername.AddRange(savedServers.ToArray())
             s.Save()
+        End Try
+    End Sub
+
+    ' The connection dialog at start (a wrong password, then the right one) and the login after it: what they
+    ' leave behind, once collected, must not end the process from the finalizer thread.
+    <Fact> Public Sub ConnectionDialogAndLoginAtStartLeaveNothingThatEndsTheProgramWhenCollected()
+        Dim s = My.Settings
+        Dim saved = {s.databasename, s.usenameconnect, s.pasconect}
+        Dim savedServers = s.servername.Cast(Of String).ToArray()
+        Dim savedRemember = s.rememberconnect
+        Dim main As New frmMain
+        Dim dialog As frmCauHinhKetNoi = Nothing
+        Try
+            s.databasename = ""
+            WhenOpen(Of frmCauHinhKetNoi)(Sub(f)
+                                               dialog = f
+                                               f.txtMaychu.Text = Server : f.txtTCSDL.Text = TestDb : f.txtTaiKhoan.Text = SqlUser
+                                               f.txtMatKhau.Text = "wrong" : f.chkMember.Checked = True
+                                               Click(f.cmdKetNoi)
+                                               f.txtMatKhau.Text = SqlPass
+                                               Click(f.cmdKetNoi)
+                                           End Sub)
+            main.Ketnoidulieu()
+            ' the collector finalizes a dropped dialog and its fonts in no set order: here a font goes first
+            dialog.txtMatKhau.Font.Dispose() : dialog = Nothing
+            WhenOpen(Of frmLogin)(Sub(f)
+                                      f.txtTenDN.Text = "admin" : f.txtMK.Text = "admin" : f.chkMember.Checked = False
+                                      Click(f.cmdDN)
+                                  End Sub)
+            CallPrivate(main, "Khoidong")
+            For i = 1 To 5
+                GC.Collect() : GC.WaitForPendingFinalizers()
+            Next
+            Assert.Equal("00001", manvdn)
+        Finally
+            main.Dispose()
+            s.databasename = saved(0) : s.usenameconnect = saved(1) : s.pasconect = saved(2) : s.rememberconnect = savedRemember
+            s.servername.Clear() : s.servername.AddRange(savedServers) : s.Save()
         End Try
     End Sub
 
