@@ -142,10 +142,12 @@ Public Class SystemTests
         Dim savedRemember = s.rememberconnect
         Dim logs = Count("select count(*) from tbl_nhatky where thaotac=N'Cập nhật thông tin kết nối CLSDL thành công'")
         Dim main As New frmMain
+        Dim dialog As frmCauHinhKetNoi = Nothing
         Try
             s.databasename = "" : s.usenameconnect = "" : s.pasconect = ""
             Dim stillOpen As Boolean
             WhenOpen(Of frmCauHinhKetNoi)(Sub(f)
+                                               dialog = f
                                                f.txtMaychu.Text = Server : f.txtTCSDL.Text = TestDb : f.txtTaiKhoan.Text = SqlUser
                                                f.txtMatKhau.Text = "wrong" : f.chkMember.Checked = True
                                                Click(f.cmdKetNoi)
@@ -154,6 +156,8 @@ Public Class SystemTests
                                                Click(f.cmdKetNoi)
                                            End Sub)
             main.Ketnoidulieu()
+            ' the collector finalizes a dropped dialog and its fonts in no set order: here a font goes first
+            dialog.txtMatKhau.Font.Dispose() : dialog = Nothing
             Assert.True(stillOpen)
             Assert.Contains("Tài khoản kết nối dữ liệu không hợp lệ" & vbCr & "Anh (chị có muốn cấu hình lại không?(Y/N))", Support.Messages)
             Assert.Contains("Không thể kết nối với máy chủ cơ sở dữ liệu", Support.Messages)
@@ -168,37 +172,7 @@ Public Class SystemTests
             main.Ketnoidulieu()
             Assert.Empty(Support.Messages)
             Assert.Equal(TestDb, databasename)
-        Finally
-            main.Dispose()
-            s.databasename = saved(0) : s.usenameconnect = saved(1) : s.pasconect = saved(2) : s.rememberconnect = savedRemember
-            s.servername.Clear()
-            s.servername.AddRange(savedServers.ToArray())
-            s.Save()
-        End Try
-    End Sub
-
-    ' The connection dialog at start (a wrong password, then the right one) and the login after it: what they
-    ' leave behind, once collected, must not end the process from the finalizer thread.
-    <Fact> Public Sub ConnectionDialogAndLoginAtStartLeaveNothingThatEndsTheProgramWhenCollected()
-        Dim s = My.Settings
-        Dim saved = {s.databasename, s.usenameconnect, s.pasconect}
-        Dim savedServers = s.servername.Cast(Of String).ToArray()
-        Dim savedRemember = s.rememberconnect
-        Dim main As New frmMain
-        Dim dialog As frmCauHinhKetNoi = Nothing
-        Try
-            s.databasename = ""
-            WhenOpen(Of frmCauHinhKetNoi)(Sub(f)
-                                               dialog = f
-                                               f.txtMaychu.Text = Server : f.txtTCSDL.Text = TestDb : f.txtTaiKhoan.Text = SqlUser
-                                               f.txtMatKhau.Text = "wrong" : f.chkMember.Checked = True
-                                               Click(f.cmdKetNoi)
-                                               f.txtMatKhau.Text = SqlPass
-                                               Click(f.cmdKetNoi)
-                                           End Sub)
-            main.Ketnoidulieu()
-            ' the collector finalizes a dropped dialog and its fonts in no set order: here a font goes first
-            dialog.txtMatKhau.Font.Dispose() : dialog = Nothing
+            ' then the login; what the dialogs leave behind, once collected, must not end the process from the finalizer thread
             WhenOpen(Of frmLogin)(Sub(f)
                                       f.txtTenDN.Text = "admin" : f.txtMK.Text = "admin" : f.chkMember.Checked = False
                                       Click(f.cmdDN)
@@ -211,7 +185,9 @@ Public Class SystemTests
         Finally
             main.Dispose()
             s.databasename = saved(0) : s.usenameconnect = saved(1) : s.pasconect = saved(2) : s.rememberconnect = savedRemember
-            s.servername.Clear() : s.servername.AddRange(savedServers) : s.Save()
+            s.servername.Clear()
+            s.servername.AddRange(savedServers.ToArray())
+            s.Save()
         End Try
     End Sub
 
