@@ -292,6 +292,7 @@ Partial Public Class frmBaoGia
                 frmloai.ShowDialog()
                 txtMaKH.Text = maloaichon
                 txtTenKH.Text = tenloaichon
+                frmloai.Dispose()
             End If
             txtMaMH.Focus()
 
@@ -387,6 +388,7 @@ Partial Public Class frmBaoGia
                 Dim frmloai As New frmMatHang
                 frmloai.StartPosition = FormStartPosition.CenterScreen
                 frmloai.ShowDialog()
+                frmloai.Dispose()
 
             End If
 

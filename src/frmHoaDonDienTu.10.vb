@@ -249,6 +249,7 @@ Partial Public Class frmHoaDonDienTu
                 frm.ShowDialog()
                 txtMaKH.Text = maloaichon
                 txtTenKH.Text = tenloaichon
+                frm.Dispose()
             End If
             txtGhichu.Focus()
         ElseIf e.KeyCode = Keys.Left And txtMaKH.SelectionStart <= 0 Then
@@ -338,6 +339,7 @@ Partial Public Class frmHoaDonDienTu
                 Dim frm As New frmMatHang
                 frm.StartPosition = FormStartPosition.CenterScreen
                 frm.ShowDialog()
+                frm.Dispose()
             End If
             txtSL.Focus()
         ElseIf e.KeyCode = Keys.Left And txtMaMH.SelectionStart <= 0 Then

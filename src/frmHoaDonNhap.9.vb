@@ -98,6 +98,7 @@ Partial Public Class frmHoaDonNhap
                 f.ShowDialog()
                 txtMaNCC.Text = maloaichon
                 txtTenNCC.Text = tenloaichon
+                f.Dispose()
             End If
             txtGhichu.Focus()
         ElseIf e.KeyCode = Keys.Left And txtMaNCC.SelectionStart <= 0 Then
@@ -223,6 +224,7 @@ Partial Public Class frmHoaDonNhap
                 Dim f As New frmMatHang
                 f.StartPosition = FormStartPosition.CenterScreen
                 f.ShowDialog()
+                f.Dispose()
             End If
             txtSL.Focus()
         ElseIf e.KeyCode = Keys.Left And txtMaMH.SelectionStart <= 0 Then

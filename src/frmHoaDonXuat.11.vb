@@ -254,6 +254,7 @@ Partial Public Class frmHoaDonXuat
                 frm.ShowDialog()
                 txtMaKH.Text = maloaichon
                 txtTenKH.Text = tenloaichon
+                frm.Dispose()
             End If
             txtGhichu.Focus()
         ElseIf e.KeyCode = Keys.Left And txtMaKH.SelectionStart <= 0 Then
@@ -318,6 +319,7 @@ Partial Public Class frmHoaDonXuat
                 Dim frm As New frmMatHang
                 frm.StartPosition = FormStartPosition.CenterScreen
                 frm.ShowDialog()
+                frm.Dispose()
             End If
             txtSL.Focus()
         ElseIf e.KeyCode = Keys.Left And txtMaMH.SelectionStart <= 0 Then

@@ -309,6 +309,7 @@ Partial Public Class frmMatHang
                 f2.ShowDialog()
                 txtMaLoai.Text = maloaichon
                 txtTenLoai.Text = tenloaichon
+                f2.Dispose()
             End If
             txtMaNSX.Focus()
         ElseIf e.KeyCode = Keys.Left And txtMaLoai.SelectionStart <= 0 Then

@@ -20,6 +20,7 @@ Partial Public Class frmMatHang
                 ' it up again unless cochon has been set.
                 txtMaNSX.Text = maloaichon
                 txtTenNSX.Text = tenloaichon
+                pt.Dispose()
             End If
             txtMaNuocSX.Focus()
         Else
@@ -95,6 +96,7 @@ Partial Public Class frmMatHang
                 pt.ShowDialog()
                 txtMaNuocSX.Text = maloaichon
                 txtTenNuocSX.Text = tenloaichon
+                pt.Dispose()
             End If
             txtBH.Select()
         Else

@@ -928,6 +928,7 @@ Public Class frmNhanVien
                 frm.ShowDialog()
                 txtMaBP.Text = maloaichon
                 txtTenBP.Text = tenloaichon
+                frm.Dispose()
             End If
             cmdLuu.Select()
         ElseIf e.KeyCode = Keys.Left And txtMaBP.SelectionStart <= 0 Then

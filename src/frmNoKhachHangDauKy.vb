@@ -468,6 +468,7 @@ Public Class frmNoKhachHangDauKy
                 Dim frmkh As frmKhachHang = New frmKhachHang
                 frmkh.StartPosition = FormStartPosition.CenterScreen
                 frmkh.ShowDialog()
+                frmkh.Dispose()
             End If
             txtTienNo.Focus()
         End If

@@ -504,6 +504,7 @@ Public Class frmNoNhaCungCapDauKy
                 Dim ncc As New frmNhaCungCap
                 ncc.StartPosition = FormStartPosition.CenterScreen
                 ncc.ShowDialog()
+                ncc.Dispose()
             End If
             txtTienNo.Focus()
         End If

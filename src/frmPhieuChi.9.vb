@@ -159,6 +159,7 @@ Partial Public Class frmPhieuChi
                 Dim frm As New frmNhaCungCap()
                 frm.StartPosition = FormStartPosition.CenterScreen
                 frm.ShowDialog()
+                frm.Dispose()
             End If
             ' The Tab moves focus on, which raises Leave and its lookup.
             SendKeys.Send(vbTab)

@@ -243,6 +243,7 @@ Partial Public Class frmPhieuGiaoHang
                 txtMaXe.Text = maloaichon
                 txtTenXe.Text = tenloaichon
                 txtTLXe.Text = ts_tlxe
+                frm.Dispose()
             End If
             txtTaixe.Focus()
         Else

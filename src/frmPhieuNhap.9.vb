@@ -228,6 +228,7 @@ Partial Public Class frmPhieuNhap
                 ' variables last held.
                 txtMaNCC.Text = maloaichon
                 txtTenNCC.Text = tenloaichon
+                f.Dispose()
             End If
             txtNguoiBan.Focus()
         ElseIf e.KeyCode = Keys.Left And txtMaNCC.SelectionStart <= 0 Then
@@ -256,6 +257,7 @@ Partial Public Class frmPhieuNhap
                 Dim f = New frmNhanVien
                 f.StartPosition = FormStartPosition.CenterScreen
                 f.ShowDialog()
+                f.Dispose()
             End If
             txtMaMH.Focus()
         ElseIf e.KeyCode = Keys.Left And txtMaNV.SelectionStart <= 0 Then
@@ -345,6 +347,7 @@ Partial Public Class frmPhieuNhap
                 Dim f = New frmMatHang
                 f.StartPosition = FormStartPosition.CenterScreen
                 f.ShowDialog()
+                f.Dispose()
             End If
             txtSL.Focus()
         ElseIf e.KeyCode = Keys.Left And txtMaMH.SelectionStart <= 0 Then

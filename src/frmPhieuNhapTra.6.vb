@@ -317,6 +317,7 @@ Partial Public Class frmPhieuNhapTra
                 frmKH.ShowDialog()
                 txtMaKH.Text = maloaichon
                 txtTenKH.Text = tenloaichon
+                frmKH.Dispose()
             End If
             ' Enter always moves on to the item code, whether or not a customer was picked.
             txtMaMH.Focus()

@@ -45,6 +45,7 @@ Partial Public Class frmPhieuNhapTra
                 Dim f As New frmMatHang
                 f.StartPosition = FormStartPosition.CenterScreen
                 f.ShowDialog()
+                f.Dispose()
             End If
 
             ' Enter moves to the next required field. The order is lot, expiry, price, then

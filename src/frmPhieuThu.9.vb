@@ -120,6 +120,7 @@ Partial Public Class frmPhieuThu
                 Dim f As New frmKhachHang
                 f.StartPosition = FormStartPosition.CenterScreen
                 f.ShowDialog()
+                f.Dispose()
             End If
 
             SendKeys.Send(vbTab)

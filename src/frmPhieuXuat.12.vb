@@ -237,6 +237,7 @@ Partial Public Class frmPhieuXuat
                 Dim fChonNv As New frmNhanVien
                 fChonNv.StartPosition = FormStartPosition.CenterScreen
                 fChonNv.ShowDialog()
+                fChonNv.Dispose()
             End If
             txtGhichu.Focus()
             Exit Sub

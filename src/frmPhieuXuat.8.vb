@@ -262,6 +262,7 @@ Partial Public Class frmPhieuXuat
                 f.ShowDialog()
                 txtMaKH.Text = maloaichon
                 txtTenKH.Text = tenloaichon
+                f.Dispose()
             End If
             ' The staff code is skipped when its box is disabled.
             If txtMaNV.Enabled = True Then
@@ -356,6 +357,7 @@ Partial Public Class frmPhieuXuat
                 Dim f As New frmMatHang
                 f.StartPosition = FormStartPosition.CenterScreen
                 f.ShowDialog()
+                f.Dispose()
             End If
             ' Focus moves to the serial box whether or not the picker returned an item.
             txtSeriAll.Focus()

@@ -103,6 +103,7 @@ Partial Public Class frmThongKeXuat
                 frm.ShowDialog()
                 Me.cobMaKH.Text = maloaichon
                 Me.cobKhachHang.Text = tenloaichon
+                frm.Dispose()
             End If
             Me.cmdXem.Focus()
         End If

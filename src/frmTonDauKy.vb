@@ -458,6 +458,7 @@ Public Class frmTonDauKy
                 Dim mh As New frmMatHang
                 mh.StartPosition = FormStartPosition.CenterScreen
                 mh.ShowDialog()
+                mh.Dispose()
             End If
             If ts_bbnhapsolo = 1 Then
                 txtSoLo.Focus()

@@ -634,6 +634,7 @@ Public Class frmTonHĐauky
                 Dim frm As New frmMatHang
                 frm.StartPosition = FormStartPosition.CenterScreen
                 frm.ShowDialog()
+                frm.Dispose()
             End If
             txtSL1.Focus()
         End If
