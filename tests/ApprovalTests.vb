@@ -34,18 +34,6 @@ Public Class ApprovalTests
 
     ' ---------- small helpers ----------
 
-    Private Shared Sub Exec(sql As String, ParamArray v() As Object)
-        Using cn = New ClsDuLieu().GetConnect()
-            cn.Open()
-            Using cm As New SqlCommand(sql, cn)
-                For i = 0 To v.Length - 1
-                    cm.Parameters.AddWithValue("@p" & i, v(i))
-                Next
-                cm.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     Private Shared Function Num(sql As String) As Double
         Dim o = Support.Scalar(sql)
         Return If(o Is Nothing OrElse IsDBNull(o), 0, CDbl(o))
@@ -89,17 +77,11 @@ Public Class ApprovalTests
         Dim v = Viewers().LastOrDefault()
         Assert.NotNull(v)
         Dim rp = CType(v.DocumentViewer1.DocumentSource, rpDanhSachPhieuDuyet)
-        Dim pages = CType(GetType(DevExpress.XtraReports.UI.XtraReport).GetProperty("Pages", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(rp), IEnumerable)
-        Dim sb As New Text.StringBuilder(rp.lblTuaDe1.Text & "|")
-        For Each p In pages
-            For Each it In CType(p.GetType().GetField("Items").GetValue(p), IEnumerable)
-                sb.Append(it.GetType().GetField("Text").GetValue(it)).Append("|")
-            Next
-        Next
+        Dim text = rp.lblTuaDe1.Text & "|" & ReportText(rp)
         For Each x In Viewers()
             x.Close() : x.Dispose()
         Next
-        Return sb.ToString()
+        Return text
     End Function
 
     ' ---------- cash payment: delete request and its approval ----------

@@ -30,10 +30,6 @@ Public Class CashRevenueTests
 
     Private Shared seeded As Boolean
 
-    Private Shared Sub Exec(sql As String)
-        Call New ClsDuLieu().ExeCuteNonquery(sql)
-    End Sub
-
     ' 04/2023: cash opened at 1,000,000 (frmTienMatDauKy), receipts QPT01 (05/04, 500,000) and QPT02
     ' (20/04, 300,000), payment QPC01 (10/04, 200,000), a bank receipt QPT03 (12/04, 50,000); a receipt,
     ' a sales slip with a write-off slip beside it, and a sales invoice for item QMH1.
@@ -73,18 +69,6 @@ Public Class CashRevenueTests
         Exec("insert into tbl_hoadonxuat (id, sohd, khhd, ngayhd, makh, httt, vat, tienchuav, tienv, tiencov, thang, nam, manv, xoa) values (8801, 'Q0000001', 'QX/23', '2023-04-15', 'QKH1', N'Tiền mặt', 10, 3000, 300, 3300, 4, 2023, 'admin', 0)")
         Exec("insert into tbl_cthdxuat (id, mamh, dvt, sl, dg, tt, dv, km, idtk, stt) values (8801, 'QMH1', N'Cái', 2, 1500, 3000, 0, 0, " & idtk & ", 1)")
     End Sub
-
-    ' The texts a report laid out on its pages.
-    Private Shared Function ReportText(rp As Object) As String
-        Dim pages = CType(rp.GetType().GetProperty("Pages", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(rp), IEnumerable)
-        Dim sb As New Text.StringBuilder
-        For Each p In pages
-            For Each it In CType(p.GetType().GetField("Items").GetValue(p), IEnumerable)
-                sb.Append(it.GetType().GetField("Text").GetValue(it)).Append("|")
-            Next
-        Next
-        Return sb.ToString()
-    End Function
 
     ' The report of the viewer the last print opened (the viewers are closed).
     Private Shared Function TakeReport() As Object

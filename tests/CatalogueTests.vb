@@ -23,10 +23,6 @@ Public Class CatalogueTests
 
     ' ---------- helpers ----------
 
-    Private Shared Sub Exec(sql As String)
-        Call New ClsDuLieu().ExeCuteNonquery(sql)
-    End Sub
-
     Private Shared Function Count(sql As String) As Integer
         Return CInt(Support.Scalar(sql))
     End Function

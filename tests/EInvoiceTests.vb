@@ -56,23 +56,10 @@ Public Class EInvoiceTests
         Support.Messages.Clear()
     End Sub
 
-    Private Shared Sub Exec(sql As String, ParamArray v() As Object)
-        Using cn = New ClsDuLieu().GetConnect()
-            cn.Open()
-            Using cm As New SqlCommand(sql, cn)
-                For i = 0 To v.Length - 1
-                    cm.Parameters.AddWithValue("@p" & i, v(i))
-                Next
-                cm.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     Private Shared Function Num(sql As String) As Double
         Dim v = Support.Scalar(sql)
         Return If(v Is Nothing OrElse IsDBNull(v), 0, CDbl(v))
     End Function
-
 
     ' The main window's tool bar opens the e-invoice form as its tab. The main window is not shown (its start runs the
     ' licence check), and a tab of a hidden window cannot be clicked, so the form is then opened on its own.

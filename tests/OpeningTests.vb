@@ -21,19 +21,6 @@ Public Class OpeningTests
         Exec("insert into tbl_nhacungcap (mancc, tenncc, diachi, dienthoai) values (@p0, @p1, @p2, @p3)", "ONCCA", "Nhà cung cấp O", "Số 2 phố O", "0902")
     End Sub
 
-    ' Runs one statement with its values as parameters @p0, @p1, ...
-    Private Shared Sub Exec(sql As String, ParamArray values As Object())
-        Using cn = New ClsDuLieu().GetConnect()
-            cn.Open()
-            Using cm As New SqlCommand(sql, cn)
-                For i = 0 To values.Length - 1
-                    cm.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                cm.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     ' Types a code into a code box and leaves it, so the form's own lookup fills the rest of the line.
     Private Shared Sub EnterCode(box As Control, code As String, nextBox As Control)
         box.Focus()

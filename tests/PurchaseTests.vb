@@ -33,10 +33,6 @@ Public Class PurchaseTests
         Support.Messages.Clear()
     End Sub
 
-    Private Shared Sub Exec(sql As String)
-        Call New ClsDuLieu().ExeCuteNonquery(sql)
-    End Sub
-
     Private Shared Function Num(sql As String) As Double
         Dim v = Support.Scalar(sql)
         Return If(v Is Nothing OrElse IsDBNull(v), 0, CDbl(v))
@@ -171,7 +167,7 @@ Public Class PurchaseTests
         Assert.Equal(1, rp.DisplayableRowCount)
         Assert.Equal("Đơn vị bán hàng: Nhà cung cấp P3", rp.lblDonViBan.Text)
         ' Quantity and unit price print in their own columns: 6 x 4,000 = 24,000.
-        Assert.Contains("|6|" & FormatNumber(4000, 0) & "|" & FormatNumber(24000, 0) & "|", String.Join("|", LaidOut(rp).Select(Function(i) i.Text)))
+        Assert.Contains("|6|" & FormatNumber(4000, 0) & "|" & FormatNumber(24000, 0) & "|", ReportText(rp))
     End Sub
 
     ' A cash payment to a supplier that settles a goods receipt bought on credit: the receipt is marked paid,
@@ -274,7 +270,7 @@ Public Class PurchaseTests
                                                d.XtraTabControl1.SelectedTabPageIndex = 1
                                                PickRow(d.GridView3, "ID", 8901)
                                                WhenShown(Of frmIn)(Sub(v)
-                                                                       invoice = String.Join("|", LaidOut(v.DocumentViewer1.DocumentSource).Select(Function(i) i.Text))
+                                                                       invoice = ReportText(v.DocumentViewer1.DocumentSource)
                                                                        v.Close()
                                                                    End Sub)
                                                d.cmdIn1.PerformClick()

@@ -29,18 +29,6 @@ Public Class ReceiptTests
 
     ' ---------- small helpers ----------
 
-    Private Shared Sub Exec(sql As String, ParamArray v() As Object)
-        Using cn = New ClsDuLieu().GetConnect()
-            cn.Open()
-            Using cm As New SqlCommand(sql, cn)
-                For i = 0 To v.Length - 1
-                    cm.Parameters.AddWithValue("@p" & i, v(i))
-                Next
-                cm.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     Private Shared Function Num(sql As String) As Double
         Dim o = Support.Scalar(sql)
         Return If(o Is Nothing OrElse IsDBNull(o), 0, CDbl(o))
@@ -117,17 +105,6 @@ Public Class ReceiptTests
             x.Close() : x.Dispose()
         Next
         Return text
-    End Function
-
-    Private Shared Function ReportText(rp As Object) As String
-        Dim pages = CType(rp.GetType().GetProperty("Pages", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(rp), IEnumerable)
-        Dim sb As New Text.StringBuilder
-        For Each p In pages
-            For Each it In CType(p.GetType().GetField("Items").GetValue(p), IEnumerable)
-                sb.Append(it.GetType().GetField("Text").GetValue(it)).Append("|")
-            Next
-        Next
-        Return sb.ToString()
     End Function
 
     Private Shared Function SoQuy(tiengui As Integer) As Double

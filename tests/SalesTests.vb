@@ -35,18 +35,6 @@ Public Class SalesTests
 
     ' ---------- small helpers ----------
 
-    Private Shared Sub Exec(sql As String, ParamArray v() As Object)
-        Using cn = New ClsDuLieu().GetConnect()
-            cn.Open()
-            Using cm As New SqlCommand(sql, cn)
-                For i = 0 To v.Length - 1
-                    cm.Parameters.AddWithValue("@p" & i, v(i))
-                Next
-                cm.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     Private Shared Function Num(sql As String) As Double
         Dim o = Support.Scalar(sql)
         Return If(o Is Nothing OrElse IsDBNull(o), 0, CDbl(o))

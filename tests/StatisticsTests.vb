@@ -31,10 +31,6 @@ Public Class StatisticsTests
 
     Private Shared seeded As Boolean
 
-    Private Shared Sub Exec(sql As String)
-        Call New ClsDuLieu().ExeCuteNonquery(sql)
-    End Sub
-
     ' Catalogue rows and one document of each kind, written once per run.
     Private Shared Sub SeedOnce()
         If seeded Then Return
@@ -105,18 +101,6 @@ Public Class StatisticsTests
             t.Dispose()
         End Try
     End Sub
-
-    ' The texts a report laid out on its pages.
-    Private Shared Function ReportText(rp As Object) As String
-        Dim pages = CType(rp.GetType().GetProperty("Pages", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(rp), IEnumerable)
-        Dim sb As New Text.StringBuilder
-        For Each p In pages
-            For Each it In CType(p.GetType().GetField("Items").GetValue(p), IEnumerable)
-                sb.Append(it.GetType().GetField("Text").GetValue(it)).Append("|")
-            Next
-        Next
-        Return sb.ToString()
-    End Function
 
     ' The report of the viewer the last print opened (the viewer is closed).
     Private Shared Function TakeReport() As Object

@@ -90,6 +90,19 @@ Public Module Support
         End Using
     End Function
 
+    ' Runs one statement with its values as parameters @p0, @p1, ...
+    Public Sub Exec(sql As String, ParamArray values As Object())
+        Using cn = New ClsDuLieu().GetConnect()
+            cn.Open()
+            Using cm As New SqlCommand(sql, cn)
+                For i = 0 To values.Length - 1
+                    cm.Parameters.AddWithValue("@p" & i, values(i))
+                Next
+                cm.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
     ' What a report laid out on its pages: each printed item's page, text and place (hundredths of an inch).
     Public Function LaidOut(rp As Object) As List(Of (Page As Integer, Text As String, Bounds As RectangleF))
         Dim items As New List(Of (Page As Integer, Text As String, Bounds As RectangleF))
@@ -100,6 +113,11 @@ Public Module Support
             Next
         Next
         Return items
+    End Function
+
+    ' The texts a report laid out on its pages, each followed by "|".
+    Public Function ReportText(rp As Object) As String
+        Return String.Concat(LaidOut(rp).Select(Function(i) i.Text & "|"))
     End Function
 
     ' Lets the message boxes that the next actions show be answered: queued answers first, else Yes/OK.

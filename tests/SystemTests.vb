@@ -39,16 +39,6 @@ Public Class SystemTests
 
     ' ---------- helpers ----------
 
-    Private Shared Sub Exec(sql As String, ParamArray values As Object())
-        Using cn As New SqlConnection(connectstring), cm As New SqlCommand(sql, cn)
-            For i = 0 To values.Length - 1
-                cm.Parameters.AddWithValue("@p" & i, values(i))
-            Next
-            cn.Open()
-            cm.ExecuteNonQuery()
-        End Using
-    End Sub
-
     Private Shared Function Count(sql As String) As Integer
         Return CInt(Support.Scalar(sql))
     End Function
