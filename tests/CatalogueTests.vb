@@ -49,18 +49,6 @@ Public Class CatalogueTests
         Application.DoEvents()
     End Sub
 
-    ' Runs act once a form of type T is open (e.g. a dialog the next step shows modally).
-    Private Shared Sub WhenOpen(Of T As Form)(act As Action(Of T))
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                                If f Is Nothing Then Return
-                                tm.Stop() : tm.Dispose()
-                                act(f)
-                            End Sub
-        tm.Start()
-    End Sub
-
     ' The report that the last opened print preview (frmIn) shows.
     Private Shared Function PrintedReport() As DevExpress.XtraReports.UI.XtraReport
         Dim v = My.Forms.frmMain.MdiChildren.OfType(Of frmIn).Concat(Application.OpenForms.OfType(Of frmIn)).Last()
@@ -201,7 +189,7 @@ Public Class CatalogueTests
         f.txtDiaChi.Text = "C địa chỉ"
         f.txtTaiKhoan.Text = "c_nv2"
         f.txtMatKhau.Text = "c-mật-khẩu"
-        WhenOpen(Of frmBophan)(Sub(b)
+        WhenShown(Of frmBophan)(Sub(b)
                                    ClickRow(b.GridView1, "Mã BP", "C-BP2")
                                    b.cmdChon.PerformClick()
                                End Sub)

@@ -111,24 +111,19 @@ Public Class PurchaseTests
         Assert.Equal(0, Num("select coalesce(sum(cuoiky), 0) from tbl_congnomua where mancc=N'PNCC1'"))
     End Sub
 
-    ' Runs an action on a modal dialog of type T as soon as it shows; a failure closes the dialog and is
-    ' kept in DialogError.
+    ' Runs an action on a modal dialog of type T once it shows and has loaded (Support.WhenShown); a failure
+    ' closes the dialog and is kept in DialogError.
     Private Shared DialogError As Exception
     Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
         DialogError = Nothing
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                Dim b = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                                If b Is Nothing Then Return
-                                tm.Stop()
-                                Try
-                                    act(b)
-                                Catch ex As Exception
-                                    DialogError = ex
-                                    b.Close()
-                                End Try
-                            End Sub
-        tm.Start()
+        Support.WhenShown(Of T)(Sub(b)
+                                    Try
+                                        act(b)
+                                    Catch ex As Exception
+                                        DialogError = ex
+                                        b.Close()
+                                    End Try
+                                End Sub)
     End Sub
 
     ' A purchase invoice whose lines are copied from a goods receipt (frmImportPhieuNhap); on credit it adds

@@ -80,20 +80,6 @@ Public Class ReceiptTests
         Return -1
     End Function
 
-    ' Runs action on the modal form of type T once it shows and has loaded (ShowDialog blocks the caller;
-    ' a Load that pumps messages must not be entered half-way).
-    Private Shared Sub WhenShown(Of T As Form)(action As Action(Of T))
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                                If f Is Nothing OrElse New Diagnostics.StackTrace().GetFrames().Any(Function(fr) fr.GetMethod()?.Name = "OnLoad") Then Return
-                                tm.Stop() : tm.Dispose()
-                                Application.DoEvents()
-                                action(f)
-                            End Sub
-        tm.Start()
-    End Sub
-
     ' The texts of the report the last print opened in a viewer (frmIn); the viewers are closed.
     Private Shared Function Printed() As String
         Application.DoEvents()

@@ -73,19 +73,6 @@ Public Class SalesTests
         Return -1
     End Function
 
-    ' Runs action on the modal form of type T once it shows (ShowDialog blocks the caller).
-    Private Shared Sub WhenShown(Of T As Form)(action As Action(Of T))
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                                If f Is Nothing Then Return
-                                tm.Stop() : tm.Dispose()
-                                Application.DoEvents()
-                                action(f)
-                            End Sub
-        tm.Start()
-    End Sub
-
     ' The report each print button put in a new frmIn viewer; the viewers are closed.
     Private Shared Function Printed(click As Action) As DevExpress.XtraReports.UI.XtraReport
         Dim viewers = Function() Application.OpenForms.OfType(Of frmIn)().Concat(DefaultForm(Of frmMain)().MdiChildren.OfType(Of frmIn)()).Distinct().ToList()

@@ -147,6 +147,20 @@ Public Module Support
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
 
+    ' Runs action on the modal form of type T once it shows and has loaded (ShowDialog blocks the caller;
+    ' a Load that pumps messages must not be entered half-way).
+    Public Sub WhenShown(Of T As Form)(action As Action(Of T))
+        Dim tm As New Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                If f Is Nothing OrElse New Diagnostics.StackTrace().GetFrames().Any(Function(fr) fr.GetMethod()?.Name = "OnLoad") Then Return
+                                tm.Stop() : tm.Dispose()
+                                Application.DoEvents()
+                                action(f)
+                            End Sub
+        tm.Start()
+    End Sub
+
     ' Shows a form and lets it finish loading.
     Public Function Open(Of T As Form)(f As T) As T
         AnswerBoxes()
