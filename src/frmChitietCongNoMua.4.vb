@@ -49,7 +49,7 @@ Partial Public Class frmChitietCongNoMua
         MyReport.lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
         If (vat > 0) = True Then
             MyReport.txtVat.Text = vat & "%"
-            MyReport.txtTienVat.Text = vat
+            MyReport.txtTienVat.Text = tienvat
         Else
             MyReport.txtVat.Text = "X"
             MyReport.txtTienVat.Text = "Không chịu VAT"

@@ -228,8 +228,8 @@ Public Class PurchaseTests
         Dim idpn = NewReceipt(p, "PNCC5", "Công nợ", "PMH6", 7, 1000)
         Dim sopn = p.txtSoPhieu.Text
         p.Close()
-        ' A credit purchase invoice of the same day, 3 x 2,000, for the invoice reprint.
-        Exec("insert into tbl_hoadonnhap (id, sohd, ngayhd, ngaynhap, mancc, httt, manv) values (8901, N'P0008901', getdate(), getdate(), N'PNCC5', N'Công nợ', N'PNV1')")
+        ' A credit purchase invoice of the same day, 3 x 2,000 with VAT 10 % (600), for the invoice reprint.
+        Exec("insert into tbl_hoadonnhap (id, sohd, ngayhd, ngaynhap, mancc, httt, manv, vat, tienv) values (8901, N'P0008901', getdate(), getdate(), N'PNCC5', N'Công nợ', N'PNV1', 10, 600)")
         Exec("insert into tbl_cthdnhap (id, mamh, sl, dg, tt) values (8901, N'PMH6', 3, 2000, 6000)")
 
         Dim f = Open(Of frmNoNhaCungCap)()
@@ -276,6 +276,8 @@ Public Class PurchaseTests
         Assert.NotNull(reprinted)
         Assert.Equal(1, reprinted.DisplayableRowCount)
         Assert.Contains("|3|" & FormatNumber(2000, 0) & "|" & FormatNumber(6000, 0) & "|", invoice)
+        ' The VAT amount (600), not the rate, is printed in the box beside Tiền thuế GTGT.
+        Assert.Contains("|600|Tiền thuế GTGT:|", invoice)
     End Sub
 
     ' Customer returns: nothing in the program opens frmPhieuNhapTra, so it is opened directly; a return puts
