@@ -34,11 +34,6 @@ Public Class ApprovalTests
 
     ' ---------- small helpers ----------
 
-    Private Shared Function Num(sql As String) As Double
-        Dim o = Support.Scalar(sql)
-        Return If(o Is Nothing OrElse IsDBNull(o), 0, CDbl(o))
-    End Function
-
     Private Shared Function RowOf(v As DevExpress.XtraGrid.Views.Grid.GridView, col As String, value As Object) As Integer
         For i = 0 To v.RowCount - 1
             If CStr(v.GetRowCellValue(i, col)) = CStr(value) Then Return i

@@ -56,11 +56,6 @@ Public Class EInvoiceTests
         Support.Messages.Clear()
     End Sub
 
-    Private Shared Function Num(sql As String) As Double
-        Dim v = Support.Scalar(sql)
-        Return If(v Is Nothing OrElse IsDBNull(v), 0, CDbl(v))
-    End Function
-
     ' The main window's tool bar opens the e-invoice form as its tab. The main window is not shown (its start runs the
     ' licence check), and a tab of a hidden window cannot be clicked, so the form is then opened on its own.
     Private Shared Function OpenForm() As frmHoaDonDienTu

@@ -33,11 +33,6 @@ Public Class PurchaseTests
         Support.Messages.Clear()
     End Sub
 
-    Private Shared Function Num(sql As String) As Double
-        Dim v = Support.Scalar(sql)
-        Return If(v Is Nothing OrElse IsDBNull(v), 0, CDbl(v))
-    End Function
-
     ' Raises a control's Leave event, as moving the focus on does (the form under test need not be the active
     ' window).
     Private Shared Sub Leave(c As Control)

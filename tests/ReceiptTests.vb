@@ -29,11 +29,6 @@ Public Class ReceiptTests
 
     ' ---------- small helpers ----------
 
-    Private Shared Function Num(sql As String) As Double
-        Dim o = Support.Scalar(sql)
-        Return If(o Is Nothing OrElse IsDBNull(o), 0, CDbl(o))
-    End Function
-
     Private Shared Sub Khach(ma As String)
         Exec("insert into tbl_khachhang(makh,tenkh,diachi,dienthoai,mst) values(@p0,@p1,N'2 Đường R',N'0911',N'0202')", ma, "Khách " & ma)
     End Sub

@@ -35,11 +35,6 @@ Public Class SalesTests
 
     ' ---------- small helpers ----------
 
-    Private Shared Function Num(sql As String) As Double
-        Dim o = Support.Scalar(sql)
-        Return If(o Is Nothing OrElse IsDBNull(o), 0, CDbl(o))
-    End Function
-
     ' Goods of a stock category with this month's stock row (toncuoi = ton at giaton each).
     Private Shared Sub Hang(ma As String, gia As Double, ton As Double, Optional giaton As Double = 0)
         Exec("if not exists(select 1 from tbl_loaihang where maloai=N'XL') insert into tbl_loaihang(maloai,tenloai,dichvu,macdinh) values(N'XL',N'Hàng X',0,0)")

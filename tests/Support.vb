@@ -90,6 +90,12 @@ Public Module Support
         End Using
     End Function
 
+    ' The first value of a query as a number; no row or NULL is 0.
+    Public Function Num(sql As String) As Double
+        Dim v = Scalar(sql)
+        Return If(v Is Nothing OrElse IsDBNull(v), 0, CDbl(v))
+    End Function
+
     ' Runs one statement with its values as parameters @p0, @p1, ...
     Public Sub Exec(sql As String, ParamArray values As Object())
         Using cn = New ClsDuLieu().GetConnect()
