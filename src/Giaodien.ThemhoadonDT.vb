@@ -24,13 +24,13 @@ Partial Public Class frmHoaDonDienTu
             txtDVT.Focus()
             Exit Sub
         End If
-        If txtSL.Text <= 0 Then
+        If txtSL.Text = "" OrElse txtSL.Text <= 0 Then
             MsgBox("Số lượng không hợp lệ")
             txtSL.Focus()
             Exit Sub
         End If
         If chkKM.Checked = False Then
-            If txtDonGia.Text <= 0 Then
+            If txtDonGia.Text = "" OrElse txtDonGia.Text <= 0 Then
                 MsgBox("Đơn giá không hợp lệ")
                 txtDonGia.Focus()
                 Exit Sub
@@ -44,7 +44,7 @@ Partial Public Class frmHoaDonDienTu
         Dim cnn As New ClsDuLieu
         Dim gia As Double
         Dim thanhtien As Double
-        Dim soluong As Integer = Val(txtSL.EditValue)
+        Dim soluong As Double = Val(txtSL.EditValue)
         Dim str As String
         Dim strxuat As String
         ' Stock is checked and reserved only when ts_trukhohd is 1 and ts_loaidv is 0. Every other
@@ -82,7 +82,7 @@ Partial Public Class frmHoaDonDienTu
                         rdro.Close()
                         ' Raising choxuat reserves the quantity, so later checks on this id see
                         ' less available stock.
-                        strxuat = "update tbl_tonkhohd set choxuat=choxuat+" & soluong & " where id=" & idchon
+                        strxuat = "update tbl_tonkhohd set choxuat=choxuat+" & soluong.ToString(System.Globalization.CultureInfo.InvariantCulture) & " where id=" & idchon
                         cnn.ExeCuteNonquery(strxuat)
 
                         GridView2.AddNewRow()

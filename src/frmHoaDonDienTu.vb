@@ -55,7 +55,7 @@ Partial Public Class frmHoaDonDienTu
     Dim number As Boolean
     Dim indextct As Integer
     Dim mamhs, mamhcu, mahtcu As String
-    Dim sls As Integer
+    Dim sls As Double
     Dim idsuact As Integer
     Dim nos As Integer
     Dim tiennos As Double

@@ -76,7 +76,7 @@ Partial Public Class frmHoaDonXuat
     ''' All three are String and start as Nothing.
     ''' </summary>
     Private mamhs, mamhcu, mahtcu As String
-    Private sls, idsuact As Integer
+    Private sls As Double, idsuact As Integer
     ''' <summary>
     ''' These fields are Public, so code outside the form can read or overwrite them at any time.
     ''' </summary>

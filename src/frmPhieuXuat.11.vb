@@ -17,13 +17,13 @@ Partial Public Class frmPhieuXuat
                 MsgBox("Chưa chọn đơn vị tính") : txtDVT.Focus() : Exit Sub
             End If
 
-            If txtSL.Text <= 0 Then
+            If txtSL.Text = "" OrElse txtSL.Text <= 0 Then
                 MsgBox("Số lượng không hợp lệ") : txtSL.Focus() : Exit Sub
             End If
             ' Cancelled lines skip the price check. Promotional lines are forced to a price of 0.
             If chkHuy.Checked = False Then
                 If chkKM.Checked = False Then
-                    If txtDonGia.Text <= 0 Then
+                    If txtDonGia.Text = "" OrElse txtDonGia.Text <= 0 Then
                         MsgBox("Đơn giá không hợp lệ") : txtDonGia.Focus() : Exit Sub
                     End If
                 Else

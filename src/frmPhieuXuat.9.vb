@@ -43,7 +43,7 @@ Partial Public Class frmPhieuXuat
         ElseIf txtDVT.Text = "" Then
             MsgBox("Chưa có đơn vị tính")
             txtDVT.Focus()
-        ElseIf txtSL.Text <= 0 Then
+        ElseIf txtSL.Text = "" OrElse txtSL.Text <= 0 Then
             MsgBox("Số lượng không hợp lệ")
             txtSL.Focus()
         Else
@@ -51,7 +51,7 @@ Partial Public Class frmPhieuXuat
             ' forced to 0.
             If chkHuy.Checked = False Then
                 If chkKM.Checked = False Then
-                    If txtDonGia.Text <= 0 Then
+                    If txtDonGia.Text = "" OrElse txtDonGia.Text <= 0 Then
                         MsgBox("Đơn giá không hợp lệ")
                         txtDonGia.Focus()
                         Return

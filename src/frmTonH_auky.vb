@@ -797,13 +797,13 @@ Public Class frmTonHĐauky
             Exit Sub
         End If
 
-        If txtDonGia1.Text <= 0 Then
+        If Val(txtDonGia1.EditValue) <= 0 Then
             MsgBox("Đơn giá không hợp lệ")
             txtDonGia1.Focus()
             Exit Sub
         End If
 
-        If txtSL1.Text <= 0 Then
+        If Val(txtSL1.EditValue) <= 0 Then
             MsgBox("Số lượng không hợp lệ")
             txtSL1.Focus()
             Exit Sub
@@ -851,13 +851,13 @@ Public Class frmTonHĐauky
                 Exit Sub
             End If
 
-            If txtDonGia1.Text <= 0 Then
+            If Val(txtDonGia1.EditValue) <= 0 Then
                 MsgBox("Đơn giá không hợp lệ")
                 txtDonGia1.Focus()
                 Exit Sub
             End If
 
-            If txtSL1.Text <= 0 Then
+            If Val(txtSL1.EditValue) <= 0 Then
                 MsgBox("Số lượng không hợp lệ")
                 txtSL1.Focus()
                 Exit Sub
