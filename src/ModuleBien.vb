@@ -242,9 +242,12 @@ Module ModuleBien
                 End If
             Loop
             'Xử lý kết quả
+            If TienRa.Equals(String.Empty) Then
+                TienRa = "không "
+            End If
             sTienTam = UCase(Left$(TienRa, 1))
-            ' Needs at least one non-zero group; otherwise TienRa is empty and Right is asked for
-            ' length -1.
+            ' When every group is zero, TienRa is set to "không " above so the amount reads
+            ' "Không đồng.".
             TienBangChu = sTienTam & Right(TienRa, Len(TienRa) - 1) & "đồng."
         End Function
 
@@ -450,7 +453,7 @@ Module ModuleBien
 
                     If n1 = 1 AndAlso n2 > 1 Then
 
-                        unitNumber = "một " + unitNumber
+                        unitNumber = "mốt " + unitNumber
 
                     ElseIf n1 = 5 AndAlso n2 > 0 Then
                         unitNumber = "lăm " + unitNumber
