@@ -20,13 +20,13 @@ Partial Public Class frmHoaDonNhap
                 txtDVT.Focus()
                 Exit Sub
             End If
-            If txtSL.Text <= 0 Then
+            If Val(txtSL.EditValue) <= 0 Then
                 MsgBox("Số lượng không hợp lệ")
                 txtSL.Focus()
                 Exit Sub
             End If
             If chkKM.Checked = False Then
-                If txtDonGia.Text <= 0 Then
+                If Val(txtDonGia.EditValue) <= 0 Then
                     MsgBox("Đơn giá không hợp lệ")
                     txtDonGia.Focus()
                     Exit Sub
@@ -171,8 +171,8 @@ Partial Public Class frmHoaDonNhap
         rptInHoaDonNhap.lblHoTenMua.Text = "Họ tên người bán hàng: " & txtNguoiBan.Text
         If da.Read Then
             rptInHoaDonNhap.lblDonViBan.Text = "Đơn vị bán hàng: " & da.GetString(0)
-            rptInHoaDonNhap.lblDiaChiBan.Text = "Địa chỉ: " & da.GetString(1)
-            rptInHoaDonNhap.lblDT.Text = "Điện thoại: " & da.GetString(2)
+            rptInHoaDonNhap.lblDiaChiBan.Text = "Địa chỉ: " & da(1).ToString()
+            rptInHoaDonNhap.lblDT.Text = "Điện thoại: " & da(2).ToString()
         Else
             rptInHoaDonNhap.lblDonViBan.Text = "Đơn vị bán hàng:"
             rptInHoaDonNhap.lblDiaChiBan.Text = "Địa chỉ:"

@@ -246,8 +246,8 @@ Partial Public Class frmChitietCongNoMua
             reader = clsdulieu.ExeCuteReader(scauhoi)
             If reader.Read Then
                 Reportpn.lblDonViBan.Text = "Đơn vị bán hàng: " & reader.GetString(0)
-                Reportpn.lblDiaChiBan.Text = "Địa chỉ: " & reader.GetString(1)
-                Reportpn.lblDT.Text = "Điện thoại: " & reader.GetString(2)
+                Reportpn.lblDiaChiBan.Text = "Địa chỉ: " & reader(1).ToString()
+                Reportpn.lblDT.Text = "Điện thoại: " & reader(2).ToString()
             Else
                 ' If the supplier code is not found, the labels print with empty values instead of
                 ' failing.
@@ -324,8 +324,8 @@ Partial Public Class frmChitietCongNoMua
             reader = clsdulieu.ExeCuteReader(scauhoi)
             If reader.Read Then
                 Reportpn.lblDonViBan.Text = "Đơn vị bán hàng: " & reader.GetString(0)
-                Reportpn.lblDiaChiBan.Text = "Địa chỉ: " & reader.GetString(1)
-                Reportpn.lblDT.Text = "Điện thoại: " & reader.GetString(2)
+                Reportpn.lblDiaChiBan.Text = "Địa chỉ: " & reader(1).ToString()
+                Reportpn.lblDT.Text = "Điện thoại: " & reader(2).ToString()
             Else
                 Reportpn.lblDonViBan.Text = "Đơn vị bán hàng:"
                 Reportpn.lblDiaChiBan.Text = "Địa chỉ:"

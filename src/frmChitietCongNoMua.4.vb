@@ -34,8 +34,8 @@ Partial Public Class frmChitietCongNoMua
         ' When the supplier is not found, the labels keep their captions with no values.
         If dr.Read Then
             MyReport.lblDonViBan.Text = "Đơn vị bán hàng: " & dr.GetString(0)
-            MyReport.lblDiaChiBan.Text = "Địa chỉ: " & dr.GetString(1)
-            MyReport.lblDT.Text = "Điện thoại: " & dr.GetString(2)
+            MyReport.lblDiaChiBan.Text = "Địa chỉ: " & dr(1).ToString()
+            MyReport.lblDT.Text = "Điện thoại: " & dr(2).ToString()
         Else
             MyReport.lblDonViBan.Text = "Đơn vị bán hàng:"
             MyReport.lblDiaChiBan.Text = "Địa chỉ:"

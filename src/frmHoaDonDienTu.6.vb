@@ -44,14 +44,14 @@ Partial Public Class frmHoaDonDienTu
         Dim stk, nganhang, hinhthuctt As String
         Dim tennganhangchuyen As String = ""
         Dim masothue As String
-        ' GetString throws on a NULL column, so all five customer fields must be non-null. If no
-        ' customer matches, every field is an empty string.
+        ' A NULL customer field is taken as an empty string. If no customer matches, every field is
+        ' an empty string.
         If dr.Read Then
-            masothue = dr.GetString(0)
-            diachi = dr.GetString(1)
-            dienthoai = dr.GetString(2)
-            stk = dr.GetString(3)
-            nganhang = dr.GetString(4)
+            masothue = dr(0).ToString()
+            diachi = dr(1).ToString()
+            dienthoai = dr(2).ToString()
+            stk = dr(3).ToString()
+            nganhang = dr(4).ToString()
         Else
             masothue = ""
             diachi = ""

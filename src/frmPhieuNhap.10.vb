@@ -35,8 +35,8 @@ Partial Public Class frmPhieuNhap
         ' captions with no values.
         If rd.Read = True Then
             xrpt.lblDonViBan.Text = "Đơn vị bán hàng: " & rd.GetString(0)
-            xrpt.lblDiaChiBan.Text = "Địa chỉ: " & rd.GetString(1)
-            xrpt.lblDT.Text = "Điện thoại: " & rd.GetString(2)
+            xrpt.lblDiaChiBan.Text = "Địa chỉ: " & rd(1).ToString()
+            xrpt.lblDT.Text = "Điện thoại: " & rd(2).ToString()
         Else
             xrpt.lblDonViBan.Text = "Đơn vị bán hàng:"
             xrpt.lblDiaChiBan.Text = "Địa chỉ:"
@@ -117,8 +117,8 @@ Partial Public Class frmPhieuNhap
         Dim rd As SqlClient.SqlDataReader = dt.ExeCuteReader(sql)
         If rd.Read = True Then
             xrpt.lblDonViBan.Text = "Đơn vị bán hàng: " & rd.GetString(0)
-            xrpt.lblDiaChiBan.Text = "Địa chỉ: " & rd.GetString(1)
-            xrpt.lblDienThoai.Text = "Điện thoại: " & rd.GetString(2)
+            xrpt.lblDiaChiBan.Text = "Địa chỉ: " & rd(1).ToString()
+            xrpt.lblDienThoai.Text = "Điện thoại: " & rd(2).ToString()
         Else
             xrpt.lblDonViBan.Text = "Đơn vị bán hàng:"
             xrpt.lblDiaChiBan.Text = "Địa chỉ:"

@@ -41,10 +41,10 @@ Partial Public Class frmPhieuThu
         ' The customer row overrides the address set from the form. If no customer matches, all
         ' four labels are left without values.
         If dtrkh.Read = True Then
-            rep.lblDiaChiNop.Text = "Địa chỉ: " & dtrkh.GetString(0)
-            rep.lblDTKH.Text = "Điện thoại: " & dtrkh.GetString(1)
-            rep.lblTK.Text = "Tài khoản: " & dtrkh.GetString(2)
-            rep.lblNganhang.Text = "Ngân hàng: " & dtrkh.GetString(3)
+            rep.lblDiaChiNop.Text = "Địa chỉ: " & dtrkh(0).ToString()
+            rep.lblDTKH.Text = "Điện thoại: " & dtrkh(1).ToString()
+            rep.lblTK.Text = "Tài khoản: " & dtrkh(2).ToString()
+            rep.lblNganhang.Text = "Ngân hàng: " & dtrkh(3).ToString()
         Else
             rep.lblDiaChiNop.Text = "Địa chỉ:"
             rep.lblDTKH.Text = "Điện thoại:"

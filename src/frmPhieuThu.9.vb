@@ -394,10 +394,10 @@ Partial Public Class frmPhieuThu
         sqlDataReader = clsdulieu.ExeCuteReader(sqlstring)
 
         If sqlDataReader.Read() Then
-            rp.lblDiaChiNop.Text = "Địa chỉ: " & sqlDataReader.GetString(0)
-            rp.lblDT.Text = "Điện thoại: " & sqlDataReader.GetString(1)
-            rp.lblTK.Text = "Tài khoản: " & sqlDataReader.GetString(2)
-            rp.lblNganhang.Text = "Ngân hàng: " & sqlDataReader.GetString(3)
+            rp.lblDiaChiNop.Text = "Địa chỉ: " & sqlDataReader(0).ToString()
+            rp.lblDT.Text = "Điện thoại: " & sqlDataReader(1).ToString()
+            rp.lblTK.Text = "Tài khoản: " & sqlDataReader(2).ToString()
+            rp.lblNganhang.Text = "Ngân hàng: " & sqlDataReader(3).ToString()
         Else
             rp.lblDiaChiNop.Text = "Địa chỉ:"
             rp.lblDT.Text = "Điện thoại:"

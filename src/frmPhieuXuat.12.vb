@@ -40,13 +40,13 @@ Partial Public Class frmPhieuXuat
         Dim sqlKH As String = "select tenkh, diachi, dienthoai, mst from tbl_khachhang where makh=N'" + Replace(Me.txtMaKH.Text, "'", "''") + "'"
         Dim drKH As SqlDataReader
         drKH = dl.ExeCuteReader(sqlKH)
-        ' GetString expects non-null text in all four columns. With no match, the labels keep only
-        ' their captions.
+        ' GetString expects non-null text in the name column; a NULL address, phone or tax code
+        ' prints empty. With no match, the labels keep only their captions.
         If drKH.Read = True Then
             lpP.lblDonViMua.Text = "Khách hàng: " + drKH.GetString(0)
-            lpP.lblDiachiKH.Text = "Địa chỉ: " + drKH.GetString(1)
-            lpP.lblDT.Text = "SĐT: " + drKH.GetString(2)
-            lpP.lblMSTKH.Text = "MST: " + drKH.GetString(3)
+            lpP.lblDiachiKH.Text = "Địa chỉ: " + drKH(1).ToString()
+            lpP.lblDT.Text = "SĐT: " + drKH(2).ToString()
+            lpP.lblMSTKH.Text = "MST: " + drKH(3).ToString()
         Else
             lpP.lblDonViMua.Text = "Khách hàng:"
             lpP.lblDiachiKH.Text = "Địa chỉ:"
@@ -137,9 +137,9 @@ Partial Public Class frmPhieuXuat
         drKH = dl.ExeCuteReader(sqlKH)
         If drKH.Read = True Then
             lpA5.lblDonViMua.Text = "Khách hàng: " + drKH.GetString(0)
-            lpA5.lblDiachiKH.Text = "Địa chỉ: " + drKH.GetString(1)
-            lpA5.lblDT.Text = "SĐT: " + drKH.GetString(2)
-            lpA5.lblMSTKH.Text = "MST: " + drKH.GetString(3)
+            lpA5.lblDiachiKH.Text = "Địa chỉ: " + drKH(1).ToString()
+            lpA5.lblDT.Text = "SĐT: " + drKH(2).ToString()
+            lpA5.lblMSTKH.Text = "MST: " + drKH(3).ToString()
         Else
             lpA5.lblDonViMua.Text = "Khách hàng:"
             lpA5.lblDiachiKH.Text = "Địa chỉ:"

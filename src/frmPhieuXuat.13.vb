@@ -52,9 +52,9 @@ Partial Public Class frmPhieuXuat
         ' only.
         If sqlReader.Read Then
             rp.lblDonViMua.Text = "Khách hàng: " & sqlReader.GetString(0)
-            rp.lblDiachiKH.Text = "Địa chỉ: " & sqlReader.GetString(1)
-            rp.lblDT.Text = "SĐT: " & sqlReader.GetString(2)
-            rp.lblMSTKH.Text = "MST: " & sqlReader.GetString(3)
+            rp.lblDiachiKH.Text = "Địa chỉ: " & sqlReader(1).ToString()
+            rp.lblDT.Text = "SĐT: " & sqlReader(2).ToString()
+            rp.lblMSTKH.Text = "MST: " & sqlReader(3).ToString()
         Else
             rp.lblDonViMua.Text = "Khách hàng:"
             rp.lblDiachiKH.Text = "Địa chỉ:"
@@ -147,9 +147,9 @@ Partial Public Class frmPhieuXuat
         sqlReader = duLieu.ExeCuteReader(sStr)
         If sqlReader.Read Then
             rp.lblDonViMua.Text = "Khách hàng: " & sqlReader.GetString(0)
-            rp.lblDiachiKH.Text = "Địa chỉ: " & sqlReader.GetString(1)
-            rp.lblDT.Text = "SĐT: " & sqlReader.GetString(2)
-            rp.lblMSTKH.Text = "MST: " & sqlReader.GetString(3)
+            rp.lblDiachiKH.Text = "Địa chỉ: " & sqlReader(1).ToString()
+            rp.lblDT.Text = "SĐT: " & sqlReader(2).ToString()
+            rp.lblMSTKH.Text = "MST: " & sqlReader(3).ToString()
         Else
             rp.lblDonViMua.Text = "Khách hàng:"
             rp.lblDiachiKH.Text = "Địa chỉ:"
