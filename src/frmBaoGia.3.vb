@@ -7,7 +7,7 @@ Partial Public Class frmBaoGia
     ''' <summary>
     ''' Fills the quote list and then the item grid for the focused quote. The checkbox takes
     ''' priority: when checked, only quotes dated today are listed, even if a date range is filled
-    ''' in. With both range boxes empty, all quotes are listed. Otherwise the range filter applies.
+    ''' in. With either range box empty, all quotes are listed. Otherwise the range filter applies.
     ''' </summary>
     Private Sub LoadPhieu()
         nhanflash = "Đang nạp dữ liệu..."
@@ -72,7 +72,7 @@ Partial Public Class frmBaoGia
                     "from dbo.tbl_baogia AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh " &
                     "where kh.makh=px.makh and CONVERT (VARCHAR(10), px.ngaylap, 101)=N'" & mangayd & "' " &
                     "order by px.id desc"
-        ElseIf dTuthang.Text = "" And dDenthang.Text = "" Then
+        ElseIf dTuthang.Text = "" Or dDenthang.Text = "" Then
             sql = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], kh.tenkh as [Đơn vị mua], px.tongtien as [Tổng tiền],ghichu as [Ghi chú], px.thang as [Tháng], px.nam as [Năm], px.makh as [Mã KH],px.id as [ID] " &
                     "from dbo.tbl_baogia AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh " &
                     "where kh.makh=px.makh " &
@@ -374,33 +374,34 @@ Partial Public Class frmBaoGia
     ''' </summary>
     Public Function ngaythaotac() As String
         Dim ngay, thang, nam As String
-        If Now.Day < 10 Then
+        Dim bayGio As Date = Now
+        If bayGio.Day < 10 Then
             Dim ngay0 As String = "0"
-            ngay = ngay0 & Now.Day
-        Else : ngay = Now.Day
+            ngay = ngay0 & bayGio.Day
+        Else : ngay = bayGio.Day
         End If
 
-        If Now.Month < 10 Then
+        If bayGio.Month < 10 Then
             Dim thang0 As String = "0"
-            thang = thang0 & Now.Month
-        Else : thang = Now.Month
+            thang = thang0 & bayGio.Month
+        Else : thang = bayGio.Month
         End If
-        nam = Now.Year
+        nam = bayGio.Year
         Dim timenow As String = (thang & "/" & ngay & "/" & nam)
 
-        If Now.Hour < 10 Then
-            timenow = timenow & " 0" & Now.Hour
-        Else : timenow = timenow & " " & Now.Hour
+        If bayGio.Hour < 10 Then
+            timenow = timenow & " 0" & bayGio.Hour
+        Else : timenow = timenow & " " & bayGio.Hour
         End If
 
-        If Now.Minute < 10 Then
-            timenow = timenow & ":0" & Now.Minute
-        Else : timenow = timenow & ":" & Now.Minute
+        If bayGio.Minute < 10 Then
+            timenow = timenow & ":0" & bayGio.Minute
+        Else : timenow = timenow & ":" & bayGio.Minute
         End If
 
-        If Now.Second < 10 Then
-            timenow = timenow & ":0" & Now.Second
-        Else : timenow = timenow & ":" & Now.Second
+        If bayGio.Second < 10 Then
+            timenow = timenow & ":0" & bayGio.Second
+        Else : timenow = timenow & ":" & bayGio.Second
         End If
         Return timenow
     End Function

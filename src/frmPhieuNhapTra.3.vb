@@ -32,8 +32,8 @@ Partial Public Class frmPhieuNhapTra
         If chkThang.Checked Then
             sql = "select pn.sophieu as [Số phiếu], pn.ngaylap as [Ngày lập], kh.tenkh as [Đơn vị trả], pn.tongtien as [Tổng tiền], pn.thang as [Tháng], pn.nam as [Năm], pn.makh as [makh],pn.id as [ID], pn.manv as [Mã NV] from tbl_phieunhaptra pn, tbl_khachhang kh where kh.makh=pn.makh and pn.thang=" & Now.Date.Month & " and pn.nam=" & Now.Date.Year & " order by pn.id " & sap
         Else
-            ' Both pickers blank means all receipts with no date filter.
-            If dTuthang.Text = "" And dDenthang.Text = "" Then
+            ' Either picker blank means all receipts with no date filter.
+            If dTuthang.Text = "" Or dDenthang.Text = "" Then
                 sql = "select pn.sophieu as [Số phiếu], pn.ngaylap as [Ngày lập], kh.tenkh as [Đơn vị trả], pn.tongtien as [Tổng tiền], pn.thang as [Tháng], pn.nam as [Năm], pn.makh as [makh],pn.id as [ID], pn.manv as [Mã NV] from tbl_phieunhaptra pn, tbl_khachhang kh where kh.makh=pn.makh order by pn.id " & sap
             Else
                 sql = "select pn.sophieu as [Số phiếu], pn.ngaylap as [Ngày lập], kh.tenkh as [Đơn vị trả], pn.tongtien as [Tổng tiền], pn.thang as [Tháng], pn.nam as [Năm], pn.makh as [makh],pn.id as [ID], pn.manv as [Mã NV] from tbl_phieunhaptra pn, tbl_khachhang kh where kh.makh=pn.makh and pn.ngaylap BETWEEN '" & tu_ngay & "' and '" & den_ngay & "' order by pn.id " & sap
