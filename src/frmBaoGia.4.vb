@@ -64,7 +64,7 @@ Partial Public Class frmBaoGia
                     dongia = GridView2.GetRowCellValue(i, "Đơn giá")
                     sl = GridView2.GetRowCellValue(i, "SL")
                     thanhtien = GridView2.GetRowCellValue(i, "Thành tiền")
-                    sql = "insert into tbl_ctbaogia values(" & Val(txtID.Text) & ",N'" & Replace(tenhang, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(serial, "'", "''") & "'," & sl & "," & Replace(dongia, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & i + 1 & ")"
+                    sql = "insert into tbl_ctbaogia values(" & Val(txtID.Text) & ",N'" & Replace(tenhang, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(serial, "'", "''") & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & i + 1 & ")"
                     d.ExeCuteNonquery(sql)
                     strcapnhatmoi &= " Mã MH: " & tenhang & " Serial: " & serial & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien
                 Next
@@ -132,7 +132,7 @@ Partial Public Class frmBaoGia
                     dongia = GridView2.GetRowCellValue(i, "Đơn giá")
                     sl = GridView2.GetRowCellValue(i, "SL")
                     thanhtien = GridView2.GetRowCellValue(i, "Thành tiền")
-                    sql = "insert into tbl_ctbaogia values(" & Val(txtID.Text) & ",N'" & Replace(tenhang, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(serial, "'", "''") & "'," & sl & "," & Replace(dongia, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & i + 1 & ")"
+                    sql = "insert into tbl_ctbaogia values(" & Val(txtID.Text) & ",N'" & Replace(tenhang, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(serial, "'", "''") & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & i + 1 & ")"
                     d.ExeCuteNonquery(sql)
                     strcapnhatmoi &= " Mã MH: " & tenhang & " Serial: " & serial & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien
                 Next
@@ -211,6 +211,7 @@ Partial Public Class frmBaoGia
             Dim thanhtien, dongia As Double
             Dim idct As Integer
             Dim sl, tongtien As Double
+            tongtien = GridView2.Columns(7).SummaryItem.SummaryValue
             strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & .dNgayLap.Text & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(tongtien, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & .dNgayLap.DateTime.Year & " ["
             For i As Integer = 0 To GridView2.RowCount - 1
                 tenhang = GridView2.GetRowCellValue(i, "Mã MH")
