@@ -45,7 +45,7 @@ Partial Public Class frmBaoGia
             End If
         Else
             If MsgBoxResult.Yes = MsgBox("Bạn có chắc xóa phiếu báo giá này không?", MsgBoxStyle.YesNo) Then
-                Dim tientra As Double
+                Dim tientra As Double = TongTienCT()
 
                 Dim cd As New ClsDuLieu
                 Dim strsql, ngs As String
@@ -125,6 +125,7 @@ Partial Public Class frmBaoGia
                     ns = GridView1.GetRowCellValue(indext, "Năm")
                     MoButtonP(True, False, False, True, True, True)
                     LoadCTP(Val(txtID.Text))
+                    tientra = TongTienCT()
                     ' The log text is rebuilt for the quote now shown, so a later action starts
                     ' from its state rather than the deleted one's.
                     strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & dNgayLap.Text & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(tientra, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & " ["
@@ -399,5 +400,13 @@ Partial Public Class frmBaoGia
             txtMaKH.Focus()
         End If
     End Sub
+
+    Private Function TongTienCT() As Double
+        Dim tong As Double = 0
+        For i = 0 To GridView2.RowCount - 1
+            tong = tong + CDbl(GridView2.GetRowCellValue(i, "Thành tiền"))
+        Next
+        Return tong
+    End Function
 
 End Class
