@@ -201,11 +201,10 @@ Partial Public Class frmBaoGia
             Dim sl As Integer = CInt(Val(txtSL.EditValue))
 
             GridView2.SetRowCellValue(indextct, GridView2.Columns(4), txtSeriAll.Text)
-            GridView2.SetRowCellValue(indextct, GridView2.Columns(5), Val(txtSL.EditValue))
+            GridView2.SetRowCellValue(indextct, GridView2.Columns(5), sl)
             GridView2.SetRowCellValue(indextct, GridView2.Columns(6), Val(txtDonGia.EditValue))
-            ' txtTT already holds SL × price, because the two TextChanged handlers keep it up to
-            ' date.
-            GridView2.SetRowCellValue(indextct, GridView2.Columns(7), Val(txtTT.EditValue))
+            ' The total uses the rounded quantity, as the add path does.
+            GridView2.SetRowCellValue(indextct, GridView2.Columns(7), sl * Val(txtDonGia.EditValue))
             GridView2.UpdateCurrentRow()
             GridView2.UpdateSummary()
 
@@ -340,8 +339,8 @@ Partial Public Class frmBaoGia
         ' If no customer matches, only the label captions are printed.
         If rd.Read = True Then
             rep.lblDonViMua.Text = "Khách hàng: " & rd.GetString(0)
-            rep.lblDiachiKH.Text = "Địa chỉ: " & rd.GetString(1)
-            rep.lblDT.Text = "Điện thoại: " & rd.GetString(2)
+            rep.lblDiachiKH.Text = "Địa chỉ: " & rd(1).ToString()
+            rep.lblDT.Text = "Điện thoại: " & rd(2).ToString()
         Else
             rep.lblDonViMua.Text = "Khách hàng:"
             rep.lblDiachiKH.Text = ""
