@@ -204,30 +204,30 @@ Public Class frmBophan
         Dim strn, sngay, sthang As String
         Dim ngay As Date = Date.Now()
         If ngay.Day < 10 Then
-            sngay = "0" & Date.Now.Day
+            sngay = "0" & ngay.Day
         Else
-            sngay = Date.Now.Day
+            sngay = ngay.Day
         End If
-        If Date.Now.Month < 10 Then
-            sthang = "0" & Date.Now.Month
+        If ngay.Month < 10 Then
+            sthang = "0" & ngay.Month
         Else
-            sthang = Date.Now.Month
+            sthang = ngay.Month
         End If
-        strn = sthang & "/" & sngay & "/" & Date.Now.Year
-        If Date.Now.Hour < 10 Then
-            strn = strn & " 0" & Date.Now.Hour
+        strn = sthang & "/" & sngay & "/" & ngay.Year
+        If ngay.Hour < 10 Then
+            strn = strn & " 0" & ngay.Hour
         Else
-            strn = strn & " " & Date.Now.Hour
+            strn = strn & " " & ngay.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            strn = strn & ":0" & Date.Now.Minute
+        If ngay.Minute < 10 Then
+            strn = strn & ":0" & ngay.Minute
         Else
-            strn = strn & ":" & Date.Now.Minute
+            strn = strn & ":" & ngay.Minute
         End If
-        If Date.Now.Second < 10 Then
-            strn = strn & ":0" & Date.Now.Second
+        If ngay.Second < 10 Then
+            strn = strn & ":0" & ngay.Second
         Else
-            strn = strn & ":" & Date.Now.Second
+            strn = strn & ":" & ngay.Second
         End If
 
         Return strn
@@ -443,7 +443,7 @@ Public Class frmBophan
     End Sub
 
     Private Sub GridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView1.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And bienchonloai <> "" Then
             cmdChon_Click(sender, e)
         End If
     End Sub
@@ -559,12 +559,12 @@ Public Class frmBophan
         If Now.Day < 10 Then
             sngay = "0" & Now.Day
         Else
-            sngay = Str(Now.Day)
+            sngay = Now.Day.ToString()
         End If
         If Now.Month < 10 Then
             sthang = "0" & Now.Month
         Else
-            sthang = Str(Now.Month)
+            sthang = Now.Month.ToString()
         End If
         rpDS.lblDonVi.Text = ts_tendonvi
         rpDS.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
@@ -588,7 +588,7 @@ Public Class frmBophan
         customSqlQuery.Sql = strsql
         sqlDataSource1.Queries.Add(customSqlQuery)
 
-        rpDS.FilterString = Me.GridView1.FilterPanelText
+        rpDS.FilterString = Me.GridView1.ActiveFilterString
 
         rpDS.DataSource = sqlDataSource1
         rpDS.DataMember = "CustomSqlQuery"

@@ -432,12 +432,12 @@ Public Class frmDuyetPhieuChi
         If Now.Day < 10 Then
             ngay = "0" & Now.Day
         Else
-            ngay = Str(Now.Day)
+            ngay = CStr(Now.Day)
         End If
         If Now.Month < 10 Then
             thang = "0" & Now.Month
         Else
-            thang = Str(Now.Month)
+            thang = CStr(Now.Month)
         End If
         ' Set nhay the tren treport
         danhsachDV.lblDonVi.Text = ts_tendonvi
@@ -529,8 +529,8 @@ Public Class frmDuyetPhieuChi
 
         customSql.Sql = strSQL
         sqlDataSource.Queries.Add(customSql)
-        ' Passes the grid's filter text so the report shows the same subset as the grid.
-        danhsachDV.FilterString = GridView1.FilterPanelText
+        ' Passes the grid's active filter so the report shows the same subset as the grid.
+        danhsachDV.FilterString = GridView1.ActiveFilterString
         danhsachDV.DataSource = sqlDataSource
         danhsachDV.DataMember = "CustomSqlQuery"
 

@@ -542,7 +542,7 @@ Public Class frmNhapXuatTon
             Sqlquary.Name = "CustomSqlQuery"
             Sqlquary.Sql = sql
             sqlDatasource.Queries.Add(Sqlquary)
-            xtNhapXuatTon.FilterString = GridView1.FilterPanelText
+            xtNhapXuatTon.FilterString = GridView1.ActiveFilterString
             xtNhapXuatTon.DataSource = sqlDatasource
             xtNhapXuatTon.DataMember = "CustomSqlQuery"
             xtNhapXuatTon.CreateDocument()

@@ -759,8 +759,8 @@ Public Class frmThongKeHDBan
                 End If
                 customSqlQuery1.Sql = sqlstring
                 sqlDataSource1.Queries.Add(customSqlQuery1)
-                ' The report is given the text of the grid's filter panel as its FilterString.
-                rp.FilterString = GridView1.FilterPanelText
+                ' The report is given the grid's active filter as its FilterString.
+                rp.FilterString = GridView1.ActiveFilterString
                 rp.DataSource = sqlDataSource1
                 rp.DataMember = "vThongKeBanRaPhieu"
                 rp.lblDonVi.Text = ts_tendonvi
@@ -813,7 +813,7 @@ Public Class frmThongKeHDBan
                 End If
                 customSqlQuery1.Sql = sqlstring
                 sqlDataSource1.Queries.Add(customSqlQuery1)
-                rp.FilterString = GridView2.FilterPanelText
+                rp.FilterString = GridView2.ActiveFilterString
                 rp.DataSource = sqlDataSource1
                 rp.DataMember = "vThongKeBanRaGroupPhieu"
                 rp.lblDonVi.Text = ts_tendonvi
@@ -863,7 +863,7 @@ Public Class frmThongKeHDBan
                 End If
                 customSqlQuery1.Sql = sqlstring
                 sqlDataSource1.Queries.Add(customSqlQuery1)
-                rp.FilterString = GridView3.FilterPanelText
+                rp.FilterString = GridView3.ActiveFilterString
                 rp.DataSource = sqlDataSource1
                 rp.DataMember = "vThongKeBanRaChiTiet"
                 rp.lblDonVi.Text = ts_tendonvi

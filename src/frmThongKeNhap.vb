@@ -783,7 +783,7 @@ Public Class frmThongKeNhap
                 rpQuery.Sql = strsql
                 rpDs.Queries.Add(rpQuery)
                 rpt.DataSource = rpDs
-                rpt.FilterString = GridView1.FilterPanelText
+                rpt.FilterString = GridView1.ActiveFilterString
                 rpt.DataMember = "vThongKeNhapPhieu"
 
                 rpt.lblDonVi.Text = ts_tendonvi
@@ -853,7 +853,7 @@ Public Class frmThongKeNhap
                 rpQueryg.Sql = strsql
                 rpDsg.Queries.Add(rpQueryg)
                 rptg.DataSource = rpDsg
-                rptg.FilterString = GridView2.FilterPanelText
+                rptg.FilterString = GridView2.ActiveFilterString
                 rptg.DataMember = "vThongKeMuaVaoGroupPhieu"
 
                 rptg.lblDonVi.Text = ts_tendonvi
@@ -917,7 +917,7 @@ Public Class frmThongKeNhap
                 rpQuery.Sql = strsql
                 rpDs.Queries.Add(rpQuery)
                 rptct.DataSource = rpDs
-                rptct.FilterString = GridView3.FilterPanelText
+                rptct.FilterString = GridView3.ActiveFilterString
                 rptct.DataMember = "vThongKeMuaVaoChiTiet"
 
                 rptct.lblDonVi.Text = ts_tendonvi

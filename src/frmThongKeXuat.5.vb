@@ -84,7 +84,7 @@ Partial Public Class frmThongKeXuat
                 rpDataSource.Queries.Add(query)
                 '-- Lưu nguồn dữ liệu vào báo cáo
                 rpTKPXK.DataSource = rpDataSource
-                rpTKPXK.FilterString = GridView1.FilterPanelText
+                rpTKPXK.FilterString = GridView1.ActiveFilterString
 
                 rpTKPXK.DataMember = "vThongKeXuatPhieu"
 
@@ -171,7 +171,7 @@ Partial Public Class frmThongKeXuat
                 rpDataSource2.Queries.Add(query2)
                 '-- Lưu nguồn dữ liệu vào báo cáo
                 rpTKPXK.DataSource = rpDataSource2
-                rpTKPXK.FilterString = GridView2.FilterPanelText
+                rpTKPXK.FilterString = GridView2.ActiveFilterString
 
                 rpTKPXK.DataMember = "vThongKeXuatGroupPhieu"
 
@@ -259,7 +259,7 @@ Partial Public Class frmThongKeXuat
                 rpDataSource3.Queries.Add(query3)
                 '-- Lưu nguồn dữ liệu vào báo cáo
                 rpTKPXK.DataSource = rpDataSource3
-                rpTKPXK.FilterString = GridView3.FilterPanelText
+                rpTKPXK.FilterString = GridView3.ActiveFilterString
 
                 rpTKPXK.DataMember = "vThongKeXuatChiTiet"
 

@@ -11,13 +11,13 @@ Public Class rpCTNoKhachHangTungPhieu
         If Now.Day < 10 Then
             strngay = "0" & Now.Day
         Else
-            strngay = Str(Now.Day)
+            strngay = CStr(Now.Day)
 
         End If
         If Now.Month < 10 Then
             strthang = "0" & Now.Month
         Else
-            strthang = Str(Now.Month)
+            strthang = CStr(Now.Month)
         End If
         lblDonVi.Text = ts_tendonvi
         lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
