@@ -44,6 +44,7 @@ Partial Public Class frmCaiDatThamSo
         ' and the save is allowed.
         sSQL = "select trukhohang,trukhohd,rangbuottienmat,sdhddt,trunotheophieu,amkho,tinhgiabinhquan,thangdausd from tbl_confighethong"
         rs = dt.ExeCuteReader(sSQL)
+        Try
         If rs.Read = True Then
             ' These checks do not stop at the first mismatch. Every differing option shows its own
             ' message, and focus ends on the last one that differs. The stored value is compared
@@ -91,7 +92,9 @@ Partial Public Class frmCaiDatThamSo
                 kiemtratextRong = True
             End If
         End If
-        rs.Close()
+        Finally
+            rs.Close()
+        End Try
         Return kiemtratextRong
     End Function
 
@@ -104,32 +107,33 @@ Partial Public Class frmCaiDatThamSo
         Dim ngay As String
         Dim thang As String
         Dim namTT As String
-        If Date.Now.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+        Dim hientai As Date = Date.Now
+        If hientai.Day < 10 Then
+            ngay = "0" & hientai.Day
         Else
-            ngay = Date.Now.Day
+            ngay = hientai.Day
         End If
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If hientai.Month < 10 Then
+            thang = "0" & hientai.Month
         Else
-            thang = Date.Now.Month
+            thang = hientai.Month
         End If
-        namTT = thang & "/" & ngay & "/" & Date.Now.Year
-        If Date.Now.Hour < 10 Then
-            namTT = namTT & " " & "0" & Date.Now.Hour
+        namTT = thang & "/" & ngay & "/" & hientai.Year
+        If hientai.Hour < 10 Then
+            namTT = namTT & " " & "0" & hientai.Hour
         Else
-            namTT = namTT & " " & Date.Now.Hour
+            namTT = namTT & " " & hientai.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            namTT = namTT & ":" & "0" & Date.Now.Minute
+        If hientai.Minute < 10 Then
+            namTT = namTT & ":" & "0" & hientai.Minute
         Else
-            namTT = namTT & ":" & Date.Now.Minute
+            namTT = namTT & ":" & hientai.Minute
         End If
 
-        If Date.Now.Second < 10 Then
-            namTT = namTT & ":" & "0" & Date.Now.Second
+        If hientai.Second < 10 Then
+            namTT = namTT & ":" & "0" & hientai.Second
         Else
-            namTT = namTT & ":" & Date.Now.Second
+            namTT = namTT & ":" & hientai.Second
         End If
         Return namTT
     End Function

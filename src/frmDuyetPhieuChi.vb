@@ -201,39 +201,40 @@ Public Class frmDuyetPhieuChi
     ''' hour 9, minute 5, second 7 gives " 09:05:07" after the date.
     ''' </summary>
     Public Function ngaythaotac() As String
+        Dim hientai As Date = Now
         'date manipulations
         Dim ngaythem As String
 
         Dim ngay, thang As String
         'xu ly ngay
-        If Date.Now.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+        If hientai.Day < 10 Then
+            ngay = "0" & hientai.Day
         Else
-            ngay = Date.Now.Day
+            ngay = hientai.Day
         End If
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If hientai.Month < 10 Then
+            thang = "0" & hientai.Month
         Else
-            thang = Date.Now.Month
+            thang = hientai.Month
         End If
-        ngaythem = thang & "/" & ngay & "/" & Date.Now.Year
+        ngaythem = thang & "/" & ngay & "/" & hientai.Year
         'gio
-        If Date.Now.Hour < 10 Then
-            ngaythem = ngaythem & " 0" & Date.Now.Hour
+        If hientai.Hour < 10 Then
+            ngaythem = ngaythem & " 0" & hientai.Hour
         Else
-            ngaythem = ngaythem & " " & Date.Now.Hour
+            ngaythem = ngaythem & " " & hientai.Hour
         End If
         'phut
-        If Date.Now.Minute < 10 Then
-            ngaythem = ngaythem & ":0" & Date.Now.Minute
+        If hientai.Minute < 10 Then
+            ngaythem = ngaythem & ":0" & hientai.Minute
         Else
-            ngaythem = ngaythem & ":" & Date.Now.Minute
+            ngaythem = ngaythem & ":" & hientai.Minute
         End If
         'giay
-        If Date.Now.Second < 10 Then
-            ngaythem = ngaythem & ":0" & Date.Now.Second
+        If hientai.Second < 10 Then
+            ngaythem = ngaythem & ":0" & hientai.Second
         Else
-            ngaythem = ngaythem & ":" & Date.Now.Second
+            ngaythem = ngaythem & ":" & hientai.Second
         End If
 
         Return ngaythem

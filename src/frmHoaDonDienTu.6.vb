@@ -74,11 +74,12 @@ Partial Public Class frmHoaDonDienTu
         End If
         Dim Amount As Double
         Dim xml As String
+        Dim bayGio As Date = Date.Now
         ' The key is the current time to the second, and its parts are not zero-padded.
         ' KindOfService carries the invoice month.
         xml = "<Invoices>" & _
                     "<Inv>" & _
-                    "<key>" & Date.Now.Year & Date.Now.Month & Date.Now.Day & Date.Now.Hour & Date.Now.Minute & Date.Now.Second & _
+                    "<key>" & bayGio.Year & bayGio.Month & bayGio.Day & bayGio.Hour & bayGio.Minute & bayGio.Second & _
                     "</key><Invoice>" & _
                     "<CusCode>" & txtMaKH.Text & "</CusCode>" & _
                     "<CusName>" & txtTenKH.Text & "</CusName>" & _

@@ -96,34 +96,35 @@ Public Class frmKetChuyen
     ''' Hour runs 0 to 23. The log insert quotes it as text.
     ''' </summary>
     Public Function ngaythaotac() As String
+        Dim hientai As Date = Now
         Dim ngay As String
         Dim thang As String
         Dim nam As String
-        If Date.Now.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+        If hientai.Day < 10 Then
+            ngay = "0" & hientai.Day
         Else
-            ngay = Date.Now.Day
+            ngay = hientai.Day
         End If
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If hientai.Month < 10 Then
+            thang = "0" & hientai.Month
         Else
-            thang = Date.Now.Month
+            thang = hientai.Month
         End If
-        nam = thang & "/" & ngay & "/" & Date.Now.Year
-        If Date.Now.Hour < 10 Then
-            nam = nam + " 0" & Date.Now.Hour
+        nam = thang & "/" & ngay & "/" & hientai.Year
+        If hientai.Hour < 10 Then
+            nam = nam + " 0" & hientai.Hour
         Else
-            nam = nam + " " & Date.Now.Hour
+            nam = nam + " " & hientai.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            nam = nam + ":0" & Date.Now.Minute
+        If hientai.Minute < 10 Then
+            nam = nam + ":0" & hientai.Minute
         Else
-            nam = nam + ":" & Date.Now.Minute
+            nam = nam + ":" & hientai.Minute
         End If
-        If Date.Now.Second < 10 Then
-            nam = nam + ":0" & Date.Now.Second
+        If hientai.Second < 10 Then
+            nam = nam + ":0" & hientai.Second
         Else
-            nam = nam + ":" & Date.Now.Second
+            nam = nam + ":" & hientai.Second
         End If
         Return nam
     End Function

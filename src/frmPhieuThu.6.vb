@@ -32,20 +32,21 @@ Partial Public Class frmPhieuThu
         ' Builds the voucher timestamp as MM/dd/yyyy HH:mm:ss, with the date from the picker and
         ' the time from the clock. Day 5, month 3, saved at 9:07:03, gives "03/05/yyyy 09:07:03".
         ngayls = strmonth & "/" & strday & "/" & dNgayLap.DateTime.Year
-        If DateTime.Now.Hour < 10 Then
-            ngayls = ngayls & " " & "0" & CStr(DateTime.Now.Hour)
+        Dim hientai As Date = Now
+        If hientai.Hour < 10 Then
+            ngayls = ngayls & " " & "0" & CStr(hientai.Hour)
         Else
-            ngayls = ngayls & " " & CStr(DateTime.Now.Hour)
+            ngayls = ngayls & " " & CStr(hientai.Hour)
         End If
-        If DateTime.Now.Minute < 10 Then
-            ngayls = ngayls & ":" & "0" & CStr(DateTime.Now.Minute)
+        If hientai.Minute < 10 Then
+            ngayls = ngayls & ":" & "0" & CStr(hientai.Minute)
         Else
-            ngayls = ngayls & ":" & CStr(DateTime.Now.Minute)
+            ngayls = ngayls & ":" & CStr(hientai.Minute)
         End If
-        If DateTime.Now.Second < 10 Then
-            ngayls = ngayls & ":" & "0" & CStr(DateTime.Now.Second)
+        If hientai.Second < 10 Then
+            ngayls = ngayls & ":" & "0" & CStr(hientai.Second)
         Else
-            ngayls = ngayls & ":" & CStr(DateTime.Now.Second)
+            ngayls = ngayls & ":" & CStr(hientai.Second)
         End If
         If chkThukhac.Checked = False Then
             thukhac = 0

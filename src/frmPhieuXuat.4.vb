@@ -278,38 +278,39 @@ Partial Public Class frmPhieuXuat
     ''' the year and " 09:05:07".
     ''' </summary>
     Public Function ngaythaotac() As String
+        Dim hientai As Date = Now
         Dim nt As String
         Dim ngay As String
         Dim thang As String
-        If Date.Now.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+        If hientai.Day < 10 Then
+            ngay = "0" & hientai.Day
         Else
-            ngay = Date.Now.Day
+            ngay = hientai.Day
         End If
 
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If hientai.Month < 10 Then
+            thang = "0" & hientai.Month
         Else
-            thang = Date.Now.Month
+            thang = hientai.Month
         End If
-        nt = thang & "/" & ngay & "/" & Date.Now.Year
+        nt = thang & "/" & ngay & "/" & hientai.Year
         ' Hours are padded to two digits, so midnight reads " 00".
-        If Date.Now.Hour < 10 Then
-            nt = nt & " 0" & Date.Now.Hour
+        If hientai.Hour < 10 Then
+            nt = nt & " 0" & hientai.Hour
         Else
-            nt = nt & " " & Date.Now.Hour
+            nt = nt & " " & hientai.Hour
         End If
 
-        If Date.Now.Minute < 10 Then
-            nt = nt & ":0" & Date.Now.Minute
+        If hientai.Minute < 10 Then
+            nt = nt & ":0" & hientai.Minute
         Else
-            nt = nt & ":" & Date.Now.Minute
+            nt = nt & ":" & hientai.Minute
         End If
 
-        If Date.Now.Second < 10 Then
-            nt = nt & ":0" & Date.Now.Second
+        If hientai.Second < 10 Then
+            nt = nt & ":0" & hientai.Second
         Else
-            nt = nt & ":" & Date.Now.Second
+            nt = nt & ":" & hientai.Second
         End If
 
         Return nt

@@ -44,20 +44,21 @@ Partial Public Class frmPhieuXuat
         End If
         Dim dmy As String() = {mm, "/", dd, "/", dNgayLap.DateTime.Year}
         mmddyy = String.Concat(dmy)
-        If Now.Hour < 10 Then
-            mmddyy = mmddyy & " 0" & Now.Hour
+        Dim hientai As Date = Now
+        If hientai.Hour < 10 Then
+            mmddyy = mmddyy & " 0" & hientai.Hour
         Else
-            mmddyy = mmddyy & " " & Now.Hour
+            mmddyy = mmddyy & " " & hientai.Hour
         End If
-        If Now.Minute < 10 Then
-            mmddyy = mmddyy & ":0" & Now.Minute
+        If hientai.Minute < 10 Then
+            mmddyy = mmddyy & ":0" & hientai.Minute
         Else
-            mmddyy = mmddyy & ":" & Now.Minute
+            mmddyy = mmddyy & ":" & hientai.Minute
         End If
-        If Now.Second < 10 Then
-            mmddyy = mmddyy & ":0" & Now.Second
+        If hientai.Second < 10 Then
+            mmddyy = mmddyy & ":0" & hientai.Second
         Else
-            mmddyy = mmddyy & ":" & Now.Second
+            mmddyy = mmddyy & ":" & hientai.Second
         End If
 
         If moi = True Then

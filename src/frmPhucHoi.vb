@@ -69,35 +69,36 @@ Public Class frmPhucHoi
     ''' digits, e.g. month 3, day 7, 9:05:02 gives 03/07/year 09:05:02.
     ''' </summary>
     Public Function ngaythaotac() As String
+        Dim hientai As Date = Now
         Dim ngay As String
         Dim thang As String
         Dim gio As String
 
-        If Date.Now.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+        If hientai.Day < 10 Then
+            ngay = "0" & hientai.Day
         Else
-            ngay = Date.Now.Day
+            ngay = hientai.Day
         End If
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If hientai.Month < 10 Then
+            thang = "0" & hientai.Month
         Else
-            thang = Date.Now.Month
+            thang = hientai.Month
         End If
-        gio = thang & "/" & ngay & "/" & Date.Now.Year
-        If Date.Now.Hour < 10 Then
-            gio = gio & " 0" & Date.Now.Hour
+        gio = thang & "/" & ngay & "/" & hientai.Year
+        If hientai.Hour < 10 Then
+            gio = gio & " 0" & hientai.Hour
         Else
-            gio = gio & " " & Date.Now.Hour
+            gio = gio & " " & hientai.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            gio = gio & ":0" & Date.Now.Minute
+        If hientai.Minute < 10 Then
+            gio = gio & ":0" & hientai.Minute
         Else
-            gio = gio & ":" & Date.Now.Minute
+            gio = gio & ":" & hientai.Minute
         End If
-        If Date.Now.Second < 10 Then
-            gio = gio & ":0" & Date.Now.Second
+        If hientai.Second < 10 Then
+            gio = gio & ":0" & hientai.Second
         Else
-            gio = gio & ":" & Date.Now.Second
+            gio = gio & ":" & hientai.Second
         End If
         Return gio
     End Function

@@ -253,32 +253,33 @@ Public Class frmTienMatDauKy
     ''' timestamp audit rows.
     ''' </summary>
     Public Function ngaythaotac() As String
+        Dim hientai As Date = Now
         Dim nhat, thangtt As String
-        If Date.Now.Day < 10 Then
-            nhat = "0" & Date.Now.Day
+        If hientai.Day < 10 Then
+            nhat = "0" & hientai.Day
         Else
-            nhat = Date.Now.Day
+            nhat = hientai.Day
         End If
-        If Date.Now.Month < 10 Then
-            thangtt = "0" & Date.Now.Month
+        If hientai.Month < 10 Then
+            thangtt = "0" & hientai.Month
         Else
-            thangtt = Date.Now.Month
+            thangtt = hientai.Month
         End If
-        ngaythaotac = thangtt & "/" & nhat & "/" & Date.Now.Year
-        If Date.Now.Hour < 10 Then
-            ngaythaotac = ngaythaotac & " 0" & Date.Now.Hour
+        ngaythaotac = thangtt & "/" & nhat & "/" & hientai.Year
+        If hientai.Hour < 10 Then
+            ngaythaotac = ngaythaotac & " 0" & hientai.Hour
         Else
-            ngaythaotac = ngaythaotac & " " & Date.Now.Hour
+            ngaythaotac = ngaythaotac & " " & hientai.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            ngaythaotac = ngaythaotac & ":0" & Date.Now.Minute
+        If hientai.Minute < 10 Then
+            ngaythaotac = ngaythaotac & ":0" & hientai.Minute
         Else
-            ngaythaotac = ngaythaotac & ":" & Date.Now.Minute
+            ngaythaotac = ngaythaotac & ":" & hientai.Minute
         End If
-        If Date.Now.Second < 10 Then
-            ngaythaotac = ngaythaotac & ":0" & Date.Now.Second
+        If hientai.Second < 10 Then
+            ngaythaotac = ngaythaotac & ":0" & hientai.Second
         Else
-            ngaythaotac = ngaythaotac & ":" & Date.Now.Second
+            ngaythaotac = ngaythaotac & ":" & hientai.Second
         End If
     End Function
     Private Sub cmdLuu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLuu.Click

@@ -246,26 +246,27 @@ Public Class frmTonDauKy
 
 
     Function ngaythaotac() As String
+        Dim hientai As Date = Now
         Dim t, n, nam As String
-        If Now.Day < 10 Then n = "0" & Now.Day Else n = Now.Day
-        If Now.Month < 10 Then t = "0" & Now.Month Else t = Now.Month
-        nam = t & "/" & n & "/" & Now.Year
-        If Now.Hour < 10 Then
-            nam = nam & " 0" & Now.Hour
+        If hientai.Day < 10 Then n = "0" & hientai.Day Else n = hientai.Day
+        If hientai.Month < 10 Then t = "0" & hientai.Month Else t = hientai.Month
+        nam = t & "/" & n & "/" & hientai.Year
+        If hientai.Hour < 10 Then
+            nam = nam & " 0" & hientai.Hour
         Else
-            nam = nam & " " & Now.Hour
+            nam = nam & " " & hientai.Hour
         End If
 
-        If Now.Minute < 10 Then
-            nam = nam & ":0" & Now.Minute
+        If hientai.Minute < 10 Then
+            nam = nam & ":0" & hientai.Minute
         Else
-            nam = nam & ":" & Now.Minute
+            nam = nam & ":" & hientai.Minute
         End If
 
-        If Now.Second < 10 Then
-            nam = nam & ":0" & Now.Second
+        If hientai.Second < 10 Then
+            nam = nam & ":0" & hientai.Second
         Else
-            nam = nam & ":" & Now.Second
+            nam = nam & ":" & hientai.Second
         End If
         Return nam
     End Function

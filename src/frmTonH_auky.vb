@@ -346,38 +346,39 @@ Public Class frmTonHĐauky
     ''' At 9:05:03 the time part is "09:05:03". It is inserted as a quoted literal into tbl_nhatky.
     ''' </summary>
     Public Function ngaythaotac() As String
+        Dim hientai As Date = Now
         Dim t, ngay, thang As String
 
-        If Date.Now.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+        If hientai.Day < 10 Then
+            ngay = "0" & hientai.Day
         Else
-            ngay = Date.Now.Day
+            ngay = hientai.Day
         End If
 
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If hientai.Month < 10 Then
+            thang = "0" & hientai.Month
         Else
-            thang = Date.Now.Month
+            thang = hientai.Month
         End If
 
-        t = thang & "/" & ngay & "/" & Date.Now.Year
+        t = thang & "/" & ngay & "/" & hientai.Year
 
-        If Date.Now.Hour < 10 Then
-            t = t & " 0" & Date.Now.Hour
+        If hientai.Hour < 10 Then
+            t = t & " 0" & hientai.Hour
         Else
-            t = t & " " & Date.Now.Hour
+            t = t & " " & hientai.Hour
         End If
 
-        If Date.Now.Minute < 10 Then
-            t = t & ":0" & Date.Now.Minute
+        If hientai.Minute < 10 Then
+            t = t & ":0" & hientai.Minute
         Else
-            t = t & ":" & Date.Now.Minute
+            t = t & ":" & hientai.Minute
         End If
 
-        If Date.Now.Second < 10 Then
-            t = t & ":0" & Date.Now.Second
+        If hientai.Second < 10 Then
+            t = t & ":0" & hientai.Second
         Else
-            t = t & ":" & Date.Now.Second
+            t = t & ":" & hientai.Second
         End If
 
         Return t
