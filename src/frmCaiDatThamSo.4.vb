@@ -21,6 +21,12 @@ Partial Public Class frmCaiDatThamSo
             txtLenMaMH.Focus()
             Exit Sub
         End If
+        Check = Not IsNumeric(txtCochuHT.Text)
+        If (Check = True) Then
+            MsgBox("Cỡ chữ không hợp lệ")
+            txtCochuHT.Focus()
+            Exit Sub
+        End If
         Dim Mydata As New ClsDuLieu
 
         ' This must be built before any ts_ value is overwritten below, or the log would show the
@@ -66,8 +72,8 @@ Partial Public Class frmCaiDatThamSo
         ts_khhd = txtKHHD.Text
         ts_pathbackground = pathHinhnen.Text
         ts_fontName = btFontHT.Text
-        ' CInt raises an exception on text that isn't a number. The shared settings above have
-        ' already been overwritten by then, but nothing is saved yet.
+        ' CInt raises an exception on text that isn't a number, so such text is rejected at the
+        ' top, before any shared setting is overwritten.
         ts_fontsize = CInt(txtCochuHT.Text)
         ' With an empty font name, ts_myFont keeps its previous font while the empty name is still
         ' saved.
