@@ -122,31 +122,31 @@ Public Class frmCauHinhKetNoi
 
         Dim ngay As String
         If ndate.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+            ngay = "0" & ndate.Day
         Else
-            ngay = Date.Now.Day
+            ngay = ndate.Day
         End If
         Dim thang As String
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If ndate.Month < 10 Then
+            thang = "0" & ndate.Month
         Else
-            thang = Date.Now.Month
+            thang = ndate.Month
         End If
-        sngay = thang & "/" & ngay & "/" & Date.Now.Year
-        If Date.Now.Hour < 10 Then
-            sgio = sngay & " 0" & Date.Now.Hour
+        sngay = thang & "/" & ngay & "/" & ndate.Year
+        If ndate.Hour < 10 Then
+            sgio = sngay & " 0" & ndate.Hour
         Else
-            sgio = sngay & " " & Date.Now.Hour
+            sgio = sngay & " " & ndate.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            sphut = sgio & ":0" & Date.Now.Minute
+        If ndate.Minute < 10 Then
+            sphut = sgio & ":0" & ndate.Minute
         Else
-            sphut = sgio & ":" & Date.Now.Minute
+            sphut = sgio & ":" & ndate.Minute
         End If
-        If Date.Now.Second < 10 Then
-            sngay = sphut & ":0" & Date.Now.Second
+        If ndate.Second < 10 Then
+            sngay = sphut & ":0" & ndate.Second
         Else
-            sngay = sphut & ":" & Date.Now.Second
+            sngay = sphut & ":" & ndate.Second
         End If
 
         Return sngay
@@ -186,6 +186,7 @@ Public Class frmCauHinhKetNoi
                 ' Apostrophes are doubled so that values containing quotes still form valid SQL
                 ' string literals. The columns are timestamp, current user, action, old values and
                 ' new values.
+                strcapnhatmoi = "Máy chủ: " & txtMaychu.Text & "; Cơ sở dữ liệu: " & txtTCSDL.Text & "; Tài khoản: " & txtTaiKhoan.Text
                 Dim strnhatky As String = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật thông tin kết nối CLSDL thành công',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
                 ketnoi.ExeCuteNonquery(strnhatky)
                 frmFlash.Close()
