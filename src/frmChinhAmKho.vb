@@ -195,31 +195,32 @@ Public Class frmChinhAmKho
     Function ngaythaotac() As String
         Dim strngayhh As String
         Dim strngay, strthang As String
-        If Date.Now.Day < 10 Then
-            strngay = "0" & Date.Now.Day
+        Dim bayGio As Date = Date.Now
+        If bayGio.Day < 10 Then
+            strngay = "0" & bayGio.Day
         Else
-            strngay = Date.Now.Day
+            strngay = bayGio.Day
         End If
-        If Date.Now.Month < 10 Then
-            strthang = "0" & Date.Now.Month
+        If bayGio.Month < 10 Then
+            strthang = "0" & bayGio.Month
         Else
-            strthang = Date.Now.Month
+            strthang = bayGio.Month
         End If
-        strngayhh = strthang & "/" & strngay & "/" & Date.Now.Year
-        If Date.Now.Hour < 10 Then
-            strngayhh = strngayhh & " 0" & Date.Now.Hour
+        strngayhh = strthang & "/" & strngay & "/" & bayGio.Year
+        If bayGio.Hour < 10 Then
+            strngayhh = strngayhh & " 0" & bayGio.Hour
         Else
-            strngayhh = strngayhh & " " & Date.Now.Hour
+            strngayhh = strngayhh & " " & bayGio.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            strngayhh = strngayhh & ":0" & Date.Now.Minute
+        If bayGio.Minute < 10 Then
+            strngayhh = strngayhh & ":0" & bayGio.Minute
         Else
-            strngayhh = strngayhh & ":" & Date.Now.Minute
+            strngayhh = strngayhh & ":" & bayGio.Minute
         End If
-        If Date.Now.Second < 10 Then
-            strngayhh = strngayhh & ":0" & Date.Now.Second
+        If bayGio.Second < 10 Then
+            strngayhh = strngayhh & ":0" & bayGio.Second
         Else
-            strngayhh = strngayhh & ":" & Date.Now.Second
+            strngayhh = strngayhh & ":" & bayGio.Second
         End If
         Return strngayhh
     End Function
@@ -271,19 +272,19 @@ Public Class frmChinhAmKho
             ' the line's quantity and value. toncuoi rises by SL, and tientoncuoi is revalued at
             ' this record's own dongia, not the line's price. For example, SL 5 at dongia 10,000
             ' adds 50,000 to tientoncuoi.
-            strsql = "update tbl_tonkho set xuat=xuat-" & GridView1.GetRowCellValue(sodong1, "SL") & _
+            strsql = "update tbl_tonkho set xuat=xuat-" & Replace(GridView1.GetRowCellValue(sodong1, "SL"), ",", ".") & _
                 ", tienxuat=tienxuat-" & Replace(GridView1.GetRowCellValue(sodong1, "Thành tiền"), ",", ".") & _
-                ", toncuoi=toncuoi+" & GridView1.GetRowCellValue(sodong1, "SL") & _
-                ", tientoncuoi=tientoncuoi+(" & GridView1.GetRowCellValue(sodong1, "SL") & "* dongia)" & _
+                ", toncuoi=toncuoi+" & Replace(GridView1.GetRowCellValue(sodong1, "SL"), ",", ".") & _
+                ", tientoncuoi=tientoncuoi+(" & Replace(GridView1.GetRowCellValue(sodong1, "SL"), ",", ".") & "* dongia)" & _
                 " where id=" & GridView1.GetRowCellValue(sodong1, "ID")
             cls.ExeCuteNonquery(strsql)
             ' This charges the same quantity and the line's value to the target record. Its stock
             ' value is reduced at the target's own dongia, so the two records' value changes need
             ' not match the line's Thành tiền.
-            strsql = "update tbl_tonkho set xuat=xuat+" & GridView1.GetRowCellValue(sodong1, "SL") & _
-               ", tienxuat=tienxuat+" & GridView1.GetRowCellValue(sodong1, "Thành tiền") & _
-               ", toncuoi=toncuoi-" & GridView1.GetRowCellValue(sodong1, "SL") & _
-               ", tientoncuoi=tientoncuoi-(" & GridView1.GetRowCellValue(sodong1, "SL") & "* dongia)" & _
+            strsql = "update tbl_tonkho set xuat=xuat+" & Replace(GridView1.GetRowCellValue(sodong1, "SL"), ",", ".") & _
+               ", tienxuat=tienxuat+" & Replace(GridView1.GetRowCellValue(sodong1, "Thành tiền"), ",", ".") & _
+               ", toncuoi=toncuoi-" & Replace(GridView1.GetRowCellValue(sodong1, "SL"), ",", ".") & _
+               ", tientoncuoi=tientoncuoi-(" & Replace(GridView1.GetRowCellValue(sodong1, "SL"), ",", ".") & "* dongia)" & _
                " where id=" & GridView2.GetRowCellValue(sodong2, "ID")
             cls.ExeCuteNonquery(strsql)
             '-------------------------
@@ -307,16 +308,16 @@ Public Class frmChinhAmKho
                     " where sttid=" & GridView1.GetRowCellValue(sodong1, "STT")
                 cls.ExeCuteNonquery(strsql)
             End If
-            strsql = "update tbl_tonkhohd set xuat=xuat-" & GridView1.GetRowCellValue(sodong1, "SL") & _
-                ", tienxuat=tienxuat-" & GridView1.GetRowCellValue(sodong1, "Thành tiền") & _
-                ", toncuoi=toncuoi+" & GridView1.GetRowCellValue(sodong1, "SL") & _
-                ", tientoncuoi=tientoncuoi+(" & GridView1.GetRowCellValue(sodong1, "SL") & "*dongia)" & _
+            strsql = "update tbl_tonkhohd set xuat=xuat-" & Replace(GridView1.GetRowCellValue(sodong1, "SL"), ",", ".") & _
+                ", tienxuat=tienxuat-" & Replace(GridView1.GetRowCellValue(sodong1, "Thành tiền"), ",", ".") & _
+                ", toncuoi=toncuoi+" & Replace(GridView1.GetRowCellValue(sodong1, "SL"), ",", ".") & _
+                ", tientoncuoi=tientoncuoi+(" & Replace(GridView1.GetRowCellValue(sodong1, "SL"), ",", ".") & "*dongia)" & _
                 " where id=" & GridView1.GetRowCellValue(sodong1, "ID")
             cls.ExeCuteNonquery(strsql)
-            strsql = "update tbl_tonkhohd set xuat=xuat+" & GridView1.GetRowCellValue(sodong1, "SL") & _
-               ", tienxuat=tienxuat+" & GridView1.GetRowCellValue(sodong1, "Thành tiền") & _
-               ", toncuoi=toncuoi-" & GridView1.GetRowCellValue(sodong1, "SL") & _
-               ", tientoncuoi=tientoncuoi-(" & GridView1.GetRowCellValue(sodong1, "SL") & "* dongia)" & _
+            strsql = "update tbl_tonkhohd set xuat=xuat+" & Replace(GridView1.GetRowCellValue(sodong1, "SL"), ",", ".") & _
+               ", tienxuat=tienxuat+" & Replace(GridView1.GetRowCellValue(sodong1, "Thành tiền"), ",", ".") & _
+               ", toncuoi=toncuoi-" & Replace(GridView1.GetRowCellValue(sodong1, "SL"), ",", ".") & _
+               ", tientoncuoi=tientoncuoi-(" & Replace(GridView1.GetRowCellValue(sodong1, "SL"), ",", ".") & "* dongia)" & _
                " where id=" & GridView2.GetRowCellValue(sodong2, "ID")
             cls.ExeCuteNonquery(strsql)
             '-------------------------
