@@ -133,16 +133,19 @@ Partial Public Class frmChitietCongNoBan
         ' Single quotes are doubled so the code stays inside the N'...' literal.
         Dim sql As String = "select tenkh, diachi, mst, dienthoai, stk, nganhang from tbl_khachhang where makh = N'" & Replace(makhcongno, "'", "''") & "'"
         Dim data As SqlDataReader = dt.ExeCuteReader(sql)
+        Try
         If data.Read Then
             txtKH.Text = data.GetString(0)
-            txtDiachi.Text = data.GetString(1)
-            txtMST.Text = data.GetString(2)
-            txtDienthoai.Text = data.GetString(3)
-            txtSTK.Text = data.GetString(4)
-            txtNganhang.Text = data.GetString(5)
+            txtDiachi.Text = data(1).ToString()
+            txtMST.Text = data(2).ToString()
+            txtDienthoai.Text = data(3).ToString()
+            txtSTK.Text = data(4).ToString()
+            txtNganhang.Text = data(5).ToString()
         End If
+        Finally
         data.Close()
         frmFlash.Close()
+        End Try
         ' DoEvents lets the closed splash clear from the screen before the form goes on.
         Application.DoEvents()
     End Sub
