@@ -46,18 +46,21 @@ Partial Public Class frmChitietCongNoBan
             Dim sql As String = "select tenkh, diachi, dienthoai, mst from tbl_khachhang where makh=N'" & Replace(makh, "'", "''") & "'"
             Dim reader As SqlDataReader = cls.ExeCuteReader(sql)
             ' If no customer row matches, the labels keep only their captions.
-            If reader.Read Then
-                rspx.lblDonViMua.Text = "Khách hàng: " & reader.GetString(0)
-                rspx.lblDiachiKH.Text = "Địa chỉ: " & reader.GetString(1)
-                rspx.lblDT.Text = "SĐT: " & reader.GetString(2)
-                rspx.lblMSTKH.Text = "MST: " & reader.GetString(3)
-            Else
-                rspx.lblDonViMua.Text = "Khách hàng:"
-                rspx.lblDiachiKH.Text = "Địa chỉ:"
-                rspx.lblDT.Text = "SĐT:"
-                rspx.lblMSTKH.Text = "MST:"
-            End If
-            reader.Close()
+            Try
+                If reader.Read Then
+                    rspx.lblDonViMua.Text = "Khách hàng: " & reader.GetString(0)
+                    rspx.lblDiachiKH.Text = "Địa chỉ: " & reader(1).ToString()
+                    rspx.lblDT.Text = "SĐT: " & reader(2).ToString()
+                    rspx.lblMSTKH.Text = "MST: " & reader(3).ToString()
+                Else
+                    rspx.lblDonViMua.Text = "Khách hàng:"
+                    rspx.lblDiachiKH.Text = "Địa chỉ:"
+                    rspx.lblDT.Text = "SĐT:"
+                    rspx.lblMSTKH.Text = "MST:"
+                End If
+            Finally
+                reader.Close()
+            End Try
             rspx.lblNhanvien.Text = "Nhân viên sell: " & cls.Laytendangnhap(manvsell)
             rspx.lblTaikho.Text = "Xuất tại kho: " & ts_tendonvi
             ' With ts_sole = 2 the format is "{0:n2}", so 1234.5 prints as 1,234.50. The
@@ -123,9 +126,9 @@ Partial Public Class frmChitietCongNoBan
         Dim reader As SqlDataReader = cls.ExeCuteReader(sql)
         If reader.Read Then
             rspx.lblDonViMua.Text = "Khách hàng: " & reader.GetString(0)
-            rspx.lblDiachiKH.Text = "Địa chỉ: " & reader.GetString(1)
-            rspx.lblDT.Text = "SĐT: " & reader.GetString(2)
-            rspx.lblMSTKH.Text = "MST: " & reader.GetString(3)
+            rspx.lblDiachiKH.Text = "Địa chỉ: " & reader(1).ToString()
+            rspx.lblDT.Text = "SĐT: " & reader(2).ToString()
+            rspx.lblMSTKH.Text = "MST: " & reader(3).ToString()
         Else
             rspx.lblDonViMua.Text = "Khách hàng:"
             rspx.lblDiachiKH.Text = "Địa chỉ:"
