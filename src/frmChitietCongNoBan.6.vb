@@ -68,6 +68,8 @@ Partial Public Class frmChitietCongNoBan
         frmFlash.Close()
         Application.DoEvents()
         frmInPhieu.ShowDialog()
+        frmInPhieu.Dispose()
+        rp.Dispose()
     End Sub
     Private Sub cmdIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIn.Click
 
