@@ -144,22 +144,25 @@ Partial Public Class frmChitietCongNoMua
         ' literal.
         Dim strSQL As String = "select tenncc, diachi, mst, dienthoai, " & _
            "stk, nganhang from tbl_nhacungcap where mancc = N'" & Replace(makhcongno, "'", "''") & "'"
-        Dim dr As SqlClient.SqlDataReader
-        dr = p.ExeCuteReader(strSQL)
-        ' Only the first matching row is read. If the supplier is not found, the text boxes keep
-        ' whatever they held before.
-        If dr.Read Then
-            ' Every column must be non-null, because GetString does not convert DBNull.
-            txtKH.Text = dr.GetString(0)
-            txtDiachi.Text = dr.GetString(1)
-            txtMST.Text = dr.GetString(2)
-            txtDienthoai.Text = dr.GetString(3)
-            txtSTK.Text = dr.GetString(4)
-            txtNganhang.Text = dr.GetString(5)
-        End If
-        dr.Close()
-        frmFlash.Close()
-        Application.DoEvents()
+        Dim dr As SqlClient.SqlDataReader = Nothing
+        Try
+            dr = p.ExeCuteReader(strSQL)
+            ' Only the first matching row is read. If the supplier is not found, the text boxes keep
+            ' whatever they held before.
+            If dr.Read Then
+                ' A null column is shown as empty text, since DBNull converts to an empty string.
+                txtKH.Text = dr(0).ToString()
+                txtDiachi.Text = dr(1).ToString()
+                txtMST.Text = dr(2).ToString()
+                txtDienthoai.Text = dr(3).ToString()
+                txtSTK.Text = dr(4).ToString()
+                txtNganhang.Text = dr(5).ToString()
+            End If
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            frmFlash.Close()
+            Application.DoEvents()
+        End Try
 
     End Sub
 
