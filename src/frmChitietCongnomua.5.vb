@@ -68,6 +68,8 @@ Partial Public Class frmChitietCongNoMua
             frmFlash.Close()
             Application.DoEvents()
             frm.ShowDialog()
+            frm.Dispose()
+            rp.Dispose()
         End If
     End Sub
 
@@ -122,6 +124,8 @@ Partial Public Class frmChitietCongNoMua
             frmFlash.Close()
             Application.DoEvents()
             frm.ShowDialog()
+            frm.Dispose()
+            rp.Dispose()
         End If
     End Sub
 End Class
