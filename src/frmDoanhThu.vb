@@ -256,10 +256,6 @@ Public Class frmDoanhThu
         sothangkt = IIf(b.Day < 10, "0", "") & b.Day
         sothangkt = IIf(b.Month < 10, "0", "") & b.Month & "/" & sothangkt & "/" & b.Year
 
-        nhanflash = "Đang nạp dữ liệu..."
-        frmFlash.Show()
-        Application.DoEvents()
-
         ' Sales slips exclude rows with xuathuy not 0. The invoice branches below select on date,
         ' or on thang and nam, only.
         If Me.rdoMuaVaoBanRa.Checked Then
@@ -296,13 +292,13 @@ Public Class frmDoanhThu
                     ' Quarter q covers months 3q-2 to 3q, filtered on the stored thang and nam
                     ' columns rather than on the slip date.
                     If qy = 1 Then 'Quý 1
-                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE  p.xuathuy=0 and (p.thang>=1 and p.thang<= 3) and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE  p.xuathuy=0 and (p.thang>=1 and p.thang<= 3) and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                     ElseIf qy = 2 Then 'Quý 2
-                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE  p.xuathuy=0 and (p.thang>=4 and p.thang<= 6) and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE  p.xuathuy=0 and (p.thang>=4 and p.thang<= 6) and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                     ElseIf qy = 3 Then 'Quý 3
-                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE  p.xuathuy=0 and (p.thang>=7 and p.thang<= 9) and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE  p.xuathuy=0 and (p.thang>=7 and p.thang<= 9) and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                     ElseIf qy = 4 Then 'Quý 4
-                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE  p.xuathuy=0 and (p.thang>=10 and p.thang<= 12) and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE  p.xuathuy=0 and (p.thang>=10 and p.thang<= 12) and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                     End If
                 End If
             ElseIf loai = "Năm" Then
@@ -311,7 +307,7 @@ Public Class frmDoanhThu
                     Me.dNam.Focus()
                     Exit Sub
                 Else
-                    sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE  p.xuathuy=0 and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                    sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE  p.xuathuy=0 and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                 End If
             End If
         Else 'Hóa đơn
@@ -347,24 +343,24 @@ Public Class frmDoanhThu
                     If ts_sdhddt = 1 Then
                         qy = Val(Me.cobQuy.Text)
                         If qy = 1 Then 'Quý 1
-                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthddientu AS ct INNER JOIN dbo.tbl_hoadondientu AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=1 and p.thang<= 3) and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthddientu AS ct INNER JOIN dbo.tbl_hoadondientu AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=1 and p.thang<= 3) and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                         ElseIf qy = 2 Then 'Quý 2
-                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthddientu AS ct INNER JOIN dbo.tbl_hoadondientu AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=4 and p.thang<= 6) and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthddientu AS ct INNER JOIN dbo.tbl_hoadondientu AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=4 and p.thang<= 6) and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                         ElseIf qy = 3 Then 'Quý 3
-                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthddientu AS ct INNER JOIN dbo.tbl_hoadondientu AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=7 and p.thang<= 9) and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthddientu AS ct INNER JOIN dbo.tbl_hoadondientu AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=7 and p.thang<= 9) and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                         ElseIf qy = 4 Then 'Quý 4
-                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthddientu AS ct INNER JOIN dbo.tbl_hoadondientu AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=10 and p.thang<= 12) and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthddientu AS ct INNER JOIN dbo.tbl_hoadondientu AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=10 and p.thang<= 12) and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                         End If
                     Else
                         qy = Val(Me.cobQuy.Text)
                         If qy = 1 Then 'Quý 1
-                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthdxuat AS ct INNER JOIN dbo.tbl_hoadonxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=1 and p.thang<= 3) and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthdxuat AS ct INNER JOIN dbo.tbl_hoadonxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=1 and p.thang<= 3) and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                         ElseIf qy = 2 Then 'Quý 2
-                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthdxuat AS ct INNER JOIN dbo.tbl_hoadonxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=4 and p.thang<= 6) and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthdxuat AS ct INNER JOIN dbo.tbl_hoadonxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=4 and p.thang<= 6) and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                         ElseIf qy = 3 Then 'Quý 3
-                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthdxuat AS ct INNER JOIN dbo.tbl_hoadonxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=7 and p.thang<= 9) and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthdxuat AS ct INNER JOIN dbo.tbl_hoadonxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=7 and p.thang<= 9) and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                         ElseIf qy = 4 Then 'Quý 4
-                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthdxuat AS ct INNER JOIN dbo.tbl_hoadonxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=10 and p.thang<= 12) and p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                            sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthdxuat AS ct INNER JOIN dbo.tbl_hoadonxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE (p.thang>=10 and p.thang<= 12) and p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                         End If
                     End If
                 End If
@@ -375,14 +371,18 @@ Public Class frmDoanhThu
                     Exit Sub
                 Else
                     If ts_sdhddt = 1 Then
-                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthddientu AS ct INNER JOIN dbo.tbl_hoadondientu AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthddientu AS ct INNER JOIN dbo.tbl_hoadondientu AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                     Else
-                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthdxuat AS ct INNER JOIN dbo.tbl_hoadonxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE p.nam=" & Me.dNam.Text & " GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthdxuat AS ct INNER JOIN dbo.tbl_hoadonxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE p.nam=@nam GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                     End If
                 End If
             End If
         End If
+        nhanflash = "Đang nạp dữ liệu..."
+        frmFlash.Show()
+        Application.DoEvents()
         dt_adapter = New SqlClient.SqlDataAdapter(sql, connectstring)
+        dt_adapter.SelectCommand.Parameters.AddWithValue("@nam", Val(Me.dNam.Text))
         dt_table = New DataTable("tbl_Loadxuat")
         dt_adapter.Fill(dt_table)
         dt_view = New DataView(dt_table)
@@ -479,6 +479,7 @@ Public Class frmDoanhThu
                 dr.Close()
             Next
         End If
+        cn.Close()
         Me.GridView1.BestFitColumns()
         frmFlash.Close()
         Application.DoEvents()
@@ -556,6 +557,7 @@ Public Class frmDoanhThu
             cmIn.Dispose()
         Next
         cnIn.Close()
+        frmFlash.Close()
 
         'Quý
         Dim loaibc As String = Me.cobLoai.Text
@@ -635,8 +637,8 @@ Public Class frmDoanhThu
         query.Sql = sql
         SqlDataSource1.Queries.Add(query)
         '----------------Kết thúc---------------------------
-        Report.FilterString = Me.GridView1.FilterPanelText
-        ' The filter set just above is the grid's filter panel text. Rows written to the table
+        Report.FilterString = Me.GridView1.ActiveFilterString
+        ' The filter set just above is the grid's active filter criteria. Rows written to the table
         ' were already filtered, so applying it again keeps the same rows.
         Report.DataSource = SqlDataSource1
         Report.DataMember = "CustomSqlQuery"
