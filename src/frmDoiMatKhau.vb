@@ -34,34 +34,35 @@ Public Class frmDoiMatKhau
         Dim strngaygio As String
         Dim strngay As String
         Dim strthang As String
-        If Date.Now.Day < 10 Then
-            strngay = "0" & Date.Now.Day
+        Dim dtbaygio As Date = Date.Now
+        If dtbaygio.Day < 10 Then
+            strngay = "0" & dtbaygio.Day
         Else
-            strngay = Date.Now.Day
+            strngay = dtbaygio.Day
 
         End If
-        If Date.Now.Month < 10 Then
-            strthang = "0" & Date.Now.Month
+        If dtbaygio.Month < 10 Then
+            strthang = "0" & dtbaygio.Month
         Else
-            strthang = Date.Now.Month
+            strthang = dtbaygio.Month
         End If
-        strngaygio = strthang & "/" & strngay & "/" & Date.Now.Year
+        strngaygio = strthang & "/" & strngay & "/" & dtbaygio.Year
 
-        If Date.Now.Hour < 10 Then
-            strngaygio = strngaygio & " 0" & Date.Now.Hour
+        If dtbaygio.Hour < 10 Then
+            strngaygio = strngaygio & " 0" & dtbaygio.Hour
         Else
-            strngaygio = strngaygio & " " & Date.Now.Hour
+            strngaygio = strngaygio & " " & dtbaygio.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            strngaygio = strngaygio & ":0" & Date.Now.Minute
+        If dtbaygio.Minute < 10 Then
+            strngaygio = strngaygio & ":0" & dtbaygio.Minute
         Else
-            strngaygio = strngaygio & ":" & Date.Now.Minute
+            strngaygio = strngaygio & ":" & dtbaygio.Minute
         End If
-        If Date.Now.Second < 10 Then
-            strngaygio = strngaygio & ":0" & Date.Now.Second
+        If dtbaygio.Second < 10 Then
+            strngaygio = strngaygio & ":0" & dtbaygio.Second
         Else
 
-            strngaygio = strngaygio & ":" & Date.Now.Second
+            strngaygio = strngaygio & ":" & dtbaygio.Second
         End If
         ngaythaotac = strngaygio
     End Function
