@@ -192,36 +192,37 @@ Public Class frmDuyetPhieuNhap
     End Sub
 
     ''' <summary>
-    ''' Returns the current local time as "MM/dd/yyyy HH:mm:ss" text for the log table. Each part
-    ''' reads Date.Now on its own.
+    ''' Returns the current local time as "MM/dd/yyyy HH:mm:ss" text for the log table. All parts
+    ''' come from a single reading of Date.Now.
     ''' </summary>
     Function ngaythaotac() As String
         Dim kq, ngay, thang As String
-        If Date.Now.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+        Dim hientai As Date = Date.Now
+        If hientai.Day < 10 Then
+            ngay = "0" & hientai.Day
         Else
-            ngay = Date.Now.Day
+            ngay = hientai.Day
         End If
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If hientai.Month < 10 Then
+            thang = "0" & hientai.Month
         Else
-            thang = Date.Now.Month
+            thang = hientai.Month
         End If
-        kq = thang & "/" & ngay & "/" & Date.Now.Year
-        If Date.Now.Hour < 10 Then
-            kq = kq & " 0" & Date.Now.Hour
+        kq = thang & "/" & ngay & "/" & hientai.Year
+        If hientai.Hour < 10 Then
+            kq = kq & " 0" & hientai.Hour
         Else
-            kq = kq & " " & Date.Now.Hour
+            kq = kq & " " & hientai.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            kq = kq & ":0" & Date.Now.Minute
+        If hientai.Minute < 10 Then
+            kq = kq & ":0" & hientai.Minute
         Else
-            kq = kq & ":" & Date.Now.Minute
+            kq = kq & ":" & hientai.Minute
         End If
-        If Date.Now.Second < 10 Then
-            kq = kq & ":0" & Date.Now.Second
+        If hientai.Second < 10 Then
+            kq = kq & ":0" & hientai.Second
         Else
-            kq = kq & ":" & Date.Now.Second
+            kq = kq & ":" & hientai.Second
         End If
         Return kq
     End Function
@@ -305,7 +306,8 @@ Public Class frmDuyetPhieuNhap
                         dtReader.Close()
                         MsgBox("Phiếu nhập đã xóa sau khi được duyệt, không thể bỏ duyệt phiếu nhập này", MsgBoxStyle.OkOnly)
                         ' Exit Sub here leaves rows handled earlier in this loop already withdrawn
-                        ' and logged, and skips the reload and success message.
+                        ' and logged, so the grid is reloaded first; the success message is skipped.
+                        LoadPhieu()
                         Exit Sub
                     End If
                     loaithaotac = "Bỏ duyệt xóa phiếu nhập"
@@ -318,6 +320,7 @@ Public Class frmDuyetPhieuNhap
                         If dtReader.GetValue(0) = 0 Then
                             dtReader.Close()
                             MsgBox("Phiếu nhập đã sửa sau khi được duyệt, không thể bỏ duyệt phiếu nhập này", MsgBoxStyle.OkOnly)
+                            LoadPhieu()
                             Exit Sub
                         Else
                             dtReader.Close()
@@ -327,6 +330,7 @@ Public Class frmDuyetPhieuNhap
                     Else
                         dtReader.Close()
                         MsgBox("Phiếu nhập đã xóa sau khi được duyệt, không thể bỏ duyệt phiếu nhập này", MsgBoxStyle.OkOnly)
+                        LoadPhieu()
                         Exit Sub
                     End If
                     loaithaotac = "Bỏ duyệt sửa phiếu nhập"
@@ -408,12 +412,12 @@ Public Class frmDuyetPhieuNhap
         If Now.Day < 10 Then
             ngay = "0" & Now.Day
         Else
-            ngay = Str(Now.Day)
+            ngay = CStr(Now.Day)
         End If
         If Now.Month < 10 Then
             thang = "0" & Now.Month
         Else
-            thang = Str(Now.Month)
+            thang = CStr(Now.Month)
         End If
         rpDuyetPhieu.lblDonVi.Text = ts_tendonvi
         rpDuyetPhieu.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
@@ -494,9 +498,9 @@ Public Class frmDuyetPhieuNhap
         End If
         slcustom.Sql = query
         slsource.Queries.Add(slcustom)
-        ' The grid's filter text is passed to the report, so column filters set on screen also
+        ' The grid's active filter is passed to the report, so column filters set on screen also
         ' narrow the printed rows.
-        rpDuyetPhieu.FilterString = GridView1.FilterPanelText
+        rpDuyetPhieu.FilterString = GridView1.ActiveFilterString
         rpDuyetPhieu.DataSource = slsource
         rpDuyetPhieu.DataMember = "CustomSqlQuery"
         rpDuyetPhieu.CreateDocument()
