@@ -195,31 +195,32 @@ Public Class frmDuyetPhieuThu
     ''' </summary>
     Function ngaythaotac() As String
         Dim str, sngay, sthang As String
-        If Now.Day < 10 Then
-            sngay = "0" & Now.Day
+        Dim bayGio As DateTime = Now
+        If bayGio.Day < 10 Then
+            sngay = "0" & bayGio.Day
         Else
-            sngay = Now.Day
+            sngay = bayGio.Day
         End If
-        If Now.Month < 10 Then
-            sthang = "0" & Now.Month
+        If bayGio.Month < 10 Then
+            sthang = "0" & bayGio.Month
         Else
-            sthang = Now.Month
+            sthang = bayGio.Month
         End If
-        str = sthang & "/" & sngay & "/" & Now.Year
-        If Now.Hour < 10 Then
-            str = str & " 0" & Now.Hour
+        str = sthang & "/" & sngay & "/" & bayGio.Year
+        If bayGio.Hour < 10 Then
+            str = str & " 0" & bayGio.Hour
         Else
-            str = str & " " & Now.Hour
+            str = str & " " & bayGio.Hour
         End If
-        If Now.Minute < 10 Then
-            str = str & ":0" & Now.Minute
+        If bayGio.Minute < 10 Then
+            str = str & ":0" & bayGio.Minute
         Else
-            str = str & ":" & Now.Minute
+            str = str & ":" & bayGio.Minute
         End If
-        If Now.Second < 10 Then
-            str = str & ":0" & Now.Second
+        If bayGio.Second < 10 Then
+            str = str & ":0" & bayGio.Second
         Else
-            str = str & ":" & Now.Second
+            str = str & ":" & bayGio.Second
         End If
         Return str
     End Function
@@ -409,12 +410,12 @@ Public Class frmDuyetPhieuThu
             If Now.Day < 10 Then
                 sngay = "0" & Now.Day
             Else
-                sngay = Str(Now.Day)
+                sngay = CStr(Now.Day)
             End If
             If Now.Month < 10 Then
                 sthang = "0" & Now.Month
             Else
-                sthang = Str(Now.Month)
+                sthang = CStr(Now.Month)
             End If
 
             rp.lblDonVi.Text = ts_tendonvi
@@ -505,7 +506,7 @@ Public Class frmDuyetPhieuThu
             End If
             cust.Sql = chuoiChon
             connect.Queries.Add(cust)
-            rp.FilterString = GridView1.FilterPanelText
+            rp.FilterString = GridView1.ActiveFilterString
             rp.DataSource = connect
             ' The DataMember must equal cust.Name, or the report finds no data.
             rp.DataMember = "CustomSqlQuery"
