@@ -193,33 +193,34 @@ Public Class frmDuyetPhieuXuat
     ''' day 4 of month 11 gives "11/04/" plus the year plus " 09:05:07".
     ''' </summary>
     Function ngaythaotac() As String
+        Dim hientai As Date = Now
         Dim tg As String
         Dim ngay, thang As String
-        If Now.Day < 10 Then
-            ngay = "0" & Now.Day
+        If hientai.Day < 10 Then
+            ngay = "0" & hientai.Day
         Else
-            ngay = Now.Day
+            ngay = hientai.Day
         End If
-        If Now.Month < 10 Then
-            thang = "0" & Now.Month
+        If hientai.Month < 10 Then
+            thang = "0" & hientai.Month
         Else
-            thang = Now.Month
+            thang = hientai.Month
         End If
-        tg = thang & "/" & ngay & "/" & Now.Year
-        If Now.Hour < 10 Then
-            tg = tg & " 0" & Now.Hour
+        tg = thang & "/" & ngay & "/" & hientai.Year
+        If hientai.Hour < 10 Then
+            tg = tg & " 0" & hientai.Hour
         Else
-            tg = tg & " " & Now.Hour
+            tg = tg & " " & hientai.Hour
         End If
-        If Now.Minute < 10 Then
-            tg = tg & ":0" & Now.Minute
+        If hientai.Minute < 10 Then
+            tg = tg & ":0" & hientai.Minute
         Else
-            tg = tg & ":" & Now.Minute
+            tg = tg & ":" & hientai.Minute
         End If
-        If Now.Second < 10 Then
-            tg = tg & ":0" & Now.Second
+        If hientai.Second < 10 Then
+            tg = tg & ":0" & hientai.Second
         Else
-            tg = tg & ":" & Now.Second
+            tg = tg & ":" & hientai.Second
         End If
         Return tg
     End Function
@@ -501,7 +502,7 @@ Public Class frmDuyetPhieuXuat
         End If
         customQuery.Sql = caunoi
         data.Queries.Add(customQuery)
-        rpt1.FilterString = GridView1.FilterPanelText
+        rpt1.FilterString = GridView1.ActiveFilterString
         rpt1.DataSource = data
         ' DataMember must equal customQuery.Name for the report to bind to that query's results.
         rpt1.DataMember = "CustomSqlQuery"
