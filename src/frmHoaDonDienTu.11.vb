@@ -22,13 +22,13 @@ Partial Public Class frmHoaDonDienTu
                 Exit Sub
             End If
 
-            If txtSL.Text <= 0 Then
+            If txtSL.Text = "" OrElse txtSL.Text <= 0 Then
                 MsgBox("Số lượng không hợp lệ")
                 Me.txtSL.Focus()
                 Exit Sub
             End If
             If chkKM.Checked = False Then
-                If txtDonGia.Text <= 0 Then
+                If txtDonGia.Text = "" OrElse txtDonGia.Text <= 0 Then
                     MsgBox("Đơn giá không hợp lệ")
                     Me.txtDonGia.Focus()
                     Exit Sub
@@ -66,13 +66,13 @@ Partial Public Class frmHoaDonDienTu
                             ' The old reservation is released before the new one is added. Because
                             ' idd comes from the row filtered on idsuact, the net change is
                             ' soluong-sls. For example, sls 5 and soluong 8 raise choxuat by 3.
-                            sql = "update tbl_tonkhohd set choxuat=choxuat-" & sls & " where id=" & idsuact
+                            sql = "update tbl_tonkhohd set choxuat=choxuat-" & Replace(sls, ",", ".") & " where id=" & idsuact
                             cnn.ExeCuteNonquery(sql)
                             idd = reader.GetValue(0)
                             reader.Close()
                             sqlt = "update tbl_tonkhohd set choxuat=choxuat+" & soluong & " where id=" & idd
                             cnn.ExeCuteNonquery(sqlt)
-                            sqlt = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật hoá đơn xuất, sửa chi tiết hàng đổi thành hàng khác',N' -Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N' -Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idd & "')"
+                            sqlt = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật hoá đơn xuất, sửa chi tiết hàng đổi thành hàng khác',N' -Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N' -Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idd & "')"
                             cnn.ExeCuteNonquery(sqlt)
 
                             ' When ts_tinhgiaxuat is nonzero, the entered price includes VAT and
@@ -101,12 +101,14 @@ Partial Public Class frmHoaDonDienTu
                             GridView2.SetRowCellValue(indextct, GridView2.Columns(8), idd)
 
                         End If
+                    Else
+                        reader.Close()
                     End If
                 Else
                     ' No stock is touched on this path. Only quantity, price, total and chkKM are
                     ' written, so the product columns and column 8 keep their old values. idd is
                     ' never assigned here, so the log records ID 0.
-                    sqlt = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật hoá đơn điện tử, sửa chi tiết hàng đổi thành hàng khác',N' -Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N' -Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idd & "')"
+                    sqlt = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật hoá đơn điện tử, sửa chi tiết hàng đổi thành hàng khác',N' -Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N' -Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idd & "')"
                     cnn.ExeCuteNonquery(sqlt)
 
                     If ts_tinhgiaxuat = 0 Then
@@ -127,7 +129,7 @@ Partial Public Class frmHoaDonDienTu
             Else
                 ' Stock deduction is off, so no stock row is involved and the log records ID 0.
                 idd = 0
-                sqlt = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật hoá đơn điện tử, sửa chi tiết hàng đổi thành hàng khác',N' -Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N' -Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idd & "')"
+                sqlt = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật hoá đơn điện tử, sửa chi tiết hàng đổi thành hàng khác',N' -Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N' -Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idd & "')"
                 cnn.ExeCuteNonquery(sqlt)
 
                 If ts_tinhgiaxuat = 0 Then
@@ -180,7 +182,7 @@ Partial Public Class frmHoaDonDienTu
                 If loaidvsua = 0 Then
                     ' Deleting mirrors the save path: the reservation sls on idsuact is released
                     ' only when stock deduction is on and loaidvsua is 0.
-                    sql1 = "update tbl_tonkhohd set choxuat=choxuat-" & sls & " where id=" & idsuact
+                    sql1 = "update tbl_tonkhohd set choxuat=choxuat-" & Replace(sls, ",", ".") & " where id=" & idsuact
 
                     cnn1.ExeCuteNonquery(sql1)
 
