@@ -242,31 +242,32 @@ Partial Public Class frmHoaDonDienTu
     ''' </summary>
     Public Function ngaythaotac() As String
         Dim chuoingay, ngays, thangs As String
-        If Date.Now.Day < 10 Then
-            ngays = "0" & Date.Now.Day
+        Dim hientai As Date = Date.Now
+        If hientai.Day < 10 Then
+            ngays = "0" & hientai.Day
         Else
-            ngays = Date.Now.Day
+            ngays = hientai.Day
         End If
-        If Date.Now.Month < 10 Then
-            thangs = "0" & Date.Now.Month
+        If hientai.Month < 10 Then
+            thangs = "0" & hientai.Month
         Else
-            thangs = Date.Now.Month
+            thangs = hientai.Month
         End If
-        chuoingay = thangs & "/" & ngays & "/" & Date.Now.Year
-        If Date.Now.Hour < 10 Then
-            chuoingay = chuoingay & " 0" & Date.Now.Hour
+        chuoingay = thangs & "/" & ngays & "/" & hientai.Year
+        If hientai.Hour < 10 Then
+            chuoingay = chuoingay & " 0" & hientai.Hour
         Else
-            chuoingay = chuoingay & " " & Date.Now.Hour
+            chuoingay = chuoingay & " " & hientai.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            chuoingay = chuoingay & ":0" & Date.Now.Minute
+        If hientai.Minute < 10 Then
+            chuoingay = chuoingay & ":0" & hientai.Minute
         Else
-            chuoingay = chuoingay & ":" & Date.Now.Minute
+            chuoingay = chuoingay & ":" & hientai.Minute
         End If
-        If Date.Now.Second < 10 Then
-            chuoingay = chuoingay & ":0" & Date.Now.Second
+        If hientai.Second < 10 Then
+            chuoingay = chuoingay & ":0" & hientai.Second
         Else
-            chuoingay = chuoingay & ":" & Date.Now.Second
+            chuoingay = chuoingay & ":" & hientai.Second
         End If
         Return chuoingay
     End Function
