@@ -82,7 +82,7 @@ Partial Public Class frmHoaDonDienTu
                     "<key>" & bayGio.Year & bayGio.Month & bayGio.Day & bayGio.Hour & bayGio.Minute & bayGio.Second & _
                     "</key><Invoice>" & _
                     "<CusCode>" & txtMaKH.Text & "</CusCode>" & _
-                    "<CusName>" & txtTenKH.Text & "</CusName>" & _
+                    "<CusName>" & System.Security.SecurityElement.Escape(txtTenKH.Text) & "</CusName>" & _
                     "<Buyer>" & txtNguoiMua.Text & "</Buyer>" & _
                     "<CusAddress>" & diachi & "</CusAddress>" & _
                     "<CusPhone>" & dienthoai & "</CusPhone>" & _
@@ -107,7 +107,7 @@ Partial Public Class frmHoaDonDienTu
             Else
                 Amount = Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) + Math.Round(GridView2.GetRowCellValue(i, "Thành tiền") * (vc / 100), 0)
             End If
-            xml = xml & "<Product><ProdName>" & GridView2.GetRowCellValue(i, "Tên mặt hàng") & "</ProdName>"
+            xml = xml & "<Product><ProdName>" & System.Security.SecurityElement.Escape(Convert.ToString(GridView2.GetRowCellValue(i, "Tên mặt hàng"))) & "</ProdName>"
             xml = xml & "<ProdUnit>" & GridView2.GetRowCellValue(i, "ĐVT") & "</ProdUnit>"
             xml = xml & "<ProdQuantity>" & GridView2.GetRowCellValue(i, "SL") & "</ProdQuantity>"
             xml = xml & "<ProdPrice>" & Math.Round(GridView2.GetRowCellValue(i, "Đơn giá"), ts_sole) & "</ProdPrice>"

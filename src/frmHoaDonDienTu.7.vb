@@ -14,14 +14,13 @@ Partial Public Class frmHoaDonDienTu
         Dim sql As String = "select mst, diachi,dienthoai,stk,nganhang from tbl_khachhang where makh=N'" & Replace(txtMaKH.Text, "'", "''") & "'"
         Dim dr As SqlDataReader = d.ExeCuteReader(sql)
         Dim stkh, stkn As String
-        ' Only the first matching customer row is used. GetString throws on a NULL column, so
-        ' these five columns must be filled.
+        ' Only the first matching customer row is used. A NULL column is taken as an empty string.
         If dr.Read Then
-            mst = dr.GetString(0)
-            diachi = dr.GetString(1)
-            dienthoai = dr.GetString(2)
-            stkn = dr.GetString(3)
-            nh = dr.GetString(4)
+            mst = dr(0).ToString()
+            diachi = dr(1).ToString()
+            dienthoai = dr(2).ToString()
+            stkn = dr(3).ToString()
+            nh = dr(4).ToString()
         Else
             mst = ""
             diachi = ""
@@ -66,7 +65,7 @@ Partial Public Class frmHoaDonDienTu
         xml(17) = "</SDThoai><DCTDTu></DCTDTu><STKNHang>"
         xml(18) = ts_stkdv
         xml(19) = "</STKNHang><TNHang></TNHang><Fax></Fax><LDDNBo></LDDNBo><HDSo></HDSo><HVTNXHang></HVTNXHang><TNVChuyen></TNVChuyen><PTVChuyen></PTVChuyen><HDKTSo></HDKTSo><HDKTNgay></HDKTNgay></NBan><NMua><Ten>"
-        xml(20) = txtTenKH.Text
+        xml(20) = System.Security.SecurityElement.Escape(txtTenKH.Text)
         xml(21) = "</Ten><MST>"
         xml(22) = mst
         xml(23) = "</MST><DChi>"
@@ -88,11 +87,11 @@ Partial Public Class frmHoaDonDienTu
             If txtVat.Text = "" Then mathue = -1 Else mathue = Val(txtVat.Text)
             ' The line amount is rounded to whole units before tax, but the tax itself is not
             ' rounded. For example, 12345.6 at 10% gives 12346 + 1234.6 = 13580.6.
-            tienvat = Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) + Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) * (mathue / 100)
+            tienvat = Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) + Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) * (Math.Max(mathue, 0) / 100)
             tong = tong & "<HHDVu><TChat>1</TChat>" _
                 & "<STT>" & i + 1 & "</STT>" _
                 & "<MHHDVu>" & GridView2.GetRowCellValue(i, "Mã MH") & "</MHHDVu>" _
-                & "<THHDVu>" & GridView2.GetRowCellValue(i, "Tên mặt hàng") & "</THHDVu>" _
+                & "<THHDVu>" & System.Security.SecurityElement.Escape(Convert.ToString(GridView2.GetRowCellValue(i, "Tên mặt hàng"))) & "</THHDVu>" _
                 & "<DVTinh>" & GridView2.GetRowCellValue(i, "ĐVT") & "</DVTinh>" _
                 & "<SLuong>" & GridView2.GetRowCellValue(i, "SL") & "</SLuong>" _
                 & "<DGia>" & GridView2.GetRowCellValue(i, "Đơn giá") & "</DGia>" _
@@ -100,7 +99,7 @@ Partial Public Class frmHoaDonDienTu
                 & "<STCKhau></STCKhau>" _
                 & "<ThTien>" & GridView2.GetRowCellValue(i, "Thành tiền") & "</ThTien>" _
                 & "<TSuat>" & mathue & "</TSuat>" _
-                & "<TThue>" & Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) * (mathue / 100) & "</TThue>" _
+                & "<TThue>" & Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) * (Math.Max(mathue, 0) / 100) & "</TThue>" _
                 & "<TSThue>" & tienvat & "</TSThue>" _
                 & "<TTKhac>" _
                 & "<TTin>" _
@@ -122,10 +121,10 @@ Partial Public Class frmHoaDonDienTu
             & "<LTSuat>" & "<TSuat>" & mathue & "</TSuat>" _
             & "<ThTien>" _
             & Math.Round(GridView2.Columns(5).SummaryItem.SummaryValue, 0) & "</ThTien>" _
-            & "<TThue>" & Math.Round(GridView2.Columns(5).SummaryItem.SummaryValue, 0) * (mathue / 100) & "</TThue>" _
+            & "<TThue>" & Math.Round(GridView2.Columns(5).SummaryItem.SummaryValue, 0) * (Math.Max(mathue, 0) / 100) & "</TThue>" _
             & "</LTSuat>" _
             & "</THTTLTSuat>" & "<TgTCThue>" & Math.Round(GridView2.Columns(5).SummaryItem.SummaryValue, 0) & "</TgTCThue>" _
-            & "<TgTThue>" & Math.Round(GridView2.Columns(5).SummaryItem.SummaryValue, 0) * (mathue / 100) & "</TgTThue>" _
+            & "<TgTThue>" & Math.Round(GridView2.Columns(5).SummaryItem.SummaryValue, 0) * (Math.Max(mathue, 0) / 100) & "</TgTThue>" _
             & "<TTCKTMai></TTCKTMai>" _
             & "<TgTTTBSo>" & sla & "</TgTTTBSo>" _
             & "<TgTTTBChu>" & DoiDonVi.TienBangChu(sla) & "</TgTTTBChu>" _
@@ -150,10 +149,11 @@ Partial Public Class frmHoaDonDienTu
             If dr.GetValue(2) = 0 Then
                 dv = dr.GetValue(0)
                 xt = dr.GetValue(1)
-                sql = "update tbl_tonkhohd set xuattam=xuattam-" & xt & " where id=" & dv
+                sql = "update tbl_tonkhohd set xuattam=xuattam-" & Replace(xt, ",", ".") & " where id=" & dv
                 c.ExeCuteNonquery(sql)
             End If
         End While
+        dr.Close()
     End Sub
     Private Sub XoaSLChoXuat()
         Dim c As New ClsDuLieu
@@ -163,7 +163,7 @@ Partial Public Class frmHoaDonDienTu
         For i = 0 To GridView2.RowCount - 1
             Dim j As Integer = Val(GridView2.GetRowCellValue(i, "ID"))
             Dim xt As Double = GridView2.GetRowCellValue(i, "SL")
-            Dim sql As String = "update tbl_tonkhohd set choxuat=choxuat-" & xt & " where id=" & j
+            Dim sql As String = "update tbl_tonkhohd set choxuat=choxuat-" & Replace(xt, ",", ".") & " where id=" & j
             c.ExeCuteNonquery(sql)
         Next
     End Sub
@@ -182,7 +182,7 @@ Partial Public Class frmHoaDonDienTu
                 xt = dr.GetValue(1)
                 ' This adds back exactly what XoaXuatTam and XoaSLChoXuat subtract, for the same
                 ' idtk rows.
-                sql = "update tbl_tonkhohd set xuattam=xuattam+" & xt & ",choxuat=choxuat+" & xt & " where id=" & dv
+                sql = "update tbl_tonkhohd set xuattam=xuattam+" & Replace(xt, ",", ".") & ",choxuat=choxuat+" & Replace(xt, ",", ".") & " where id=" & dv
                 c.ExeCuteNonquery(sql)
             End If
         End While
@@ -210,7 +210,7 @@ Partial Public Class frmHoaDonDienTu
                     ' The comma is swapped for a period because the value is built with the
                     ' current culture and SQL needs a period. Closing value is restored at
                     ' giatoncuoi per unit.
-                    sql = "update tbl_tonkhohd set xuat=xuat-" & slxuat & ", tienxuat=tienxuat-" & Replace(dg, ",", ".") & ",toncuoi=toncuoi+" & slxuat & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & slxuat & ") where id=" & idsp
+                    sql = "update tbl_tonkhohd set xuat=xuat-" & Replace(slxuat, ",", ".") & ", tienxuat=tienxuat-" & Replace(dg, ",", ".") & ",toncuoi=toncuoi+" & Replace(slxuat, ",", ".") & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & Replace(slxuat, ",", ".") & ") where id=" & idsp
                     d.ExeCuteNonquery(sql)
                 End If
             End If
