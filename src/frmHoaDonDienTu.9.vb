@@ -125,6 +125,16 @@ Partial Public Class frmHoaDonDienTu
                             strhd = "<Invoices><Inv><Serial><![CDATA[" & ts_khhd & "]]></Serial><InvNo>" & txtSoHD.Text & "</InvNo></Inv></Invoices>"
                             If VNPTEInvoiceSignToken.CancelInvoiceWithToken(ts_taikhoanhd, clsdl.Decrypt(ts_matkhauhd), strhd, ts_taikhoanph, clsdl.Decrypt(ts_matkhauph), ts_mauhd, ts_servicepublish) <> "OK" Then
                                 MsgBox("Huỷ phát hành không thành công, vui lòng kiểm tra lại đường truyền, chữ ký số và thông tin tài khoản")
+                                ' The payment was already unconfirmed above, so the row is marked unpaid
+                                ' as well and stays in step with the service.
+                                If thanhtoan = 1 Then
+                                    Using cn As New SqlConnection(connectstring), cm As New SqlCommand("update tbl_hoadondientu set thanhtoan=0 where id=@id", cn)
+                                        cm.Parameters.AddWithValue("@id", idsua)
+                                        cn.Open()
+                                        cm.ExecuteNonQuery()
+                                    End Using
+                                    thanhtoan = 0
+                                End If
                                 frmFlash.Close()
                                 Application.DoEvents()
                                 Exit Sub
@@ -136,7 +146,7 @@ Partial Public Class frmHoaDonDienTu
                         End If
                         Dim strsql As String = "update tbl_hoadondientu set phathanh=0,thanhtoan=0, xoa=1 where id=" & idsua
                         clsdl.ExeCuteNonquery(strsql)
-                        strcapnhatcu = "Số HĐ: " & txtSoHD.Text & "; Ngày HĐ: " & dNgayHD.Text & "; Ngày PH: " & txtNgayPH.Text & "; Người mua: " & Me.txtNguoiMua.Text & "; Khách hàng: " & txtTenKH.Text & "; HTTT: " & cobHTTT.Text & "; Vat: " & Val(txtVat.EditValue) & "; Tiền chưa Vat: " & Replace(thanhtien, ",", ".") & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có Vat: " & Replace(txtTongTien.EditValue, ",", ".") & "; Thanh toán: 1; Phát hành: 1; Xoá: 0; Tháng: " & dNgayHD.DateTime.Month & "; Năm: " & dNgayHD.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & " ["
+                        strcapnhatcu = "Số HĐ: " & txtSoHD.Text & "; Ngày HĐ: " & dNgayHD.Text & "; Ngày PH: " & txtNgayPH.Text & "; Người mua: " & Me.txtNguoiMua.Text & "; Khách hàng: " & txtTenKH.Text & "; HTTT: " & cobHTTT.Text & "; Vat: " & Val(txtVat.EditValue) & "; Tiền chưa Vat: " & Replace(Val(txtTongTien.EditValue) - Val(txtTienVat.EditValue), ",", ".") & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có Vat: " & Replace(txtTongTien.EditValue, ",", ".") & "; Thanh toán: " & thanhtoan & "; Phát hành: 1; Xoá: 0; Tháng: " & dNgayHD.DateTime.Month & "; Năm: " & dNgayHD.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & " ["
                         For j As Integer = 0 To GridView2.RowCount - 1
                             mahdhm = GridView2.GetRowCellValue(j, "Mã MH")
                             Dvt = GridView2.GetRowCellValue(j, "ĐVT")
@@ -185,7 +195,7 @@ Partial Public Class frmHoaDonDienTu
                     Else
                         Dim strsql As String = "update tbl_hoadondientu set phathanh=0,thanhtoan=0, xoa=1 where id=" & idsua
                         clsdl.ExeCuteNonquery(strsql)
-                        strcapnhatcu = "Số HĐ: " & txtSoHD.Text & "; Ngày HĐ: " & dNgayHD.Text & "; Ngày PH: " & txtNgayPH.Text & "; Người mua: " & Me.txtNguoiMua.Text & "; Khách hàng: " & txtTenKH.Text & "; HTTT: " & cobHTTT.Text & "; Vat: " & Val(txtVat.EditValue) & "; Tiền chưa Vat: " & Replace(thanhtien, ",", ".") & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có Vat: " & Replace(txtTongTien.EditValue, ",", ".") & "; Thanh toán: 1; Phát hành: 1; Xoá: 0; Tháng: " & dNgayHD.DateTime.Month & "; Năm: " & dNgayHD.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & " ["
+                        strcapnhatcu = "Số HĐ: " & txtSoHD.Text & "; Ngày HĐ: " & dNgayHD.Text & "; Ngày PH: " & txtNgayPH.Text & "; Người mua: " & Me.txtNguoiMua.Text & "; Khách hàng: " & txtTenKH.Text & "; HTTT: " & cobHTTT.Text & "; Vat: " & Val(txtVat.EditValue) & "; Tiền chưa Vat: " & Replace(Val(txtTongTien.EditValue) - Val(txtTienVat.EditValue), ",", ".") & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có Vat: " & Replace(txtTongTien.EditValue, ",", ".") & "; Thanh toán: " & thanhtoan & "; Phát hành: " & phathanh & "; Xoá: 0; Tháng: " & dNgayHD.DateTime.Month & "; Năm: " & dNgayHD.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & " ["
                         For j As Integer = 0 To GridView2.RowCount - 1
                             mahdhm = GridView2.GetRowCellValue(j, "Mã MH")
                             Dvt = GridView2.GetRowCellValue(j, "ĐVT")
