@@ -95,6 +95,14 @@ Partial Public Class frmHoaDonNhap
             _thang = dDenthang.DateTime.Month
         End If
         _ngaythangkt = _thang & "/" & _ngay & "/" & dDenthang.DateTime.Year
+        Dim _locngay As String
+        If dTuthang.Text = "" Then
+            _locngay = " <= '" & _ngaythangkt & " 23:59:59 PM'"
+        ElseIf dDenthang.Text = "" Then
+            _locngay = " >= '" & _thangbatdaubb & " 00:00:00 AM'"
+        Else
+            _locngay = " BETWEEN '" & _thangbatdaubb & " 00:00:00 AM' and '" & _ngaythangkt & " 23:59:59 PM'"
+        End If
         ' chkTheoNgayNhap selects the column to filter on: ngaynhap when checked, ngayhd
         ' otherwise. In either case, a checked chkThang limits the list to the current date and
         ' ignores dTuthang and dDenthang.
@@ -121,8 +129,7 @@ Partial Public Class frmHoaDonNhap
                     strSQL = "select hd.sohd as [Số HĐ],hd.khhd as [KHHĐ], hd.ngayhd as [Ngày HĐ], " & _
                            "hd.ngaynhap as [Ngày nhập], hd.vat as [Vat], hd.httt as [Hình thức TT], hd.tennguoiban as [Người bán], " & _
                            "cc.tenncc as [Đơn vị bán], hd.tienchuav as [Thành tiền], hd.tienv as [Tiền vat], hd.tiencov as [Tổng tiền], hd.thang as [Tháng], " & _
-                           "hd.nam as [Năm], hd.mancc as [Mã NCC],hd.id as [ID], manv as [Mã NV], hd.ghichu as [Ghi chú] from tbl_hoadonnhap hd, tbl_nhacungcap cc where hd.loai=0 and cc.mancc=hd.mancc and hd.ngaynhap BETWEEN '" & _thangbatdaubb & " 00:00:00 AM' and '" & _
-                            _ngaythangkt & " 23:59:59 PM'" & _
+                           "hd.nam as [Năm], hd.mancc as [Mã NCC],hd.id as [ID], manv as [Mã NV], hd.ghichu as [Ghi chú] from tbl_hoadonnhap hd, tbl_nhacungcap cc where hd.loai=0 and cc.mancc=hd.mancc and hd.ngaynhap" & _locngay & _
                            " order by hd.id desc"
                 End If
             End If
@@ -144,8 +151,7 @@ Partial Public Class frmHoaDonNhap
                     strSQL = "select hd.sohd as [Số HĐ],hd.khhd as [KHHĐ], hd.ngayhd as [Ngày HĐ], " & _
                            "hd.ngaynhap as [Ngày nhập], hd.vat as [Vat], hd.httt as [Hình thức TT], hd.tennguoiban as [Người bán], " & _
                            "cc.tenncc as [Đơn vị bán], hd.tienchuav as [Thành tiền], hd.tienv as [Tiền vat], hd.tiencov as [Tổng tiền], hd.thang as [Tháng], " & _
-                           "hd.nam as [Năm], hd.mancc as [Mã NCC],hd.id as [ID], manv as [Mã NV], hd.ghichu as [Ghi chú] from tbl_hoadonnhap hd, tbl_nhacungcap cc where hd.loai=0 and cc.mancc=hd.mancc and hd.ngayhd BETWEEN '" & _thangbatdaubb & " 00:00:00 AM' and '" & _
-                            _ngaythangkt & " 23:59:59 PM'" & _
+                           "hd.nam as [Năm], hd.mancc as [Mã NCC],hd.id as [ID], manv as [Mã NV], hd.ghichu as [Ghi chú] from tbl_hoadonnhap hd, tbl_nhacungcap cc where hd.loai=0 and cc.mancc=hd.mancc and hd.ngayhd" & _locngay & _
                            " order by hd.id desc"
                 End If
             End If
