@@ -83,6 +83,7 @@ Partial Public Class frmHoaDonNhap
                 GridView2.SetRowCellValue(i, GridView2.Columns(5), dr.GetValue(5))
                 GridView2.SetRowCellValue(i, GridView2.Columns(6), dr.GetValue(6))
             Loop
+            dr.Close()
             ' This branch does not set up the Sum summary. The VAT and total below rely on column
             ' 5 already having it from an earlier load.
             GridView2.Columns(1).Width = 250
