@@ -73,31 +73,32 @@ Partial Public Class frmHoaDonNhap
         Dim chuoi As String
         Dim ngay As String
         Dim thang As String
-        If DateTime.Now.Day < 10 Then
-            ngay = "0" & DateTime.Now.Day
+        Dim hientai As DateTime = DateTime.Now
+        If hientai.Day < 10 Then
+            ngay = "0" & hientai.Day
         Else
-            ngay = DateTime.Now.Day
+            ngay = hientai.Day
         End If
-        If DateTime.Now.Month < 10 Then
-            thang = "0" & DateTime.Now.Month
+        If hientai.Month < 10 Then
+            thang = "0" & hientai.Month
         Else
-            thang = DateTime.Now.Month
+            thang = hientai.Month
         End If
-        chuoi = thang & "/" & ngay & "/" & DateTime.Now.Year
-        If DateTime.Now.Hour < 10 Then
-            chuoi = chuoi & " 0" & DateTime.Now.Hour
+        chuoi = thang & "/" & ngay & "/" & hientai.Year
+        If hientai.Hour < 10 Then
+            chuoi = chuoi & " 0" & hientai.Hour
         Else
-            chuoi = chuoi & " " & DateTime.Now.Hour
+            chuoi = chuoi & " " & hientai.Hour
         End If
-        If DateTime.Now.Minute < 10 Then
-            chuoi = chuoi & ":0" & DateTime.Now.Minute
+        If hientai.Minute < 10 Then
+            chuoi = chuoi & ":0" & hientai.Minute
         Else
-            chuoi = chuoi & ":" & DateTime.Now.Minute
+            chuoi = chuoi & ":" & hientai.Minute
         End If
-        If DateTime.Now.Second < 10 Then
-            chuoi = chuoi & ":0" & DateTime.Now.Second
+        If hientai.Second < 10 Then
+            chuoi = chuoi & ":0" & hientai.Second
         Else
-            chuoi = chuoi & ":" & DateTime.Now.Second
+            chuoi = chuoi & ":" & hientai.Second
         End If
         Return chuoi
     End Function
