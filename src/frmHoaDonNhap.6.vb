@@ -101,7 +101,7 @@ Partial Public Class frmHoaDonNhap
                     sl = GridView2.GetRowCellValue(i, "SL")
                     tdg = GridView2.GetRowCellValue(i, "Thành tiền")
                     kho = Val(GridView2.GetRowCellValue(i, "KM"))
-                    sql = "insert into tbl_cthdNhap values(" & Val(txtID.Text) & ",N'" & mhang & "',N'" & dvt & "'," & sl & "," & Replace(dongia, ",", ".") & "," & Replace(tdg, ",", ".") & ", " & kho & "," & i + 1 & ")"
+                    sql = "insert into tbl_cthdNhap values(" & Val(txtID.Text) & ",N'" & mhang & "',N'" & dvt & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(tdg, ",", ".") & ", " & kho & "," & i + 1 & ")"
                     cn.ExeCuteNonquery(sql)
                     strcapnhatmoi = strcapnhatmoi & " -Mã MH: " & mhang & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & tdg & "; KM: " & kho
                     If ts_trukhohd = 1 Then
@@ -117,13 +117,13 @@ Partial Public Class frmHoaDonNhap
                                 Else
                                     dt = (tdg + rd.GetValue(3)) / (sl + rd.GetValue(1))
                                 End If
-                                sql = "update tbl_tonkhohd set dongia=" & Replace(dt, ",", ".") & ", giatoncuoi=" & Replace(dt, ",", ".") & ", nhap=nhap+" & sl & ",tiennhap=tiennhap+" & Replace(tdg, ",", ".") & ",toncuoi=toncuoi+" & sl & ", tientoncuoi=tientoncuoi+" & Replace(dt * sl, ",", ".") & " where id=" & rd.GetValue(0)
+                                sql = "update tbl_tonkhohd set dongia=" & Replace(dt, ",", ".") & ", giatoncuoi=" & Replace(dt, ",", ".") & ", nhap=nhap+" & Replace(sl, ",", ".") & ",tiennhap=tiennhap+" & Replace(tdg, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(dt * sl, ",", ".") & " where id=" & rd.GetValue(0)
                                 rd.Close()
                                 cn.ExeCuteNonquery(sql)
                             Else
                                 rd.Close()
                                 dt = dongia
-                                sql = "insert into tbl_tonkhohd values(" & dNgayNhap.DateTime.Month & "," & dNgayNhap.DateTime.Year & ",N'" & mhang & "'," & Replace(dt, ",", ".") & ",0,0,0," & sl & "," & Replace(tdg, ",", ".") & ",0,0," & sl & "," & Replace(dt, ",", ".") & "," & Replace(dt * sl, ",", ".") & ",0,0,0)"
+                                sql = "insert into tbl_tonkhohd values(" & dNgayNhap.DateTime.Month & "," & dNgayNhap.DateTime.Year & ",N'" & mhang & "'," & Replace(dt, ",", ".") & ",0,0,0," & Replace(sl, ",", ".") & "," & Replace(tdg, ",", ".") & ",0,0," & Replace(sl, ",", ".") & "," & Replace(dt, ",", ".") & "," & Replace(dt * sl, ",", ".") & ",0,0,0)"
                                 cn.ExeCuteNonquery(sql)
                             End If
                         Else
@@ -131,12 +131,12 @@ Partial Public Class frmHoaDonNhap
                             rd = cn.ExeCuteReader(sql)
                             If rd.Read = True Then
 
-                                sql = "update tbl_tonkhohd set nhap=nhap+" & sl & ",tiennhap=tiennhap+" & Replace(tdg, ",", ".") & ",toncuoi=toncuoi+" & sl & ", tientoncuoi=tientoncuoi+" & Replace(tdg, ",", ".") & " where id=" & rd.GetValue(0)
+                                sql = "update tbl_tonkhohd set nhap=nhap+" & Replace(sl, ",", ".") & ",tiennhap=tiennhap+" & Replace(tdg, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(tdg, ",", ".") & " where id=" & rd.GetValue(0)
                                 rd.Close()
                                 cn.ExeCuteNonquery(sql)
                             Else
                                 rd.Close()
-                                sql = "insert into tbl_tonkhohd values(" & dNgayNhap.DateTime.Month & "," & dNgayNhap.DateTime.Year & ",N'" & mhang & "'," & Replace(dongia, ",", ".") & ",0,0,0," & sl & "," & Replace(tdg, ",", ".") & ",0,0," & sl & "," & Replace(dongia, ",", ".") & "," & Replace(tdg, ",", ".") & ",0,0,0)"
+                                sql = "insert into tbl_tonkhohd values(" & dNgayNhap.DateTime.Month & "," & dNgayNhap.DateTime.Year & ",N'" & mhang & "'," & Replace(dongia, ",", ".") & ",0,0,0," & Replace(sl, ",", ".") & "," & Replace(tdg, ",", ".") & ",0,0," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(tdg, ",", ".") & ",0,0,0)"
                                 cn.ExeCuteNonquery(sql)
                             End If
                         End If
@@ -217,11 +217,13 @@ Partial Public Class frmHoaDonNhap
                     MsgBox("Tháng hóa đơn không được đổi sang tháng khác khi mặt hàng trong hóa đơn đang tồn tại")
                     dNgayNhap.Undo()
                     dNgayNhap.Refresh()
+                    Exit Sub
                 Else
                     If ns <> dNgayNhap.DateTime.Year Then
                         MsgBox("Năm hóa đơn không được đổi sang tháng khác khi mặt hàng trong hóa đơn đang tồn tại")
                         dNgayNhap.Undo()
                         dNgayNhap.Refresh()
+                        Exit Sub
                     End If
                 End If
                 nhanflash = "Đang thực hiện..."
@@ -242,7 +244,7 @@ Partial Public Class frmHoaDonNhap
                     tdg = GridView2.GetRowCellValue(i, "Thành tiền")
                     kho = Val(GridView2.GetRowCellValue(i, "KM"))
 
-                    sql = "insert into tbl_cthdNhap values(" & Val(txtID.Text) & ",N'" & mhang & "',N'" & dvt & "'," & sl & "," & Replace(dongia, ",", ".") & "," & Replace(tdg, ",", ".") & "," & kho & "," & i + 1 & ")"
+                    sql = "insert into tbl_cthdNhap values(" & Val(txtID.Text) & ",N'" & mhang & "',N'" & dvt & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(tdg, ",", ".") & "," & kho & "," & i + 1 & ")"
                     cn.ExeCuteNonquery(sql)
                     strcapnhatmoi = strcapnhatmoi & " -Mã MH: " & mhang & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & tdg & "; KM: " & kho
                     If ts_trukhohd = 1 Then
@@ -258,13 +260,13 @@ Partial Public Class frmHoaDonNhap
                                 Else
                                     dt = (tdg + rd1.GetValue(3)) / (sl + rd1.GetValue(1))
                                 End If
-                                sql = "update tbl_tonkhohd set dongia=" & Replace(dt, ",", ".") & ", giatoncuoi=" & Replace(dt, ",", ".") & ", nhap=nhap+" & sl & ",tiennhap=tiennhap+" & Replace(tdg, ",", ".") & ",toncuoi=toncuoi+" & sl & ", tientoncuoi=tientoncuoi+" & Replace(dt * sl, ",", ".") & " where id=" & rd1.GetValue(0)
+                                sql = "update tbl_tonkhohd set dongia=" & Replace(dt, ",", ".") & ", giatoncuoi=" & Replace(dt, ",", ".") & ", nhap=nhap+" & Replace(sl, ",", ".") & ",tiennhap=tiennhap+" & Replace(tdg, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(dt * sl, ",", ".") & " where id=" & rd1.GetValue(0)
                                 rd1.Close()
                                 cn.ExeCuteNonquery(sql)
                             Else
                                 rd1.Close()
                                 dt = dongia
-                                sql = "insert into tbl_tonkhohd values(" & dNgayNhap.DateTime.Month & "," & dNgayNhap.DateTime.Year & ",N'" & mhang & "'," & Replace(dt, ",", ".") & ",0,0,0," & sl & "," & Replace(tdg, ",", ".") & ",0,0," & sl & "," & Replace(dt, ",", ".") & "," & Replace(dt * sl, ",", ".") & ",0,0,0)"
+                                sql = "insert into tbl_tonkhohd values(" & dNgayNhap.DateTime.Month & "," & dNgayNhap.DateTime.Year & ",N'" & mhang & "'," & Replace(dt, ",", ".") & ",0,0,0," & Replace(sl, ",", ".") & "," & Replace(tdg, ",", ".") & ",0,0," & Replace(sl, ",", ".") & "," & Replace(dt, ",", ".") & "," & Replace(dt * sl, ",", ".") & ",0,0,0)"
                                 cn.ExeCuteNonquery(sql)
                             End If
                         Else
@@ -272,12 +274,12 @@ Partial Public Class frmHoaDonNhap
                             rd44 = cn.ExeCuteReader(sql)
                             If rd44.Read = True Then
 
-                                sql = "update tbl_tonkhohd set nhap=nhap+" & sl & ",tiennhap=tiennhap+" & Replace(tdg, ",", ".") & ",toncuoi=toncuoi+" & sl & ", tientoncuoi=tientoncuoi+" & Replace(tdg, ",", ".") & " where id=" & rd44.GetValue(0)
+                                sql = "update tbl_tonkhohd set nhap=nhap+" & Replace(sl, ",", ".") & ",tiennhap=tiennhap+" & Replace(tdg, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(tdg, ",", ".") & " where id=" & rd44.GetValue(0)
                                 rd44.Close()
                                 cn.ExeCuteNonquery(sql)
                             Else
                                 rd44.Close()
-                                sql = "insert into tbl_tonkhohd values(" & dNgayNhap.DateTime.Month & "," & dNgayNhap.DateTime.Year & ",N'" & mhang & "'," & Replace(dongia, ",", ".") & ",0,0,0," & sl & "," & Replace(tdg, ",", ".") & ",0,0," & sl & "," & Replace(dongia, ",", ".") & "," & Replace(tdg, ",", ".") & ",0,0,0)"
+                                sql = "insert into tbl_tonkhohd values(" & dNgayNhap.DateTime.Month & "," & dNgayNhap.DateTime.Year & ",N'" & mhang & "'," & Replace(dongia, ",", ".") & ",0,0,0," & Replace(sl, ",", ".") & "," & Replace(tdg, ",", ".") & ",0,0," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(tdg, ",", ".") & ",0,0,0)"
                                 cn.ExeCuteNonquery(sql)
                             End If
                         End If
@@ -292,7 +294,7 @@ Partial Public Class frmHoaDonNhap
                 If nos = 1 Then
                     sql = "update tbl_ctcnmua set psno=psno-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & nyhd & "' and mancc=N'" & Replace(mnccs, "'", "''") & "'"
                     cn.ExeCuteNonquery(sql)
-                    sql = "update tbl_congnomua set psno=psno-" & Replace(tiennos, ",", ".") & ",cuoiky=cuoiky-" & Replace(tiennos, ",", ".") & " where mancc=N'" & Replace(mnccs, "'", "''") & "' and thang=" & ts & " and nam=" & ns
+                    sql = "update tbl_congnomua set psno=psno-" & Replace(tiennos, ",", ".") & ",cuoiky=cuoiky-" & Replace(tiennos, ",", ".") & " where mancc=N'" & Replace(mnccs, "'", "''") & "' and thang=" & ngays.Date.Month & " and nam=" & ngays.Date.Year
                     cn.ExeCuteNonquery(sql)
                     sql = "delete tbl_ctcnmua where psno=0 and psco=0"
                     cn.ExeCuteNonquery(sql)
