@@ -142,6 +142,7 @@ Partial Public Class frmHoaDonNhap
             dv = New DataView(dt)
             Dim conn As SqlConnection
             conn = KetNoi.GetConnect
+            Try
             conn.Open()
             For i = 0 To dt.Rows.Count - 1
                 sql = "SELECT id, mamh, SUM(toncuoi) AS SL, thang, nam FROM dbo.tbl_tonkhohd GROUP BY id, mamh, thang, nam HAVING (mamh = @mamh) AND (thang = " & thang & ") AND (nam = " & nam & ")"
@@ -168,7 +169,9 @@ Partial Public Class frmHoaDonNhap
                     rd.Close()
                 End If
             Next
+            Finally
             conn.Dispose()
+            End Try
         Else
             sql = "SELECT ct.mamh, SUM(ct.sl) AS SL, ct.dg, hd.vat, ct.id, hd.thang, hd.nam FROM dbo.tbl_cthdnhap ct INNER JOIN dbo.tbl_hoadonnhap hd ON ct.id = hd.id GROUP BY ct.mamh, ct.id, hd.thang, hd.nam, ct.dg, hd.vat HAVING (ct.id = " & idp & ") AND (hd.thang = " & thang & ") AND (hd.nam = " & nam & ")"
             Dim da As New SqlDataAdapter(sql, connectstring)
@@ -178,11 +181,12 @@ Partial Public Class frmHoaDonNhap
             dv = New DataView(dt)
             Dim conn As SqlConnection
             conn = KetNoi.GetConnect
+            Try
             conn.Open()
             For i = 0 To dt.Rows.Count - 1
                 ' The stock price is the line price plus VAT. Example: dg 100, vat 10 gives 100 +
                 ' 100*10/100 = 110. This must agree with the dongia computed in XoaChiTiet.
-                sql = "SELECT id, mamh, SUM(toncuoi) AS SL, thang, nam FROM dbo.tbl_tonkhohd GROUP BY id, mamh, thang, nam, dongia HAVING (dongia = " & dt.Rows(i).Item(2) + dt.Rows(i).Item(2) * (dt.Rows(i).Item(3) / 100) & ") AND (mamh = @mamh) AND (thang = " & thang & ") AND (nam = " & nam & ")"
+                sql = "SELECT id, mamh, SUM(toncuoi) AS SL, thang, nam FROM dbo.tbl_tonkhohd GROUP BY id, mamh, thang, nam, dongia HAVING (dongia = " & Replace(dt.Rows(i).Item(2) + dt.Rows(i).Item(2) * (dt.Rows(i).Item(3) / 100), ",", ".") & ") AND (mamh = @mamh) AND (thang = " & thang & ") AND (nam = " & nam & ")"
                 Dim cmd As New SqlCommand(sql, conn)
                 cmd.Parameters.AddWithValue("@mamh", dt.Rows(i).Item(0))
                 Dim rd As SqlDataReader
@@ -201,7 +205,9 @@ Partial Public Class frmHoaDonNhap
                     rd.Close()
                 End If
             Next
+            Finally
             conn.Dispose()
+            End Try
         End If
     End Function
 
@@ -233,6 +239,7 @@ Partial Public Class frmHoaDonNhap
         sql = "SELECT ct.mamh,ct.dg,ct.sl,ct.tt,hd.vat FROM dbo.tbl_cthdNhap AS ct INNER JOIN dbo.tbl_hoadonnhap AS hd ON ct.id = hd.id WHERE (ct.id = " & id & ")"
         rd = KetNoi.ExeCuteReader(sql)
 
+        Try
         While rd.Read
             Dim ma As String = rd.GetString(0)
             Dim dg As Double = rd.GetValue(1)
@@ -245,14 +252,16 @@ Partial Public Class frmHoaDonNhap
             If ts_tinhgiabinhquan = 1 Then
                 ' Commas become dots so a comma decimal separator from the current culture does
                 ' not break the SQL number.
-                sql = "update tbl_tonkhohd set nhap=nhap-" & sl & ",tiennhap=tiennhap-" & Replace(tt, ",", ".") & ", toncuoi=toncuoi-" & sl & ", tientoncuoi=tientoncuoi-" & Replace(tt, ",", ".") & " where mamh=N'" & Replace(ma, "'", "''") & "' and thang=" & thang & " and nam=" & nam & ""
+                sql = "update tbl_tonkhohd set nhap=nhap-" & Replace(sl, ",", ".") & ",tiennhap=tiennhap-" & Replace(tt, ",", ".") & ", toncuoi=toncuoi-" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi-" & Replace(tt, ",", ".") & " where mamh=N'" & Replace(ma, "'", "''") & "' and thang=" & thang & " and nam=" & nam & ""
                 KetNoi.ExeCuteNonquery(sql)
             Else
-                sql = "update tbl_tonkhohd set nhap=nhap-" & sl & ",tiennhap=tiennhap-" & Replace(tt, ",", ".") & ", toncuoi=toncuoi-" & sl & ", tientoncuoi=tientoncuoi-" & Replace(tt, ",", ".") & " where mamh=N'" & Replace(ma, "'", "''") & "' and dongia=" & Replace(dg, ",", ".") & " and thang=" & thang & " and nam=" & nam & ""
+                sql = "update tbl_tonkhohd set nhap=nhap-" & Replace(sl, ",", ".") & ",tiennhap=tiennhap-" & Replace(tt, ",", ".") & ", toncuoi=toncuoi-" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi-" & Replace(tt, ",", ".") & " where mamh=N'" & Replace(ma, "'", "''") & "' and dongia=" & Replace(dg, ",", ".") & " and thang=" & thang & " and nam=" & nam & ""
                 KetNoi.ExeCuteNonquery(sql)
             End If
         End While
+        Finally
         rd.Close()
+        End Try
         sql = "delete from tbl_cthdNhap where id=" & id
         KetNoi.ExeCuteNonquery(sql)
         ' This removes every all-zero stock row in the table, not only rows touched by this
