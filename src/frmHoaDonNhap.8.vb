@@ -82,6 +82,7 @@ Partial Public Class frmHoaDonNhap
 
             If MsgBoxResult.No = MsgBox("Bạn có chắc xóa hóa đơn này không?", MsgBoxStyle.YesNo) Then Exit Sub
             Dim data As New ClsDuLieu
+            thanhtiend = CDbl(txtTongTienP.EditValue) - CDbl(txtTienVat.EditValue)
             strcapnhatcu = "Số HĐ: " & Replace(txtSoHD.Text, "'", "''") & "; KHHĐ: " & Replace(txtKyHieuHD.Text, "'", "''") & "; Ngày hoá đơn: " & Replace(dNgayHD.Text, "'", "''") & "; Ngày nhập: " & Replace(dNgayNhap.Text, "'", "''") & "; Người bán: " & Replace(txtNguoiBan.Text, "'", "''") & "; Nhà CC: " & Replace(txtTenNCC.Text, "'", "''") & "; HTTT: " & Replace(cobHTTT.Text, "'", "''") & "; VAT: " & Val(txtVat.EditValue) & "; Thành tiền: " & Replace(thanhtiend, ",", ".") & "; Tiền Vat: " & Replace(Replace(txtTienVat.EditValue, ",", "."), "'", "''") & "; Tổng tiền: " & Replace(Replace(txtTongTienP.EditValue, ",", "."), "'", "''") & "; Tháng: " & dNgayNhap.DateTime.Month & "; Năm: " & dNgayNhap.DateTime.Year & " ["
             Dim makho As String, manh As String, dvt As String, thanhtienct As Double, dongia As Double, sl As Double, km As Integer
             For js As Integer = 0 To GridView2.RowCount - 1
