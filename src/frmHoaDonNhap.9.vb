@@ -266,7 +266,7 @@ Partial Public Class frmHoaDonNhap
                             txtMaMH.Text = rd.GetString(0)
                             txtTenMH.Text = rd.GetString(1)
                             txtDVT.Text = rd.GetString(2)
-                            txtDonGia.EditValue = rd.GetString(3)
+                            txtDonGia.EditValue = rd.GetValue(3)
                             rd.Close()
                             txtSL.Focus()
                         Else
@@ -355,12 +355,12 @@ Partial Public Class frmHoaDonNhap
         ElseIf txtDVT.Text = "" Then
             MsgBox("Chưa có đơn vị tính")
             txtDVT.Focus()
-        ElseIf txtSL.Text <= 0 Then
+        ElseIf Val(txtSL.EditValue) <= 0 Then
             MsgBox("Số lượng không hợp lệ")
             txtSL.Focus()
         Else
             If chkKM.Checked = False Then
-                If txtDonGia.Text <= 0 Then
+                If Val(txtDonGia.EditValue) <= 0 Then
                     MsgBox("Đơn giá không hợp lệ")
                     txtDonGia.Focus()
                     Exit Sub
