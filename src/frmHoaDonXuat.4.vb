@@ -220,33 +220,34 @@ Partial Public Class frmHoaDonXuat
     End Sub
 
     Public Function ngaythaotac() As String
+        Dim bayGio As DateTime = DateTime.Now
         Dim days As String
-        If DateTime.Now.Day < 10 Then
-            days = "0" & DateTime.Now.Day
+        If bayGio.Day < 10 Then
+            days = "0" & bayGio.Day
         Else
-            days = DateTime.Now.Day
+            days = bayGio.Day
         End If
         Dim months As String
-        If DateTime.Now.Month < 10 Then
-            months = "0" & DateTime.Now.Month
+        If bayGio.Month < 10 Then
+            months = "0" & bayGio.Month
         Else
-            months = DateTime.Now.Month
+            months = bayGio.Month
         End If
-        ngaythaotac = months & "/" & days & "/" & DateTime.Now.Year
-        If DateTime.Now.Hour < 10 Then
-            ngaythaotac = ngaythaotac & " 0" & DateTime.Now.Hour
+        ngaythaotac = months & "/" & days & "/" & bayGio.Year
+        If bayGio.Hour < 10 Then
+            ngaythaotac = ngaythaotac & " 0" & bayGio.Hour
         Else
-            ngaythaotac = ngaythaotac & " " & DateTime.Now.Hour
+            ngaythaotac = ngaythaotac & " " & bayGio.Hour
         End If
-        If DateTime.Now.Minute < 10 Then
-            ngaythaotac = ngaythaotac & ":0" & DateTime.Now.Minute
+        If bayGio.Minute < 10 Then
+            ngaythaotac = ngaythaotac & ":0" & bayGio.Minute
         Else
-            ngaythaotac = ngaythaotac & ":" & DateTime.Now.Minute
+            ngaythaotac = ngaythaotac & ":" & bayGio.Minute
         End If
-        If DateTime.Now.Second < 10 Then
-            ngaythaotac = ngaythaotac & ":0" & DateTime.Now.Second
+        If bayGio.Second < 10 Then
+            ngaythaotac = ngaythaotac & ":0" & bayGio.Second
         Else
-            ngaythaotac = ngaythaotac & ":" & DateTime.Now.Second
+            ngaythaotac = ngaythaotac & ":" & bayGio.Second
         End If
     End Function
 
