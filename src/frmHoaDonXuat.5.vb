@@ -76,13 +76,13 @@ Partial Public Class frmHoaDonXuat
                 ma = Val(GridView2.GetRowCellValue(i, "ID"))
                 dv = Val(GridView2.GetRowCellValue(i, "DV"))
                 km = Val(GridView2.GetRowCellValue(i, "KM"))
-                s = "insert into tbl_cthdXuat values(" & Val(txtID.Text) & ",N'" & Replace(mahang, "'", "''") & "',N'" & Replace(donvitinh, "'", "''") & "'," & soluong & "," & Replace(dongia, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & dv & "," & km & "," & ma & "," & i + 1 & ")"
+                s = "insert into tbl_cthdXuat values(" & Val(txtID.Text) & ",N'" & Replace(mahang, "'", "''") & "',N'" & Replace(donvitinh, "'", "''") & "'," & Replace(soluong, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & dv & "," & km & "," & ma & "," & i + 1 & ")"
                 duLieu.ExeCuteNonquery(s)
                 strcapnhatmoi = strcapnhatmoi & " -Mã MH: " & Replace(mahang, "'", "''") & "; SL: " & soluong & "; ĐƠn giá: " & dongia & "; Thành tiền: " & thanhtien & "; DV: " & dv & "; KM: " & km & "; ID: " & ma
                 If ts_trukhohd = 1 Then
                     If dv = 0 Then
                         thanhtien = thanhtien + (thanhtien * (Val(txtVat.EditValue) / 100))
-                        s = "update tbl_tonkhohd set choxuat=choxuat-" & soluong & ", xuat=xuat+" & soluong & ", tienxuat=tienxuat+" & Replace(thanhtien, ",", ".") & ", toncuoi=toncuoi-" & soluong & ", tientoncuoi=tientoncuoi-(giatoncuoi*" & soluong & ") where id=" & ma
+                        s = "update tbl_tonkhohd set choxuat=choxuat-" & Replace(soluong, ",", ".") & ", xuat=xuat+" & Replace(soluong, ",", ".") & ", tienxuat=tienxuat+" & Replace(thanhtien, ",", ".") & ", toncuoi=toncuoi-" & Replace(soluong, ",", ".") & ", tientoncuoi=tientoncuoi-(giatoncuoi*" & Replace(soluong, ",", ".") & ") where id=" & ma
                         duLieu.ExeCuteNonquery(s)
                     End If
                 End If
@@ -157,13 +157,13 @@ Partial Public Class frmHoaDonXuat
                 ma = Val(GridView2.GetRowCellValue(i, "ID"))
                 dv = Val(GridView2.GetRowCellValue(i, "DV"))
                 km = Val(GridView2.GetRowCellValue(i, "KM"))
-                s = "insert into tbl_cthdXuat values(" & Val(txtID.Text) & ",N'" & Replace(mahang, "'", "''") & "',N'" & Replace(donvitinh, "'", "''") & "'," & soluong & "," & Replace(dongia, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & dv & "," & km & "," & ma & "," & i + 1 & ")"
+                s = "insert into tbl_cthdXuat values(" & Val(txtID.Text) & ",N'" & Replace(mahang, "'", "''") & "',N'" & Replace(donvitinh, "'", "''") & "'," & Replace(soluong, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & dv & "," & km & "," & ma & "," & i + 1 & ")"
                 duLieu.ExeCuteNonquery(s)
                 strcapnhatmoi = strcapnhatmoi & " -Mã MH: " & Replace(mahang, "'", "''") & "; SL: " & soluong & "; ĐƠn giá: " & dongia & "; Thành tiền: " & thanhtien & "; DV: " & dv & "; KM: " & km & "; ID: " & ma
                 If ts_trukhohd = 1 Then
                     If dv = 0 Then
                         thanhtien = thanhtien + (thanhtien * (Val(txtVat.EditValue) / 100))
-                        s = "update tbl_tonkhohd set choxuat=choxuat-" & soluong & ", xuat=xuat+" & soluong & ", tienxuat=tienxuat+" & Replace(thanhtien, ",", ".") & ", toncuoi=toncuoi-" & soluong & ", tientoncuoi=tientoncuoi-(giatoncuoi*" & soluong & ") where id=" & ma
+                        s = "update tbl_tonkhohd set choxuat=choxuat-" & Replace(soluong, ",", ".") & ", xuat=xuat+" & Replace(soluong, ",", ".") & ", tienxuat=tienxuat+" & Replace(thanhtien, ",", ".") & ", toncuoi=toncuoi-" & Replace(soluong, ",", ".") & ", tientoncuoi=tientoncuoi-(giatoncuoi*" & Replace(soluong, ",", ".") & ") where id=" & ma
                         duLieu.ExeCuteNonquery(s)
                     End If
                 End If
