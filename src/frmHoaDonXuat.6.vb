@@ -18,10 +18,11 @@ Partial Public Class frmHoaDonXuat
             If (r.GetValue(2) = 0) Then 'Hang binh thuong
                 idtk = r.GetValue(0)
                 sl = r.GetValue(1)
-                sql = "update tbl_tonkhohd set xuattam=xuattam-" & CStr(sl) & " where id=" & CStr(idtk)
+                sql = "update tbl_tonkhohd set xuattam=xuattam-" & Replace(sl, ",", ".") & " where id=" & CStr(idtk)
                 cls.ExeCuteNonquery(sql)
             End If
         End While
+        r.Close()
     End Sub
     ''' <summary>
     ''' Works from the rows shown in GridView2, not from the database, so it must run while the grid
@@ -41,7 +42,7 @@ Partial Public Class frmHoaDonXuat
 
             id = Val(GridView2.GetRowCellValue(i, "ID"))
             Dim sl As Double = GridView2.GetRowCellValue(i, "SL")
-            sql = "update tbl_tonkhohd set choxuat=choxuat-" & CStr(sl) & " where id=" & CStr(id)
+            sql = "update tbl_tonkhohd set choxuat=choxuat-" & Replace(sl, ",", ".") & " where id=" & CStr(id)
             cls.ExeCuteNonquery(sql)
 
 
@@ -63,7 +64,7 @@ Partial Public Class frmHoaDonXuat
             If (r.GetValue(2) = 0) Then 'Hang binh thuong
                 idtk = r.GetValue(0)
                 sl = r.GetValue(1)
-                sql = "update tbl_tonkhohd set xuattam=xuattam+" & CStr(sl) & ",choxuat=choxuat+" & CStr(sl) & " where id=" & CStr(idtk)
+                sql = "update tbl_tonkhohd set xuattam=xuattam+" & Replace(sl, ",", ".") & ",choxuat=choxuat+" & Replace(sl, ",", ".") & " where id=" & CStr(idtk)
                 cls.ExeCuteNonquery(sql)
             End If
         End While
@@ -92,7 +93,7 @@ Partial Public Class frmHoaDonXuat
                     ' Replace turns a comma decimal separator into a dot so the amount reads as
                     ' one number in the SQL text. The returned quantity is valued at the row's
                     ' current giatoncuoi, not at the sale price.
-                    sql = "update tbl_tonkhohd set xuat=xuat-" & CStr(sl) & ", tienxuat=tienxuat-" & Replace(tt, ",", ".") & ",toncuoi=toncuoi+" & CStr(sl) & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & CStr(sl) & ") where id=" & CStr(idt)
+                    sql = "update tbl_tonkhohd set xuat=xuat-" & Replace(sl, ",", ".") & ", tienxuat=tienxuat-" & Replace(tt, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & Replace(sl, ",", ".") & ") where id=" & CStr(idt)
                     cls.ExeCuteNonquery(sql)
                 End If
             End If
@@ -134,16 +135,16 @@ Partial Public Class frmHoaDonXuat
                 If ts_trukhohd = 1 Then
                     If (r.GetValue(4) = 0) Then 'Hang binh thuong
                         tt = tt + ((tt * r.GetValue(5)) / 100)
-                        sql = "update tbl_tonkhohd set xuat=xuat-" & CStr(sl) & ", tienxuat=tienxuat-" & Replace(tt, ",", ".") & ",toncuoi=toncuoi+" & CStr(sl) & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & CStr(sl) & ") where id=" & CStr(id1)
+                        sql = "update tbl_tonkhohd set xuat=xuat-" & Replace(sl, ",", ".") & ", tienxuat=tienxuat-" & Replace(tt, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & Replace(sl, ",", ".") & ") where id=" & CStr(id1)
                         cls.ExeCuteNonquery(sql)
                     End If
                 End If
             End While
             r.Close()
             If ts_trukhohd = 1 Then
-                ' Unlike the clean-up in XoaChiTiet, this condition does not test choxuat, so a
-                ' row holding only a pending dispatch quantity is removed as well.
-                sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0"
+                ' Like the clean-up in XoaChiTiet, this condition also tests choxuat, so a
+                ' row holding only a pending dispatch quantity is kept.
+                sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and choxuat=0"
                 cls.ExeCuteNonquery(sql)
             End If
         End If
@@ -265,7 +266,7 @@ Partial Public Class frmHoaDonXuat
             ' The old values are captured here, before edit mode opens, so they describe the
             ' invoice as it was loaded. Apostrophes in the buyer name are doubled for use inside
             ' an SQL string, and amounts get a dot as the decimal separator.
-            strcapnhatcu = "Số HĐ: " & txtSoHD.Text & "; Ngày HĐ: " & dNgayHD.Text & "; Người mua: " & Replace(txtNguoiMua.Text, "'", "''") & "; Khách hàng: " & txtTenKH.Text & "; HTTT: " & cobHTTT.Text & "; Vat: " & Val(txtVat.EditValue) & "; Tiền chưa Vat: " & Replace(tts, ",", ".") & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có Vat: " & Replace(txtTongTien.EditValue, ",", ".") & "; Tháng: " & dNgayHD.DateTime.Month & "; Năm: " & dNgayHD.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & " ["
+            strcapnhatcu = "Số HĐ: " & txtSoHD.Text & "; Ngày HĐ: " & dNgayHD.Text & "; Người mua: " & Replace(txtNguoiMua.Text, "'", "''") & "; Khách hàng: " & txtTenKH.Text & "; HTTT: " & cobHTTT.Text & "; Vat: " & Val(txtVat.EditValue) & "; Tiền chưa Vat: " & Replace(Val(txtTongTien.EditValue) - Val(txtTienVat.EditValue), ",", ".") & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có Vat: " & Replace(txtTongTien.EditValue, ",", ".") & "; Tháng: " & dNgayHD.DateTime.Month & "; Năm: " & dNgayHD.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & " ["
             For i = 0 To GridView2.RowCount() - 1
                 maspstr = GridView2.GetRowCellValue(i, "Mã MH")
                 dvts = GridView2.GetRowCellValue(i, "ĐVT")

@@ -27,6 +27,7 @@ Partial Public Class frmPhieuXuat
                 Conn.ExeCuteNonquery(sql)
             End If
         End While
+        rdd.Close()
     End Sub
 
     ''' <summary>
