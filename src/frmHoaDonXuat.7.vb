@@ -20,7 +20,7 @@ Partial Public Class frmHoaDonXuat
             Exit Sub
         End If
         ' A zero or negative quantity is refused before any stock row is read or changed.
-        If txtSL.Text <= 0 Then
+        If txtSL.Text = "" OrElse txtSL.Text <= 0 Then
             MsgBox("Số lượng không hợp lệ")
             txtSL.Focus()
             Exit Sub
@@ -28,7 +28,7 @@ Partial Public Class frmHoaDonXuat
         ' A promotional line (chkKM) skips the price check and is forced to a unit price of 0, so
         ' its amount is 0.
         If chkKM.Checked = False Then
-            If txtDonGia.Text <= 0 Then
+            If txtDonGia.Text = "" OrElse txtDonGia.Text <= 0 Then
                 MsgBox("Đơn giá không hợp lệ")
                 txtDonGia.Focus()
                 Exit Sub
@@ -39,7 +39,7 @@ Partial Public Class frmHoaDonXuat
         End If
 
         Dim da As New ClsDuLieu
-        Dim sl As Integer = Val(txtSL.EditValue)
+        Dim sl As Double = Val(txtSL.EditValue)
         Dim amtrukho As Boolean = False
         Dim dongia As Double
         Dim thanhtien As Double
@@ -102,7 +102,7 @@ Partial Public Class frmHoaDonXuat
 
                     ' The quantity is added to choxuat, so later lookups of this row see that much
                     ' less available stock.
-                    sq = "update tbl_tonkhohd set choxuat=choxuat+" + sl.ToString + " where id=" + idchon.ToString
+                    sq = "update tbl_tonkhohd set choxuat=choxuat+" + sl.ToString(System.Globalization.CultureInfo.InvariantCulture) + " where id=" + idchon.ToString
                     da.ExeCuteNonquery(sq)
 
                     Dim i As Integer
@@ -144,7 +144,7 @@ Partial Public Class frmHoaDonXuat
 
                     ' In this branch the reservation is made before the price is worked out. A
                     ' failure in the price step would leave choxuat already raised.
-                    sq = "update tbl_tonkhohd set choxuat=choxuat+" + sl.ToString + " where id=" + idchon.ToString
+                    sq = "update tbl_tonkhohd set choxuat=choxuat+" + sl.ToString(System.Globalization.CultureInfo.InvariantCulture) + " where id=" + idchon.ToString
                     da.ExeCuteNonquery(sq)
 
                     If ts_tinhgiaxuat = 0 Then
