@@ -12,7 +12,7 @@ Partial Public Class frmHoaDonXuat
     ''' total from the column 5 sum.
     ''' </summary>
     Private Sub cmdDelete_Click(sender As System.Object, e As System.EventArgs) Handles cmdDelete.Click
-        Dim idmoi As Integer
+        Dim idmoi As Integer = idsuact
         If cmdDelete.Text = "Lưu" Then
             Dim gia As Double
             If txtMaMH.Text = "" Then
@@ -25,13 +25,13 @@ Partial Public Class frmHoaDonXuat
                 txtDVT.Focus()
                 Exit Sub
             End If
-            If txtSL.Text <= 0 Then
+            If txtSL.Text = "" OrElse txtSL.Text <= 0 Then
                 MsgBox("Số lượng không hợp lệ")
                 txtSL.Focus()
                 Exit Sub
             End If
             If chkKM.Checked = False Then
-                If txtDonGia.Text <= 0 Then
+                If txtDonGia.Text = "" OrElse txtDonGia.Text <= 0 Then
                     MsgBox("Đơn giá không hợp lệ")
                     txtDonGia.Focus()
                     Exit Sub
@@ -84,12 +84,12 @@ Partial Public Class frmHoaDonXuat
                         ' The old reservation is released and then the new quantity is reserved.
                         ' Because idchon came from the row with id=idsuact, the net change is
                         ' sln-sls; for example, old 5 and new 9 add 4 to choxuat.
-                        Dim sqltg As String = "update tbl_tonkhohd set choxuat=choxuat-" & sls & " where id=" & idsuact
+                        Dim sqltg As String = "update tbl_tonkhohd set choxuat=choxuat-" & Replace(sls, ",", ".") & " where id=" & idsuact
                         st.ExeCuteNonquery(sqltg)
                         Dim sql2 As String = "update tbl_tonkhohd set choxuat=choxuat+" & sln & " where id=" & idchon
                         st.ExeCuteNonquery(sql2)
                         'Trong trường hợp chọn dvgoc
-                        sql2 = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật hoá đơn xuất, sửa chi tiết hàng đổi thành hàng khác',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idmoi & "')"
+                        sql2 = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật hoá đơn xuất, sửa chi tiết hàng đổi thành hàng khác',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idmoi & "')"
                         st.ExeCuteNonquery(sql2)
 
                         ' When ts_tinhgiaxuat = 0, the entered price is used, rounded to ts_sole
@@ -115,10 +115,12 @@ Partial Public Class frmHoaDonXuat
                         GridView2.SetRowCellValue(indextct, GridView2.Columns(6), loaidvsua)
                         GridView2.SetRowCellValue(indextct, GridView2.Columns(7), chkKM.CheckState)
                         GridView2.SetRowCellValue(indextct, GridView2.Columns(8), idchon)
+                    Else
+                        dr.Close()
                     End If
                 Else
                     'Cũng cập nhật sửa nhật ký
-                    Dim sql2 As String = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật hoá đơn xuất, sửa chi tiết hàng đổi thành hàng khác',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idmoi & "')"
+                    Dim sql2 As String = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật hoá đơn xuất, sửa chi tiết hàng đổi thành hàng khác',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idmoi & "')"
                     st.ExeCuteNonquery(sql2)
                     If ts_tinhgiaxuat = 0 Then
                         gia = Math.Round(txtDonGia.EditValue, ts_sole)
@@ -139,7 +141,7 @@ Partial Public Class frmHoaDonXuat
                     GridView2.SetRowCellValue(indextct, GridView2.Columns(7), chkKM.CheckState)
                 End If
             Else
-                Dim sql2 As String = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật hoá đơn xuất, sửa chi tiết hàng đổi thành hàng khác',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idmoi & "')"
+                Dim sql2 As String = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật hoá đơn xuất, sửa chi tiết hàng đổi thành hàng khác',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idmoi & "')"
                 ' With ts_trukhohd other than 1, the edit skips the stock check and reservation
                 ' and only updates the row.
                 st.ExeCuteNonquery(sql2)
@@ -189,7 +191,7 @@ Partial Public Class frmHoaDonXuat
                     If loaidvsua = loai.dvgoc Then
                         ' Mirroring the save path, only dvgoc lines with ts_trukhohd = 1 release
                         ' their choxuat reservation.
-                        Dim sql As String = "update tbl_tonkhohd set choxuat=choxuat-" & sls & " where id=" & idsuact
+                        Dim sql As String = "update tbl_tonkhohd set choxuat=choxuat-" & Replace(sls, ",", ".") & " where id=" & idsuact
                         st.ExeCuteNonquery(sql)
                     End If
                 End If

@@ -668,7 +668,7 @@ Public Class frmNhapXuatTon
                         data.ExeCuteNonquery(sql)
                         sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang=" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4))
                         data.ExeCuteNonquery(sql)
-                        sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá tháng " & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & "/" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4)) & "',N'',N'')"
+                        sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá tháng " & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & "/" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4)) & "',N'',N'')"
                         data.ExeCuteNonquery(sql)
                     Case "Quý"
                         Select Case Val(cobQuy.Text)
@@ -679,7 +679,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=1 and thang<= 3 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 1 năm " & dNam.Text & "',N'',N'')"
+                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 1 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                             Case 2
                                 sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=4 and thang<= 6 and nam=" & dNam.Text
@@ -688,7 +688,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=4 and thang<= 6 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 2 năm " & dNam.Text & "',N'',N'')"
+                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 2 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                             Case 3
                                 sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=7 and thang<= 9 and nam=" & dNam.Text
@@ -697,7 +697,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=7 and thang<= 9 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 3 năm " & dNam.Text & "',N'',N'')"
+                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 3 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                             Case 4
                                 sql = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=10 and thang<= 12 and nam=" & dNam.Text
@@ -706,7 +706,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=10 and thang<= 12 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 4 năm " & dNam.Text & "',N'',N'')"
+                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 4 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                         End Select
                     Case "Năm"
@@ -716,7 +716,7 @@ Public Class frmNhapXuatTon
                         data.ExeCuteNonquery(sql)
                         sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where nam=" & dNam.Text
                         data.ExeCuteNonquery(sql)
-                        sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá năm " & dNam.Text & "',N'',N'')"
+                        sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá năm " & dNam.Text & "',N'',N'')"
                         data.ExeCuteNonquery(sql)
                 End Select
                 MsgBox("Số liệu tồn kho hàng đã dọn dẹp xong")
@@ -729,7 +729,7 @@ Public Class frmNhapXuatTon
                         data.ExeCuteNonquery(sql)
                         sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang=" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4))
                         data.ExeCuteNonquery(sql)
-                        sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn tháng " & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & "/" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4)) & "',N'',N'')"
+                        sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn tháng " & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & "/" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4)) & "',N'',N'')"
                         data.ExeCuteNonquery(sql)
                     Case "Quý"
                         Select Case Val(cobQuy.Text)
@@ -740,7 +740,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=1 and thang<= 3 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 1 năm " & dNam.Text & "',N'',N'')"
+                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 1 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                             Case 2
                                 sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=4 and thang<= 6 and nam=" & dNam.Text
@@ -749,7 +749,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=4 and thang<= 6 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 2 năm " & dNam.Text & "',N'',N'')"
+                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 2 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                             Case 3
                                 sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=7 and thang<= 9 and nam=" & dNam.Text
@@ -758,7 +758,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=7 and thang<= 9 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 3 năm " & dNam.Text & "',N'',N'')"
+                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 3 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                             Case 4
                                 sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0 and thang>=10 and thang<= 12 and nam=" & dNam.Text
@@ -767,7 +767,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=10 and thang<= 12 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 4 năm " & dNam.Text & "',N'',N'')"
+                                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 4 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
                         End Select
                     Case "Năm"
@@ -777,7 +777,7 @@ Public Class frmNhapXuatTon
                         data.ExeCuteNonquery(sql)
                         sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where nam=" & dNam.Text
                         data.ExeCuteNonquery(sql)
-                        sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn năm " & dNam.Text & "',N'',N'')"
+                        sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn năm " & dNam.Text & "',N'',N'')"
                         data.ExeCuteNonquery(sql)
                 End Select
             End If
@@ -882,7 +882,7 @@ Public Class frmNhapXuatTon
                         gd = "Năm " & dNam.Text
                     End If
             End Select
-            Dim sql As String = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật Tồn thực tế kho hàng hoá " & gd & "',N'',N'')"
+            Dim sql As String = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật Tồn thực tế kho hàng hoá " & gd & "',N'',N'')"
             data.ExeCuteNonquery(sql)
 
             For i = 0 To GridView1.RowCount - 1
@@ -938,7 +938,7 @@ Public Class frmNhapXuatTon
                         gd = "Năm " & dNam.Text
                     End If
             End Select
-            Dim sql As String = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật Tồn thực tế kho hoá đơn " & gd & "',N'',N'')"
+            Dim sql As String = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật Tồn thực tế kho hoá đơn " & gd & "',N'',N'')"
             data.ExeCuteNonquery(sql)
             For i = 0 To GridView2.RowCount - 1
                 sql = "update tbl_tonkhohd set tonthucte=" & GridView2.GetRowCellValue(i, "Tồn TT") & " where id=" & GridView2.GetRowCellValue(i, "ID")

@@ -65,7 +65,7 @@ Partial Public Class frmPhieuXuat
                             sqlxuat = "update tbl_tonkho set choxuat=choxuat+" & sl & " where id=" & idadd
                             tim.ExeCuteNonquery(sqlxuat)
 
-                            sqlnhap = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật phiếu xuất, sửa chi tiết hàng đổi thành hàng khác" & "',N' -Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & CInt(sls) & "; ID sửa: " & idsuact & "',N' -Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idadd & "')"
+                            sqlnhap = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật phiếu xuất, sửa chi tiết hàng đổi thành hàng khác" & "',N' -Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & CInt(sls) & "; ID sửa: " & idsuact & "',N' -Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idadd & "')"
                             tim.ExeCuteNonquery(sqlnhap)
                             GridView2.SetRowCellValue(indextct, GridView2.Columns(0), txtMaMH.Text)
                             GridView2.SetRowCellValue(indextct, GridView2.Columns(1), txtTenMH.Text)
@@ -92,7 +92,7 @@ Partial Public Class frmPhieuXuat
                 Else
                     ' Lines with a nonzero DV reserve no stock. Only the log, serial, quantity,
                     ' price, total and promotion flag change; idadd is still 0 here.
-                    sqlnhap = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật phiếu xuất, sửa chi tiết hàng đổi thành hàng khác" & "',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & CInt(sls) & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idadd & "')"
+                    sqlnhap = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật phiếu xuất, sửa chi tiết hàng đổi thành hàng khác" & "',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & CInt(sls) & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idadd & "')"
                     tim.ExeCuteNonquery(sqlnhap)
 
                     GridView2.SetRowCellValue(indextct, GridView2.Columns(4), txtSeriAll.Text)
@@ -106,7 +106,7 @@ Partial Public Class frmPhieuXuat
             Else
                 ' With stock tracking off, the log records the new ID as 0.
                 idadd = 0
-                sqlnhap = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật phiếu xuất, sửa chi tiết hàng đổi thành hàng khác" & "',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & CInt(sls) & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idadd & "')"
+                sqlnhap = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật phiếu xuất, sửa chi tiết hàng đổi thành hàng khác" & "',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & CInt(sls) & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idadd & "')"
                 tim.ExeCuteNonquery(sqlnhap)
 
                 GridView2.SetRowCellValue(indextct, GridView2.Columns(4), txtSeriAll.Text)

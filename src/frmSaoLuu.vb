@@ -84,7 +84,7 @@ Public Class frmSaoLuu
             col.ExecuteNonQuery()
             Dim clsKetnoi As New ClsDuLieu
             ' The log row is only written after the backup command returns without error.
-            clsKetnoi.ExeCuteNonquery("insert into tbl_nhatky values('" + DateAndTime.Now.ToString("MM/dd/yyyy hh:mm:ss") + "','" + If(taikhoan, "").Replace("'", "''") + "',N'Sao lưu dữ liệu',N'',N'')")
+            clsKetnoi.ExeCuteNonquery("insert into tbl_nhatky values('" + DateAndTime.Now.ToString("MM/dd/yyyy HH:mm:ss") + "','" + If(taikhoan, "").Replace("'", "''") + "',N'Sao lưu dữ liệu',N'',N'')")
             frmFlash.Close()
             Application.DoEvents()
             MsgBox("Sao lưu thành công")
