@@ -382,6 +382,7 @@ Public Class frmImportBaogia
             ' CloseConnection makes rs.Close also close cn. Both branches must close rs, or each
             ' row would leave a connection open.
             rs = cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            Try
             If rs.Read Then
                 s1 = rs.GetString(0)
                 s2 = rs.GetString(1)
@@ -403,6 +404,9 @@ Public Class frmImportBaogia
                 ' and the success message still follows.
                 MsgBox("Không tìm thấy mặt hàng: : " & GridView2.GetRowCellValue(i, "Tên mặt hàng") & "[" & GridView2.GetRowCellValue(i, "Mã MH") & "]" & " của bảng giá trong danh mục")
             End If
+            Finally
+                rs.Close()
+            End Try
         Next
 
         MsgBox("Import thành công")
