@@ -186,6 +186,8 @@ Public Class frmImportPhieuXuat
         Else
             ' Loading with id 0 still binds the detail grid, so its columns exist for the setup in
             ' LoadCTP even when no slip is listed.
+            idsua = 0
+            socts = ""
             LoadCTP(0)
         End If
 
@@ -313,6 +315,10 @@ Public Class frmImportPhieuXuat
                 dDenthang.Focus()
                 Exit Sub
             ElseIf dTuthang.DateTime.Year = dDenthang.DateTime.Year And dTuthang.DateTime.Month > dDenthang.DateTime.Month Then
+                MsgBox("Thời gian không hợp lệ")
+                dDenthang.Focus()
+                Exit Sub
+            ElseIf dTuthang.DateTime.Year = dDenthang.DateTime.Year And dTuthang.DateTime.Month = dDenthang.DateTime.Month And dTuthang.DateTime.Day > dDenthang.DateTime.Day Then
                 MsgBox("Thời gian không hợp lệ")
                 dDenthang.Focus()
                 Exit Sub
