@@ -302,31 +302,32 @@ Partial Public Class frmKhachHang
     ''' </summary>
     Public Function ngaythaotac() As String
         Dim ketqua, ngay, thang As String
-        If DateTime.Now.Day < 10 Then
-            ngay = "0" & CStr(DateTime.Now.Day)
+        Dim hientai As DateTime = DateTime.Now
+        If hientai.Day < 10 Then
+            ngay = "0" & CStr(hientai.Day)
         Else
-            ngay = CStr(DateTime.Now.Day)
+            ngay = CStr(hientai.Day)
         End If
-        If DateTime.Now.Month < 10 Then
-            thang = "0" & CStr(DateTime.Now.Month)
+        If hientai.Month < 10 Then
+            thang = "0" & CStr(hientai.Month)
         Else
-            thang = CStr(DateTime.Now.Month)
+            thang = CStr(hientai.Month)
         End If
-        ketqua = thang & "/" & ngay & "/" & CStr(DateTime.Now.Year)
-        If DateTime.Now.Hour < 10 Then
-            ketqua = ketqua & " 0" & CStr(DateTime.Now.Hour)
+        ketqua = thang & "/" & ngay & "/" & CStr(hientai.Year)
+        If hientai.Hour < 10 Then
+            ketqua = ketqua & " 0" & CStr(hientai.Hour)
         Else
-            ketqua = ketqua & " " & CStr(DateTime.Now.Hour)
+            ketqua = ketqua & " " & CStr(hientai.Hour)
         End If
-        If DateTime.Now.Minute < 10 Then
-            ketqua = ketqua & ":0" & CStr(DateTime.Now.Minute)
+        If hientai.Minute < 10 Then
+            ketqua = ketqua & ":0" & CStr(hientai.Minute)
         Else
-            ketqua = ketqua & ":" & CStr(DateTime.Now.Minute)
+            ketqua = ketqua & ":" & CStr(hientai.Minute)
         End If
-        If DateTime.Now.Second < 10 Then
-            ketqua = ketqua & ":0" & CStr(DateTime.Now.Second)
+        If hientai.Second < 10 Then
+            ketqua = ketqua & ":0" & CStr(hientai.Second)
         Else
-            ketqua = ketqua & ":" & CStr(DateTime.Now.Second)
+            ketqua = ketqua & ":" & CStr(hientai.Second)
         End If
         Return ketqua
     End Function
