@@ -263,7 +263,7 @@ Partial Public Class frmKhachHang
                     frmNoKhachHangDauKy.txtDiaChi.Text = txtDiaChi.Text
                     frmNoKhachHangDauKy.txtDienThoai.Text = txtDienThoai.Text
                     cochon = True
-                    bienchon = ""
+                    bienchonloai = ""
                     Call Me.Close()
                 Case "phieuthu"
                     ' Like nobandauky, this fills frmPhieuThu directly, including the address.
@@ -271,7 +271,7 @@ Partial Public Class frmKhachHang
                     frmPhieuThu.txtTenKH.Text = txtTenKH.Text
                     frmPhieuThu.txtDiaChi.Text = txtDiaChi.Text
                     cochon = True
-                    bienchon = ""
+                    bienchonloai = ""
                     Call Me.Close()
 
 
@@ -361,7 +361,7 @@ Partial Public Class frmKhachHang
             query.Name = "CustomSqlQuery"
             query.Sql = strsql
             ds.Queries.Add(query)
-            rpt.FilterString = GridView1.FilterPanelText
+            rpt.FilterString = GridView1.ActiveFilterString
             rpt.DataSource = ds
             ' This must equal query.Name, or the report finds no data member.
             rpt.DataMember = "CustomSqlQuery"
