@@ -46,10 +46,10 @@ Partial Public Class frmKhachHang
             oSheet = oSheets("Khach_hang")
             oRange2 = oSheet.UsedRange.CurrentRegion
 
-            ' Yes deletes all existing customers before any row is checked; No appends.
+            ' Yes deletes all existing customers once the first row has passed the check; No appends.
+            Dim thaythe As Boolean = False
             If MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo) Then
-                sSql = "delete from tbl_khachhang"
-                clsNs.ExeCuteNonquery(sSql)
+                thaythe = True
             End If
             Dim i As Integer
             ' Row 1 of the region is the header row, so data starts at row 2.
@@ -73,14 +73,24 @@ Partial Public Class frmKhachHang
                     Call releaseObject(oBook)
                     Call releaseObject(oBooks)
                     Call releaseObject(oExcel)
+                    LoadKhachHang()
                     Exit Sub
+                End If
+                If thaythe = True Then
+                    sSql = "delete from tbl_khachhang"
+                    clsNs.ExeCuteNonquery(sSql)
+                    thaythe = False
                 End If
                 ' The insert has no column list, so the 11 values must follow tbl_khachhang's
                 ' column order. Column 11 goes through Val, so "12abc" gives 12 and plain text
                 ' gives 0.
-                sSql = "insert into tbl_khachhang values(N'" + SqlText(oRange2.Cells(i, 1).value) + "',N'" + SqlText(oRange2.Cells(i, 2).value) + "',N'" + SqlText(oRange2.Cells(i, 3).value) + "',N'" + SqlText(oRange2.Cells(i, 4).value) + "',N'" + SqlText(oRange2.Cells(i, 5).value) + "',N'" + SqlText(oRange2.Cells(i, 6).value) + "',N'" + SqlText(oRange2.Cells(i, 7).value) + "',N'" + SqlText(oRange2.Cells(i, 8).value) + "',N'" + SqlText(oRange2.Cells(i, 9).value) + "',N'" + SqlText(oRange2.Cells(i, 10).value) + "'," & Val(oRange2.Cells(i, 11).value) & ")"
+                sSql = "insert into tbl_khachhang values(N'" + SqlText(oRange2.Cells(i, 1).value) + "',N'" + SqlText(oRange2.Cells(i, 2).value) + "',N'" + SqlText(oRange2.Cells(i, 3).value) + "',N'" + SqlText(oRange2.Cells(i, 4).value) + "',N'" + SqlText(oRange2.Cells(i, 5).value) + "',N'" + SqlText(oRange2.Cells(i, 6).value) + "',N'" + SqlText(oRange2.Cells(i, 7).value) + "',N'" + SqlText(oRange2.Cells(i, 8).value) + "',N'" + SqlText(oRange2.Cells(i, 9).value) + "',N'" + SqlText(oRange2.Cells(i, 10).value) + "'," & Val(oRange2.Cells(i, 11).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                 clsNs.ExeCuteNonquery(sSql)
             Next
+            If thaythe = True Then
+                sSql = "delete from tbl_khachhang"
+                clsNs.ExeCuteNonquery(sSql)
+            End If
             Call releaseObject(oRange1)
             Call releaseObject(oRange3)
             Call releaseObject(oRange2)
@@ -97,7 +107,7 @@ Partial Public Class frmKhachHang
             Call releaseObject(oRange1)
             Call releaseObject(oRange3)
             Call releaseObject(oRange2)
-            oBook.Close()
+            If oBook IsNot Nothing Then oBook.Close()
             oExcel.Quit()
             Call releaseObject(oSheets)
             Call releaseObject(oSheet)
@@ -105,6 +115,7 @@ Partial Public Class frmKhachHang
             Call releaseObject(oBooks)
             Call releaseObject(oExcel)
             MsgBox("Lỗi import!")
+            LoadKhachHang()
             Exit Sub
         End Try
         frmFlash.Close()
@@ -132,16 +143,27 @@ Partial Public Class frmKhachHang
         System.Threading.Thread.CurrentThread.CurrentCulture = Culture
 
         Dim xlApp, xlBI, xlBooks, ProjectSheet As Object
-        xlApp = CreateObject("Excel.Application")
-        xlBooks = xlApp.Workbooks
-        xlBI = xlBooks.Open(Application.StartupPath + "\Import.xlsx")
-        ProjectSheet = xlBI.Worksheets("Khach_hang")
-        ProjectSheet.select()
-        frmFlash.Close()
-        Application.DoEvents()
-        ' Excel is shown and left open for the user to fill in the template.
-        ProjectSheet.application.visible = True
-        System.Threading.Thread.CurrentThread.CurrentCulture = PrevCulture
+        Try
+            xlApp = CreateObject("Excel.Application")
+            xlBooks = xlApp.Workbooks
+            xlBI = xlBooks.Open(Application.StartupPath + "\Import.xlsx")
+            ProjectSheet = xlBI.Worksheets("Khach_hang")
+            ProjectSheet.select()
+            frmFlash.Close()
+            Application.DoEvents()
+            ' Excel is shown and left open for the user to fill in the template.
+            ProjectSheet.application.visible = True
+        Catch ex As Exception
+            If xlApp IsNot Nothing Then
+                xlApp.Quit()
+                releaseObject(xlApp)
+            End If
+            frmFlash.Close()
+            Application.DoEvents()
+            MsgBox(ex.Message)
+        Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = PrevCulture
+        End Try
     End Sub
 
 End Class
