@@ -239,31 +239,32 @@ Public Class frmLoaiHang
   Function ngaythaotac() As String
     Dim str As String
     Dim ngay, thang As String
-    If Date.Now.Day < 10 Then
-      ngay = "0" & Date.Now.Day
+    Dim bayGio As Date = Date.Now
+    If bayGio.Day < 10 Then
+      ngay = "0" & bayGio.Day
     Else
-      ngay = Date.Now.Day
+      ngay = bayGio.Day
     End If
-    If Date.Now.Month < 10 Then
-      thang = "0" & Date.Now.Month
+    If bayGio.Month < 10 Then
+      thang = "0" & bayGio.Month
     Else
-      thang = Date.Now.Month
+      thang = bayGio.Month
     End If
-    str = thang & "/" & ngay & "/" & Date.Now.Year
-    If Date.Now.Hour < 10 Then
-      str = str & " 0" & Date.Now.Hour
+    str = thang & "/" & ngay & "/" & bayGio.Year
+    If bayGio.Hour < 10 Then
+      str = str & " 0" & bayGio.Hour
     Else
-      str = str & " " & Date.Now.Hour
+      str = str & " " & bayGio.Hour
     End If
-    If Date.Now.Minute < 10 Then
-      str = str & ":0" & Date.Now.Minute
+    If bayGio.Minute < 10 Then
+      str = str & ":0" & bayGio.Minute
     Else
-      str = str & ":" & Date.Now.Minute
+      str = str & ":" & bayGio.Minute
     End If
-    If Date.Now.Second < 10 Then
-      str = str & ":0" & Date.Now.Second
+    If bayGio.Second < 10 Then
+      str = str & ":0" & bayGio.Second
     Else
-      str = str & ":" & Date.Now.Second
+      str = str & ":" & bayGio.Second
     End If
     Return str
   End Function
@@ -409,7 +410,7 @@ Public Class frmLoaiHang
         txtTenLoai.Text = GridView1.GetRowCellValue(indext, "Tên loại")
         chkDV.Checked = GridView1.GetRowCellValue(indext, "DV")
         chkMacDinh.Checked = GridView1.GetRowCellValue(indext, "Mặc định")
-        MoButton(False, True, True, False, False, False)
+        MoButton(True, False, False, True, True, True)
       End If
       Exit Sub
     End If
@@ -429,7 +430,7 @@ Public Class frmLoaiHang
       Dim cls1 As New ClsDuLieu
       ' The log entry is written before the row is deleted.
       strcapnhatcu = "Mã loại: " & txtMaLoai.Text & "; tên loại: " & txtTenLoai.Text & "; DV: " & chkDV.CheckState & "; mặc định: " & chkMacDinh.CheckState
-      str = "insert into tbl_nhatky values('" + ngaythaotac() + "','" + SqlStr(taikhoan) + "',N'Xoá loại hàng',N'" + SqlStr(strcapnhatcu) + "',N'" + SqlStr(strcapnhatmoi) + "')"
+      str = "insert into tbl_nhatky values('" + ngaythaotac() + "','" + SqlStr(taikhoan) + "',N'Xoá loại hàng',N'" + SqlStr(strcapnhatcu) + "',N'')"
       cls1.ExeCuteNonquery(str)
       str = "delete from tbl_loaihang where maloai=N'" + SqlStr(txtMaLoai.Text) + "'"
       cls1.ExeCuteNonquery(str)
@@ -617,12 +618,12 @@ Public Class frmLoaiHang
     If Date.Now.Day < 10 Then
       ngay = "0" & Date.Now.Day
     Else
-      ngay = Microsoft.VisualBasic.Str(Date.Now.Day)
+      ngay = CStr(Date.Now.Day)
     End If
     If Date.Now.Month < 10 Then
       thang = "0" & Date.Now.Month
     Else
-      thang = Microsoft.VisualBasic.Str(Date.Now.Month)
+      thang = CStr(Date.Now.Month)
     End If
     rpt.lblDonVi.Text = ts_tendonvi
     rpt.lblDiaChi.Text = "Địa chỉ: " + ts_diachidonvi
@@ -648,7 +649,7 @@ Public Class frmLoaiHang
     con.Sql = str
     sqlDS.Queries.Add(con)
     '-----------------------------------------------------------------------------------------------------
-    rpt.FilterString = GridView1.FilterPanelText()
+    rpt.FilterString = GridView1.ActiveFilterString
     rpt.DataSource = sqlDS
     '------------------------------------------------------------------------------------------------------
     rpt.DataMember = "CustomSqlQuery"
@@ -709,12 +710,12 @@ Public Class frmLoaiHang
       m_xlSheets = m_xlBook.Sheets
       m_xlSheet = m_xlSheets("Loai_mat_hang")
       m_Colms = m_xlSheet.UsedRange.CurrentRegion
-      ' Choosing Yes deletes every category before any sheet row is read. Rows are inserted one by
-      ' one with no transaction, so a stop midway keeps the deletion and any rows already
-      ' inserted.
+      ' Choosing Yes deletes every category once the first sheet row has passed the check. Rows are
+      ' inserted one by one with no transaction, so a stop at a later row keeps the deletion and
+      ' any rows already inserted.
+      Dim thaythe As Boolean = False
       If Microsoft.VisualBasic.MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo) Then
-        query = "delete from tbl_loaihang"
-        cls.ExeCuteNonquery(query)
+        thaythe = True
       End If
       'Lặp đến hết cột có trị
       Dim i, SCL As Integer
@@ -738,13 +739,23 @@ Public Class frmLoaiHang
           releaseObject(m_xlBook)
           releaseObject(m_xlBooks)
           releaseObject(m_XlApp)
+          LoadLoai()
           Exit Sub
+        End If
+        If thaythe = True Then
+          query = "delete from tbl_loaihang"
+          cls.ExeCuteNonquery(query)
+          thaythe = False
         End If
         ' Val turns empty or non-numeric flag cells into 0. The duplicate-code and single-default
         ' checks of Lưu are not applied to imported rows.
         query = "insert into tbl_loaihang values(N'" & SqlStr(Trim(m_Colms.Cells(i, 1).value)) & "',N'" & SqlStr(Trim(m_Colms.Cells(i, 2).value)) & "'," & Val(m_Colms.Cells(i, 3).value) & "," & Val(m_Colms.Cells(i, 4).value) & ")"
         cls.ExeCuteNonquery(query)
       Next
+      If thaythe = True Then
+        query = "delete from tbl_loaihang"
+        cls.ExeCuteNonquery(query)
+      End If
       releaseObject(m_Cell)
       releaseObject(m_Rows)
       releaseObject(m_Colms)
@@ -761,7 +772,7 @@ Public Class frmLoaiHang
       releaseObject(m_Cell)
       releaseObject(m_Rows)
       releaseObject(m_Colms)
-      m_xlBook.Close()
+      If m_xlBook IsNot Nothing Then m_xlBook.Close()
       m_XlApp.Quit()
       releaseObject(m_xlSheets)
       releaseObject(m_xlSheet)
@@ -769,6 +780,7 @@ Public Class frmLoaiHang
       releaseObject(m_xlBooks)
       releaseObject(m_XlApp)
       MsgBox("Lỗi import!")
+      LoadLoai()
       Exit Sub
     End Try
     frmFlash.Close()
@@ -790,16 +802,27 @@ Public Class frmLoaiHang
     c = System.Threading.Thread.CurrentThread.CurrentCulture
     ' Excel is driven under en-US culture, and the user's culture is restored at the end.
     System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
-    Dim objExcel As Object, objWorkbook As Object, objWorkSheets As Object
-    objExcel = CreateObject("Excel.Application")
-    ' Opens the Import.xlsx template from the program folder on its sheet. Excel is then made
-    ' visible and left open for the user, so it is not released here.
-    objWorkbook = objExcel.Workbooks.Open(Application.StartupPath + "\Import.xlsx")
-    objWorkSheets = objWorkbook.Worksheets("Loai_mat_hang")
-    objWorkSheets.select()
-    frmFlash.Close()
-    Application.DoEvents()
-    objWorkSheets.application.visible = True
-    System.Threading.Thread.CurrentThread.CurrentCulture = c
+    Dim objExcel As Object = Nothing, objWorkbook As Object, objWorkSheets As Object
+    Try
+      objExcel = CreateObject("Excel.Application")
+      ' Opens the Import.xlsx template from the program folder on its sheet. Excel is then made
+      ' visible and left open for the user, so it is not released here unless opening fails.
+      objWorkbook = objExcel.Workbooks.Open(Application.StartupPath + "\Import.xlsx")
+      objWorkSheets = objWorkbook.Worksheets("Loai_mat_hang")
+      objWorkSheets.select()
+      frmFlash.Close()
+      Application.DoEvents()
+      objWorkSheets.application.visible = True
+    Catch ex As Exception
+      If objExcel IsNot Nothing Then
+        objExcel.Quit()
+        releaseObject(objExcel)
+      End If
+      frmFlash.Close()
+      Application.DoEvents()
+      MsgBox(ex.Message)
+    Finally
+      System.Threading.Thread.CurrentThread.CurrentCulture = c
+    End Try
   End Sub
 End Class
