@@ -94,7 +94,7 @@ Partial Class frmLogin
         '
         'txtMK
         '
-        Me.txtMK.EditValue = "admin"
+        Me.txtMK.EditValue = ""
         Me.txtMK.Location = New System.Drawing.Point(228, 95)
         Me.txtMK.Name = "txtMK"
         Me.txtMK.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -119,7 +119,7 @@ Partial Class frmLogin
         '
         'txtTenDN
         '
-        Me.txtTenDN.EditValue = "admin"
+        Me.txtTenDN.EditValue = ""
         Me.txtTenDN.Location = New System.Drawing.Point(228, 71)
         Me.txtTenDN.Name = "txtTenDN"
         Me.txtTenDN.Properties.Appearance.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
