@@ -27,31 +27,32 @@ Partial Public Class frmLogin
     Public Function ngaythaotac() As String
         Dim today As String
         Dim ngay, thang As String
-        If Date.Now.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+        Dim bayGio As Date = Date.Now
+        If bayGio.Day < 10 Then
+            ngay = "0" & bayGio.Day
         Else
-            ngay = Date.Now.Day
+            ngay = bayGio.Day
         End If
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If bayGio.Month < 10 Then
+            thang = "0" & bayGio.Month
         Else
-            thang = Date.Now.Month
+            thang = bayGio.Month
         End If
-        today = thang & "/" & ngay & "/" & Date.Now.Year
-        If Date.Now.Hour < 10 Then
-            today = today & " 0" & Date.Now.Hour
+        today = thang & "/" & ngay & "/" & bayGio.Year
+        If bayGio.Hour < 10 Then
+            today = today & " 0" & bayGio.Hour
         Else
-            today = today & " " & Date.Now.Hour
+            today = today & " " & bayGio.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            today = today & ":0" & Date.Now.Minute
+        If bayGio.Minute < 10 Then
+            today = today & ":0" & bayGio.Minute
         Else
-            today = today & ":" & Date.Now.Minute
+            today = today & ":" & bayGio.Minute
         End If
-        If Date.Now.Second < 10 Then
-            today = today & ":0" & Date.Now.Second
+        If bayGio.Second < 10 Then
+            today = today & ":0" & bayGio.Second
         Else
-            today = today & ":" & Date.Now.Second
+            today = today & ":" & bayGio.Second
         End If
         Return today
     End Function
@@ -118,7 +119,7 @@ Partial Public Class frmLogin
         End If
         If chkMember.Checked = True Then
             My.Settings.usename = txtTenDN.Text
-            My.Settings.Pass = txtMK.Text
+            My.Settings.Pass = If(chkDoiMK.Checked = True, txtMkMoi.Text, txtMK.Text)
             My.Settings.remember = True
             My.Settings.Save()
         Else
