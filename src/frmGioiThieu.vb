@@ -3,6 +3,7 @@ Imports System.Net
 
 
 Public NotInheritable Class frmGioiThieu
+    Private downloadOk As Boolean
 
 #Region "Load thông tin"
     Private Sub frmGioiThieu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -40,6 +41,7 @@ Public NotInheritable Class frmGioiThieu
         Else
             Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/ClientCheckUpdate.txt", _
             Application.StartupPath & "\ClientCheckUpdate.txt")
+            If Not downloadOk Then Exit Sub
             If Not File.Exists(Application.StartupPath & "\ClientCheckUpdate.txt") OrElse File.ReadAllText(Application.StartupPath & "\ClientCheckUpdate.txt") = "" Then Exit Sub
             Dim fileUpdate As String() = File.ReadAllLines(Application.StartupPath & "\ClientCheckUpdate.txt")
             Dim captionversion As String = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & _
@@ -48,11 +50,13 @@ Public NotInheritable Class frmGioiThieu
                 If MsgBoxResult.Yes = MsgBox("Phiên bản mới đã tìm thấy, bạn muốn cập nhật không?", MsgBoxStyle.YesNo) Then
                     Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/AutoUpdate.exe", _
                     Application.StartupPath & "\AutoUpdate.exe")
+                    If Not downloadOk Then Exit Sub
                     Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/Import.xlsx", _
                     Application.StartupPath & "\Import.xlsx")
                     System.IO.Directory.CreateDirectory(Application.StartupPath & "\temp")
                     Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/" & fileUpdate(0) & "/Valdetia sales.exe", _
                     Application.StartupPath & "\temp\Valdetia sales.exe")
+                    If Not downloadOk Then Exit Sub
                     dongformlogin = True
                     Process.Start(Application.StartupPath & "\AutoUpdate.exe")
                     Application.Exit()
@@ -69,12 +73,14 @@ Public NotInheritable Class frmGioiThieu
         Else
             Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/ClientCheckUpdate.txt", _
             Application.StartupPath & "\ClientCheckUpdate.txt")
+            If Not downloadOk Then Exit Sub
             If Not File.Exists(Application.StartupPath & "\ClientCheckUpdate.txt") OrElse File.ReadAllText(Application.StartupPath & "\ClientCheckUpdate.txt") = "" Then Exit Sub
             Dim fileUpdate As String() = File.ReadAllLines(Application.StartupPath & "\ClientCheckUpdate.txt")
             If fileUpdate(1) = 1 Then
                 If MsgBoxResult.Yes = MsgBox("Bạn muốn cập nhật cấu trúc cơ sở dữ liệu không?", MsgBoxStyle.YesNo) Then
                     Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/" & fileUpdate(0) & "/Update_Database.exe", _
                     Application.StartupPath & "\Update_Database.exe")
+                    If Not downloadOk Then Exit Sub
                     dongformlogin = True
                     Process.Start(Application.StartupPath & "\Update_Database.exe")
                     Application.Exit()
@@ -92,8 +98,10 @@ Public NotInheritable Class frmGioiThieu
 
             Dim wb As New WebClient() ' create the object
             wb.DownloadFile(pathhost, pathlocal) ' do the copy
+            downloadOk = True
 
         Catch x As Exception ' oops... something failed
+            downloadOk = False
 
             Me.Cursor = Cursors.Default ' don't want them spinning forever
 

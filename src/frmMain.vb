@@ -8,6 +8,7 @@ Imports System.Net
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
+    Private downloadOk As Boolean
 
     Public Sub setFont()
         nhanflash = "Set font hệ thống..."
@@ -87,13 +88,14 @@ Partial Public Class frmMain
             nhanflash = "Đang sao lưu dữ liệu..."
             frmFlash.Show()
             Application.DoEvents()
-            Dim conn As New SqlConnection("Server=" & servername & ";Database='';User Id=" & taikhoankn & ";Password=" & matkhaukn)
-            conn.Open()
-            Dim cmd As New SqlCommand(que, conn)
-            cmd.ExecuteNonQuery()
+            Using conn As New SqlConnection("Server=" & servername & ";Database='';User Id=" & taikhoankn & ";Password=" & matkhaukn)
+                conn.Open()
+                Dim cmd As New SqlCommand(que, conn)
+                cmd.ExecuteNonQuery()
+            End Using
             sl = True
             Dim cls As New ClsDuLieu
-            Dim sql As String = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Sao lưu dữ liệu mặc định',N'',N'')"
+            Dim sql As String = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Sao lưu dữ liệu mặc định',N'',N'')"
             cls.ExeCuteNonquery(sql)
             frmFlash.Close()
             Application.DoEvents()
@@ -110,7 +112,9 @@ Partial Public Class frmMain
         Try
             Dim WebClientObj As New WebClient
             WebClientObj.DownloadFile(pathhost, pathlocal)
+            downloadOk = True
         Catch ex As Exception
+            downloadOk = False
             Cursor = Cursors.Default
             MessageBox.Show(ex.Message, "Download Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -120,6 +124,7 @@ Partial Public Class frmMain
         Dim cls As New ClsDuLieu
         If cls.IsConnectionAvailable() Then
             DownloadFile("http://updates.example/Update/Valdetia_sales/Client/ClientCheckUpdate.txt", Application.StartupPath & "\ClientCheckUpdate.txt")
+            If Not downloadOk Then Exit Sub
             If Not File.Exists(Application.StartupPath & "\ClientCheckUpdate.txt") OrElse File.ReadAllText(Application.StartupPath & "\ClientCheckUpdate.txt") = "" Then Exit Sub
             Dim mString() As String = File.ReadAllLines(Application.StartupPath & "\ClientCheckUpdate.txt")
             Dim capnhat As String = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
@@ -127,9 +132,11 @@ Partial Public Class frmMain
                 If vbYes = MsgBox("Phần mềm đã có phiên bản mới, bạn muốn cập nhật không?", vbYesNo) Then
 
                     DownloadFile("http://updates.example/Update/Valdetia_sales/Client/AutoUpdate.exe", Application.StartupPath & "\AutoUpdate.exe")
+                    If Not downloadOk Then Exit Sub
                     DownloadFile("http://updates.example/Update/Valdetia_sales/Client/Import.xlsx", Application.StartupPath & "\Import.xlsx")
                     IO.Directory.CreateDirectory(Application.StartupPath & "\temp")
                     DownloadFile("http://updates.example/Update/Valdetia_sales/Client/" & mString(0) & "/Valdetia sales.exe", Application.StartupPath & "\temp\Valdetia sales.exe")
+                    If Not downloadOk Then Exit Sub
                     dongformlogin = True
                     Process.Start(Application.StartupPath & "\AutoUpdate.exe")
                     Application.Exit()
