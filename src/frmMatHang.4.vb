@@ -135,31 +135,31 @@ Partial Public Class frmMatHang
         Dim day1, month1 As String
         Dim ngay As DateTime = DateTime.Now
         If ngay.Day < 10 Then
-            day1 = "0" & System.DateTime.Now.Day
+            day1 = "0" & ngay.Day
         Else
-            day1 = System.DateTime.Now.Day
+            day1 = ngay.Day
         End If
-        If System.DateTime.Now.Month < 10 Then
-            month1 = "0" & System.DateTime.Now.Month
+        If ngay.Month < 10 Then
+            month1 = "0" & ngay.Month
         Else
-            month1 = System.DateTime.Now.Month
+            month1 = ngay.Month
         End If
-        Dim arr() As String = {month1, "/", day1, "/", System.DateTime.Now.Year}
+        Dim arr() As String = {month1, "/", day1, "/", ngay.Year}
         strngay = String.Concat(arr)
-        If System.DateTime.Now.Hour < 10 Then
-            strngay = strngay & " 0" & System.DateTime.Now.Hour
+        If ngay.Hour < 10 Then
+            strngay = strngay & " 0" & ngay.Hour
         Else
-            strngay = strngay & " " & System.DateTime.Now.Hour
+            strngay = strngay & " " & ngay.Hour
         End If
-        If System.DateTime.Now.Minute < 10 Then
-            strngay = strngay & ":0" & System.DateTime.Now.Minute
+        If ngay.Minute < 10 Then
+            strngay = strngay & ":0" & ngay.Minute
         Else
-            strngay = strngay & ":" & System.DateTime.Now.Minute
+            strngay = strngay & ":" & ngay.Minute
         End If
-        If System.DateTime.Now.Second < 10 Then
-            strngay = strngay & ":0" & System.DateTime.Now.Second
+        If ngay.Second < 10 Then
+            strngay = strngay & ":0" & ngay.Second
         Else
-            strngay = strngay & ":" & System.DateTime.Now.Second
+            strngay = strngay & ":" & ngay.Second
         End If
         Return strngay
     End Function
@@ -170,7 +170,7 @@ Partial Public Class frmMatHang
 
         Else
             Dim cls As New ClsDuLieu
-            strcapnhatmoi = "Mã MH: " & Replace(txtMaMH.Text, "'", "''") & "; Tên mh: " & Replace(txtTenMH.Text, "'", "''") & "; Hoạt chất: " & Replace(txtHoatChat.Text, "'", "''") & "; ĐVT: " & Replace(txtDVT.Text, "'", "''") & "; Giá mua: " & Val(txtGiaMuaVao.EditValue) & "; Giá bán: " & Val(txtGiaBanRa.EditValue) & "; BH: " & Val(txtBH.EditValue) & "; SL cảnh báo kho: " & Val(txtSLCB.EditValue) & ": số ngày cảnh báo hạn dùng: " & Val(txtSNCB.EditValue) & "; Nhà SX: " & Replace(txtTenNuocSX.Text, "'", "''") & "; Loại: " & Replace(txtTenLoai.Text, "'", "''") & "; Nước SX:  " & Replace(txtTenNuocSX.Text, "'", "''")
+            strcapnhatmoi = "Mã MH: " & Replace(txtMaMH.Text, "'", "''") & "; Tên mh: " & Replace(txtTenMH.Text, "'", "''") & "; Hoạt chất: " & Replace(txtHoatChat.Text, "'", "''") & "; ĐVT: " & Replace(txtDVT.Text, "'", "''") & "; Giá mua: " & Val(txtGiaMuaVao.EditValue) & "; Giá bán: " & Val(txtGiaBanRa.EditValue) & "; BH: " & Val(txtBH.EditValue) & "; SL cảnh báo kho: " & Val(txtSLCB.EditValue) & ": số ngày cảnh báo hạn dùng: " & Val(txtSNCB.EditValue) & "; Nhà SX: " & Replace(txtTenNSX.Text, "'", "''") & "; Loại: " & Replace(txtTenLoai.Text, "'", "''") & "; Nước SX:  " & Replace(txtTenNuocSX.Text, "'", "''")
             If moi = True Then
                 'Viết thêm sp
                 'kiểm tra xem có trùng mã hàng không
