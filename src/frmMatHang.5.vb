@@ -68,7 +68,7 @@ Partial Public Class frmMatHang
                     ' The log text is built before the delete, while the fields still hold the
                     ' item being removed. Val turns an empty or non-numeric field into 0, e.g.
                     ' Val("") = 0 and Val("12abc") = 12.
-                    strcapnhatcu = "Mã MH: " & mamh & "; Tên mh: " & Replace(txtTenMH.Text, "'", "''") & "; Hoạt chất: " & Replace(txtHoatChat.Text, "'", "''") & "; ĐVT: " & Replace(txtDVT.Text, "'", "''") & "; Giá mua: " & Val(txtGiaMuaVao.EditValue) & "; Giá bán: " & Val(txtGiaBanRa.EditValue) & "; BH: " & Val(txtBH.EditValue) & "; SL cảnh báo kho: " & Val(txtSLCB.EditValue) & ": số ngày cảnh báo hạn dùng: " & Val(txtSNCB.EditValue) & "; Nhà SX: " & Replace(txtTenNuocSX.Text, "'", "''") & "; Loại: " & Replace(txtTenLoai.Text, "'", "''") & "; Nước SX:  " & Replace(txtTenNuocSX.Text, "'", "''")
+                    strcapnhatcu = "Mã MH: " & mamh & "; Tên mh: " & Replace(txtTenMH.Text, "'", "''") & "; Hoạt chất: " & Replace(txtHoatChat.Text, "'", "''") & "; ĐVT: " & Replace(txtDVT.Text, "'", "''") & "; Giá mua: " & Val(txtGiaMuaVao.EditValue) & "; Giá bán: " & Val(txtGiaBanRa.EditValue) & "; BH: " & Val(txtBH.EditValue) & "; SL cảnh báo kho: " & Val(txtSLCB.EditValue) & ": số ngày cảnh báo hạn dùng: " & Val(txtSNCB.EditValue) & "; Nhà SX: " & Replace(txtTenNSX.Text, "'", "''") & "; Loại: " & Replace(txtTenLoai.Text, "'", "''") & "; Nước SX:  " & Replace(txtTenNuocSX.Text, "'", "''")
                     strcapnhatmoi = ""
                     ' The values are positional, so their order has to match the column order of
                     ' tbl_nhatky. The log row is written before the delete runs, so it stays even
@@ -149,7 +149,7 @@ Partial Public Class frmMatHang
         Else
             ' The old values are captured before the fields are unlocked, so they reflect the item
             ' as it was loaded.
-            strcapnhatcu = "Mã MH: " & Replace(txtMaMH.Text, "'", "''") & "; Tên mh: " & Replace(txtTenMH.Text, "'", "''") & "; Hoạt chất: " & Replace(txtHoatChat.Text, "'", "''") & "; ĐVT: " & Replace(txtDVT.Text, "'", "''") & "; Giá mua: " & Val(txtGiaMuaVao.EditValue) & "; Giá bán: " & Val(txtGiaBanRa.EditValue) & "; BH: " & Val(txtBH.EditValue) & "; SL cảnh báo kho: " & Val(txtSLCB.EditValue) & ": số ngày cảnh báo hạn dùng: " & Val(txtSNCB.EditValue) & "; Nhà SX: " & Replace(txtTenNuocSX.Text, "'", "''") & "; Loại: " & Replace(txtTenLoai.Text, "'", "''") & "; Nước SX:  " & Replace(txtTenNuocSX.Text, "'", "''")
+            strcapnhatcu = "Mã MH: " & Replace(txtMaMH.Text, "'", "''") & "; Tên mh: " & Replace(txtTenMH.Text, "'", "''") & "; Hoạt chất: " & Replace(txtHoatChat.Text, "'", "''") & "; ĐVT: " & Replace(txtDVT.Text, "'", "''") & "; Giá mua: " & Val(txtGiaMuaVao.EditValue) & "; Giá bán: " & Val(txtGiaBanRa.EditValue) & "; BH: " & Val(txtBH.EditValue) & "; SL cảnh báo kho: " & Val(txtSLCB.EditValue) & ": số ngày cảnh báo hạn dùng: " & Val(txtSNCB.EditValue) & "; Nhà SX: " & Replace(txtTenNSX.Text, "'", "''") & "; Loại: " & Replace(txtTenLoai.Text, "'", "''") & "; Nước SX:  " & Replace(txtTenNuocSX.Text, "'", "''")
             MoText(True)
             txtMaMH.Enabled = False
             MoButton(False, True, True, False, False, False)
