@@ -431,8 +431,8 @@ Partial Public Class frmMatHang
             CustomSqlQuery1.Sql = sql1
 
             sqlDataSource1.Queries.Add(CustomSqlQuery1)
-            ' The report reuses the grid's filter panel text as its filter.
-            xr.FilterString = GridView1.FilterPanelText
+            ' The report reuses the grid's active filter criteria as its filter.
+            xr.FilterString = GridView1.ActiveFilterString
             xr.DataSource = sqlDataSource1
             xr.DataMember = "CustomSqlQuery"
             xr.CreateDocument()
