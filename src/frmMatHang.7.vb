@@ -39,17 +39,13 @@ Partial Public Class frmMatHang
             oSheet = oSheets.Item("Mat_hang")
             UsRage4 = oSheet.UsedRange.CurrentRegion
             Dim luachonmh As Boolean = (MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo))
-            ' Yes deletes every existing product before any spreadsheet row is checked.
-            If luachonmh = True Then
-                Fo = "delete from tbl_mathang"
-                Dua_Du_Lieu.ExeCuteNonquery(Fo)
-            End If
+            ' Yes deletes every existing product once the first spreadsheet row has passed the check.
             ' Row 1 holds the column headers, so data starts at row 2; the row count comes from
             ' the block of cells around the used range.
             For i As Integer = 2 To UsRage4.Rows.Count Step 1
                 Dim all As New List(Of Object)
                 ' A row with any of columns 1, 2, 4, 10, 11 or 12 blank stops the whole import.
-                ' Rows before it stay inserted, and with Yes the old list is already deleted.
+                ' Rows before it stay inserted; with Yes the old list is kept only when it is the first row.
                 Dim kiemtra1 As Boolean = (UsRage4.Cells(i, 1).Value = Nothing) Or _
                                         (UsRage4.Cells(i, 2).Value = Nothing) Or _
                                         (UsRage4.Cells(i, 4).Value = Nothing) Or _
@@ -71,19 +67,29 @@ Partial Public Class frmMatHang
                     releaseObject(oBooks)
                     releaseObject(oExcel)
 
+                    LoadMatHang()
                     Exit Sub
 
+                End If
+                If luachonmh = True Then
+                    Fo = "delete from tbl_mathang"
+                    Dua_Du_Lieu.ExeCuteNonquery(Fo)
+                    luachonmh = False
                 End If
                 ' Single quotes are doubled so text ends its SQL literal only where intended. N
                 ' keeps Unicode text. Columns 5-9 go through Val, so "12abc" gives 12 and plain
                 ' text gives 0.
                 Fo = "insert into tbl_mathang values(N'" & Replace(Trim(UsRage4.Cells(i, 1).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 2).value), "'", "''") & "',N'" & _
-                        Replace(Trim(UsRage4.Cells(i, 3).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 4).value), "'", "''") & "'," & Val(UsRage4.Cells(i, 5).value) & "," & _
-                        Val(UsRage4.Cells(i, 6).value) & "," & Val(UsRage4.Cells(i, 7).value) & "," & Val(UsRage4.Cells(i, 8).value) & "," & _
-                        Val(UsRage4.Cells(i, 9).value) & ",N'" & Replace(Trim(UsRage4.Cells(i, 10).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 11).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 12).value), "'", "''") & "')"
+                        Replace(Trim(UsRage4.Cells(i, 3).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 4).value), "'", "''") & "'," & Val(UsRage4.Cells(i, 5).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                        Val(UsRage4.Cells(i, 6).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Val(UsRage4.Cells(i, 7).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Val(UsRage4.Cells(i, 8).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                        Val(UsRage4.Cells(i, 9).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",N'" & Replace(Trim(UsRage4.Cells(i, 10).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 11).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 12).value), "'", "''") & "')"
                 Dua_Du_Lieu.ExeCuteNonquery(Fo)
                 'insert du lieu vao bang bang vat hang
             Next
+            If luachonmh = True Then
+                Fo = "delete from tbl_mathang"
+                Dua_Du_Lieu.ExeCuteNonquery(Fo)
+            End If
 
             ' Ranges are released before the workbook closes and Excel quits; the rest are
             ' released afterwards.
@@ -114,6 +120,7 @@ Partial Public Class frmMatHang
             releaseObject(oExcel)
 
             MsgBox("Lỗi import!")
+            LoadMatHang()
             Exit Sub
         End Try
         ' Only reached after a full pass, since the error path exits early.
@@ -139,20 +146,31 @@ Partial Public Class frmMatHang
         languagelocal = System.Threading.Thread.CurrentThread.CurrentCulture
         ' The current culture is kept and put back once Excel is shown.
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
-        Dim xlsApp As Object
+        Dim xlsApp As Object = Nothing
         Dim xlsBooks As Object
         Dim xlsBook As Object
         Dim xlsSheets As Object
-        xlsApp = CreateObject("Excel.Application")
-        xlsBooks = xlsApp.Workbooks
-        xlsBook = xlsBooks.Open(Application.StartupPath & "\Import.xlsx")
-        xlsSheets = xlsBook.Worksheets("Mat_hang")
-        xlsSheets.select()
-        frmFlash.Close()
-        Application.DoEvents()
-        ' The template is left open and visible for the user to fill in; this Excel is not closed
-        ' here.
-        xlsSheets.application.visible = True
-        System.Threading.Thread.CurrentThread.CurrentCulture = languagelocal
+        Try
+            xlsApp = CreateObject("Excel.Application")
+            xlsBooks = xlsApp.Workbooks
+            xlsBook = xlsBooks.Open(Application.StartupPath & "\Import.xlsx")
+            xlsSheets = xlsBook.Worksheets("Mat_hang")
+            xlsSheets.select()
+            frmFlash.Close()
+            Application.DoEvents()
+            ' The template is left open and visible for the user to fill in; this Excel is not closed
+            ' here unless opening fails.
+            xlsSheets.application.visible = True
+        Catch ex As Exception
+            If xlsApp IsNot Nothing Then
+                xlsApp.Quit()
+                releaseObject(xlsApp)
+            End If
+            frmFlash.Close()
+            Application.DoEvents()
+            MsgBox(ex.Message)
+        Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = languagelocal
+        End Try
     End Sub
 End Class
