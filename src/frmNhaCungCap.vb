@@ -323,31 +323,32 @@ Public Class frmNhaCungCap
     ''' </summary>
     Public Function ngaythaotac() As String
         Dim str, tn, tg As String
-        If Now.Day < 10 Then
-            tn = "0" & DateAndTime.Day(Date.Now)
+        Dim bayGio As Date = Date.Now
+        If bayGio.Day < 10 Then
+            tn = "0" & DateAndTime.Day(bayGio)
         Else
-            tn = DateAndTime.Day(Date.Now)
+            tn = DateAndTime.Day(bayGio)
         End If
-        If Month(Date.Now) < 10 Then
-            tg = "0" & Month(Date.Now)
+        If Month(bayGio) < 10 Then
+            tg = "0" & Month(bayGio)
         Else
-            tg = Month(Date.Now)
+            tg = Month(bayGio)
         End If
-        str = tg & "/" & tn & "/" & Year(Date.Now)
-        If Hour(Date.Now) < 10 Then
-            str = str & " 0" & Hour(Date.Now)
+        str = tg & "/" & tn & "/" & Year(bayGio)
+        If Hour(bayGio) < 10 Then
+            str = str & " 0" & Hour(bayGio)
         Else
-            str = str & " " & Hour(Date.Now)
+            str = str & " " & Hour(bayGio)
         End If
-        If Minute(Date.Now) < 10 Then
-            str = str & ":0" & Minute(Date.Now)
+        If Minute(bayGio) < 10 Then
+            str = str & ":0" & Minute(bayGio)
         Else
-            str = str & ":" & Minute(Date.Now)
+            str = str & ":" & Minute(bayGio)
         End If
-        If Second(Date.Now) < 10 Then
-            str = str & ":0" & Second(Date.Now)
+        If Second(bayGio) < 10 Then
+            str = str & ":0" & Second(bayGio)
         Else
-            str = str & ":" & Second(Date.Now)
+            str = str & ":" & Second(bayGio)
         End If
         ngaythaotac = str
     End Function
@@ -419,6 +420,7 @@ Public Class frmNhaCungCap
             Else
                 indext = GridView1.RowCount
             End If
+            strcapnhatcu = ""
             ' The audit row holds the time, the user account, the action text and the old and new
             ' snapshots, in tbl_nhatky column order.
             s = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & SqlStr(taikhoan) & "',N'Cập nhật thông tin nhà cung cấp',N'" & SqlStr(strcapnhatcu) & "',N'" & SqlStr(strcapnhatmoi) & "')"
@@ -918,12 +920,12 @@ Public Class frmNhaCungCap
         If Now.Day < 10 Then
             strngayin = "0" & Now.Day
         Else
-            strngayin = Str(Now.Day)
+            strngayin = CStr(Now.Day)
         End If
         If Now.Month < 10 Then
             strthangin = "0" & Now.Month
         Else
-            strthangin = Str(Now.Month)
+            strthangin = CStr(Now.Month)
         End If
         rp.lblDonVi.Text = ts_tendonvi
         rp.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
@@ -948,7 +950,7 @@ Public Class frmNhaCungCap
         Query.Name = "CustomSqlQuery"
         Query.Sql = strSQL
         SqlDataSource.Queries.Add(Query)
-        rp.FilterString = GridView1.FilterPanelText
+        rp.FilterString = GridView1.ActiveFilterString
         rp.DataSource = SqlDataSource
         rp.DataMember = "CustomSqlQuery"
         rp.CreateDocument()
@@ -1012,9 +1014,9 @@ Public Class frmNhaCungCap
             rowRng = wsh.UsedRange.CurrentRegion
             ' Yes deletes every supplier before the import. No appends the file's rows after the
             ' existing ones.
+            Dim thaythe As Boolean = False
             If MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo) Then
-                s = "delete from tbl_nhacungcap"
-                dl.ExeCuteNonquery(s)
+                thaythe = True
             End If
             For i = 2 To rowRng.Rows.Count
                 ' Columns 1 to 3 (code, name, address) are required, as in TextRong. The first row
@@ -1036,8 +1038,14 @@ Public Class frmNhaCungCap
                     Call releaseObject(dtb)
                     Call releaseObject(wbs)
                     Call releaseObject(xls)
+                    LoadNhaCungCap()
                     Exit Sub
                 Else
+                    If thaythe = True Then
+                        s = "delete from tbl_nhacungcap"
+                        dl.ExeCuteNonquery(s)
+                        thaythe = False
+                    End If
                     ' File columns 1 to 10 are taken in table column order. Column 11 goes through
                     ' Val, so a blank or non-numeric cell stores 0 and "1" stores 1.
                     s = "insert into tbl_nhacungcap values(N'" & SqlStr(Trim(rowRng.Cells(i, 1).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 2).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 3).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 4).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 5).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 6).value)) _
@@ -1045,6 +1053,10 @@ Public Class frmNhaCungCap
                     dl.ExeCuteNonquery(s)
                 End If
             Next
+            If thaythe = True Then
+                s = "delete from tbl_nhacungcap"
+                dl.ExeCuteNonquery(s)
+            End If
             Call releaseObject(cellRng)
             Call releaseObject(colRng)
             Call releaseObject(rowRng)
@@ -1072,6 +1084,7 @@ Public Class frmNhaCungCap
             Call releaseObject(wbs)
             Call releaseObject(xls)
             MsgBox("Lỗi import!")
+            LoadNhaCungCap()
             Exit Sub
         End Try
         Call frmFlash.Close()
@@ -1099,19 +1112,30 @@ Public Class frmNhaCungCap
         ' language settings. The culture is switched to en-US for these calls and restored at the
         ' end.
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
-        Dim appExcel As Object
-        appExcel = CreateObject("Excel.Application")
-        Dim Wkb As Object
-        Dim WkSheet As Object
-        ' Import.xlsx must sit next to the executable. It is opened visibly for the user to fill
-        ' in and is not closed or released here.
-        Wkb = appExcel.Workbooks.Open(Application.StartupPath & "\Import.xlsx")
-        WkSheet = Wkb.Worksheets("Nha_cung_cap")
-        WkSheet.select()
-        Call frmFlash.Close()
-        Application.DoEvents()
-        WkSheet.application.visible = True
-        System.Threading.Thread.CurrentThread.CurrentCulture = oldCi
+        Dim appExcel As Object = Nothing
+        Try
+            appExcel = CreateObject("Excel.Application")
+            Dim Wkb As Object
+            Dim WkSheet As Object
+            ' Import.xlsx must sit next to the executable. It is opened visibly for the user to fill
+            ' in and is not closed or released here unless opening fails.
+            Wkb = appExcel.Workbooks.Open(Application.StartupPath & "\Import.xlsx")
+            WkSheet = Wkb.Worksheets("Nha_cung_cap")
+            WkSheet.select()
+            Call frmFlash.Close()
+            Application.DoEvents()
+            WkSheet.application.visible = True
+        Catch ex As Exception
+            If appExcel IsNot Nothing Then
+                appExcel.Quit()
+                releaseObject(appExcel)
+            End If
+            frmFlash.Close()
+            Application.DoEvents()
+            MsgBox(ex.Message)
+        Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = oldCi
+        End Try
     End Sub
 
 End Class
