@@ -259,31 +259,32 @@ Public Class frmNhaSanXuat
     Function ngaythaotac() As String
         '..........Ghi nhật ký thao tác
         Dim ngay, thang, makq As String
-        If DateTime.Now.Day < 10 Then
-            ngay = "0" & DateTime.Now.Day
+        Dim bayGio As DateTime = DateTime.Now
+        If bayGio.Day < 10 Then
+            ngay = "0" & bayGio.Day
         Else
-            ngay = DateTime.Now.Day
+            ngay = bayGio.Day
         End If
-        If DateTime.Now.Month < 10 Then
-            thang = "0" & DateTime.Now.Month
+        If bayGio.Month < 10 Then
+            thang = "0" & bayGio.Month
         Else
-            thang = DateTime.Now.Month
+            thang = bayGio.Month
         End If
-        makq = thang & "/" & ngay & "/" & DateTime.Now.Year
-        If DateTime.Now.Hour < 10 Then
-            makq = makq & " 0" & DateTime.Now.Hour
+        makq = thang & "/" & ngay & "/" & bayGio.Year
+        If bayGio.Hour < 10 Then
+            makq = makq & " 0" & bayGio.Hour
         Else
-            makq = makq & " " & DateTime.Now.Hour
+            makq = makq & " " & bayGio.Hour
         End If
-        If DateTime.Now.Minute < 10 Then
-            makq = makq & ":0" & DateTime.Now.Minute
+        If bayGio.Minute < 10 Then
+            makq = makq & ":0" & bayGio.Minute
         Else
-            makq = makq & ":" & DateTime.Now.Minute
+            makq = makq & ":" & bayGio.Minute
         End If
-        If DateTime.Now.Second < 10 Then
-            makq = makq & ":0" & DateTime.Now.Second
+        If bayGio.Second < 10 Then
+            makq = makq & ":0" & bayGio.Second
         Else
-            makq = makq & ":" & DateTime.Now.Second
+            makq = makq & ":" & bayGio.Second
         End If
         Return makq
     End Function
@@ -430,7 +431,7 @@ Public Class frmNhaSanXuat
                 txtMaNhaSX.Text = Me.GridView1.GetRowCellValue(indext, "Mã nhà SX")
                 txtTenNhaSX.Text = Me.GridView1.GetRowCellValue(indext, "Tên nhà sản xuất")
                 chkMacDinh.Checked = Me.GridView1.GetRowCellValue(indext, "Mặc định")
-                MoButton(False, True, True, False, False, False)
+                MoButton(True, False, False, True, True, True)
             End If
             Exit Sub
         End If
@@ -640,12 +641,12 @@ Public Class frmNhaSanXuat
             If DateTime.Now.Day < 10 Then
                 ngay = "0" & DateTime.Now.Day
             Else
-                ngay = Microsoft.VisualBasic.Str(DateTime.Now.Day)
+                ngay = DateTime.Now.Day.ToString()
             End If
             If DateTime.Now.Month < 10 Then
                 thang = "0" & DateTime.Now.Month
             Else
-                thang = Microsoft.VisualBasic.Str(DateTime.Now.Month)
+                thang = DateTime.Now.Month.ToString()
             End If
             report.lblDonVi.Text = ts_tendonvi
             report.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
@@ -673,9 +674,9 @@ Public Class frmNhaSanXuat
             query.Name = "CustomSqlQuery"
             query.Sql = str
             ds.Queries.Add(query)
-            ' Passes the grid's current filter text to the report, so only rows the user filtered
+            ' Passes the grid's current filter criteria to the report, so only rows the user filtered
             ' to are printed.
-            report.FilterString = Me.GridView1.FilterPanelText
+            report.FilterString = Me.GridView1.ActiveFilterString
             report.DataSource = ds
             report.DataMember = "CustomSqlQuery"
             report.CreateDocument()
@@ -739,11 +740,11 @@ Public Class frmNhaSanXuat
             m_objSheets = m_objBook.Sheets
             m_objSheet = CType(m_objSheets("Nha_SX"), Microsoft.Office.Interop.Excel.Worksheet) 'Chỉ định tên Sheeet lấy dữ liệu
             m_Rng2 = m_objSheet.UsedRange.CurrentRegion 'gán vùng dữ liệu excel cho range
-            ' Yes empties tbl_nhasanxuat before any row is read, so the old list is gone even if
-            ' the import then stops early.
+            ' Yes empties tbl_nhasanxuat once the first row has passed the check, so the old list
+            ' is gone if the import then stops at a later row.
+            Dim thaythe As Boolean = False
             If MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo) Then
-                str = "delete from tbl_nhasanxuat"
-                du.ExeCuteNonquery(str)
+                thaythe = True
             End If
 
             For i = 2 To m_Rng2.Rows.Count
@@ -769,14 +770,24 @@ Public Class frmNhaSanXuat
                     releaseObject(m_objBook)
                     releaseObject(m_objBooks)
                     releaseObject(m_objExcel)
+                    Loadnhasanxuat()
                     Exit Sub
                 Else
+                    If thaythe = True Then
+                        str = "delete from tbl_nhasanxuat"
+                        du.ExeCuteNonquery(str)
+                        thaythe = False
+                    End If
                     '_____________Thực hiện Import dữ liệu
                     str = "insert into tbl_nhasanxuat values(N'" & ChuoiSql(Trim(m_Rng2.Cells(i, 1).value)) & "',N'" & ChuoiSql(Trim(m_Rng2.Cells(i, 2).value)) & "'," & Val(m_Rng2.Cells(i, 3).value) & ")"
                     du.ExeCuteNonquery(str)
                 End If
 
             Next
+            If thaythe = True Then
+                str = "delete from tbl_nhasanxuat"
+                du.ExeCuteNonquery(str)
+            End If
             releaseObject(m_rng)
             releaseObject(m_Rng1)
             releaseObject(m_Rng2)
@@ -793,7 +804,9 @@ Public Class frmNhaSanXuat
             releaseObject(m_rng)
             releaseObject(m_Rng1)
             releaseObject(m_Rng2)
-            m_objBook.Close()
+            If m_objBook IsNot Nothing Then
+                m_objBook.Close()
+            End If
             m_objExcel.Quit()
             releaseObject(m_objSheets)
             releaseObject(m_objSheet)
@@ -801,6 +814,7 @@ Public Class frmNhaSanXuat
             releaseObject(m_objBooks)
             releaseObject(m_objExcel)
             MsgBox("Lỗi import!")
+            Loadnhasanxuat()
             Exit Sub
         End Try
         frmFlash.Close()
@@ -827,19 +841,31 @@ Public Class frmNhaSanXuat
         ' The Excel calls run under en-US. The user's culture is put back at the end.
         Dim currentThreadCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
-        '_______nhớ kiếm dll của thư viện excel là nó chạy được
-        Dim ExcelApp = CreateObject("Excel.Application")
-        ' Opens the template Import.xlsx from the program folder on the same sheet name that
-        ' DocExcel reads. Excel is then left visible and owned by the user, so nothing is released
-        ' or closed here.
-        Dim ExcelWorkbook = ExcelApp.Workbooks.Open(Application.StartupPath & "\Import.xlsx")
-        Dim Sheet = ExcelWorkbook.Worksheets("Nha_SX")
-        Sheet.select()
-        '___chuyển sang chế độ hiển thị trên xl
-        frmFlash.Close()
-        Application.DoEvents()
-        Sheet.application.visible = True
-        System.Threading.Thread.CurrentThread.CurrentCulture = currentThreadCulture
+        Dim ExcelApp As Object = Nothing
+        Try
+            '_______nhớ kiếm dll của thư viện excel là nó chạy được
+            ExcelApp = CreateObject("Excel.Application")
+            ' Opens the template Import.xlsx from the program folder on the same sheet name that
+            ' DocExcel reads. Excel is then left visible and owned by the user, so nothing is released
+            ' or closed here unless opening fails.
+            Dim ExcelWorkbook = ExcelApp.Workbooks.Open(Application.StartupPath & "\Import.xlsx")
+            Dim Sheet = ExcelWorkbook.Worksheets("Nha_SX")
+            Sheet.select()
+            '___chuyển sang chế độ hiển thị trên xl
+            frmFlash.Close()
+            Application.DoEvents()
+            Sheet.application.visible = True
+        Catch ex As Exception
+            If ExcelApp IsNot Nothing Then
+                ExcelApp.Quit()
+                releaseObject(ExcelApp)
+            End If
+            frmFlash.Close()
+            Application.DoEvents()
+            MsgBox(ex.Message)
+        Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = currentThreadCulture
+        End Try
     End Sub
 
 End Class
