@@ -328,32 +328,33 @@ Public Class frmNhanVien
     ''' </summary>
     Public Function ngaythaotac() As String
         Dim ngay, thang, ts_string As String
-        If DateTime.Now.Day < 10 Then
-            ngay = "0" & DateTime.Now.Day
+        Dim bayGio As DateTime = DateTime.Now
+        If bayGio.Day < 10 Then
+            ngay = "0" & bayGio.Day
         Else
-            ngay = DateTime.Now.Day
+            ngay = bayGio.Day
         End If
-        If DateTime.Now.Month < 10 Then
-            thang = "0" & DateTime.Now.Month
+        If bayGio.Month < 10 Then
+            thang = "0" & bayGio.Month
         Else
-            thang = DateTime.Now.Month
+            thang = bayGio.Month
         End If
         ' Month comes before day, so whatever reads the log column must parse it in that order.
-        ts_string = thang & "/" & ngay & "/" & DateTime.Now.Year
-        If DateTime.Now.Hour < 10 Then
-            ts_string &= " 0" & DateTime.Now.Hour
+        ts_string = thang & "/" & ngay & "/" & bayGio.Year
+        If bayGio.Hour < 10 Then
+            ts_string &= " 0" & bayGio.Hour
         Else
-            ts_string &= " " & DateTime.Now.Hour
+            ts_string &= " " & bayGio.Hour
         End If
-        If DateTime.Now.Minute < 10 Then
-            ts_string &= ":0" & DateTime.Now.Minute
+        If bayGio.Minute < 10 Then
+            ts_string &= ":0" & bayGio.Minute
         Else
-            ts_string &= ":" & DateTime.Now.Minute
+            ts_string &= ":" & bayGio.Minute
         End If
-        If DateTime.Now.Second < 10 Then
-            ts_string &= ":0" & DateTime.Now.Second
+        If bayGio.Second < 10 Then
+            ts_string &= ":0" & bayGio.Second
         Else
-            ts_string &= ":" & DateTime.Now.Second
+            ts_string &= ":" & bayGio.Second
         End If
         Return ts_string
     End Function
@@ -431,6 +432,7 @@ Public Class frmNhanVien
             If ts_kieusort = "Giảm dần" Then indext = 0 Else indext = GridView1.RowCount
             ' The log row holds the timestamp, the logged-in account, the action, the old-value
             ' text and the new-value text.
+            strcapnhatcu = ""
             ts_sql = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & _
                                                         SqlText(taikhoan) & "',N'Thêm mới nhân viên',N'" & _
                                                         SqlText(strcapnhatcu) & "',N'" & _
@@ -475,7 +477,7 @@ Public Class frmNhanVien
             ' manv is the key and is never updated here; txtMaNV is disabled in edit mode for that
             ' reason.
             ts_sql = "update tbl_nhanvien set hoten=N'" & SqlText(txtHoTen.Text) & "',ns=" & Val(txtNS.EditValue) & ",gt=N'" & SqlText(cobGT.Text) & _
-                "',diachi=N'" & SqlText(txtDiaChi.Text) & "',dienthoai=N'" & SqlText(txtDienThoai.Text) & "',taikhoan='" & SqlText(txtTaiKhoan.Text) & "',matkhau=N'" & SqlText(ts_matkhau) & _
+                "',diachi=N'" & SqlText(txtDiaChi.Text) & "',dienthoai=N'" & SqlText(txtDienThoai.Text) & "',taikhoan=N'" & SqlText(txtTaiKhoan.Text) & "',matkhau=N'" & SqlText(ts_matkhau) & _
                 "',mabp=N'" & SqlText(txtMaBP.Text) & "', hoatdong=" & hd & ", md=" & md & " where manv=N'" & SqlText(txtMaNV.Text) & "'"
             ts_dl.ExeCuteNonquery(ts_sql)
             strcapnhatmoi = "Mã NV: " & txtMaNV.Text & _
@@ -1120,7 +1122,7 @@ Public Class frmNhanVien
         customSqlQuery.Sql = ts_query
         sqlDataSource.Queries.Add(customSqlQuery)
 
-        rpdsnv.FilterString = GridView1.FilterPanelText
+        rpdsnv.FilterString = GridView1.ActiveFilterString
         rpdsnv.DataSource = sqlDataSource
         rpdsnv.DataMember = "CustomSqlQuery"
 
