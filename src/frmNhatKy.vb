@@ -6,6 +6,8 @@ Public Class frmNhatKy
     Private dt_table As New DataTable
     Private dt_view As New DataView
     Private dt_adapter As New SqlClient.SqlDataAdapter
+    Private loaded_tungay As String = ""
+    Private loaded_denngay As String = ""
 
     Private Sub cmdDong_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDong.Click
         Me.Close()
@@ -56,9 +58,13 @@ Public Class frmNhatKy
         ' With no dates the whole table is read, with no filter on ngayps.
         If (dTuNgay.Text = "" And dDenNgay.Text = "") Then
             sql = "SELECT ngayps AS [Ngày thao tác], taikhoan AS [Tài khoản], thaotac AS [Tên thao tác], noidungcu AS [Nội dung thao tác], noidungmoi AS [Kết quả thao tác] FROM dbo.tbl_nhatky order by ngayps"
+            loaded_tungay = ""
+            loaded_denngay = ""
         Else
             sql = "SELECT ngayps AS [Ngày thao tác], taikhoan AS [Tài khoản], thaotac AS [Tên thao tác], noidungcu AS [Nội dung thao tác], noidungmoi AS [Kết quả thao tác] " & _
                     "FROM dbo.tbl_nhatky where ngayps BETWEEN '" & tungay & " 00:00:00 AM' and '" & denngay & " 23:59:59 PM' order by ngayps"
+            loaded_tungay = tungay
+            loaded_denngay = denngay
         End If
 
         dt_adapter = New SqlClient.SqlDataAdapter(sql, connectstring)
@@ -72,7 +78,7 @@ Public Class frmNhatKy
         For ii = 0 To 4
             GridView1.Columns.Item(ii).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
         Next
-        GridView1.Columns.Item(0).DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView1.Columns.Item(0).DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
         GridView1.Columns.Item(0).DisplayFormat.FormatType = FormatType.Custom
         GridView1.Columns.Item(0).Width = 150
         GridView1.Columns.Item(1).Width = 100
@@ -95,12 +101,13 @@ Public Class frmNhatKy
         Dim ngay As String
         Dim thang As String
         Dim giobutoan As String
-        ngay = If(Date.Now.Day < 10, "0" & Date.Now.Day, CStr(Date.Now.Day))
-        thang = If(Date.Now.Month < 10, "0" & Date.Now.Month, CStr(Date.Now.Month))
-        giobutoan = thang & "/" & ngay & "/" & Date.Now.Year
-        giobutoan = If(Date.Now.Hour < 10, giobutoan & " 0" & Date.Now.Hour, giobutoan & " " & Date.Now.Hour)
-        giobutoan = If(Date.Now.Minute < 10, giobutoan & ":0" & Date.Now.Minute, giobutoan & ":" & Date.Now.Minute)
-        giobutoan = If(Date.Now.Second < 10, giobutoan & ":0" & Date.Now.Second, giobutoan & ":" & Date.Now.Second)
+        Dim bayGio As Date = Date.Now
+        ngay = If(bayGio.Day < 10, "0" & bayGio.Day, CStr(bayGio.Day))
+        thang = If(bayGio.Month < 10, "0" & bayGio.Month, CStr(bayGio.Month))
+        giobutoan = thang & "/" & ngay & "/" & bayGio.Year
+        giobutoan = If(bayGio.Hour < 10, giobutoan & " 0" & bayGio.Hour, giobutoan & " " & bayGio.Hour)
+        giobutoan = If(bayGio.Minute < 10, giobutoan & ":0" & bayGio.Minute, giobutoan & ":" & bayGio.Minute)
+        giobutoan = If(bayGio.Second < 10, giobutoan & ":0" & bayGio.Second, giobutoan & ":" & bayGio.Second)
         Return giobutoan
     End Function
 
@@ -115,22 +122,15 @@ Public Class frmNhatKy
             Dim Sql As String
             Dim tungay As String
             Dim denngay As String
-            Dim ngay As String
-            Dim thang As String
             Dim m_dal As ClsDuLieu
             m_dal = New ClsDuLieu
 
-            ngay = If(dTuNgay.DateTime.Day < 10, "0" & dTuNgay.DateTime.Day, CStr(dTuNgay.DateTime.Day))
-            thang = If(dTuNgay.DateTime.Month < 10, "0" & dTuNgay.DateTime.Month, CStr(dTuNgay.DateTime.Month))
-            tungay = thang & "/" & ngay & "/" & dTuNgay.DateTime.Year
+            tungay = loaded_tungay
+            denngay = loaded_denngay
 
-            ngay = If(dDenNgay.DateTime.Day < 10, "0" & dDenNgay.DateTime.Day, CStr(dDenNgay.DateTime.Day))
-            thang = If(dDenNgay.DateTime.Month < 10, "0" & dDenNgay.DateTime.Month, CStr(dDenNgay.DateTime.Month))
-            denngay = thang & "/" & ngay & "/" & dDenNgay.DateTime.Year
-
-            ' The delete uses the same date rule as LoadNhatKy. With both dates empty, every row
-            ' is removed.
-            If (dTuNgay.Text = "" And dDenNgay.Text = "") Then
+            ' The delete uses the range last loaded by LoadNhatKy. When that load had no dates,
+            ' every row is removed.
+            If (tungay = "" And denngay = "") Then
                 Sql = "delete from tbl_nhatky"
             Else
                 Sql = "delete from tbl_nhatky where ngayps BETWEEN '" & tungay & " 00:00:00 AM' and '" & denngay & " 23:59:59 PM'"
