@@ -67,7 +67,7 @@ Partial Public Class frmNoKhachHang
                     ' per row below. Their order (opening, new debt, payments, closing) is what
                     ' column indexes 4 to 7 rely on. BETWEEN includes both end days.
                     sql = "SELECT kh.makh AS [Mã KH], kh.tenkh AS [Tên khách hàng], kh.diachi AS [Địa chỉ], kh.dienthoai AS [Điện thoại], " & _
-                           "0 AS [Đầu kỳ], 0 AS [Phát sinh nợ], 0 AS [Phát sinh có], 0 AS [Cuối kỳ] FROM dbo.tbl_congnoban AS cn INNER JOIN dbo.tbl_khachhang AS kh ON cn.makh = kh.makh INNER JOIN dbo.tbl_ctcnban AS ct ON cn.stt = ct.stt " & _
+                           "CAST(0 AS FLOAT) AS [Đầu kỳ], CAST(0 AS FLOAT) AS [Phát sinh nợ], CAST(0 AS FLOAT) AS [Phát sinh có], CAST(0 AS FLOAT) AS [Cuối kỳ] FROM dbo.tbl_congnoban AS cn INNER JOIN dbo.tbl_khachhang AS kh ON cn.makh = kh.makh INNER JOIN dbo.tbl_ctcnban AS ct ON cn.stt = ct.stt " & _
                            "WHERE (ct.ngayps BETWEEN N'" & t_ngay & " 00:00:00 AM' AND N'" & f_ngay & " 23:59:59 PM') " & _
                            "GROUP BY kh.makh, kh.tenkh, kh.diachi, kh.dienthoai ORDER BY [Tên khách hàng] " & sort_order
 
@@ -102,7 +102,7 @@ Partial Public Class frmNoKhachHang
                     GridView1.Columns(7).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
                     GridView1.Columns(7).SummaryItem.DisplayFormat = "{0:n0}"
 
-                    Dim Conn As SqlConnection = m_clsdulieu.GetConnect
+                    Using Conn As SqlConnection = m_clsdulieu.GetConnect
                     Conn.Open()
 
                     For i = 0 To GridView1.RowCount - 1
@@ -204,7 +204,7 @@ Partial Public Class frmNoKhachHang
                             sql = "SELECT SUM(tiencov) AS Expr1 FROM dbo.tbl_hoadondientu WHERE (ngayph BETWEEN N'" & t_ngay & " 00:00:00 AM' AND N'" & f_ngay & " 23:59:59 PM') AND (makh = " & _
                         "@makh)  AND (httt = N'Công nợ')"
                         Else
-                            sql = "SELECT SUM(tiencov) AS Expr1 FROM dbo.tbl_hoadonxuat WHERE (ngayph BETWEEN N'" & t_ngay & " 00:00:00 AM' AND N'" & f_ngay & " 23:59:59 PM') AND (makh = " & _
+                            sql = "SELECT SUM(tiencov) AS Expr1 FROM dbo.tbl_hoadonxuat WHERE (ngayhd BETWEEN N'" & t_ngay & " 00:00:00 AM' AND N'" & f_ngay & " 23:59:59 PM') AND (makh = " & _
                         "@makh)  AND (httt = N'Công nợ')"
                         End If
                         Comm_box = New SqlCommand(sql, Conn)
@@ -246,6 +246,7 @@ Partial Public Class frmNoKhachHang
 
                         GridView1.UpdateCurrentRow()
                     Next
+                    End Using
                 End If
                 chuoigiaidoan = "Từ ngày " & dTungay.Text & " đến ngày " & dDenngay.Text
 
@@ -397,7 +398,7 @@ Partial Public Class frmNoKhachHang
         ' recomputed from it. A single month needs neither, so "Tháng" keeps the values as read.
         If cobLoai.Text <> "Ngày" And cobLoai.Text <> "Tháng" Then
             '-------Tinh dau ky--------------------------------------------------------------------
-            Dim Conn_dk As SqlConnection = m_clsdulieu.GetConnect
+            Using Conn_dk As SqlConnection = m_clsdulieu.GetConnect
             Conn_dk.Open()
 
             For i = 0 To GridView1.RowCount - 1
@@ -419,6 +420,7 @@ Partial Public Class frmNoKhachHang
 
                 GridView1.UpdateCurrentRow()
             Next
+            End Using
         End If
 
         '--- dùng cho tóm tắt cuối trang để fiend dauky và cuoiky
