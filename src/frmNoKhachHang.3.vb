@@ -44,8 +44,8 @@ Partial Public Class frmNoKhachHang
                 ' non-numeric text becomes 0. That number is compared with cn.thang and cn.nam.
                 str_sele = "SELECT ct.ngayps AS [Ngày phát sinh], ct.psno AS [Phát sinh nợ], ct.psco AS [Phát sinh có],ct.stt as [ID] FROM dbo.tbl_ctcnban AS ct INNER JOIN dbo.tbl_CongNoBan AS cn ON ct.stt = cn.stt WHERE cn.thang = " & Val(CType(cobThang, DevExpress.XtraEditors.TextEdit).Text) & " And cn.nam = " & Val(CType(cobNam, DevExpress.XtraEditors.TextEdit).Text) & " And cn.makh = @makh ORDER BY [Ngày phát sinh]"
             Case "Quý"
-                ' The quarter is taken from cobQuy. Empty text gives 0, which matches no case
-                ' below and leaves the query text empty.
+                ' The quarter is taken from cobQuy. Empty text gives 0, which falls to the last
+                ' case below and returns no rows.
                 quy = CType(Val(CType(cobQuy, DevExpress.XtraEditors.TextEdit).Text()), Integer)
                 Select Case quy
                     Case 1
@@ -58,6 +58,8 @@ Partial Public Class frmNoKhachHang
                         str_sele = "SELECT ct.ngayps AS [Ngày phát sinh], ct.psno AS [Phát sinh nợ], ct.psco AS [Phát sinh có],ct.stt as [ID] FROM dbo.tbl_ctcnban AS ct INNER JOIN dbo.tbl_CongNoBan AS cn ON ct.stt = cn.stt WHERE cn.thang >=7 and cn.thang<=9 And cn.nam = @nam And cn.makh = @makh ORDER BY [Ngày phát sinh]"
                     Case 4
                         str_sele = "SELECT ct.ngayps AS [Ngày phát sinh], ct.psno AS [Phát sinh nợ], ct.psco AS [Phát sinh có],ct.stt as [ID] FROM dbo.tbl_ctcnban AS ct INNER JOIN dbo.tbl_CongNoBan AS cn ON ct.stt = cn.stt WHERE cn.thang >=10 and cn.thang<=12 And cn.nam = @nam And cn.makh = @makh ORDER BY [Ngày phát sinh]"
+                    Case Else
+                        str_sele = "SELECT ct.ngayps AS [Ngày phát sinh], ct.psno AS [Phát sinh nợ], ct.psco AS [Phát sinh có],ct.stt as [ID] FROM dbo.tbl_ctcnban AS ct INNER JOIN dbo.tbl_CongNoBan AS cn ON ct.stt = cn.stt WHERE 1 = 0 And cn.makh = @makh ORDER BY [Ngày phát sinh]"
                 End Select
 
             Case "Năm"

@@ -39,8 +39,8 @@ Partial Public Class frmNoNhaCungCap
                 ' Month and year go through Val, so text that is not a number becomes 0.
                 lenh_sql = "SELECT ct.ngayps AS [Ngày phát sinh], ct.psno AS [Phát sinh nợ], ct.psco AS [Phát sinh có],ct.stt as [ID] FROM dbo.tbl_ctcnmua AS ct INNER JOIN dbo.tbl_CongNomua AS cn ON ct.stt = cn.stt WHERE cn.thang = " & Val(Me.cobThang.Text) & " And cn.nam = " & Val(Me.cobNam.Text) & " And cn.mancc = @mancc ORDER BY [Ngày phát sinh]"
             Case "Quý"
-                ' If the quarter is not 1 to 4, no case matches and lenh_sql stays empty. The same
-                ' happens when cobLoai holds none of the four labels.
+                ' If the quarter is not 1 to 4, Case Else lists no rows. When cobLoai holds none of
+                ' the four labels, lenh_sql stays empty.
                 quy = Val(Me.cobQuy.Text)
                 ' Each quarter selects three consecutive values of cn.thang within year @nam.
                 Select Case quy
@@ -52,6 +52,8 @@ Partial Public Class frmNoNhaCungCap
                         lenh_sql = "SELECT ct.ngayps AS [Ngày phát sinh], ct.psno AS [Phát sinh nợ], ct.psco AS [Phát sinh có],ct.stt as [ID] FROM dbo.tbl_ctcnmua AS ct INNER JOIN dbo.tbl_CongNomua AS cn ON ct.stt = cn.stt WHERE cn.thang >=7 and cn.thang<=9 And cn.nam = @nam And cn.mancc = @mancc ORDER BY [Ngày phát sinh]"
                     Case 4
                         lenh_sql = "SELECT ct.ngayps AS [Ngày phát sinh], ct.psno AS [Phát sinh nợ], ct.psco AS [Phát sinh có],ct.stt as [ID] FROM dbo.tbl_ctcnmua AS ct INNER JOIN dbo.tbl_CongNomua AS cn ON ct.stt = cn.stt WHERE cn.thang >=10 and cn.thang<=12 And cn.nam = @nam And cn.mancc = @mancc ORDER BY [Ngày phát sinh]"
+                    Case Else
+                        lenh_sql = "SELECT ct.ngayps AS [Ngày phát sinh], ct.psno AS [Phát sinh nợ], ct.psco AS [Phát sinh có],ct.stt as [ID] FROM dbo.tbl_ctcnmua AS ct INNER JOIN dbo.tbl_CongNomua AS cn ON ct.stt = cn.stt WHERE 1 = 0 And cn.mancc = @mancc ORDER BY [Ngày phát sinh]"
                 End Select
             Case "Năm"
                 lenh_sql = "SELECT ct.ngayps AS [Ngày phát sinh], ct.psno AS [Phát sinh nợ], ct.psco AS [Phát sinh có],ct.stt as [ID] FROM dbo.tbl_ctcnmua AS ct INNER JOIN dbo.tbl_CongNomua AS cn ON ct.stt = cn.stt WHERE cn.nam = @nam And cn.mancc = @mancc ORDER BY [Ngày phát sinh]"
