@@ -64,24 +64,27 @@ Partial Public Class frmNoKhachHang
         Select Case cobLoai.Text
             Case "Ngày"
                 ' The upper bound of 23:59:59 keeps slips from the whole end day in the range.
-                sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and (p.ngaylap BETWEEN '" & m1 & " 00:00:00 AM' AND '" & m2 & " 23:59:59 PM') And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
+                sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and (p.ngaylap BETWEEN '" & m1 & " 00:00:00 AM' AND '" & m2 & " 23:59:59 PM') And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
             Case "Tháng"
-                sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and p.thang = " & Val(cobThang.Text) & " And p.nam = " & Val(cobNam.Text) & " And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
+                sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and p.thang = " & Val(cobThang.Text) & " And p.nam = " & Val(cobNam.Text) & " And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
             Case "Quý"
                 ' Quarter n covers months 3n-2 to 3n, so quarter 2 is months 4 to 6. Val returns 0
-                ' for text that is not a number, and then no case matches.
+                ' for text that is not a number, which falls to Case Else and lists no rows. The
+                ' invoice and receipt selects below have no Case Else, so they keep that text too.
                 Select Case CInt(Val(cobQuy.Text))
                     Case 1
-                        sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and p.thang >=1 and p.thang<=3 And p.nam = " & Val(cobNam.Text) & " And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
+                        sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and p.thang >=1 and p.thang<=3 And p.nam = " & Val(cobNam.Text) & " And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
                     Case 2
-                        sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and p.thang >=4 and p.thang<=6 And p.nam = " & Val(cobNam.Text) & " And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
+                        sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and p.thang >=4 and p.thang<=6 And p.nam = " & Val(cobNam.Text) & " And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
                     Case 3
-                        sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and p.thang >=7 and p.thang<=9 And p.nam = " & Val(cobNam.Text) & " And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
+                        sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and p.thang >=7 and p.thang<=9 And p.nam = " & Val(cobNam.Text) & " And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
                     Case 4
-                        sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and p.thang >=10 and p.thang<=12 And p.nam = " & Val(cobNam.Text) & " And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
+                        sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and p.thang >=10 and p.thang<=12 And p.nam = " & Val(cobNam.Text) & " And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
+                    Case Else
+                        sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieuxuat p WHERE 1 = 0"
                 End Select
             Case "Năm"
-                sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and p.nam = " & Val(cobNam.Text) & " And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
+                sqlstr = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieuxuat p WHERE p.httt=N'Công nợ' and p.nam = " & Val(cobNam.Text) & " And p.makh = N'" & makh & "' ORDER BY [Ngày phát sinh]"
         End Select
 
         ' This result set becomes the table behind dt_view. Its column names and types are what
@@ -171,12 +174,13 @@ Partial Public Class frmNoKhachHang
         ' Each invoice goes through AddNewRow and UpdateCurrentRow, so it joins the bound table
         ' beside the slips. Its amount goes in the debit column. The balance is set to 0 here and
         ' filled in after sorting.
+        Try
         While dscn.Read
             With GridView3
                 .AddNewRow()
                 .SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), .Columns(0), dscn.GetValue(0))
                 .SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), .Columns(1), dscn.GetString(1))
-                .SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), .Columns(2), dscn.GetString(2))
+                .SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), .Columns(2), dscn.GetValue(2))
                 .SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), .Columns(3), dscn.GetValue(3))
                 .SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), .Columns(4), 0)
                 'Du cuoi = Du dau + No phat sinh + Co phat sinh (Co phat sinh giam an)
@@ -184,7 +188,12 @@ Partial Public Class frmNoKhachHang
                 .UpdateCurrentRow()
             End With
         End While
-        dscn.Close()
+        Catch
+            frmFlash.Close()
+            Throw
+        Finally
+            dscn.Close()
+        End Try
 
 
         Select Case cobLoai.Text
@@ -219,7 +228,7 @@ Partial Public Class frmNoKhachHang
                 ' 3 (debit) is set to 0.
                 .SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), .Columns(0), ds.GetValue(0))
                 .SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), .Columns(1), ds.GetString(1))
-                .SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), .Columns(2), ds.GetString(2))
+                .SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), .Columns(2), ds.GetValue(2))
                 .SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), .Columns(3), 0)
                 .SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), .Columns(4), ds.GetValue(3))
                 'Du cuoi = Du dau + No phat sinh + Co phat sinh (Co phat sinh giam an)
