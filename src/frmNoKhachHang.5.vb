@@ -151,7 +151,7 @@ Partial Public Class frmNoKhachHang
         End If
         GridView1.Appearance.FocusedRow.BackColor = ts_colorGrid
         GridView2.Appearance.FocusedRow.BackColor = ts_colorGrid
-
+        cobLoai.Properties.AppearanceFocused.BackColor = ts_colorText
         dTungay.Properties.AppearanceFocused.BackColor = ts_colorText
         dDenngay.Properties.AppearanceFocused.BackColor = ts_colorText
         cobThang.Properties.AppearanceFocused.BackColor = ts_colorText
@@ -258,7 +258,7 @@ Partial Public Class frmNoKhachHang
                 ' column showing a two-digit day, a two-digit month and a four-digit year; any
                 ' other display format puts the wrong parts in place.
                 ngay = Mid(GridView2.GetRowCellDisplayText(i, "Ngày phát sinh"), 4, 2) & "/" & Strings.Left(GridView2.GetRowCellDisplayText(i, "Ngày phát sinh"), 2) & "/" & Strings.Right(GridView2.GetRowCellDisplayText(i, "Ngày phát sinh"), 4)
-                sql = "insert into tbl_inctcongno values('" & ngay & "'," & GridView2.GetRowCellValue(i, "Phát sinh nợ") & "," & GridView2.GetRowCellValue(i, "Phát sinh có") & ")"
+                sql = "insert into tbl_inctcongno values('" & ngay & "'," & SoSQL(GridView2.GetRowCellValue(i, "Phát sinh nợ")) & "," & SoSQL(GridView2.GetRowCellValue(i, "Phát sinh có")) & ")"
                 data.ExeCuteNonquery(sql)
             Next
             Dim rp As New rpCTNoKhachHang
@@ -357,4 +357,10 @@ Partial Public Class frmNoKhachHang
             Application.DoEvents()
         End If
     End Sub
+
+    ' Writes an amount as an SQL numeric literal; an empty cell is written as 0.
+    Private Function SoSQL(ByVal v As Object) As String
+        If v Is Nothing OrElse IsDBNull(v) OrElse Convert.ToString(v).Trim() = "" Then Return "0"
+        Return Convert.ToDecimal(v).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 End Class
