@@ -17,9 +17,20 @@ Partial Public Class frmNoKhachHang
         Dim sql As String
         Dim i As Integer
         Dim Doanhthuthuchi As String = ""
-        ' "Ngày" has no case here, so a day-range printout gets no validation and an empty period
-        ' label.
+        ' Each mode checks its inputs and builds the period label shown on the report.
         Select Case cobLoai.Text
+            Case "Ngày"
+                If dTungay.Text = "" Then
+                    MsgBox("Chưa chọn ngày bắt đầu")
+                    dTungay.Focus()
+                    Exit Sub
+                End If
+                If dDenngay.Text = "" Then
+                    MsgBox("Chưa chọn ngày kết thúc")
+                    dDenngay.Focus()
+                    Exit Sub
+                End If
+                Doanhthuthuchi = "Từ ngày " & dTungay.Text & " đến ngày " & dDenngay.Text
             Case "Tháng"
                 If cobThang.Text = "" Then
                     MsgBox("Chưa chọn tháng thống kê")
@@ -61,7 +72,7 @@ Partial Public Class frmNoKhachHang
             ' Values are inserted without a column list, so their order must match the column
             ' order of tbl_incongno. Text values have single quotes doubled, and name and address
             ' use N'' for Unicode text.
-            sql = "insert into tbl_incongno values('" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Mã KH")), "'", "''") & "',N'" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Tên khách hàng")), "'", "''") & "',N'" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Địa chỉ")), "'", "''") & "','" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Điện thoại")), "'", "''") & "'," & GridView1.GetRowCellValue(i, "Đầu kỳ") & "," & GridView1.GetRowCellValue(i, "Phát sinh nợ") & "," & GridView1.GetRowCellValue(i, "Phát sinh có") & "," & GridView1.GetRowCellValue(i, "Cuối kỳ") & ")"
+            sql = "insert into tbl_incongno values('" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Mã KH")), "'", "''") & "',N'" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Tên khách hàng")), "'", "''") & "',N'" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Địa chỉ")), "'", "''") & "','" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Điện thoại")), "'", "''") & "'," & SoSQL(GridView1.GetRowCellValue(i, "Đầu kỳ")) & "," & SoSQL(GridView1.GetRowCellValue(i, "Phát sinh nợ")) & "," & SoSQL(GridView1.GetRowCellValue(i, "Phát sinh có")) & "," & SoSQL(GridView1.GetRowCellValue(i, "Cuối kỳ")) & ")"
             mdlDuLieu.ExeCuteNonquery(sql)
         Next
         Dim rpt As New rpDSNoKhachHang
