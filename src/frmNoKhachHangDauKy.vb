@@ -19,6 +19,7 @@ Public Class frmNoKhachHangDauKy
     Dim makhs As String
     Dim sls As Integer
     Dim makhcu As String
+    Dim thangnap As String
     ''' <summary>
     ''' Audit strings. strcapnhatcu keeps the month's values as they were before a save, and
     ''' strcapnhatmoi the values written.
@@ -68,6 +69,7 @@ Public Class frmNoKhachHangDauKy
         dt_adapter = New SqlDataAdapter(sqlstr, connectstring)
         dt_table = New DataTable("tbl_congban")
         dt_adapter.Fill(dt_table)
+        thangnap = Format(thang, "00") & "/" & nam
         dt_view = New DataView(dt_table)
         gv1.DataSource = dt_view
         ''tự động lọc
@@ -242,6 +244,9 @@ Public Class frmNoKhachHangDauKy
         LoadTonDauKy(Val(Strings.Left(dThang.Text, 2)), Val(Strings.Right(dThang.Text, 4)))
         MoTextCT(True)
         MoButtonCT(True, False, False)
+        cmdDelete.Text = "Xóa"
+        cmdUpdate.Text = "Sửa"
+        suact = False
         XoaTextCT()
     End Sub
 #Region "Lưu nợ"
@@ -267,31 +272,32 @@ Public Class frmNoKhachHangDauKy
     ''' </summary>
     Function ngaythaotac() As String
         Dim td, tt As String
-        If DateTime.Now.Day < 10 Then
-            td = "0" & DateTime.Now.Day
+        Dim bayGio As Date = DateTime.Now
+        If bayGio.Day < 10 Then
+            td = "0" & bayGio.Day
         Else
-            td = DateTime.Now.Day
+            td = bayGio.Day
         End If
-        If DateTime.Now.Month < 10 Then
-            tt = "0" & DateTime.Now.Month
+        If bayGio.Month < 10 Then
+            tt = "0" & bayGio.Month
         Else
-            tt = DateTime.Now.Month
+            tt = bayGio.Month
         End If
-        Dim ngaythang As String = tt & "/" & td & "/" & DateTime.Now.Year
-        If DateTime.Now.Hour < 10 Then
-            ngaythang = ngaythang & " 0" & DateTime.Now.Hour
+        Dim ngaythang As String = tt & "/" & td & "/" & bayGio.Year
+        If bayGio.Hour < 10 Then
+            ngaythang = ngaythang & " 0" & bayGio.Hour
         Else
-            ngaythang = ngaythang & " " & DateTime.Now.Hour
+            ngaythang = ngaythang & " " & bayGio.Hour
         End If
-        If DateTime.Now.Minute < 10 Then
-            ngaythang = ngaythang & ":0" & DateTime.Now.Minute
+        If bayGio.Minute < 10 Then
+            ngaythang = ngaythang & ":0" & bayGio.Minute
         Else
-            ngaythang = ngaythang & ":" & DateTime.Now.Minute
+            ngaythang = ngaythang & ":" & bayGio.Minute
         End If
-        If DateTime.Now.Second < 10 Then
-            ngaythang = ngaythang & ":0" & DateTime.Now.Second
+        If bayGio.Second < 10 Then
+            ngaythang = ngaythang & ":0" & bayGio.Second
         Else
-            ngaythang = ngaythang & ":" & DateTime.Now.Second
+            ngaythang = ngaythang & ":" & bayGio.Second
         End If
         Return ngaythang
     End Function
@@ -300,6 +306,8 @@ Public Class frmNoKhachHangDauKy
     ''' With no rows it still clears the month's opening balances.
     ''' </summary>
     Private Sub LuuTonDK()
+        Dim thangchon As String = dThang.Text
+        dThang.Text = thangnap
         nhanflash = "Đang thực hiện..."
         frmFlash.Show()
         Application.DoEvents()
@@ -321,9 +329,9 @@ Public Class frmNoKhachHangDauKy
         Dim dauky As Double
         ' If a customer appears twice in the grid, the second row finds the row made by the first
         ' and adds to it. Entries of 100 and 50 store 150.
-        For i = 0 To GridView1.RowCount - 1
-            makh = GridView1.GetRowCellValue(i, "Mã KH")
-            dauky = GridView1.GetRowCellValue(i, "Đầu kỳ")
+        For i = 0 To dt_view.Count - 1
+            makh = dt_view(i)("Mã KH")
+            dauky = dt_view(i)("Đầu kỳ")
             strcapnhatmoi = strcapnhatmoi & " Mã KH: " & makh & "; Đầu kỳ: " & dauky
             strs = "select stt from tbl_congnoban where makh=N'" & Replace(makh, "'", "''") & "' and thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
             Dim dataread As SqlDataReader = dt.ExeCuteReader(strs)
@@ -352,6 +360,7 @@ Public Class frmNoKhachHangDauKy
         xoa = False
         sua = False
         LoadTonDauKy(Val(Strings.Left(dThang.Text, 2)), Val(Strings.Right(dThang.Text, 4)))
+        dThang.Text = thangchon
         frmFlash.Close()
         Application.DoEvents()
     End Sub
@@ -365,6 +374,7 @@ Public Class frmNoKhachHangDauKy
             MsgBox("Không có dữ liệu để lưu")
             Return
         End If
+        dThang.Text = thangnap
         nhanflash = "Đang thực hiện..."
         frmFlash.Show()
         Application.DoEvents()
@@ -378,9 +388,9 @@ Public Class frmNoKhachHangDauKy
         Dim i As Integer
         Dim makh As String
         Dim dauky As Double
-        For i = 0 To GridView1.RowCount - 1
-            makh = GridView1.GetRowCellValue(i, "Mã KH")
-            dauky = GridView1.GetRowCellValue(i, "Đầu kỳ")
+        For i = 0 To dt_view.Count - 1
+            makh = dt_view(i)("Mã KH")
+            dauky = dt_view(i)("Đầu kỳ")
             strcapnhatmoi = strcapnhatmoi & " Mã KH: " & makh & "; Đầu kỳ: " & dauky
             strs = "select stt from tbl_congnoban where makh=N'" & Replace(makh, "'", "''") & "' and thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
             Dim dataread As SqlDataReader = dt.ExeCuteReader(strs)
