@@ -86,8 +86,8 @@ Partial Public Class frmNoNhaCungCap
                     Application.DoEvents()
                     '
                     lsql = "SELECT kh.mancc AS [Mã NCC], kh.tenncc AS [Tên nhà cung cấp], kh.diachi AS [Địa chỉ], " & _
-                            "kh.dienthoai AS [Điện thoại], 0 AS [Đầu kỳ], 0 AS [Phát sinh nợ], " & _
-                            "0 AS [Phát sinh có], 0 AS [Cuối kỳ] FROM dbo.tbl_congnomua AS cn INNER JOIN dbo.tbl_nhacungcap AS kh ON cn.mancc = kh.mancc " & _
+                            "kh.dienthoai AS [Điện thoại], CAST(0 AS FLOAT) AS [Đầu kỳ], CAST(0 AS FLOAT) AS [Phát sinh nợ], " & _
+                            "CAST(0 AS FLOAT) AS [Phát sinh có], CAST(0 AS FLOAT) AS [Cuối kỳ] FROM dbo.tbl_congnomua AS cn INNER JOIN dbo.tbl_nhacungcap AS kh ON cn.mancc = kh.mancc " & _
                             "INNER JOIN dbo.tbl_ctcnmua AS ct ON cn.stt = ct.stt WHERE (ct.ngayps BETWEEN N'" + tungay + " 00:00:00 AM' AND " & _
                             "N'" + denngay + " 23:59:59 PM') GROUP BY kh.mancc, kh.tenncc, kh.diachi, " & _
                             "kh.dienthoai ORDER BY [Tên nhà cung cấp] " & start
@@ -247,6 +247,7 @@ Partial Public Class frmNoNhaCungCap
                         ' This commits the cell edits made through SetRowCellValue for this row.
                         GridView1.UpdateCurrentRow()
                     Next
+                    cn2.Close()
                     chuoigiaidoan = "Từ ngày " & dTungay.Text & " đến ngày " & dDenngay.Text
                     frmFlash.Close()
                     Application.DoEvents()
@@ -403,6 +404,7 @@ Partial Public Class frmNoNhaCungCap
                 GridView1.UpdateCurrentRow()
 
             Next
+            cn2.Close()
         End If
         If GridView1.RowCount > 0 Then
             ' indext carries the selection across reloads. It is kept only if it is still inside
