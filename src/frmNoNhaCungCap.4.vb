@@ -101,7 +101,7 @@ Partial Public Class frmNoNhaCungCap
         End If
         GridView1.Appearance.FocusedRow.BackColor = ts_colorGrid
         GridView2.Appearance.FocusedRow.BackColor = ts_colorGrid
-        cobNam.Properties.AppearanceFocused.BackColor = ts_colorText
+        cobLoai.Properties.AppearanceFocused.BackColor = ts_colorText
         dTungay.Properties.AppearanceFocused.BackColor = ts_colorText
         dDenngay.Properties.AppearanceFocused.BackColor = ts_colorText
         cobThang.Properties.AppearanceFocused.BackColor = ts_colorText
@@ -210,9 +210,9 @@ Partial Public Class frmNoNhaCungCap
                 ' last 4. It relies on the display text being exactly that 10-character form.
                 ngay = Mid(GridView2.GetRowCellDisplayText(i, "Ngày phát sinh"), 4, 2) & "/" & Strings.Left(GridView2.GetRowCellDisplayText(i, "Ngày phát sinh"), 2) & "/" & Strings.Right(GridView2.GetRowCellDisplayText(i, "Ngày phát sinh"), 4)
                 ' The insert has no column list, so values must follow the table's column order:
-                ' date, debit movement, credit movement. The amounts are concatenated as raw cell
-                ' values.
-                sql = "insert into tbl_inctcongno values('" & ngay & "'," & GridView2.GetRowCellValue(i, "Phát sinh nợ") & "," & GridView2.GetRowCellValue(i, "Phát sinh có") & ")"
+                ' date, debit movement, credit movement. SoSQL writes the amounts as numeric
+                ' literals.
+                sql = "insert into tbl_inctcongno values('" & ngay & "'," & SoSQL(GridView2.GetRowCellValue(i, "Phát sinh nợ")) & "," & SoSQL(GridView2.GetRowCellValue(i, "Phát sinh có")) & ")"
                 dl.ExeCuteNonquery(sql)
             Next
             Dim rp As New rpCTNoNhaCungCap
