@@ -28,7 +28,7 @@ Partial Public Class frmNoNhaCungCap
         For i As Integer = 0 To GridView1.RowCount - 1
             ' Single quotes are doubled so names and addresses containing an apostrophe still form
             ' a valid string literal; the four amount columns go in unquoted as numbers.
-            strsql = "insert into tbl_incongno values('" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Mã NCC")), "'", "''") & "',N'" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Tên nhà cung cấp")), "'", "''") & "',N'" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Địa chỉ")), "'", "''") & "','" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Điện thoại")), "'", "''") & "'," & GridView1.GetRowCellValue(i, "Đầu kỳ") & "," & GridView1.GetRowCellValue(i, "Phát sinh nợ") & "," & GridView1.GetRowCellValue(i, "Phát sinh có") & "," & GridView1.GetRowCellValue(i, "Cuối kỳ") & ")"
+            strsql = "insert into tbl_incongno values('" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Mã NCC")), "'", "''") & "',N'" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Tên nhà cung cấp")), "'", "''") & "',N'" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Địa chỉ")), "'", "''") & "','" & Replace(Convert.ToString(GridView1.GetRowCellValue(i, "Điện thoại")), "'", "''") & "'," & SoSQL(GridView1.GetRowCellValue(i, "Đầu kỳ")) & "," & SoSQL(GridView1.GetRowCellValue(i, "Phát sinh nợ")) & "," & SoSQL(GridView1.GetRowCellValue(i, "Phát sinh có")) & "," & SoSQL(GridView1.GetRowCellValue(i, "Cuối kỳ")) & ")"
             dt.ExeCuteNonquery(strsql)
         Next
 
@@ -65,6 +65,12 @@ Partial Public Class frmNoNhaCungCap
         frmFlash.Close()
         Application.DoEvents()
     End Sub
+
+    ' Writes an amount as an SQL numeric literal; an empty cell is written as 0.
+    Private Function SoSQL(ByVal v As Object) As String
+        If v Is Nothing OrElse IsDBNull(v) OrElse Convert.ToString(v).Trim() = "" Then Return "0"
+        Return Convert.ToDecimal(v).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 
     Private Sub LoadLoaiTK()
         cobLoai.Properties.Items.Clear()
