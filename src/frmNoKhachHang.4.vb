@@ -239,7 +239,7 @@ Partial Public Class frmNoKhachHang
         ds.Close()
 
         ' Rows were appended source by source, so they are out of date order. The sort must come
-        ' before the balance loop, because that loop walks row handles 0 to RowCount - 1 in
+        ' before the balance loop, because that loop walks the visible rows 0 to RowCount - 1 in
         ' display order.
         GridView3.Columns(0).SortOrder = DevExpress.Data.ColumnSortOrder.Ascending
         ' dauky is the opening debt that the running balance starts from.
@@ -248,8 +248,8 @@ Partial Public Class frmNoKhachHang
             ' Balance = previous balance + debit - credit. With dauky 1,000,000, a 500,000 invoice
             ' gives 1,500,000, and a following 200,000 receipt gives 1,300,000. RowCount counts
             ' only visible rows, so rows hidden by a filter are left out of the balance.
-            p = p + GridView3.GetRowCellValue(i, "Phát sinh nợ") - GridView3.GetRowCellValue(i, "Phát sinh có")
-            GridView3.SetRowCellValue(i, GridView3.Columns(5), p)
+            p = p + GridView3.GetRowCellValue(GridView3.GetVisibleRowHandle(i), "Phát sinh nợ") - GridView3.GetRowCellValue(GridView3.GetVisibleRowHandle(i), "Phát sinh có")
+            GridView3.SetRowCellValue(GridView3.GetVisibleRowHandle(i), GridView3.Columns(5), p)
         Next
         'Da cot
         GridView3.BestFitColumns()

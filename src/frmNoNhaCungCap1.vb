@@ -58,25 +58,28 @@ Partial Public Class frmNoNhaCungCap
             Case "Ngày"
                 ' The range runs from midnight of the start day to 23:59:59 of the end day, so
                 ' receipts made at any time on the last day are included.
-                sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and (p.ngaylap BETWEEN '" + tungay + " 00:00:00 AM' AND '" + denngay + " 23:59:59 PM') And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
+                sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and (p.ngaylap BETWEEN '" + tungay + " 00:00:00 AM' AND '" + denngay + " 23:59:59 PM') And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
             Case "Tháng"
-                sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and p.thang = " & Val(cobThang.Text) & " And p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
+                sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and p.thang = " & Val(cobThang.Text) & " And p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
             Case "Quý"
                 ' Val gives 0 for non-numeric text. Only quarters 1 to 4 map to month ranges: 1–3,
-                ' 4–6, 7–9 and 10–12.
+                ' 4–6, 7–9 and 10–12. Any other value falls to Case Else and lists no rows; the
+                ' invoice and payment selects below have no Case Else, so they keep that text too.
                 Dim iQuy As Integer = Val(cobQuy.Text)
                 Select Case iQuy
                     Case 1
-                        sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and p.thang >=1 and p.thang<=3" & " And p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
+                        sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and p.thang >=1 and p.thang<=3" & " And p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
                     Case 2
-                        sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and p.thang >=4 and p.thang<=6" & " And p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
+                        sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and p.thang >=4 and p.thang<=6" & " And p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
                     Case 3
-                        sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and p.thang >=7 and p.thang<=9" & " And p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
+                        sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and p.thang >=7 and p.thang<=9" & " And p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
                     Case 4
-                        sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and p.thang >=10 and p.thang<=12" & " And p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
+                        sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and p.thang >=10 and p.thang<=12" & " And p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
+                    Case Else
+                        sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieunhap p WHERE 1 = 0"
                 End Select
             Case "Năm"
-                sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
+                sql = "select p.ngaylap as [Ngày phát sinh], p.sophieu as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencovat as [Phát sinh nợ], CAST(0 AS FLOAT) as [Phát sinh có],CAST(0 AS FLOAT) as [Dư cuối] from tbl_phieunhap p WHERE p.httt=N'Công nợ' and p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
         End Select
         dt_adapter = New SqlDataAdapter(sql, connectstring)
         ' Receipts are loaded by the adapter and form the grid's data source. Invoices and
@@ -132,24 +135,29 @@ Partial Public Class frmNoNhaCungCap
                 sql = "select p.ngayhd as [Ngày phát sinh], p.sohd as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencov as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_hoadonnhap p WHERE p.httt=N'Công nợ' and p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
         End Select
         drd2 = daky.ExeCuteReader(sql)
+        Try
         Do While drd2.Read
             GridView3.AddNewRow()
             ' Invoice rows are appended through the grid one at a time. UpdateCurrentRow commits
             ' each row before the next AddNewRow, so they join the receipts already bound from
             ' dt_table.
             GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(0), drd2.GetValue(0))
-            ' GetString requires the number and note columns to be non-NULL text. A NULL value
-            ' here raises an exception from the reader.
-            GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(1), drd2.GetString(1))
-            GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(2), drd2.GetString(2))
+            ' GetValue passes a NULL number or note through as DBNull, so such rows still load.
+            GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(1), drd2.GetValue(1))
+            GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(2), drd2.GetValue(2))
             GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(3), drd2.GetValue(3))
             GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(4), 0)
             GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(5), 0)
             GridView3.UpdateCurrentRow()
         Loop
+        Catch
+            frmFlash.Close()
+            Throw
+        Finally
         ' The reader is closed before the next query is opened through the same ClsDuLieu
         ' instance.
         drd2.Close()
+        End Try
 
         Select Case cobLoai.Text
             Case "Ngày"
@@ -177,8 +185,8 @@ Partial Public Class frmNoNhaCungCap
         Do While drd1.Read
             GridView3.AddNewRow()
             GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(0), drd1.GetValue(0))
-            GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(1), drd1.GetString(1))
-            GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(2), drd1.GetString(2))
+            GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(1), drd1.GetValue(1))
+            GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(2), drd1.GetValue(2))
             ' Payment rows put zero in the debt column and the amount in column 4 ("Phát sinh
             ' có"). The reader's [Phát sinh nợ] alias is ignored because cells are filled by
             ' position.
@@ -196,8 +204,8 @@ Partial Public Class frmNoNhaCungCap
         ' later 300,000 payment gives 1,200,000.
         Dim iSodu As Double = dauky
         For idx = 0 To GridView3.RowCount - 1
-            iSodu = iSodu + GridView3.GetRowCellValue(idx, "Phát sinh nợ") - GridView3.GetRowCellValue(idx, "Phát sinh có")
-            GridView3.SetRowCellValue(idx, GridView3.Columns(5), iSodu)
+            iSodu = iSodu + GridView3.GetRowCellValue(GridView3.GetVisibleRowHandle(idx), "Phát sinh nợ") - GridView3.GetRowCellValue(GridView3.GetVisibleRowHandle(idx), "Phát sinh có")
+            GridView3.SetRowCellValue(GridView3.GetVisibleRowHandle(idx), GridView3.Columns(5), iSodu)
         Next idx
         GridView3.BestFitColumns()
         ' The description column gets a fixed width and a memo editor after best-fit, so long

@@ -787,6 +787,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return If(i >= 0, i, DevExpress.XtraGrid.GridControl.InvalidRowHandle)
         End Function
 
+        ' Handle of the data or group row shown at a position of the view (0 is the top row).
+        Public Function GetVisibleRowHandle(visibleIndex As Integer) As Integer
+            If _groups.Count = 0 Then Return If(visibleIndex >= 0 AndAlso visibleIndex < _rows.Count, visibleIndex, DevExpress.XtraGrid.GridControl.InvalidRowHandle)
+            Dim shown = Disp.Where(Function(d) d.Kind = RowKind.Data OrElse d.Kind = RowKind.Group).ToList()
+            Return If(visibleIndex >= 0 AndAlso visibleIndex < shown.Count, shown(visibleIndex).Handle, DevExpress.XtraGrid.GridControl.InvalidRowHandle)
+        End Function
+
         Public Function GetDataSourceRowIndex(rowHandle As Integer) As Integer
             Dim r As DataRow = GetDataRow(rowHandle)
             If r Is Nothing OrElse _source Is Nothing Then Return -1
