@@ -18,6 +18,7 @@ Public Class frmNoNhaCungCapDauKy
     Dim manccs As String
     Dim sls As Integer
     Dim mancccu As String
+    Dim thangnap As String
     Public strcapnhatcu, strcapnhatmoi As String
 #End Region
 
@@ -65,6 +66,7 @@ Public Class frmNoNhaCungCapDauKy
         dt_adapter = New SqlDataAdapter(sqlstr, connectstring)
         dt_table = New DataTable("tbl_congnomua")
         dt_adapter.Fill(dt_table)
+        thangnap = Format(thang, "00") & "/" & nam
         dt_view = New DataView(dt_table)
         ' The grid is bound through a DataView over dt_table. Rows added, edited or deleted in the
         ' grid change only this in-memory table until a save.
@@ -246,6 +248,9 @@ Public Class frmNoNhaCungCapDauKy
         LoadTonDauKy(CShort(Val(Strings.Left(dThang.Text, 2))), CInt(Val(Strings.Right(dThang.Text, 4))))
         MoTextCT(True)
         MoButtonCT(True, False, False)
+        cmdDelete.Text = "Xóa"
+        cmdUpdate.Text = "Sửa"
+        suact = False
         XoaTextCT()
     End Sub
 
@@ -274,31 +279,32 @@ Public Class frmNoNhaCungCapDauKy
     Public Function ngaythaotac() As String
         Dim ngay As String
         Dim day, month As String
-        If Now.Day < 10 Then
-            day = "0" & Now.Day
+        Dim bayGio As Date = Now
+        If bayGio.Day < 10 Then
+            day = "0" & bayGio.Day
         Else
-            day = Now.Day
+            day = bayGio.Day
         End If
-        If Now.Month < 10 Then
-            month = "0" & Now.Month
+        If bayGio.Month < 10 Then
+            month = "0" & bayGio.Month
         Else
-            month = Now.Month
+            month = bayGio.Month
         End If
-        ngay = month & "/" & day & "/" & Now.Year
-        If Now.Hour < 10 Then
-            ngay = ngay & " 0" & Now.Hour
+        ngay = month & "/" & day & "/" & bayGio.Year
+        If bayGio.Hour < 10 Then
+            ngay = ngay & " 0" & bayGio.Hour
         Else
-            ngay = ngay & " " & Now.Hour
+            ngay = ngay & " " & bayGio.Hour
         End If
-        If Now.Minute < 10 Then
-            ngay = ngay & ":0" & Now.Minute
+        If bayGio.Minute < 10 Then
+            ngay = ngay & ":0" & bayGio.Minute
         Else
-            ngay = ngay & ":" & Now.Minute
+            ngay = ngay & ":" & bayGio.Minute
         End If
-        If Now.Second < 10 Then
-            ngay = ngay & ":0" & Now.Second
+        If bayGio.Second < 10 Then
+            ngay = ngay & ":0" & bayGio.Second
         Else
-            ngay = ngay & ":" & Now.Second
+            ngay = ngay & ":" & bayGio.Second
         End If
         Return ngay
     End Function
@@ -309,6 +315,8 @@ Public Class frmNoNhaCungCapDauKy
     ''' opening balance for the month.
     ''' </summary>
     Private Sub LuuTonDK()
+        Dim thangchon As String = dThang.Text
+        dThang.Text = thangnap
         nhanflash = "Đang thực hiện..."
         frmFlash.Show()
         Application.DoEvents()
@@ -337,11 +345,11 @@ Public Class frmNoNhaCungCapDauKy
         sql = "delete tbl_congnomua where dauky=0 and psno=0 and psco=0 and cuoiky=0"
         ngay.ExeCuteNonquery(sql)
 
-        ' RowCount only counts rows that pass the grid's filter, so the rows shown are exactly the
-        ' rows saved.
-        For i = 0 To GridView1.RowCount - 1
-            mancc = GridView1.GetRowCellValue(i, "Mã NCC")
-            dauky = GridView1.GetRowCellValue(i, "Đầu kỳ")
+        ' Rows are read from the bound view rather than the grid, so rows hidden by the grid's
+        ' filter are saved as well.
+        For i = 0 To dt_view.Count - 1
+            mancc = dt_view(i)("Mã NCC")
+            dauky = dt_view(i)("Đầu kỳ")
             strcapnhatmoi = strcapnhatmoi & " Mã KH: " & mancc & "; Đầu kỳ: " & dauky
 
             sql = "select stt from tbl_congnomua where mancc=N'" & Replace(mancc, "'", "''") & "' and thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
@@ -369,6 +377,7 @@ Public Class frmNoNhaCungCapDauKy
         strcapnhatcu = strcapnhatmoi
 
         LoadTonDauKy(CShort(Val(Strings.Left(dThang.Text, 2))), CInt(Val(Strings.Right(dThang.Text, 4))))
+        dThang.Text = thangchon
 
         frmFlash.Close()
         them = False
@@ -381,7 +390,7 @@ Public Class frmNoNhaCungCapDauKy
             MsgBox("Không có dữ liệu để lưu")
             Exit Sub
         End If
-
+        dThang.Text = thangnap
 
         nhanflash = "Đang thực hiện..."
         frmFlash.Show()
@@ -407,9 +416,9 @@ Public Class frmNoNhaCungCapDauKy
         ngay.ExeCuteNonquery(sql)
 
 
-        For i = 0 To GridView1.RowCount - 1
-            mancc = GridView1.GetRowCellValue(i, "Mã NCC")
-            dauky = GridView1.GetRowCellValue(i, "Đầu kỳ")
+        For i = 0 To dt_view.Count - 1
+            mancc = dt_view(i)("Mã NCC")
+            dauky = dt_view(i)("Đầu kỳ")
             strcapnhatmoi = strcapnhatmoi & " Mã KH: " & mancc & "; Đầu kỳ: " & dauky
 
             sql = "select stt from tbl_congnomua where mancc=N'" & Replace(mancc, "'", "''") & "' and thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
