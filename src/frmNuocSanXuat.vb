@@ -244,33 +244,34 @@ Public Class frmNuocSanXuat
     ''' </summary>
     Function ngaythaotac() As String
         Dim tinhthanh As String
+        Dim bayGio As Date = Date.Now
         Dim ngay As String
-        If Date.Now.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+        If bayGio.Day < 10 Then
+            ngay = "0" & bayGio.Day
         Else
-            ngay = Date.Now.Day
+            ngay = bayGio.Day
         End If
         Dim thang As String
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If bayGio.Month < 10 Then
+            thang = "0" & bayGio.Month
         Else
-            thang = Date.Now.Month
+            thang = bayGio.Month
         End If
-        tinhthanh = thang & "/" & ngay & "/" & Date.Now.Year
-        If Date.Now.Hour < 10 Then
-            tinhthanh = tinhthanh & " 0" & Date.Now.Hour
+        tinhthanh = thang & "/" & ngay & "/" & bayGio.Year
+        If bayGio.Hour < 10 Then
+            tinhthanh = tinhthanh & " 0" & bayGio.Hour
         Else
-            tinhthanh = tinhthanh & " " & Date.Now.Hour
+            tinhthanh = tinhthanh & " " & bayGio.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            tinhthanh = tinhthanh & ":0" & Date.Now.Minute
+        If bayGio.Minute < 10 Then
+            tinhthanh = tinhthanh & ":0" & bayGio.Minute
         Else
-            tinhthanh = tinhthanh & ":" & Date.Now.Minute
+            tinhthanh = tinhthanh & ":" & bayGio.Minute
         End If
-        If Date.Now.Second < 10 Then
-            tinhthanh = tinhthanh & ":0" & Date.Now.Second
+        If bayGio.Second < 10 Then
+            tinhthanh = tinhthanh & ":0" & bayGio.Second
         Else
-            tinhthanh = tinhthanh & ":" & Date.Now.Second
+            tinhthanh = tinhthanh & ":" & bayGio.Second
         End If
         Return tinhthanh
     End Function
@@ -418,7 +419,7 @@ Public Class frmNuocSanXuat
                 txtMaNuocSX.Text = GridView1.GetRowCellValue(indext, "Mã nước SX")
                 txtTenNuocSX.Text = GridView1.GetRowCellValue(indext, "Tên nước sản xuất")
                 chkMacDinh.Checked = GridView1.GetRowCellValue(indext, "Mặc định")
-                MoButton(False, True, True, False, False, False)
+                MoButton(True, False, False, True, True, True)
             End If
         Else
             Dim cmdText As String
@@ -444,7 +445,7 @@ Public Class frmNuocSanXuat
                 ' layout that ngaythaotac builds.
                 cmdText = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" + ChuanSQL(taikhoan) + "',N'Xoá nước sản xuất',N'" + ChuanSQL(strcapnhatcu) + "',N'" + ChuanSQL(strcapnhatmoi) + "')"
                 xoa.ExeCuteNonquery(cmdText)
-                cmdText = "delete from tbl_nuocsanxuat where manuocsx='" & ChuanSQL(txtMaNuocSX.Text) & "'"
+                cmdText = "delete from tbl_nuocsanxuat where manuocsx=N'" & ChuanSQL(txtMaNuocSX.Text) & "'"
                 xoa.ExeCuteNonquery(cmdText)
                 ' The row is removed from the grid in place instead of reloading. If it was the
                 ' last row, indext steps back: deleting index 4 of 5 rows leaves indext at 3.
@@ -635,13 +636,13 @@ Public Class frmNuocSanXuat
         If Date.Now.Day < 10 Then
             ngay = "0" & Date.Now.Day
         Else
-            ngay = Str(Date.Now.Day)
+            ngay = Date.Now.Day.ToString()
         End If
         Dim thang As String
         If Date.Now.Month < 10 Then
             thang = "0" & Date.Now.Month
         Else
-            thang = Str(Date.Now.Month)
+            thang = Date.Now.Month.ToString()
         End If
         rp.lblDonVi.Text = ts_tendonvi
         rp.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
@@ -667,7 +668,7 @@ Public Class frmNuocSanXuat
         query.Name = "CustomSqlQuery"
         query.Sql = cmdText
         ds.Queries.Add(query)
-        rp.FilterString = GridView1.FilterPanelText
+        rp.FilterString = GridView1.ActiveFilterString
         rp.DataSource = ds
         rp.DataMember = "CustomSqlQuery"
         rp.CreateDocument()
@@ -730,13 +731,9 @@ Public Class frmNuocSanXuat
             xlWorkSheet = xlWorkSheets("Nuoc_SX")
             xlRange = xlWorkSheet.UsedRange.CurrentRegion()
             Dim traloi As MsgBoxResult
-            ' Yes empties tbl_nuocsanxuat before any row is read; No appends to the existing
-            ' entries.
+            ' Yes empties tbl_nuocsanxuat once the first row has passed the check; No appends to
+            ' the existing entries.
             traloi = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo)
-            If traloi = MsgBoxResult.Yes Then
-                cmdText = "delete from tbl_nuocsanxuat"
-                dieukien.ExeCuteNonquery(cmdText)
-            End If
             ' Row 1 of the region is taken as the header, so data starts at row 2. Each row is
             ' inserted as soon as it is read, so an empty cell in column 1 or 2 stops the import
             ' with the earlier rows, and a Yes delete, already applied.
@@ -758,7 +755,13 @@ Public Class frmNuocSanXuat
                     releaseObject(xlWorkBook)
                     releaseObject(xlWorkBooks)
                     releaseObject(xlApp)
+                    Loadnuocsanxuat()
                     Exit Sub
+                End If
+                If traloi = MsgBoxResult.Yes Then
+                    cmdText = "delete from tbl_nuocsanxuat"
+                    dieukien.ExeCuteNonquery(cmdText)
+                    traloi = MsgBoxResult.No
                 End If
                 ' Val turns an empty or non-numeric third cell into 0, so only a numeric cell such
                 ' as 1 marks the default. Unlike Save, these rows get no duplicate-code check, no
@@ -766,6 +769,10 @@ Public Class frmNuocSanXuat
                 cmdText = "insert into tbl_nuocsanxuat values(N'" & ChuanSQL(Trim(xlRange.Cells(so_dong, 1).value)) & "',N'" & ChuanSQL(Trim(xlRange.Cells(so_dong, 2).value)) & "'," & Val(xlRange.Cells(so_dong, 3).value) & ")"
                 dieukien.ExeCuteNonquery(cmdText)
             Next
+            If traloi = MsgBoxResult.Yes Then
+                cmdText = "delete from tbl_nuocsanxuat"
+                dieukien.ExeCuteNonquery(cmdText)
+            End If
             releaseObject(xlRange2)
             releaseObject(xlRange3)
             releaseObject(xlRange)
@@ -782,7 +789,7 @@ Public Class frmNuocSanXuat
             releaseObject(xlRange2)
             releaseObject(xlRange3)
             releaseObject(xlRange)
-            xlWorkBook.Close()
+            If xlWorkBook IsNot Nothing Then xlWorkBook.Close()
             xlApp.Quit()
             releaseObject(xlWorkSheets)
             releaseObject(xlWorkSheet)
@@ -790,6 +797,7 @@ Public Class frmNuocSanXuat
             releaseObject(xlWorkBooks)
             releaseObject(xlApp)
             MsgBox("Lỗi import!")
+            Loadnuocsanxuat()
             Exit Sub
         End Try
         frmFlash.Close()
@@ -812,21 +820,32 @@ Public Class frmNuocSanXuat
         nhanflash = "Đang xuất dữ liệu..."
         frmFlash.Show()
         Application.DoEvents()
-        ' The culture is set to en-US while Excel is driven and put back on the last line. An
-        ' exception in between leaves en-US in place.
+        ' The culture is set to en-US while Excel is driven and put back at the end, also when
+        ' opening the template fails.
         Dim ci As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
         Dim XlsApp, XlsWorkBooks, XlsWorkBook, XlsSheet As Object
-        XlsApp = CreateObject("Excel.Application")
-        XlsWorkBooks = XlsApp.Workbooks
-        XlsWorkBook = XlsWorkBooks.Open(Application.StartupPath + "\Import.xlsx")
-        XlsSheet = XlsWorkBook.Worksheets("Nuoc_SX")
-        XlsSheet.select()
-        frmFlash.Close()
-        Application.DoEvents()
-        ' Excel is left open and visible so the user can work with the template.
-        XlsSheet.application.visible = True
-        Threading.Thread.CurrentThread.CurrentCulture = ci
+        Try
+            XlsApp = CreateObject("Excel.Application")
+            XlsWorkBooks = XlsApp.Workbooks
+            XlsWorkBook = XlsWorkBooks.Open(Application.StartupPath + "\Import.xlsx")
+            XlsSheet = XlsWorkBook.Worksheets("Nuoc_SX")
+            XlsSheet.select()
+            frmFlash.Close()
+            Application.DoEvents()
+            ' Excel is left open and visible so the user can work with the template.
+            XlsSheet.application.visible = True
+        Catch ex As Exception
+            If XlsApp IsNot Nothing Then
+                XlsApp.Quit()
+                releaseObject(XlsApp)
+            End If
+            frmFlash.Close()
+            Application.DoEvents()
+            MsgBox(ex.Message)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ci
+        End Try
     End Sub
 
 End Class
