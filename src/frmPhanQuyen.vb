@@ -189,7 +189,7 @@ Public Class frmPhanQuyen
     Private Function FindValue(ByVal gt As String) As Integer
         Dim banGhi As Integer
         FindValue = -1
-        For banGhi = 0 To GridView2.RowCount - 1
+        For banGhi = 0 To GridView2.DataRowCount - 1
             If gt = GridView2.GetRowCellValue(banGhi, "Mã CN") Then
                 FindValue = banGhi
                 Exit For
@@ -198,34 +198,35 @@ Public Class frmPhanQuyen
     End Function
     Public Function ngaythaotac() As String
         Dim buoi, ngay, thang As String
-        If Date.Now.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+        Dim bayGio As Date = Date.Now
+        If bayGio.Day < 10 Then
+            ngay = "0" & bayGio.Day
         Else
-            ngay = Date.Now.Day
+            ngay = bayGio.Day
         End If
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If bayGio.Month < 10 Then
+            thang = "0" & bayGio.Month
         Else
-            thang = Date.Now.Month
+            thang = bayGio.Month
         End If
-        ngaythaotac = thang & "/" & ngay & "/" & Date.Now.Year
+        ngaythaotac = thang & "/" & ngay & "/" & bayGio.Year
 
-        If Date.Now.Hour < 10 Then
-            ngaythaotac = ngaythaotac & " 0" & Date.Now.Hour
+        If bayGio.Hour < 10 Then
+            ngaythaotac = ngaythaotac & " 0" & bayGio.Hour
         Else
-            ngaythaotac = ngaythaotac & " " & Date.Now.Hour
-        End If
-
-        If Date.Now.Minute < 10 Then
-            ngaythaotac = ngaythaotac & ":0" & Date.Now.Minute
-        Else
-            ngaythaotac = ngaythaotac & ":" & Date.Now.Minute
+            ngaythaotac = ngaythaotac & " " & bayGio.Hour
         End If
 
-        If Date.Now.Second < 10 Then
-            ngaythaotac = ngaythaotac & ":0" & Date.Now.Second
+        If bayGio.Minute < 10 Then
+            ngaythaotac = ngaythaotac & ":0" & bayGio.Minute
         Else
-            ngaythaotac = ngaythaotac & ":" & Date.Now.Second
+            ngaythaotac = ngaythaotac & ":" & bayGio.Minute
+        End If
+
+        If bayGio.Second < 10 Then
+            ngaythaotac = ngaythaotac & ":0" & bayGio.Second
+        Else
+            ngaythaotac = ngaythaotac & ":" & bayGio.Second
         End If
     End Function
     Private Sub Layquyecu()
@@ -265,9 +266,10 @@ Public Class frmPhanQuyen
 
         Call Layquyecu()
 
+        GridView2.ClearColumnsFilter()
         strsql = "delete tbl_quyen where manv=N'" & Replace(txtMaNV.Text, "'", "''") & "'"
         duLieu.ExeCuteNonquery(strsql)
-        For i = 0 To GridView2.RowCount - 1
+        For i = 0 To GridView2.DataRowCount - 1
             If GridView2.IsRowSelected(i) = True Then
                 q = 1
             Else
