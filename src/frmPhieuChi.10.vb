@@ -43,10 +43,10 @@ Partial Public Class frmPhieuChi
             myread1 = dl.ExeCuteReader(sql1)
             ' If no supplier matches, the bank and contact labels print with captions only.
             If myread1.Read Then
-                rp.lblDiaChiNop.Text = "Địa chỉ: " & myread1.GetString(0)
-                rp.lblDT.Text = "Điện thoại: " & myread1.GetString(1)
-                rp.lblTK.Text = "Tài khoản: " & myread1.GetString(2)
-                rp.lblNganhang.Text = "Ngân hàng: " & myread1.GetString(3)
+                rp.lblDiaChiNop.Text = "Địa chỉ: " & myread1(0).ToString()
+                rp.lblDT.Text = "Điện thoại: " & myread1(1).ToString()
+                rp.lblTK.Text = "Tài khoản: " & myread1(2).ToString()
+                rp.lblNganhang.Text = "Ngân hàng: " & myread1(3).ToString()
             Else
                 rp.lblDiaChiNop.Text = "Địa chỉ:"
                 rp.lblDT.Text = "Điện thoại:"
@@ -57,7 +57,7 @@ Partial Public Class frmPhieuChi
             myread1.Close()
             rp.lblLyDo.Text = "Lý do: " & txtNoiDung.Text
             If Val(txtSoTien.EditValue) < 0 Then
-                rp.lblSoTien.Text = "Số tiền: " & FormatNumber(Val(txtSoTien.EditValue), 0) & "   (Viết bằng chữ: Âm " & -1 * DoiDonVi.vndABC(FormatNumber(txtSoTien.EditValue, 0)) & ")"
+                rp.lblSoTien.Text = "Số tiền: " & FormatNumber(Val(txtSoTien.EditValue), 0) & "   (Viết bằng chữ: Âm " & DoiDonVi.vndABC(FormatNumber(-1 * Val(txtSoTien.EditValue), 0)) & ")"
             Else
                 rp.lblSoTien.Text = "Số tiền: " & FormatNumber(Val(txtSoTien.EditValue), 0) & "   (Viết bằng chữ: " & DoiDonVi.vndABC(FormatNumber(txtSoTien.EditValue, 0)) & ")"
             End If
@@ -121,10 +121,10 @@ Partial Public Class frmPhieuChi
             Dim myread1 As SqlClient.SqlDataReader
             myread1 = dl.ExeCuteReader(sql1)
             If myread1.Read Then
-                rp.lblDiaChiNop.Text = "Địa chỉ: " & myread1.GetString(0)
-                rp.lblDT.Text = "Điện thoại: " & myread1.GetString(1)
-                rp.lblTK.Text = "Tài khoản: " & myread1.GetString(2)
-                rp.lblNganhang.Text = "Ngân hàng: " & myread1.GetString(3)
+                rp.lblDiaChiNop.Text = "Địa chỉ: " & myread1(0).ToString()
+                rp.lblDT.Text = "Điện thoại: " & myread1(1).ToString()
+                rp.lblTK.Text = "Tài khoản: " & myread1(2).ToString()
+                rp.lblNganhang.Text = "Ngân hàng: " & myread1(3).ToString()
             Else
                 rp.lblDiaChiNop.Text = "Địa chỉ:"
                 rp.lblDT.Text = "Điện thoại:"
@@ -134,7 +134,7 @@ Partial Public Class frmPhieuChi
             myread1.Close()
             rp.lblLyDo.Text = "Lý do: " & txtNoiDung.Text
             If Val(txtSoTien.EditValue) < 0 Then
-                rp.lblSoTien.Text = "Số tiền: " & FormatNumber(Val(txtSoTien.EditValue), 0) & "   (Viết bằng chữ: Âm " & -1 * DoiDonVi.vndABC(FormatNumber(txtSoTien.EditValue, 0)) & ")"
+                rp.lblSoTien.Text = "Số tiền: " & FormatNumber(Val(txtSoTien.EditValue), 0) & "   (Viết bằng chữ: Âm " & DoiDonVi.vndABC(FormatNumber(-1 * Val(txtSoTien.EditValue), 0)) & ")"
             Else
                 rp.lblSoTien.Text = "Số tiền: " & FormatNumber(Val(txtSoTien.EditValue), 0) & "   (Viết bằng chữ: " & DoiDonVi.vndABC(FormatNumber(txtSoTien.EditValue, 0)) & ")"
             End If

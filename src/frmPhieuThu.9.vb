@@ -240,7 +240,8 @@ Partial Public Class frmPhieuThu
     ''' <summary>
     ''' Runs before KeyPress for the same key and resets number every time. Enter, Left at the
     ''' start, Backspace and Delete leave it False. Any other key outside D0–D9 and NumPad0–NumPad9,
-    ''' such as a letter or space, sets it so KeyPress can drop that character.
+    ''' such as a letter or space, or any key held with Shift, sets it so KeyPress can drop that
+    ''' character.
     ''' </summary>
     Private Sub txtSoCTGoc_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSoCTGoc.KeyDown
         number = False
@@ -249,7 +250,7 @@ Partial Public Class frmPhieuThu
         ElseIf e.KeyCode = Keys.Left And txtSoCTGoc.SelectionStart <= 0 Then
             txtSoTien.Focus()
         ElseIf (e.KeyCode <> Keys.Back) And (e.KeyCode <> Keys.Delete) Then
-            If e.KeyCode < Keys.D0 Then
+            If e.KeyCode < Keys.D0 Or e.Shift Then
                 number = True
             ElseIf e.KeyCode > Keys.D9 And e.KeyCode < Keys.NumPad0 Then
                 number = True
@@ -410,7 +411,7 @@ Partial Public Class frmPhieuThu
         ' The amount is rounded to 0 decimals before it is spelled out. For example, 1234.6
         ' becomes 1235.
         If txtSoTien.EditValue < 0 Then
-            rp.lblSoTien.Text = "Số tiền: " & FormatNumber(Val(txtSoTien.EditValue), 0) & "   (Viết bằng chữ: " & ("Âm ") & (-1 * DoiDonVi.vndABC(CDbl(FormatNumber(txtSoTien.EditValue, 0)))) & ")"
+            rp.lblSoTien.Text = "Số tiền: " & FormatNumber(Val(txtSoTien.EditValue), 0) & "   (Viết bằng chữ: " & ("Âm ") & (DoiDonVi.vndABC(-1 * CDbl(FormatNumber(txtSoTien.EditValue, 0)))) & ")"
         Else
             rp.lblSoTien.Text = "Số tiền: " & FormatNumber(Val(txtSoTien.EditValue), 0) & "   (Viết bằng chữ: " & (DoiDonVi.vndABC(CDbl(FormatNumber(txtSoTien.EditValue, 0)))) & ")"
         End If
