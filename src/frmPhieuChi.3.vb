@@ -20,6 +20,7 @@ Partial Public Class frmPhieuChi
         frmFlash.Show()
         ' DoEvents lets the splash form paint before the blocking Fill below.
         Application.DoEvents()
+        Try
         Dim sql, oderby, Thang, nam, Den_thang, Den_Nam As String
         Dim crUni As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         Dim a, b As Integer
@@ -70,7 +71,7 @@ Partial Public Class frmPhieuChi
             sqlIn = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], ncc.tenncc AS [Người nhận], ncc.diachi AS [Địa chỉ], p.noidung AS [Nội dung], p.sotien AS [Tổng tiền], p.soctgoc AS [Số CT Gốc], p.idphieunhap AS [Số phiếu trừ nợ], strtien as [Tiền từng phiếu], p.mancc AS [Mã NCC], p.thang AS Tháng, p.nam AS Năm, CASE WHEN p.chikhac = 1 THEN N'Chi khác' ELSE N'' END AS [Chi khác], CASE WHEN p.truno = 1 THEN N'Trừ nợ' ELSE N'' END AS [Trừ nợ], CASE WHEN p.tiengui = 1 THEN N'Tiền gửi' ELSE N'Tiền mặt' END AS [Loại tiền], p.manv AS [Mã NV] FROM dbo.tbl_phieuchi AS p CROSS JOIN dbo.tbl_nhacungcap AS ncc where ncc.mancc=p.mancc and p.thang=" & Now.Date.Month & " and p.nam=" & Now.Date.Year & " order by p.stt " & oderby
         Else
             'lay khoang cach
-            If dTuThang.Text = "" And dDenThang.Text = "" Then
+            If dTuThang.Text = "" Or dDenThang.Text = "" Then
 
                 sql = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], ncc.tenncc AS [Người nhận], ncc.diachi AS [Địa chỉ], p.noidung AS [Nội dung], p.sotien AS [Tổng tiền], p.soctgoc AS [Số CT Gốc], p.idphieunhap AS [Số phiếu trừ nợ], strtien as [Tiền từng phiếu], p.mancc AS [Mã NCC], p.thang AS Tháng, p.nam AS Năm, CASE WHEN p.chikhac = 1 THEN N'Chi khác' ELSE N'' END AS [Chi khác], CASE WHEN p.truno = 1 THEN N'Trừ nợ' ELSE N'' END AS [Trừ nợ], CASE WHEN p.tiengui = 1 THEN N'Tiền gửi' ELSE N'Tiền mặt' END AS [Loại tiền], p.manv AS [Mã NV] FROM dbo.tbl_phieuchi AS p CROSS JOIN dbo.tbl_nhacungcap AS ncc where ncc.mancc=p.mancc order by p.stt " & oderby
                 sqlIn = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], ncc.tenncc AS [Người nhận], ncc.diachi AS [Địa chỉ], p.noidung AS [Nội dung], p.sotien AS [Tổng tiền], p.soctgoc AS [Số CT Gốc], p.idphieunhap AS [Số phiếu trừ nợ], strtien as [Tiền từng phiếu], p.mancc AS [Mã NCC], p.thang AS Tháng, p.nam AS Năm, CASE WHEN p.chikhac = 1 THEN N'Chi khác' ELSE N'' END AS [Chi khác], CASE WHEN p.truno = 1 THEN N'Trừ nợ' ELSE N'' END AS [Trừ nợ], CASE WHEN p.tiengui = 1 THEN N'Tiền gửi' ELSE N'Tiền mặt' END AS [Loại tiền], p.manv AS [Mã NV] FROM dbo.tbl_phieuchi AS p CROSS JOIN dbo.tbl_nhacungcap AS ncc where ncc.mancc=p.mancc order by p.stt " & oderby
@@ -188,7 +189,9 @@ Partial Public Class frmPhieuChi
             MoButtonP(True, False, False, False, False, False)
         End If
         LoadPhieuNhap()
+        Finally
         frmFlash.Close()
         Application.DoEvents()
+        End Try
     End Sub
 End Class
