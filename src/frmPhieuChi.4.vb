@@ -93,7 +93,7 @@ Partial Public Class frmPhieuChi
 
                 If sua = True Then
                     If txtSophieuTN.Text <> "" Then
-                        sql = "select pn.sophieu as [Số phiếu], pn.ngaylap as [Ngày lập], pn.httt as [Hình thức TT], pn.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], pn.id as [ID] from " + _
+                        sql = "select pn.sophieu as [Số phiếu], pn.ngaylap as [Ngày lập], pn.httt as [Hình thức TT], pn.tiencovat as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], pn.id as [ID] from " + _
                    " dbo.tbl_phieunhap AS pn INNER JOIN dbo.tbl_nhacungcap AS cc ON pn.mancc = cc.mancc" + _
                   " where cc.mancc= N'" & txtMaNCC.Text.Replace("'", "''") & "' and pn.sophieu in (" & txtSophieuTN.Text & ")" + _
                  " order by pn.id  " & kieusort

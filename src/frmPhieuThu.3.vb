@@ -79,7 +79,7 @@ Partial Public Class frmPhieuThu
                 GridView2.BestFitColumns()
                 If sua = True Then
                     If txtSoPhieuTN.Text <> "" Then
-                        Str = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from " _
+                        Str = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tiencovat as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from " _
                                                  + " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh= N'" + txtMaKH.Text.Replace("'", "''") + "' and px.sophieu in (" + DanhSachSoPhieu(txtSoPhieuTN.Text) + ") order by px.id  " + str1
                         Dim reader As SqlDataReader = data.ExeCuteReader(Str)
                         Dim sokytu As Integer = GridView2.RowCount
