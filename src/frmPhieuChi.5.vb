@@ -84,7 +84,7 @@ Partial Public Class frmPhieuChi
             cmdDong.Font = ts_myFont
         End If
         GridView1.Appearance.FocusedRow.BackColor = ts_colorGrid
-        GridView1.Appearance.FocusedRow.BackColor = ts_colorGrid
+        GridView2.Appearance.FocusedRow.BackColor = ts_colorGrid
         txtSoPhieu.Properties.AppearanceFocused.BackColor = ts_colorText
         dNgayLap.Properties.AppearanceFocused.BackColor = ts_colorText
         txtMaNCC.Properties.AppearanceFocused.BackColor = ts_colorText
