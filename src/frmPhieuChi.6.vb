@@ -96,10 +96,10 @@ Partial Public Class frmPhieuChi
             sql = "update tbl_soquytienmat set chi=chi+" & Replace(txtSoTien.EditValue, ",", ".") & ", cuoiky=cuoiky-" & Replace(txtSoTien.EditValue, ",", ".") & " where stt=" & stt
             p.ExeCuteNonquery(sql)
 
-            sql = "select chi from tbl_ctsoquy where CONVERT (VARCHAR(10), ngayps, 101)='" & ngayht & "'"
+            sql = "select chi from tbl_ctsoquy where CONVERT (VARCHAR(10), ngayps, 101)='" & ngayht & "' and stt=" & stt
             dtb = p.ExeCuteReader(sql)
             If dtb.Read Then
-                sql = "update tbl_ctsoquy set chi=chi+" & Replace(txtSoTien.EditValue, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & ngayht & "'"
+                sql = "update tbl_ctsoquy set chi=chi+" & Replace(txtSoTien.EditValue, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & ngayht & "' and stt=" & stt
                 dtb.Close()
                 p.ExeCuteNonquery(sql)
             Else
@@ -119,7 +119,7 @@ Partial Public Class frmPhieuChi
             dtb.Close()
             stt = p.MaxStt("tbl_soquytienmat")
 
-            sql = "insert into tbl_soquytienmat values(" & thang & "," & nam & "," & 0 & "," & 0 & "," & Replace(txtSoTien.EditValue, ",", ".") & "," & Replace(txtSoTien.EditValue, ",", ".") & "," & tgui & "," & stt & ")"
+            sql = "insert into tbl_soquytienmat values(" & thang & "," & nam & "," & 0 & "," & 0 & "," & Replace(txtSoTien.EditValue, ",", ".") & ",-(" & Replace(txtSoTien.EditValue, ",", ".") & ")," & tgui & "," & stt & ")"
             p.ExeCuteNonquery(sql)
 
             sql = "insert into tbl_ctsoquy values(" & thang & "," & nam & ", '" & ngayht & "'," & 0 & "," & Replace(txtSoTien.EditValue, ",", ".") & "," & stt & ")"
@@ -129,32 +129,33 @@ Partial Public Class frmPhieuChi
 
     Public Function ngaythaotac() As String
         Dim ngay, thangg, namht As String
-        If DateTime.Now.Day < 10 Then
-            ngay = "0" & DateTime.Now.Day
+        Dim ht As DateTime = DateTime.Now
+        If ht.Day < 10 Then
+            ngay = "0" & ht.Day
         Else
-            ngay = DateTime.Now.Day
+            ngay = ht.Day
         End If
-        If DateTime.Now.Month < 10 Then
-            thangg = "0" & DateTime.Now.Month
+        If ht.Month < 10 Then
+            thangg = "0" & ht.Month
         Else
-            thangg = DateTime.Now.Month
+            thangg = ht.Month
         End If
-        namht = thangg & "/" & ngay & "/" & DateTime.Now.Year
+        namht = thangg & "/" & ngay & "/" & ht.Year
 
-        If DateTime.Now.Hour < 10 Then
-            namht = namht & " " & "0" & DateTime.Now.Hour
+        If ht.Hour < 10 Then
+            namht = namht & " " & "0" & ht.Hour
         Else
-            namht = namht & " " & DateTime.Now.Hour
+            namht = namht & " " & ht.Hour
         End If
-        If DateTime.Now.Minute < 10 Then
-            namht = namht & ":" & "0" & DateTime.Now.Minute
+        If ht.Minute < 10 Then
+            namht = namht & ":" & "0" & ht.Minute
         Else
-            namht = namht & ":" & DateTime.Now.Minute
+            namht = namht & ":" & ht.Minute
         End If
-        If DateTime.Now.Second < 10 Then
-            namht = namht & ":" & "0" & DateTime.Now.Second
+        If ht.Second < 10 Then
+            namht = namht & ":" & "0" & ht.Second
         Else
-            namht = namht & ":" & DateTime.Now.Second
+            namht = namht & ":" & ht.Second
         End If
         Return namht
     End Function

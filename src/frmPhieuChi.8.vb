@@ -249,7 +249,8 @@ Partial Public Class frmPhieuChi
                 ' The amount is turned into text using the current culture, so a comma decimal
                 ' separator is swapped for a dot before it goes into the SQL literal. For example,
                 ' 1234,5 becomes 1234.5.
-                str = "update tbl_ctsoquy set chi=chi-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & ngay2 & "'"
+                str = "update tbl_ctsoquy set chi=chi-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & ngay2 & "'" _
+                    & " and stt in (select stt from tbl_soquytienmat where tiengui=" & tienguis & " and thang=" & ts & " and nam=" & ns & ")"
                 cn.ExeCuteNonquery(str)
                 ' Removing a payment raises the closing balance by the same amount it lowers chi.
                 ' Only the ledger for the voucher's money type (tienguis) and its own month and
