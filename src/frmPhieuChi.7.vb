@@ -26,20 +26,21 @@ Partial Public Class frmPhieuChi
         ' The date part comes from dNgayLap and the time part from the clock at save time, month
         ' first. For example, day 5 of month 3 saved at 9:07:03 gives "03/05/<year> 09:07:03".
         Dim str As String = thangg & "/" & ngayy & "/" & dNgayLap.DateTime.Year
-        If Date.Now.Hour < 10 Then
-            str = str & " 0" & Date.Now.Hour
+        Dim bayGio As Date = Date.Now
+        If bayGio.Hour < 10 Then
+            str = str & " 0" & bayGio.Hour
         Else
-            str = str & " " & Date.Now.Hour
+            str = str & " " & bayGio.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            str = str & ":0" & Date.Now.Minute
+        If bayGio.Minute < 10 Then
+            str = str & ":0" & bayGio.Minute
         Else
-            str = str & ":" & Date.Now.Minute
+            str = str & ":" & bayGio.Minute
         End If
-        If Date.Now.Second < 10 Then
-            str = str & ":0" & Date.Now.Second
+        If bayGio.Second < 10 Then
+            str = str & ":0" & bayGio.Second
         Else
-            str = str & ":" & Date.Now.Second
+            str = str & ":" & bayGio.Second
         End If
 
         Dim chikhac As Integer
@@ -79,11 +80,13 @@ Partial Public Class frmPhieuChi
                 Exit Sub
             End If
             If sua = True Then
-                ' When editing, the debt already carries this voucher's old deduction, so tiennos
-                ' is added back. For example, a debt of 1,000 with an old amount of 400 allows up
-                ' to 1,400.
-                If dr.GetValue(0) + tiennos < Val(txtSoTien.EditValue) Then
-                    MsgBox("Số tiền nợ nhà cung cấp còn: " & FormatNumber(dr.GetValue(0) + tiennos, 0) & " số tiền trừ nợ không thể > số nợ cuối kỳ đang nợ")
+                ' When editing for the same supplier, the debt already carries this voucher's old
+                ' deduction, so tiennos is added back. For example, a debt of 1,000 with an old
+                ' amount of 400 allows up to 1,400.
+                Dim tienhoan As Double = 0
+                If mnccs = txtMaNCC.Text Then tienhoan = tiennos
+                If dr.GetValue(0) + tienhoan < Val(txtSoTien.EditValue) Then
+                    MsgBox("Số tiền nợ nhà cung cấp còn: " & FormatNumber(dr.GetValue(0) + tienhoan, 0) & " số tiền trừ nợ không thể > số nợ cuối kỳ đang nợ")
                     txtSoTien.Focus()
                     dr.Close()
                     Exit Sub
@@ -211,6 +214,9 @@ Partial Public Class frmPhieuChi
             ngays = CDate(dNgayLap.EditValue)
             tiennos = Val(txtSoTien.EditValue)
             spsua = txtSoPhieu.Text
+            tienguis = tg
+            strphieutruno = txtSophieuTN.Text
+            strtientruno = txtTientungPhieu.Text
             moi = False
             MoTextP(False)
             MoButtonP(True, False, False, True, True, True)
@@ -247,11 +253,11 @@ Partial Public Class frmPhieuChi
             Application.DoEvents()
 
             If ts_rangbuottienmat = 1 Then
-                ' In the same month and year, the old amount was already taken out of cuoiky, so
-                ' it is added back before comparing. For a different period, the whole new amount
+                ' In the same month, year and money type, the old amount was already taken out of
+                ' cuoiky, so it is added back before comparing. Otherwise the whole new amount
                 ' must fit. For example, cuoiky 200 with an old amount of 500 passes a new amount
                 ' of 700.
-                If ts = dNgayLap.DateTime.Month And ns = dNgayLap.DateTime.Year Then
+                If ts = dNgayLap.DateTime.Month And ns = dNgayLap.DateTime.Year And tienguis = tg Then
                     sql = "select cuoiky from tbl_soquytienmat where tiengui=" & tg & " and cuoiky+" & Strings.Replace(tiennos, ",", ".") & ">=" & Replace(txtSoTien.EditValue, ",", ".") _
                         & " and thang=" & dNgayLap.DateTime.Month _
                         & " and nam=" & dNgayLap.DateTime.Year
@@ -291,7 +297,8 @@ Partial Public Class frmPhieuChi
                 data.ExeCuteNonquery(sql)
             End If
             sql = "update tbl_ctSoQuy set chi=chi-" & Strings.Replace(tiennos, ",", ".") _
-                & " where CONVERT (VARCHAR(10), ngayps, 101)='" & ngayyc & "'"
+                & " where CONVERT (VARCHAR(10), ngayps, 101)='" & ngayyc & "'" _
+                & " and stt in (select stt from tbl_soquytienmat where tiengui=" & tienguis & " and thang=" & ts & " and nam=" & ns & ")"
             data.ExeCuteNonquery(sql)
             ' The old amount is reversed in the totals of the old account (tienguis) and the old
             ' period (ts, ns), not the new ones.
@@ -325,7 +332,7 @@ Partial Public Class frmPhieuChi
                 sql = "delete tbl_congnomua where psno=0 and psco=0 and dauky=0 and cuoiky=0"
                 data.ExeCuteNonquery(sql)
                 If ts_trunotheophieu = 1 Then
-                    If GridView2.SelectedRowsCount > 0 Then
+                    If strphieutruno <> "" Then
                         ' Uses the receipt and amount lists from before the edit and gives those
                         ' payments back. This must run before the loop at 324, because the same
                         ' receipt can appear in both lists.
@@ -396,6 +403,9 @@ Partial Public Class frmPhieuChi
             ngays = CDate(dNgayLap.EditValue)
             tiennos = Val(txtSoTien.EditValue)
             spsua = txtSoPhieu.Text
+            tienguis = tg
+            strphieutruno = txtSophieuTN.Text
+            strtientruno = txtTientungPhieu.Text
             sua = False
             MoTextP(False)
             MoButtonP(True, False, False, True, True, True)

@@ -77,11 +77,13 @@ Partial Public Class frmPhieuThu
                 Exit Sub
             Else
                 If sua = True Then
-                    ' When editing, this voucher's earlier amount (tiennos) was already taken off
-                    ' the closing debt, so it is added back before comparing. Otherwise re-saving
-                    ' the same amount could fail the check.
-                    If dr.GetValue(0) + tiennos < Val(txtSoTien.EditValue) Then
-                        MsgBox("Số tiền khách hàng còn nợ: " & FormatNumber(dr.GetValue(0) + tiennos, 0) & " số tiền trừ nợ không thể > số nợ cuối kỳ đang nợ")
+                    ' When editing for the same customer, this voucher's earlier amount (tiennos)
+                    ' was already taken off the closing debt, so it is added back before comparing.
+                    ' Otherwise re-saving the same amount could fail the check.
+                    Dim tienhoan As Double = 0
+                    If makhs = txtMaKH.Text Then tienhoan = tiennos
+                    If dr.GetValue(0) + tienhoan < Val(txtSoTien.EditValue) Then
+                        MsgBox("Số tiền khách hàng còn nợ: " & FormatNumber(dr.GetValue(0) + tienhoan, 0) & " số tiền trừ nợ không thể > số nợ cuối kỳ đang nợ")
                         txtSoTien.Focus()
                         dr.Close()
                         Exit Sub
@@ -220,7 +222,8 @@ Partial Public Class frmPhieuThu
             ' Removes the old amount using the old date, month, year and tiengui, before the new
             ' values are applied. The comma is replaced because tiennos is turned into text in the
             ' current culture.
-            ngayl = "update tbl_ctSoQuy set thu=thu-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & strsearch & "'"
+            ngayl = "update tbl_ctSoQuy set thu=thu-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & strsearch & "'" _
+                & " and stt in (select stt from tbl_soquytienmat where tiengui=" & tienguis & " and thang=" & ts & " and nam=" & ns & ")"
             cnn.ExeCuteNonquery(ngayl)
             ngayl = "update tbl_soquytienmat set thu=thu-" & Replace(tiennos, ",", ".") & ",cuoiky=cuoiky-" & Replace(tiennos, ",", ".") & " where tiengui=" & tienguis & " and thang=" & ts & " and nam=" & ns
             cnn.ExeCuteNonquery(ngayl)
@@ -245,7 +248,7 @@ Partial Public Class frmPhieuThu
                 ' Reverses the old per-invoice allocation, so datra and conno return to their
                 ' values before this voucher.
                 If ts_trunotheophieu = 1 Then
-                    If GridView2.SelectedRowsCount > 0 Then
+                    If strphieutruno <> "" Then
                         strphieuchu = strphieutruno
                         strtiencon = strtientruno
                         Do While strphieuchu <> ""
@@ -306,7 +309,10 @@ Partial Public Class frmPhieuThu
             makhs = txtMaKH.Text
             ngays = dNgayLap.EditValue
             tiennos = Val(txtSoTien.EditValue)
+            tienguis = b
             spsua = txtSoPhieu.Text
+            strtientruno = txtTienTungPhieu.Text
+            strphieutruno = txtSoPhieuTN.Text
             sua = False
             MoTextP(False) : MoButtonP(True, False, False, True, True, True)
             gv2.Enabled = False
