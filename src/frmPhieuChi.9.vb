@@ -269,9 +269,10 @@ Partial Public Class frmPhieuChi
             txtSoTien.Focus()
         ElseIf e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete Then
             ' KeyDown flags every key outside the top-row digits D0 to D9 and the keypad digits
-            ' NumPad0 to NumPad9. The KeyPress handler then swallows that character. Enter, Left,
-            ' Back and Delete are never flagged, so navigation and deleting still work.
-            If e.KeyCode < Keys.D0 Then
+            ' NumPad0 to NumPad9, and any key held with Shift. The KeyPress handler then swallows
+            ' that character. Enter, Left, Back and Delete are never flagged, so navigation and
+            ' deleting still work.
+            If e.KeyCode < Keys.D0 Or e.Shift Then
                 number = True
             ElseIf e.KeyCode > Keys.D9 And e.KeyCode < Keys.NumPad0 Then
                 number = True
