@@ -80,9 +80,9 @@ Partial Public Class frmHoaDonDienTu
             str_query = "SELECT hd.sohd AS [Số HĐ], hd.khhd AS KHHĐ, hd.ngayhd AS [Ngày HĐ], hd.ngayph AS [Ngày PH], hd.vat as [Vat], hd.httt AS [Hình thức TT], hd.tennguoimua AS [Người mua], kh.tenkh AS [Đơn vị mua], hd.tienchuav AS [Tiền chưa vat], hd.tienv AS [Tiền vat],  hd.tiencov AS [Tổng tiền], hd.thang AS Tháng, hd.nam AS Năm, hd.makh as [Mã KH], hd.id AS ID, hd.manv AS [Mã NV], hd.thanhtoan as [Thanh toán], hd.phathanh as [Phát hành], hd.xoa as [Xoá], hd.ghichu as [Ghi chú] FROM dbo.tbl_hoadondientu AS hd INNER JOIN dbo.tbl_khachhang AS kh ON hd.makh = kh.makh and CONVERT (VARCHAR(10), hd.ngayhd, 101)=N'" & str_queryTuOn & "'" & str_xoa & " order by hd.id desc"
 
         Else
-            ' With both range pickers empty, every date is listed and only the cancelled filter
+            ' With either range picker empty, every date is listed and only the cancelled filter
             ' applies.
-            If (dTuthang.Text = "") And (dDenthang.Text = "") Then
+            If (dTuthang.Text = "") Or (dDenthang.Text = "") Then
                 str_query = "SELECT hd.sohd AS [Số HĐ], hd.khhd AS KHHĐ, hd.ngayhd AS [Ngày HĐ], hd.ngayph AS [Ngày PH], hd.vat as [Vat], hd.httt AS [Hình thức TT], hd.tennguoimua AS [Người mua], kh.tenkh AS [Đơn vị mua], hd.tienchuav AS [Tiền chưa vat], hd.tienv AS [Tiền vat],  hd.tiencov AS [Tổng tiền], hd.thang AS Tháng, hd.nam AS Năm, hd.makh as [Mã KH], hd.id AS ID, hd.manv AS [Mã NV], hd.thanhtoan as [Thanh toán], hd.phathanh as [Phát hành], hd.xoa as [Xoá], hd.ghichu as [Ghi chú] FROM dbo.tbl_hoadondientu AS hd INNER JOIN dbo.tbl_khachhang AS kh ON hd.makh = kh.makh" & str_xoa & " order by hd.id desc"
 
 

@@ -232,7 +232,7 @@ Partial Public Class frmHoaDonXuat
             ' part.
             arr_str = New String(4) {"SELECT hd.sohd AS [Số HĐ], hd.khhd AS KHHĐ, hd.ngayhd AS [Ngày HĐ], hd.vat as [Vat], hd.httt AS [Hình thức TT], hd.tennguoimua AS [Người mua], kh.tenkh AS [Đơn vị mua], hd.tienchuav AS [Tiền chưa vat], hd.tienv AS [Tiền vat],  hd.tiencov AS [Tổng tiền], hd.thang AS Tháng, hd.nam AS Năm, hd.makh as [Mã KH], hd.manv AS [Mã NV], hd.id AS [ID], hd.xoa as [Xoá], hd.ghichu as [Ghi chú] FROM dbo.tbl_hoadonxuat AS hd INNER JOIN dbo.tbl_khachhang AS kh ON hd.makh = kh.makh and CONVERT (VARCHAR(10), hd.ngayhd, 101)=N'", sqlmode, "' ", stht, " order by hd.id desc"}
             sqlngayc = String.Concat(arr_str)
-        ElseIf dTuthang.Text = "" And dDenthang.Text = "" Then
+        ElseIf dTuthang.Text = "" Or dDenthang.Text = "" Then
             sqlngayc = "SELECT hd.sohd AS [Số HĐ], hd.khhd AS KHHĐ, hd.ngayhd AS [Ngày HĐ], hd.vat as [Vat], hd.httt AS [Hình thức TT], hd.tennguoimua AS [Người mua], kh.tenkh AS [Đơn vị mua], hd.tienchuav AS [Tiền chưa vat], hd.tienv AS [Tiền vat],  hd.tiencov AS [Tổng tiền], hd.thang AS Tháng, hd.nam AS Năm, hd.makh as [Mã KH], hd.manv AS [Mã NV], hd.id AS [ID], hd.xoa as [Xoá], hd.ghichu as [Ghi chú] FROM dbo.tbl_hoadonxuat AS hd INNER JOIN dbo.tbl_khachhang AS kh ON hd.makh = kh.makh " & _
                 stht & " order by hd.id desc"
         Else

@@ -214,7 +214,7 @@ Partial Public Class frmPhieuGiaoHang
                                         "FROM dbo.tbl_phieugiaohang AS p " & _
                                         "where month(p.ngaylap)=" & Date.Now.Date.Month & " and year(p.ngaylap)=" & Date.Now.Date.Year & _
                                         " order by p.sophieu " & sl
-        ElseIf dTuthang.Text = "" And dDenthang.Text = "" Then
+        ElseIf dTuthang.Text = "" Or dDenthang.Text = "" Then
             sql = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], p.maxe as [Mã xe], p.taixe AS [Tài xế], p.nhanvien1 AS [Nhân viên 1], p.nhanvien2 AS [Nhân viên 2], " & _
                                               "p.tongtien AS [Tổng tiền] " & _
                                         "FROM dbo.tbl_phieugiaohang AS p " & _
@@ -229,6 +229,7 @@ Partial Public Class frmPhieuGiaoHang
 
         ' These shared fields are reassigned by LoadCTP, so after LoadPhieu returns they hold the
         ' detail table and view, not the note list.
+        Try
         dt_adapter = New SqlDataAdapter(sql, connectstring)
         dt_table = New DataTable("tbl_phieugiaohang")
         dt_adapter.Fill(dt_table)
@@ -282,10 +283,11 @@ Partial Public Class frmPhieuGiaoHang
             LoadCTP("")
         End If
         GridView1.BestFitColumns()
-        ' The splash closes only after both grids are filled. An exception from Fill would leave
-        ' it open.
+        Finally
+        ' The splash closes after both grids are filled, or when loading throws.
         frmFlash.Close()
         Application.DoEvents()
+        End Try
     End Sub
 
     Private Sub LoadCTP(spgiaohang As String)
@@ -371,6 +373,7 @@ Partial Public Class frmPhieuGiaoHang
         Dim sql As String
         sql = "select maxe,tenxe from tbl_xetai where macdinh=1"
         reader = build.ExeCuteReader(sql)
+        Try
         If reader.Read Then
             ' GetString requires a non-null string, so a NULL maxe or tenxe throws here.
             txtMaXe.Text = reader.GetString(0)
@@ -379,7 +382,9 @@ Partial Public Class frmPhieuGiaoHang
             txtMaXe.Text = ""
             txtTenXe.Text = ""
         End If
+        Finally
         reader.Close()
+        End Try
     End Sub
 
     Private Sub cmdMoi_Click(sender As System.Object, e As System.EventArgs) Handles cmdMoi.Click

@@ -53,8 +53,8 @@ Partial Public Class frmPhieuXuat
                     " dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh INNER JOIN " & _
                     " dbo.tbl_nhanvien AS nv ON px.manv = nv.manv where kh.makh=px.makh and CONVERT (VARCHAR(10), px.ngaylap, 101)='" & ngayhientai & "'" & cx & " order by px.id desc"
         Else
-            ' All dates are shown only when both pickers are empty.
-            If dTuthang.Text = "" And dDenthang.Text = "" Then
+            ' All dates are shown when either picker is empty.
+            If dTuthang.Text = "" Or dDenthang.Text = "" Then
                 kq = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.vat as [VAT], px.httt as [Hình thức TT], px.tennguoimua as [Người mua], kh.tenkh as [Đơn vị mua], px.tongtien as [Thành tiền], " & _
                      "px.tienvat as [Tiền vat], px.tiencovat as [Tổng tiền],px.ghichu as [Ghi chú], px.thang as [Tháng], px.nam as [Năm], px.makh as [Mã KH], px.xuathuy as [Huỷ]," & _
                      "px.id as [ID], nv.manv as [Mã NV], nv.hoten as [Tên nhân viên], px.truno as [Trừ nợ], px.manvsell as [Mã NV Sell] from " & _
