@@ -216,7 +216,7 @@ Partial Public Class frmPhieuGiaoHang
             Next
             strcapnhatmoi = strcapnhatmoi & "]"
             ' The log timestamp is month first, like the other date strings built here.
-            bien = String.Concat("insert into tbl_nhatky values('", Now.ToString("MM/dd/yyyy hh:mm:ss"), "','", _
+            bien = String.Concat("insert into tbl_nhatky values('", Now.ToString("MM/dd/yyyy HH:mm:ss"), "','", _
                                     ChuoiSQL(taikhoan), "',N'Cập nhật phiếu giao hàng',N'", ChuoiSQL(strcapnhatcu), "',N'", _
                                     ChuoiSQL(strcapnhatmoi), "')")
             HamSQL.ExeCuteNonquery(bien)
@@ -285,11 +285,12 @@ Partial Public Class frmPhieuGiaoHang
                                     Replace(GridView2.Columns(7).SummaryItem.SummaryValue, ",", ".") & " ["
             For i = 0 To GridView2.RowCount - 1
                 'lấy CT cũ..
-                mang(0) = Mid(GridView2.GetRowCellValue(i, "Ngày lập"), 3, 4)
+                ngaythangnam = GridView2.GetRowCellValue(i, "Ngày lập")
+                mang(0) = ngaythangnam.Date.Month.ToString("00")
                 mang(1) = "/"
-                mang(2) = Strings.Left(GridView2.GetRowCellValue(i, "Ngày lập"), 2)
+                mang(2) = ngaythangnam.Date.Day.ToString("00")
                 mang(3) = "/"
-                mang(4) = Strings.Right(GridView2.GetRowCellValue(i, "ID phiếu"), 4)
+                mang(4) = ngaythangnam.Date.Year
                 ngaylap = String.Concat(mang)
                 strcapnhatcu = strcapnhatcu & " ID phiếu: " & GridView2.GetRowCellValue(i, "ID phiếu") & "; Số phiếu: " & _
                             GridView2.GetRowCellValue(i, "Số phiếu") & "; Ngày lập: " & ngaylap & "; Khách hàng: " & _
