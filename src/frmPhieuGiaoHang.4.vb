@@ -74,7 +74,7 @@ Partial Public Class frmPhieuGiaoHang
                 ' The log row is written before the delete, from the snapshot built above. Single
                 ' quotes are doubled in each text value so they stay inside the SQL string
                 ' literals.
-                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & taikhoan & "',N'Xoá phiếu giao hàng',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
+                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & taikhoan & "',N'Xoá phiếu giao hàng',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
                 cls.ExeCuteNonquery(sql)
 
                 sql = "delete tbl_ctpgiaohang where sophieugiaohang=N'" & Replace(txtSoPhieu.Text, "'", "''") & "'"
@@ -176,7 +176,7 @@ Partial Public Class frmPhieuGiaoHang
                 dDenthang.Focus()
                 Exit Sub
             End If
-            If dTuthang.DateTime.Month > dDenthang.DateTime.Month Then
+            If dTuthang.DateTime.Year = dDenthang.DateTime.Year And dTuthang.DateTime.Month > dDenthang.DateTime.Month Then
                 MsgBox("Thời gian không hợp lệ")
                 dDenthang.Focus()
                 Exit Sub
