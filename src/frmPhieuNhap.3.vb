@@ -55,7 +55,7 @@ Partial Public Class frmPhieuNhap
                     + "pn.truno as [Trừ nợ] from tbl_phieunhap pn, tbl_nhacungcap cc where cc.mancc=pn.mancc and " _
                     + "CONVERT (VARCHAR(10), pn.ngaylap, 101)=N'" & homnay & "' order by pn.id desc"
         Else
-            If dTuthang.Text = "" And dDenthang.Text = "" Then
+            If dTuthang.Text = "" OrElse dDenthang.Text = "" Then
                 sql = "select pn.sophieu as [Số phiếu], pn.ngaylap as [Ngày lập], pn.vat as [VAT], pn.httt as [Hình thức TT], " _
                         + "pn.tennguoiban as [Người bán], cc.tenncc as [Đơn vị bán], pn.tongtien as [Thành tiền], " _
                         + "pn.tienvat as [Tiền vat], pn.tiencovat as [Tổng tiền],pn.ghichu as [Ghi chú], pn.thang as [Tháng], " _
