@@ -171,32 +171,33 @@ Partial Public Class frmPhieuNhap
     Public Function ngaythaotac() As String
         Dim chuoi As String
         Dim ngay, thang As String
-        If Date.Now.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+        Dim hienTai As Date = Date.Now
+        If hienTai.Day < 10 Then
+            ngay = "0" & hienTai.Day
         Else
-            ngay = Date.Now.Day
+            ngay = hienTai.Day
         End If
 
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If hienTai.Month < 10 Then
+            thang = "0" & hienTai.Month
         Else
-            thang = Date.Now.Month
+            thang = hienTai.Month
         End If
-        chuoi = thang & "/" & ngay & "/" & Date.Now.Year
-        If Date.Now.Hour < 10 Then
-            chuoi = chuoi & " 0" & Date.Now.Hour
+        chuoi = thang & "/" & ngay & "/" & hienTai.Year
+        If hienTai.Hour < 10 Then
+            chuoi = chuoi & " 0" & hienTai.Hour
         Else
-            chuoi = chuoi & " " & Date.Now.Hour
+            chuoi = chuoi & " " & hienTai.Hour
         End If
-        If Date.Now.Minute < 10 Then
-            chuoi = chuoi & ":0" & Date.Now.Minute
+        If hienTai.Minute < 10 Then
+            chuoi = chuoi & ":0" & hienTai.Minute
         Else
-            chuoi = chuoi & ":" & Date.Now.Minute
+            chuoi = chuoi & ":" & hienTai.Minute
         End If
-        If Date.Now.Second < 10 Then
-            chuoi = chuoi & ":0" & Date.Now.Second
+        If hienTai.Second < 10 Then
+            chuoi = chuoi & ":0" & hienTai.Second
         Else
-            chuoi = chuoi & ":" & Date.Now.Second
+            chuoi = chuoi & ":" & hienTai.Second
         End If
         Return chuoi
     End Function
