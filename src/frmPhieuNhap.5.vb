@@ -55,22 +55,23 @@ Partial Public Class frmPhieuNhap
         stempngay = sthang & "/" & stengay & "/" & dNgayLap.DateTime.Year
 
         'neu gio < 10 thi nhap them so 0 phia truoc
-        If Date.Now.Hour < 10 Then
-            stempngay = stempngay & " 0" & Date.Now.Hour
+        Dim hienTai As Date = Date.Now
+        If hienTai.Hour < 10 Then
+            stempngay = stempngay & " 0" & hienTai.Hour
         Else
-            stempngay = stempngay & " " & Date.Now.Hour
+            stempngay = stempngay & " " & hienTai.Hour
         End If
         're kiem tra phut > 10 ko thi nhap phut vao
-        If Date.Now.Minute < 10 Then
-            stempngay = stempngay & ":0" & Date.Now.Minute
+        If hienTai.Minute < 10 Then
+            stempngay = stempngay & ":0" & hienTai.Minute
         Else
-            stempngay = stempngay & ":" & Date.Now.Minute
+            stempngay = stempngay & ":" & hienTai.Minute
         End If
         're kiem tra giay > 10 ko thi nhap giay vao
-        If Date.Now.Second < 10 Then
-            stempngay = stempngay & ":0" & Date.Now.Second
+        If hienTai.Second < 10 Then
+            stempngay = stempngay & ":0" & hienTai.Second
         Else
-            stempngay = stempngay & ":" & Date.Now.Second
+            stempngay = stempngay & ":" & hienTai.Second
         End If
         If moi = True Then
             'kiển tra xem id bị trùng ko
@@ -119,7 +120,7 @@ Partial Public Class frmPhieuNhap
                 dsoluong = GridView2.GetRowCellValue(i, "SL")
                 dthanhtien = GridView2.GetRowCellValue(i, "Thành tiền")
                 inkm = Val(GridView2.GetRowCellValue(i, "KM"))
-                sstr = "insert into tbl_ctpNhap values(" & Val(txtID.Text) & ",N'" & Replace(ssmh, "'", "''") & "',N'" & Replace(sdvt, "'", "''") & "',N'" & Replace(slo, "'", "''") & "',N'" & Replace(stempngayhd, "'", "''") & "'," & dsoluong & "," & Replace(ddongia, ",", ".") & "," & Replace(dthanhtien, ",", ".") & "," & inkm & "," & i + 1 & ")"
+                sstr = "insert into tbl_ctpNhap values(" & Val(txtID.Text) & ",N'" & Replace(ssmh, "'", "''") & "',N'" & Replace(sdvt, "'", "''") & "',N'" & Replace(slo, "'", "''") & "',N'" & Replace(stempngayhd, "'", "''") & "'," & Replace(dsoluong, ",", ".") & "," & Replace(ddongia, ",", ".") & "," & Replace(dthanhtien, ",", ".") & "," & inkm & "," & i + 1 & ")"
                 mang.ExeCuteNonquery(sstr)
                 strcapnhatmoi = strcapnhatmoi & " -Mã hàng: " & ssmh & "; Số lô: " & slo & "; Hạn dùng: " & stempngayhd & "; Số lương: " & dsoluong & "; Đơn giá: " & ddongia & "; Thành tiền: " & dthanhtien & "; KM: " & inkm
                 If ts_trukhohang = 1 Then
@@ -134,25 +135,25 @@ Partial Public Class frmPhieuNhap
                             Else
                                 doanhso = dthanhtien / dsoluong
                             End If
-                            sstr = "update tbl_tonkho set dongia=" & Replace(doanhso, ",", ".") & ", giatoncuoi=" & Replace(doanhso, ",", ".") & ", nhap=nhap+" & dsoluong & ",tiennhap=tiennhap+" & Replace(dthanhtien, ",", ".") & ",toncuoi=toncuoi+" & dsoluong & ", tientoncuoi=tientoncuoi+" & Replace(doanhso * dsoluong, ",", ".") & " where id=" & tgp.GetValue(0)
+                            sstr = "update tbl_tonkho set dongia=" & Replace(doanhso, ",", ".") & ", giatoncuoi=" & Replace(doanhso, ",", ".") & ", nhap=nhap+" & Replace(dsoluong, ",", ".") & ",tiennhap=tiennhap+" & Replace(dthanhtien, ",", ".") & ",toncuoi=toncuoi+" & Replace(dsoluong, ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(doanhso * dsoluong, ",", ".") & " where id=" & tgp.GetValue(0)
                             tgp.Close()
                             mang.ExeCuteNonquery(sstr)
                         Else
                             tgp.Close()
                             doanhso = ddongia
-                            sstr = "insert into tbl_tonkho values(" & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(ssmh, "'", "''") & "'," & Replace(doanhso, ",", ".") & ",N'" & Replace(slo, "'", "''") & "',N'" & Replace(stempngayhd, "'", "''") & "',0,0,0," & dsoluong & "," & Replace(dthanhtien, ",", ".") & ",0,0," & dsoluong & "," & Replace(doanhso, ",", ".") & "," & Replace(doanhso * dsoluong, ",", ".") & ",0,0,0)"
+                            sstr = "insert into tbl_tonkho values(" & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(ssmh, "'", "''") & "'," & Replace(doanhso, ",", ".") & ",N'" & Replace(slo, "'", "''") & "',N'" & Replace(stempngayhd, "'", "''") & "',0,0,0," & Replace(dsoluong, ",", ".") & "," & Replace(dthanhtien, ",", ".") & ",0,0," & Replace(dsoluong, ",", ".") & "," & Replace(doanhso, ",", ".") & "," & Replace(doanhso * dsoluong, ",", ".") & ",0,0,0)"
                             mang.ExeCuteNonquery(sstr)
                         End If
                     Else
                         sstr = "select id from tbl_tonkho where mamh=N'" & Replace(ssmh, "'", "''") & "' and  dongia=" & Replace(ddongia, ",", ".") & " and solo=N'" & Replace(slo, "'", "''") & "' and handung=N'" & Replace(stempngayhd, "'", "''") & "' and thang=" & dNgayLap.DateTime.Month & " and nam=" & dNgayLap.DateTime.Year
                         tgp = mang.ExeCuteReader(sstr)
                         If tgp.Read = True Then
-                            sstr = "update tbl_tonkho set nhap=nhap+" & dsoluong & ",tiennhap=tiennhap+" & Replace(dthanhtien, ",", ".") & ",toncuoi=toncuoi+" & dsoluong & ", tientoncuoi=tientoncuoi+" & Replace(dthanhtien, ",", ".") & " where id=" & tgp.GetValue(0)
+                            sstr = "update tbl_tonkho set nhap=nhap+" & Replace(dsoluong, ",", ".") & ",tiennhap=tiennhap+" & Replace(dthanhtien, ",", ".") & ",toncuoi=toncuoi+" & Replace(dsoluong, ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(dthanhtien, ",", ".") & " where id=" & tgp.GetValue(0)
                             tgp.Close()
                             mang.ExeCuteNonquery(sstr)
                         Else
                             tgp.Close()
-                            sstr = "insert into tbl_tonkho values(" & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(ssmh, "'", "''") & "'," & Replace(ddongia, ",", ".") & ",N'" & Replace(slo, "'", "''") & "',N'" & Replace(stempngayhd, "'", "''") & "',0,0,0," & dsoluong & "," & Replace(dthanhtien, ",", ".") & ",0,0," & dsoluong & "," & Replace(ddongia, ",", ".") & "," & Replace(dthanhtien, ",", ".") & ",0,0,0)"
+                            sstr = "insert into tbl_tonkho values(" & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(ssmh, "'", "''") & "'," & Replace(ddongia, ",", ".") & ",N'" & Replace(slo, "'", "''") & "',N'" & Replace(stempngayhd, "'", "''") & "',0,0,0," & Replace(dsoluong, ",", ".") & "," & Replace(dthanhtien, ",", ".") & ",0,0," & Replace(dsoluong, ",", ".") & "," & Replace(ddongia, ",", ".") & "," & Replace(dthanhtien, ",", ".") & ",0,0,0)"
                             mang.ExeCuteNonquery(sstr)
                         End If
                     End If
@@ -203,10 +204,12 @@ Partial Public Class frmPhieuNhap
                 MsgBox("Tháng lập phiếu nhập không được đổi sang tháng khác khi mặt hàng trong hóa đơn đang tồn tại")
                 dNgayLap.Undo()
                 dNgayLap.Refresh()
+                Exit Sub
             ElseIf ns <> dNgayLap.DateTime.Year Then
                 MsgBox("Năm lập phiếu nhập không được đổi sang năm khác khi mặt hàng trong hóa đơn đang tồn tại")
                 dNgayLap.Undo()
                 dNgayLap.Refresh()
+                Exit Sub
             End If
 
 
@@ -237,7 +240,7 @@ Partial Public Class frmPhieuNhap
                 dsoluong = GridView2.GetRowCellValue(i, "SL")
                 dthanhtien = GridView2.GetRowCellValue(i, "Thành tiền")
                 inkm = Val(GridView2.GetRowCellValue(i, "KM"))
-                sstr = "insert into tbl_ctpNhap values(" & Val(txtID.Text) & ",N'" & Replace(ssmh, "'", "''") & "',N'" & Replace(sdvt, "'", "''") & "',N'" & Replace(slo, "'", "''") & "',N'" & Replace(stempngayhd, "'", "''") & "'," & dsoluong & "," & Replace(ddongia, ",", ".") & "," & Replace(dthanhtien, ",", ".") & "," & inkm & "," & i + 1 & ")"
+                sstr = "insert into tbl_ctpNhap values(" & Val(txtID.Text) & ",N'" & Replace(ssmh, "'", "''") & "',N'" & Replace(sdvt, "'", "''") & "',N'" & Replace(slo, "'", "''") & "',N'" & Replace(stempngayhd, "'", "''") & "'," & Replace(dsoluong, ",", ".") & "," & Replace(ddongia, ",", ".") & "," & Replace(dthanhtien, ",", ".") & "," & inkm & "," & i + 1 & ")"
                 mang.ExeCuteNonquery(sstr)
                 strcapnhatmoi = strcapnhatmoi & " -Mã hàng: " & ssmh & "; Số lô: " & slo & "; Hạn dùng: " & stempngayhd & "; Số lương: " & dsoluong & "; Đơn giá: " & ddongia & "; Thành tiền: " & dthanhtien & "; KM: " & inkm
                 If ts_trukhohang = 1 Then
@@ -252,25 +255,25 @@ Partial Public Class frmPhieuNhap
                             Else
                                 doanhso = dthanhtien / dsoluong
                             End If
-                            sstr = "update tbl_tonkho set dongia=" & Replace(doanhso, ",", ".") & ", giatoncuoi=" & Replace(doanhso, ",", ".") & ", nhap=nhap+" & dsoluong & ",tiennhap=tiennhap+" & Replace(dthanhtien, ",", ".") & ",toncuoi=toncuoi+" & dsoluong & ", tientoncuoi=tientoncuoi+" & Replace(doanhso * dsoluong, ",", ".") & " where id=" & tgpp.GetValue(0)
+                            sstr = "update tbl_tonkho set dongia=" & Replace(doanhso, ",", ".") & ", giatoncuoi=" & Replace(doanhso, ",", ".") & ", nhap=nhap+" & Replace(dsoluong, ",", ".") & ",tiennhap=tiennhap+" & Replace(dthanhtien, ",", ".") & ",toncuoi=toncuoi+" & Replace(dsoluong, ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(doanhso * dsoluong, ",", ".") & " where id=" & tgpp.GetValue(0)
                             tgpp.Close()
                             mang.ExeCuteNonquery(sstr)
                         Else
                             tgpp.Close()
                             doanhso = ddongia
-                            sstr = "insert into tbl_tonkho values(" & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(ssmh, "'", "''") & "'," & Replace(doanhso, ",", ".") & ",N'" & Replace(slo, "'", "''") & "',N'" & Replace(stempngayhd, "'", "''") & "',0,0,0," & dsoluong & "," & Replace(dthanhtien, ",", ".") & ",0,0," & dsoluong & "," & Replace(doanhso, ",", ".") & "," & Replace(doanhso * dsoluong, ",", ".") & ",0,0,0)"
+                            sstr = "insert into tbl_tonkho values(" & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(ssmh, "'", "''") & "'," & Replace(doanhso, ",", ".") & ",N'" & Replace(slo, "'", "''") & "',N'" & Replace(stempngayhd, "'", "''") & "',0,0,0," & Replace(dsoluong, ",", ".") & "," & Replace(dthanhtien, ",", ".") & ",0,0," & Replace(dsoluong, ",", ".") & "," & Replace(doanhso, ",", ".") & "," & Replace(doanhso * dsoluong, ",", ".") & ",0,0,0)"
                             mang.ExeCuteNonquery(sstr)
                         End If
                     Else
                         sstr = "select id from tbl_tonkho where mamh=N'" & Replace(ssmh, "'", "''") & "' and  dongia=" & Replace(ddongia, ",", ".") & " and solo=N'" & Replace(slo, "'", "''") & "' and handung=N'" & Replace(stempngayhd, "'", "''") & "' and thang=" & dNgayLap.DateTime.Month & " and nam=" & dNgayLap.DateTime.Year
                         Dim tgpp As SqlClient.SqlDataReader = mang.ExeCuteReader(sstr)
                         If (tgpp.Read = True) Then
-                            sstr = "update tbl_tonkho set nhap=nhap+" & dsoluong & ",tiennhap=tiennhap+" & Replace(dthanhtien, ",", ".") & ",toncuoi=toncuoi+" & dsoluong & ", tientoncuoi=tientoncuoi+" & Replace(dthanhtien, ",", ".") & " where id=" & tgpp.GetValue(0)
+                            sstr = "update tbl_tonkho set nhap=nhap+" & Replace(dsoluong, ",", ".") & ",tiennhap=tiennhap+" & Replace(dthanhtien, ",", ".") & ",toncuoi=toncuoi+" & Replace(dsoluong, ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(dthanhtien, ",", ".") & " where id=" & tgpp.GetValue(0)
                             tgpp.Close()
                             mang.ExeCuteNonquery(sstr)
                         Else
                             tgpp.Close()
-                            sstr = "insert into tbl_tonkho values(" & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(ssmh, "'", "''") & "'," & Replace(ddongia, ",", ".") & ",N'" & Replace(slo, "'", "''") & "',N'" & Replace(stempngayhd, "'", "''") & "',0,0,0," & dsoluong & "," & Replace(dthanhtien, ",", ".") & ",0,0," & dsoluong & "," & Replace(ddongia, ",", ".") & "," & Replace(dthanhtien, ",", ".") & ",0,0,0)"
+                            sstr = "insert into tbl_tonkho values(" & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(ssmh, "'", "''") & "'," & Replace(ddongia, ",", ".") & ",N'" & Replace(slo, "'", "''") & "',N'" & Replace(stempngayhd, "'", "''") & "',0,0,0," & Replace(dsoluong, ",", ".") & "," & Replace(dthanhtien, ",", ".") & ",0,0," & Replace(dsoluong, ",", ".") & "," & Replace(ddongia, ",", ".") & "," & Replace(dthanhtien, ",", ".") & ",0,0,0)"
                             mang.ExeCuteNonquery(sstr)
                         End If
                     End If
