@@ -140,11 +140,11 @@ Partial Public Class frmPhieuNhap
                 rs2.Close()
             End If
         End If
-        Dim tien As Double
+        Dim tien As Double = CDbl(GridView2.Columns(7).SummaryItem.SummaryValue)
         ' Snapshot of the old values for the change log, built before anything can be changed.
         ' Decimal commas become dots, and line details are appended inside the bracket closed
         ' below.
-        strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & dNgayLap.Text & "; Nhân viên lập: " & cn.Laytendangnhap(manvdn) & "; Người bán: " & Replace(txtNguoiBan.Text, "'", "''") & "; Nhà CC: " & txtTenNCC.Text & "; HTTT: " & cobHTTT.Text & "; Tổng tiền: " & Replace(tien, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & ": VAT: " & Val(cobVat.Text) & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có VAT: " & Replace(txtTongtien.EditValue, ",", ".") & "; Mã nhân viên Sell: " & txtMaNV.Text & " ["
+        strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & dNgayLap.Text & "; Nhân viên lập: " & cn.Laytendangnhap(manvlap) & "; Người bán: " & Replace(txtNguoiBan.Text, "'", "''") & "; Nhà CC: " & txtTenNCC.Text & "; HTTT: " & cobHTTT.Text & "; Tổng tiền: " & Replace(tien, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & ": VAT: " & Val(cobVat.Text) & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có VAT: " & Replace(txtTongtien.EditValue, ",", ".") & "; Mã nhân viên Sell: " & txtMaNV.Text & " ["
         For i As Integer = 0 To GridView2.RowCount - 1
             Dim mact As String = GridView2.GetRowCellValue(i, "Mã MH")
             Dim dvtt As String = GridView2.GetRowCellValue(i, "ĐVT")
@@ -205,6 +205,7 @@ Partial Public Class frmPhieuNhap
             ' One connection serves all the per-line queries, so each reader is closed before the
             ' next command runs; SqlClient allows one open reader per connection unless MARS is
             ' enabled.
+            Try
             conn.Open()
             For iC = 0 To dt.Rows.Count - 1
                 lenh = "SELECT id, mamh, solo, handung, SUM(toncuoi) AS SL, thang, nam FROM dbo.tbl_tonkho GROUP BY id, mamh, solo, handung, thang, nam HAVING (mamh = @mamh) AND (solo = @solo) AND (handung = @handung) AND (thang = " & thang & ") AND (nam = " & nam & ")"
@@ -229,7 +230,10 @@ Partial Public Class frmPhieuNhap
                     rs.Close()
                 End If
             Next
-            conn.Dispose()
+            Finally
+                If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
+                conn.Dispose()
+            End Try
         Else
             lenh = "SELECT ct.mamh, SUM(ct.sl) AS SL, ct.dg, pn.vat, ct.id, pn.thang, pn.nam, ct.solo, ct.handung " & _
                 "FROM dbo.tbl_ctpnhap AS ct INNER JOIN dbo.tbl_phieunhap AS pn ON ct.id = pn.id " & _
@@ -240,11 +244,12 @@ Partial Public Class frmPhieuNhap
             da.Fill(dt)
             dv = New DataView(dt)
             conn = cn.GetConnect
+            Try
             conn.Open()
             For iC = 0 To dt.Rows.Count - 1
                 ' Stock is stored at the VAT-inclusive price: dg + dg * vat / 100, for example 100
                 ' + 100 * (10 / 100) = 110.
-                lenh = "SELECT id, mamh, solo, handung, SUM(toncuoi) AS SL, thang, nam FROM dbo.tbl_tonkho where (dongia = " & dt.Rows(iC).Item(2) + dt.Rows(iC).Item(2) * (dt.Rows(iC).Item(3) / 100) & ") GROUP BY id, mamh, solo, handung, thang, nam HAVING (mamh = @mamh) AND (solo = @solo) AND (handung = @handung) AND (thang = " & thang & ") AND (nam = " & nam & ")"
+                lenh = "SELECT id, mamh, solo, handung, SUM(toncuoi) AS SL, thang, nam FROM dbo.tbl_tonkho where (dongia = " & Replace(dt.Rows(iC).Item(2) + dt.Rows(iC).Item(2) * (dt.Rows(iC).Item(3) / 100), ",", ".") & ") GROUP BY id, mamh, solo, handung, thang, nam HAVING (mamh = @mamh) AND (solo = @solo) AND (handung = @handung) AND (thang = " & thang & ") AND (nam = " & nam & ")"
                 cmd = New SqlClient.SqlCommand(lenh, conn)
                 cmd.Parameters.AddWithValue("@mamh", dt.Rows(iC).Item(0))
                 cmd.Parameters.AddWithValue("@solo", dt.Rows(iC).Item(7))
@@ -266,7 +271,10 @@ Partial Public Class frmPhieuNhap
                     rs.Close()
                 End If
             Next
-            conn.Dispose()
+            Finally
+                If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
+                conn.Dispose()
+            End Try
         End If
         Return msg
     End Function
