@@ -7,6 +7,7 @@ Partial Public Class frmPhieuNhap
         Dim hd As String
         Dim ab As String = "SELECT ct.mamh,ct.solo,ct.handung, ct.dg, ct.sl,ct.tt, pn.vat FROM dbo.tbl_ctpNhap AS ct INNER JOIN dbo.tbl_phieunhap AS pn ON ct.id = pn.id WHERE (ct.id = " + CStr(id) + ")"
         Dim rs As SqlClient.SqlDataReader = db.ExeCuteReader(ab)
+        Try
         While rs.Read
             Dim ma As String = rs.GetString(0)
             Dim lo As String = rs.GetString(1)
@@ -20,15 +21,17 @@ Partial Public Class frmPhieuNhap
             If ts_tinhgiabinhquan = 1 Then
                 ' Commas become dots so decimal amounts stay valid SQL under cultures that use a
                 ' decimal comma.
-                ab = "update tbl_tonkho set nhap=nhap-" + CStr(sl) + ",tiennhap=tiennhap-" + Replace(CStr(tt), ",", ".") + ", toncuoi=toncuoi-" + CStr(sl) + ", tientoncuoi=tientoncuoi-" + Replace(CStr(tt), ",", ".") + " where mamh=N'" + Replace(ma, "'", "''") + "' and solo=N'" + Replace(lo, "'", "''") + "' and handung=N'" + Replace(hd, "'", "''") + "' and thang=" + CStr(thang) + " and nam=" + CStr(nam)
+                ab = "update tbl_tonkho set nhap=nhap-" + Replace(CStr(sl), ",", ".") + ",tiennhap=tiennhap-" + Replace(CStr(tt), ",", ".") + ", toncuoi=toncuoi-" + Replace(CStr(sl), ",", ".") + ", tientoncuoi=tientoncuoi-" + Replace(CStr(tt), ",", ".") + " where mamh=N'" + Replace(ma, "'", "''") + "' and solo=N'" + Replace(lo, "'", "''") + "' and handung=N'" + Replace(hd, "'", "''") + "' and thang=" + CStr(thang) + " and nam=" + CStr(nam)
             Else
                 ' Without average pricing, records are also split by unit price, so the match must
                 ' include the VAT-inclusive price.
-                ab = "update tbl_tonkho set nhap=nhap-" + CStr(sl) + ",tiennhap=tiennhap-" + Replace(CStr(tt), ",", ".") + ", toncuoi=toncuoi-" + CStr(sl) + ", tientoncuoi=tientoncuoi-" + Replace(CStr(tt), ",", ".") + " where mamh=N'" + Replace(ma, "'", "''") + "' and dongia=" + Replace(CStr(giadn), ",", ".") + " and solo=N'" + Replace(lo, "'", "''") + "' and handung=N'" + Replace(hd, "'", "''") + "' and thang=" + CStr(thang) + " and nam=" + CStr(nam)
+                ab = "update tbl_tonkho set nhap=nhap-" + Replace(CStr(sl), ",", ".") + ",tiennhap=tiennhap-" + Replace(CStr(tt), ",", ".") + ", toncuoi=toncuoi-" + Replace(CStr(sl), ",", ".") + ", tientoncuoi=tientoncuoi-" + Replace(CStr(tt), ",", ".") + " where mamh=N'" + Replace(ma, "'", "''") + "' and dongia=" + Replace(CStr(giadn), ",", ".") + " and solo=N'" + Replace(lo, "'", "''") + "' and handung=N'" + Replace(hd, "'", "''") + "' and thang=" + CStr(thang) + " and nam=" + CStr(nam)
             End If
             db.ExeCuteNonquery(ab)
         End While
-        rs.Close()
+        Finally
+            rs.Close()
+        End Try
         'xóa chi tiet phieu nhap
         ab = "delete from tbl_ctpNhap where id=" + CStr(id)
         db.ExeCuteNonquery(ab)
