@@ -133,7 +133,7 @@ Partial Public Class frmPhieuNhap
                 MsgBox(thongbaoloi)
             Else
                 If MsgBoxResult.Yes = MsgBox("Bạn có chắc xóa phiếu xuất này không?", MsgBoxStyle.YesNo) Then
-                    strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & dNgayLap.Text & "; Nhân viên lập: " & clsdulieu.Laytendangnhap(manv) & "; Người bán: " & txtNguoiBan.Text & "; Nhà CC: " & txtTenNCC.Text & "; HTTT: " & cobHTTT.Text & "; Tổng tiền: " & Replace(tongtienxuat, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & " ["
+                    strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & dNgayLap.Text & "; Nhân viên lập: " & clsdulieu.Laytendangnhap(manvlap) & "; Người bán: " & txtNguoiBan.Text & "; Nhà CC: " & txtTenNCC.Text & "; HTTT: " & cobHTTT.Text & "; Tổng tiền: " & Replace(CDbl(GridView2.Columns(7).SummaryItem.SummaryValue), ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & " ["
                     For i = 0 To GridView2.RowCount - 1
                         mamh = GridView2.GetRowCellValue(i, "Mã MH")
                         dvt = GridView2.GetRowCellValue(i, "ĐVT")
