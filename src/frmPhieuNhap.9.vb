@@ -351,7 +351,7 @@ Partial Public Class frmPhieuNhap
             End If
             txtSL.Focus()
         ElseIf e.KeyCode = Keys.Left And txtMaMH.SelectionStart <= 0 Then
-            txtGhichu.Focus()
+            txtMaNV.Focus()
         End If
     End Sub
 
@@ -423,12 +423,10 @@ Partial Public Class frmPhieuNhap
 
     Private Sub txtSoLo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSoLo.KeyDown
         If e.KeyCode = Keys.Enter Then
-            ' Settings decide the order of fields: expiry only if ts_bbnhaphandung is 1, and price
-            ' only if ts_nhapgia is 1. Otherwise Enter goes to quantity.
+            ' Settings decide the order of fields: expiry only if ts_bbnhaphandung is 1. Otherwise
+            ' Enter goes to quantity, and price follows quantity when ts_nhapgia is 1.
             If ts_bbnhaphandung = 1 Then
                 dHanDung.Focus()
-            ElseIf ts_nhapgia = 1 Then
-                txtDonGia.Focus()
             Else
                 txtSL.Focus()
             End If
@@ -440,13 +438,9 @@ Partial Public Class frmPhieuNhap
 
     Private Sub dHanDung_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dHanDung.KeyDown
         If e.KeyCode = Keys.Enter Then
-            If ts_nhapgia = 1 Then
-                txtDonGia.Focus()
-            Else
-                txtSL.Focus()
-            End If
+            txtSL.Focus()
         ElseIf e.KeyCode = Keys.Left And dHanDung.SelectionStart <= 0 Then
-            txtDVT.Focus()
+            txtSoLo.Focus()
         End If
     End Sub
 
