@@ -176,7 +176,7 @@ Partial Public Class frmHoaDonDienTu
                 id_c = VB.Val(GridView2.GetRowCellValue(i, "ID"))
 
                 ' The last value is the 1-based line position, i + 1.
-                strsql = "insert into tbl_cthddientu values(" & VB.Val(txtID.Text) & ",N'" & Replace(MH_c, "'", "''") & "',N'" & Replace(DVT_c, "'", "''") & "'," & sl_c & "," & Replace(Dgia_c, ",", ".") & "," & Replace(tienv, ",", ".") & "," & DVc & "," & MK_c & "," & id_c & "," & i + 1 & ")"
+                strsql = "insert into tbl_cthddientu values(" & VB.Val(txtID.Text) & ",N'" & Replace(MH_c, "'", "''") & "',N'" & Replace(DVT_c, "'", "''") & "'," & Replace(sl_c, ",", ".") & "," & Replace(Dgia_c, ",", ".") & "," & Replace(tienv, ",", ".") & "," & DVc & "," & MK_c & "," & id_c & "," & i + 1 & ")"
                 cm.ExeCuteNonquery(strsql)
                 strcapnhatmoi = strcapnhatmoi & " -Mã MH: " & MH_c & "; Số lượng: " & sl_c & "; Đơn giá: " & Dgia_c & "; Thành tiền: " & tienv & "; DV: " & DVc & "; MK: " & MK_c & "; ID: " & id_c
                 ' Stock only moves when ts_trukhohd is 1, and only for lines whose DV is 0.
@@ -188,7 +188,7 @@ Partial Public Class frmHoaDonDienTu
                         ' The quantity moves from choxuat to xuat and toncuoi. tientoncuoi drops
                         ' by the stored unit value giatoncuoi times the quantity, not by the sale
                         ' amount.
-                        strsql = "update tbl_tonkhohd set choxuat=choxuat-" & sl_c & ", xuat=xuat+" & sl_c & ", tienxuat=tienxuat+" & Replace(tienv, ",", ".") & ", toncuoi=toncuoi-" & sl_c & ", tientoncuoi=tientoncuoi-(giatoncuoi*" & sl_c & ") where id=" & id_c
+                        strsql = "update tbl_tonkhohd set choxuat=choxuat-" & Replace(sl_c, ",", ".") & ", xuat=xuat+" & Replace(sl_c, ",", ".") & ", tienxuat=tienxuat+" & Replace(tienv, ",", ".") & ", toncuoi=toncuoi-" & Replace(sl_c, ",", ".") & ", tientoncuoi=tientoncuoi-(giatoncuoi*" & Replace(sl_c, ",", ".") & ") where id=" & id_c
                         cm.ExeCuteNonquery(strsql)
                     End If
                 End If
@@ -357,13 +357,13 @@ Partial Public Class frmHoaDonDienTu
                         DVc = VB.Val(GridView2.GetRowCellValue(i, "DV"))
                         MK_c = VB.Val(GridView2.GetRowCellValue(i, "KM"))
                         id_c = VB.Val(GridView2.GetRowCellValue(i, "ID"))
-                        strsql = "insert into tbl_cthddientu values(" & VB.Val(txtID.Text) & ",N'" & Replace(MH_c, "'", "''") & "',N'" & Replace(DVT_c, "'", "''") & "'," & sl_c & "," & Replace(Dgia_c, ",", ".") & "," & Replace(tienv, ",", ".") & "," & DVc & "," & MK_c & "," & id_c & "," & i + 1 & ")"
+                        strsql = "insert into tbl_cthddientu values(" & VB.Val(txtID.Text) & ",N'" & Replace(MH_c, "'", "''") & "',N'" & Replace(DVT_c, "'", "''") & "'," & Replace(sl_c, ",", ".") & "," & Replace(Dgia_c, ",", ".") & "," & Replace(tienv, ",", ".") & "," & DVc & "," & MK_c & "," & id_c & "," & i + 1 & ")"
                         cm.ExeCuteNonquery(strsql)
                         strcapnhatmoi = strcapnhatmoi & " -Mã MH: " & MH_c & "; SL: " & sl_c & "; ĐƠn giá: " & Dgia_c & "; Thành tiền: " & tienv & "; DV: " & DVc & "; KM: " & MK_c & "; ID: " & id_c
                         If ts_trukhohd = 1 Then
                             If DVc = 0 Then
                                 tienv = tienv + (tienv * (VB.Val(txtVat.EditValue) / 100))
-                                strsql = "update tbl_tonkhohd set choxuat=choxuat-" & sl_c & ", xuat=xuat+" & sl_c & ", tienxuat=tienxuat+" & Replace(tienv, ",", ".") & ", toncuoi=toncuoi-" & sl_c & ", tientoncuoi=tientoncuoi-(giatoncuoi*" & sl_c & ") where id=" & id_c
+                                strsql = "update tbl_tonkhohd set choxuat=choxuat-" & Replace(sl_c, ",", ".") & ", xuat=xuat+" & Replace(sl_c, ",", ".") & ", tienxuat=tienxuat+" & Replace(tienv, ",", ".") & ", toncuoi=toncuoi-" & Replace(sl_c, ",", ".") & ", tientoncuoi=tientoncuoi-(giatoncuoi*" & Replace(sl_c, ",", ".") & ") where id=" & id_c
                                 cm.ExeCuteNonquery(strsql)
                             End If
                         End If

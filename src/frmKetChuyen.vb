@@ -220,7 +220,7 @@ Public Class frmKetChuyen
                     ' The carried value is unit price times quantity, not the source row's
                     ' tientoncuoi. For example, price 15000 and quantity 4 add 60000 to both
                     ' opening and closing amounts.
-                    SQl = "update tbl_tonkho set tondau=tondau+" & dtKe.Rows(i).Item(7) & ", tientondau=tientondau+" & Replace(dtKe.Rows(i).Item(4) * dtKe.Rows(i).Item(7), ",", ".") & ",toncuoi=toncuoi+" & dtKe.Rows(i).Item(7) & ", tientoncuoi=tientoncuoi+" & Replace(dtKe.Rows(i).Item(4) * dtKe.Rows(i).Item(7), ",", ".") & " where id=" & da1.GetValue(0) & ""
+                    SQl = "update tbl_tonkho set tondau=tondau+" & Replace(dtKe.Rows(i).Item(7), ",", ".") & ", tientondau=tientondau+" & Replace(dtKe.Rows(i).Item(4) * dtKe.Rows(i).Item(7), ",", ".") & ",toncuoi=toncuoi+" & Replace(dtKe.Rows(i).Item(7), ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(dtKe.Rows(i).Item(4) * dtKe.Rows(i).Item(7), ",", ".") & " where id=" & da1.GetValue(0) & ""
                     ' The reader is closed in both branches before the next command runs.
                     da1.Close()
                     cn.ExeCuteNonquery(SQl)
@@ -228,7 +228,7 @@ Public Class frmKetChuyen
                     ' The values are positional, so their order must match the column order of
                     ' tbl_tonkho. Quantity, price and amount appear twice: once as opening and
                     ' once as closing. The zeros cover the in, out and other movement columns.
-                    SQl = "insert into tbl_tonkho values(" & Val(Microsoft.VisualBasic.Left(dThang2.Text, 2)) & "," & Val(Microsoft.VisualBasic.Right(dThang2.Text, 4)) & ",N'" & Replace(dtKe.Rows(i).Item(3).ToString(), "'", "''") & "'," & Replace(dtKe.Rows(i).Item(4), ",", ".") & ",N'" & Replace(dtKe.Rows(i).Item(5).ToString(), "'", "''") & "',N'" & Replace(dtKe.Rows(i).Item(6).ToString(), "'", "''") & "'," & dtKe.Rows(i).Item(7) & "," & Replace(dtKe.Rows(i).Item(4), ",", ".") & "," & Replace(dtKe.Rows(i).Item(4) * dtKe.Rows(i).Item(7), ",", ".") & ",0,0,0,0," & dtKe.Rows(i).Item(7) & "," & Replace(dtKe.Rows(i).Item(4), ",", ".") & "," & Replace(dtKe.Rows(i).Item(4) * dtKe.Rows(i).Item(7), ",", ".") & ",0,0,0)"
+                    SQl = "insert into tbl_tonkho values(" & Val(Microsoft.VisualBasic.Left(dThang2.Text, 2)) & "," & Val(Microsoft.VisualBasic.Right(dThang2.Text, 4)) & ",N'" & Replace(dtKe.Rows(i).Item(3).ToString(), "'", "''") & "'," & Replace(dtKe.Rows(i).Item(4), ",", ".") & ",N'" & Replace(dtKe.Rows(i).Item(5).ToString(), "'", "''") & "',N'" & Replace(dtKe.Rows(i).Item(6).ToString(), "'", "''") & "'," & Replace(dtKe.Rows(i).Item(7), ",", ".") & "," & Replace(dtKe.Rows(i).Item(4), ",", ".") & "," & Replace(dtKe.Rows(i).Item(4) * dtKe.Rows(i).Item(7), ",", ".") & ",0,0,0,0," & Replace(dtKe.Rows(i).Item(7), ",", ".") & "," & Replace(dtKe.Rows(i).Item(4), ",", ".") & "," & Replace(dtKe.Rows(i).Item(4) * dtKe.Rows(i).Item(7), ",", ".") & ",0,0,0)"
                     da1.Close()
                     cn.ExeCuteNonquery(SQl)
                 End If
@@ -247,13 +247,13 @@ Public Class frmKetChuyen
                 If da1.Read = True Then
                     ' Index 5 here is the chosen quantity column of tbl_tonkhohd, whose select has
                     ' no lot or expiry columns.
-                    SQl = "update tbl_tonkhohd set tondau=tondau+" & dtKe_hd.Rows(i).Item(5) & ", tientondau=tientondau+" & Replace(dtKe_hd.Rows(i).Item(4) * dtKe_hd.Rows(i).Item(5), ",", ".") & ",toncuoi=toncuoi+" & dtKe_hd.Rows(i).Item(5) & ", tientoncuoi=tientoncuoi+" & Replace(dtKe_hd.Rows(i).Item(4) * dtKe_hd.Rows(i).Item(5), ",", ".") & " where id=" & da1.GetValue(0) & ""
+                    SQl = "update tbl_tonkhohd set tondau=tondau+" & Replace(dtKe_hd.Rows(i).Item(5), ",", ".") & ", tientondau=tientondau+" & Replace(dtKe_hd.Rows(i).Item(4) * dtKe_hd.Rows(i).Item(5), ",", ".") & ",toncuoi=toncuoi+" & Replace(dtKe_hd.Rows(i).Item(5), ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(dtKe_hd.Rows(i).Item(4) * dtKe_hd.Rows(i).Item(5), ",", ".") & " where id=" & da1.GetValue(0) & ""
                     da1.Close()
                     cn.ExeCuteNonquery(SQl)
                 Else
                     ' Positional insert into tbl_tonkhohd. It follows the same pattern as
                     ' tbl_tonkho but without the lot and expiry values.
-                    SQl = "insert into tbl_tonkhohd values(" & Val(Microsoft.VisualBasic.Left(dThang2.Text, 2)) & "," & Val(Microsoft.VisualBasic.Right(dThang2.Text, 4)) & ",N'" & Replace(dtKe_hd.Rows(i).Item(3).ToString(), "'", "''") & "'," & Replace(dtKe_hd.Rows(i).Item(4), ",", ".") & "," & dtKe_hd.Rows(i).Item(5) & "," & Replace(dtKe_hd.Rows(i).Item(4), ",", ".") & "," & Replace(dtKe_hd.Rows(i).Item(4) * dtKe_hd.Rows(i).Item(5), ",", ".") & ",0,0,0,0," & dtKe_hd.Rows(i).Item(5) & "," & Replace(dtKe_hd.Rows(i).Item(4), ",", ".") & "," & Replace(dtKe_hd.Rows(i).Item(4) * dtKe_hd.Rows(i).Item(5), ",", ".") & ",0,0,0)"
+                    SQl = "insert into tbl_tonkhohd values(" & Val(Microsoft.VisualBasic.Left(dThang2.Text, 2)) & "," & Val(Microsoft.VisualBasic.Right(dThang2.Text, 4)) & ",N'" & Replace(dtKe_hd.Rows(i).Item(3).ToString(), "'", "''") & "'," & Replace(dtKe_hd.Rows(i).Item(4), ",", ".") & "," & Replace(dtKe_hd.Rows(i).Item(5), ",", ".") & "," & Replace(dtKe_hd.Rows(i).Item(4), ",", ".") & "," & Replace(dtKe_hd.Rows(i).Item(4) * dtKe_hd.Rows(i).Item(5), ",", ".") & ",0,0,0,0," & Replace(dtKe_hd.Rows(i).Item(5), ",", ".") & "," & Replace(dtKe_hd.Rows(i).Item(4), ",", ".") & "," & Replace(dtKe_hd.Rows(i).Item(4) * dtKe_hd.Rows(i).Item(5), ",", ".") & ",0,0,0)"
                     da1.Close()
                     cn.ExeCuteNonquery(SQl)
                 End If

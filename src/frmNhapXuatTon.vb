@@ -886,7 +886,7 @@ Public Class frmNhapXuatTon
             data.ExeCuteNonquery(sql)
 
             For i = 0 To GridView1.RowCount - 1
-                sql = "update tbl_tonkho set tonthucte=" & GridView1.GetRowCellValue(i, "Tồn TT") & " where id=" & GridView1.GetRowCellValue(i, "id")
+                sql = "update tbl_tonkho set tonthucte=" & Replace(GridView1.GetRowCellValue(i, "Tồn TT"), ",", ".") & " where id=" & GridView1.GetRowCellValue(i, "id")
                 data.ExeCuteNonquery(sql)
             Next i
             MsgBox("Cập nhật tồn thực tế kho hàng thành công")
@@ -941,7 +941,7 @@ Public Class frmNhapXuatTon
             Dim sql As String = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật Tồn thực tế kho hoá đơn " & gd & "',N'',N'')"
             data.ExeCuteNonquery(sql)
             For i = 0 To GridView2.RowCount - 1
-                sql = "update tbl_tonkhohd set tonthucte=" & GridView2.GetRowCellValue(i, "Tồn TT") & " where id=" & GridView2.GetRowCellValue(i, "ID")
+                sql = "update tbl_tonkhohd set tonthucte=" & Replace(GridView2.GetRowCellValue(i, "Tồn TT"), ",", ".") & " where id=" & GridView2.GetRowCellValue(i, "ID")
                 data.ExeCuteNonquery(sql)
             Next i
             MsgBox("Cập nhật tồn thực tế khoa hoá đơn thành công")

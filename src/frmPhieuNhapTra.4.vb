@@ -61,7 +61,7 @@ Partial Public Class frmPhieuNhapTra
                 soluong = GridView2.GetRowCellValue(ii, "SL")
                 thanhtien = GridView2.GetRowCellValue(ii, "Thành tiền")
                 idctp = Val(GridView2.GetRowCellValue(ii, "ID"))
-                co = "insert into tbl_ctpNhaptra values(" & Val(txtID.Text) & ",N'" & Replace(mh, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(solo, "'", "''") & "',N'" & Replace(ngayhandung, "'", "''") & "'," & Replace(chiphi, ",", ".") & "," & Replace(dg, ",", ".") & "," & soluong & "," & Replace(thanhtien, ",", ".") & "," & ii + 1 & ")"
+                co = "insert into tbl_ctpNhaptra values(" & Val(txtID.Text) & ",N'" & Replace(mh, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(solo, "'", "''") & "',N'" & Replace(ngayhandung, "'", "''") & "'," & Replace(chiphi, ",", ".") & "," & Replace(dg, ",", ".") & "," & Replace(soluong, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & ii + 1 & ")"
                 dl.ExeCuteNonquery(co)
                 strcapnhatcu = strcapnhatcu & " Mã MH: " & mh & "; Số lô: " & solo & "; HD: " & ngayhandung & "; CP: " & chiphi & "; SL: " & soluong & "; giá: " & dg & "; thành tiền: " & thanhtien
                 If ts_trukhohang = 1 Then
@@ -70,12 +70,12 @@ Partial Public Class frmPhieuNhapTra
                     Dim dre2 As SqlDataReader
                     dre2 = dl.ExeCuteReader(co)
                     If dre2.Read Then
-                        co = "update tbl_tonkho set nhap=nhap+" & soluong & ",tiennhap=tiennhap+" & Replace(thanhtien, ",", ".") & ",toncuoi=toncuoi+" & soluong & ", tientoncuoi=tientoncuoi+" & Replace(thanhtien, ",", ".") & " where id=" & dre2.GetValue(0)
+                        co = "update tbl_tonkho set nhap=nhap+" & Replace(soluong, ",", ".") & ",tiennhap=tiennhap+" & Replace(thanhtien, ",", ".") & ",toncuoi=toncuoi+" & Replace(soluong, ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(thanhtien, ",", ".") & " where id=" & dre2.GetValue(0)
                         dre2.Close()
                         dl.ExeCuteNonquery(co)
                     Else
                         dre2.Close()
-                        co = "insert into tbl_tonkho values(" & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(mh, "'", "''") & "'," & Replace(dg, ",", ".") & ",N'" & Replace(solo, "'", "''") & "',N'" & Replace(ngayhandung, "'", "''") & "',0,0,0," & soluong & "," & Replace(thanhtien, ",", ".") & ",0,0," & soluong & "," & Replace(dg, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0,0," & Replace(dongia, ",", ".") & ")"
+                        co = "insert into tbl_tonkho values(" & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(mh, "'", "''") & "'," & Replace(dg, ",", ".") & ",N'" & Replace(solo, "'", "''") & "',N'" & Replace(ngayhandung, "'", "''") & "',0,0,0," & Replace(soluong, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0," & Replace(soluong, ",", ".") & "," & Replace(dg, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0,0," & Replace(dongia, ",", ".") & ")"
                         dl.ExeCuteNonquery(co)
                     End If
                 End If
@@ -144,7 +144,7 @@ Partial Public Class frmPhieuNhapTra
                 soluong = GridView2.GetRowCellValue(ii, "SL")
                 thanhtien = GridView2.GetRowCellValue(ii, "Thành tiền")
                 ictp = Val(GridView2.GetRowCellValue(ii, "ID"))
-                co = "insert into tbl_ctpNhaptra values(" & Val(txtID.Text) & ",N'" & Replace(mh, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(solo, "'", "''") & "',N'" & Replace(ngayhandung, "'", "''") & "'," & Replace(chiphi, ",", ".") & "," & Replace(dg, ",", ".") & "," & soluong & "," & Replace(thanhtien, ",", ".") & "," & ii + 1 & ")"
+                co = "insert into tbl_ctpNhaptra values(" & Val(txtID.Text) & ",N'" & Replace(mh, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(solo, "'", "''") & "',N'" & Replace(ngayhandung, "'", "''") & "'," & Replace(chiphi, ",", ".") & "," & Replace(dg, ",", ".") & "," & Replace(soluong, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & ii + 1 & ")"
                 dl.ExeCuteNonquery(co)
                 strcapnhatmoi = strcapnhatmoi & " Mã MH: " & mh & "; Số lô: " & solo & "; HD: " & ngayhandung & "; CP: " & chiphi & "; SL: " & soluong & "; giá: " & dg & "; thành tiền: " & thanhtien
                 If ts_trukhohang = 1 Then
@@ -153,18 +153,18 @@ Partial Public Class frmPhieuNhapTra
                     Dim dre As SqlDataReader
                     dre = dl.ExeCuteReader(co)
                     If dre.Read Then
-                        co = "update tbl_tonkho set nhap=nhap+" & soluong & ",tiennhap=tiennhap+" & Replace(thanhtien, ",", ".") & ",toncuoi=toncuoi+" & soluong & ", tientoncuoi=tientoncuoi+" & Replace(thanhtien, ",", ".") & " where id=" & dre.GetValue(0)
+                        co = "update tbl_tonkho set nhap=nhap+" & Replace(soluong, ",", ".") & ",tiennhap=tiennhap+" & Replace(thanhtien, ",", ".") & ",toncuoi=toncuoi+" & Replace(soluong, ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(thanhtien, ",", ".") & " where id=" & dre.GetValue(0)
                         dre.Close()
                         dl.ExeCuteNonquery(co)
                     Else
                         dre.Close()
-                        co = "insert into tbl_tonkho values(" & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(mh, "'", "''") & "'," & Replace(dg, ",", ".") & ",N'" & Replace(solo, "'", "''") & "',N'" & Replace(ngayhandung, "'", "''") & "',0,0,0," & soluong & "," & Replace(thanhtien, ",", ".") & ",0,0," & soluong & "," & Replace(dg, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0,0," & Replace(dongia, ",", ".") & ")"
+                        co = "insert into tbl_tonkho values(" & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(mh, "'", "''") & "'," & Replace(dg, ",", ".") & ",N'" & Replace(solo, "'", "''") & "',N'" & Replace(ngayhandung, "'", "''") & "',0,0,0," & Replace(soluong, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0," & Replace(soluong, ",", ".") & "," & Replace(dg, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0,0," & Replace(dongia, ",", ".") & ")"
                         dl.ExeCuteNonquery(co)
                     End If
                 End If
             Next
             strcapnhatmoi = strcapnhatmoi & "]"
-            co = "insert into tbl_nhatky values(" & "'" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật phiếu nhập trả',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
+            co = "insert into tbl_nhatky values(" & "'" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật phiếu nhập trả',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
             'Cập nhật nhật ký
             dl.ExeCuteNonquery(co)
             strcapnhatcu = strcapnhatmoi

@@ -111,14 +111,14 @@ Partial Public Class frmPhieuXuat
                 End If
 
                 'Chi tiết phiếu xuất
-                sqlct = "insert into tbl_ctpXuat values(" & Val(txtID.Text) & ",N'" & Replace(mapn, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(serial, "'", "''") & "'," & sl_nhap & "," & Replace(dg_nhap, ",", ".") & "," & Replace(ttien_nhap, ",", ".") & "," & dv & "," & km & "," & id & "," & i + 1 & ")"
+                sqlct = "insert into tbl_ctpXuat values(" & Val(txtID.Text) & ",N'" & Replace(mapn, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(serial, "'", "''") & "'," & Replace(sl_nhap, ",", ".") & "," & Replace(dg_nhap, ",", ".") & "," & Replace(ttien_nhap, ",", ".") & "," & dv & "," & km & "," & id & "," & i + 1 & ")"
                 dulieu.ExeCuteNonquery(sqlct)
                 strcapnhatmoi = strcapnhatmoi & " -Mã hàng: " & mapn & " Serial: " & serial & "; Số lượng: " & sl_nhap & "; Đơn giá: " & dg_nhap & "; Thành tiền: " & ttien_nhap & "; DV: " & dv & "; KM: " & km & "; ID: " & id
                 If ts_trukhohang = 1 Then
                     dg_nhap = dg_nhap + dg_nhap * Val(cobVat.EditValue) / 100
                     ttien_nhap = ttien_nhap + ttien_nhap * Val(cobVat.EditValue) / 100
                     If dv = 0 Then
-                        sql = "update tbl_tonkho set choxuat=choxuat-" & sl_nhap & ", xuat=xuat+" & sl_nhap & ", tienxuat=tienxuat+" & Replace(ttien_nhap, ",", ".") & ", toncuoi=toncuoi-" & sl_nhap & ", tientoncuoi=tientoncuoi-(giatoncuoi*" & sl_nhap & ") where id=" & id
+                        sql = "update tbl_tonkho set choxuat=choxuat-" & Replace(sl_nhap, ",", ".") & ", xuat=xuat+" & Replace(sl_nhap, ",", ".") & ", tienxuat=tienxuat+" & Replace(ttien_nhap, ",", ".") & ", toncuoi=toncuoi-" & Replace(sl_nhap, ",", ".") & ", tientoncuoi=tientoncuoi-(giatoncuoi*" & Replace(sl_nhap, ",", ".") & ") where id=" & id
                         dulieu.ExeCuteNonquery(sql)
                     End If
                 End If
@@ -191,14 +191,14 @@ Partial Public Class frmPhieuXuat
                     ttien_nhap = 0
                 End If
                 'Chi tiết phiếu xuất
-                sqlct = "insert into tbl_ctpXuat values(" & Val(txtID.Text) & ",N'" & Replace(mapn, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(serial, "'", "''") & "'," & sl_nhap & "," & Replace(dg_nhap, ",", ".") & "," & Replace(ttien_nhap, ",", ".") & "," & dv & "," & km & "," & id & "," & i + 1 & ")"
+                sqlct = "insert into tbl_ctpXuat values(" & Val(txtID.Text) & ",N'" & Replace(mapn, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(serial, "'", "''") & "'," & Replace(sl_nhap, ",", ".") & "," & Replace(dg_nhap, ",", ".") & "," & Replace(ttien_nhap, ",", ".") & "," & dv & "," & km & "," & id & "," & i + 1 & ")"
                 dulieu.ExeCuteNonquery(sqlct)
                 strcapnhatmoi = strcapnhatmoi & " -Mã hàng: " & mapn & " Serial: " & serial & "; Số lượng: " & sl_nhap & "; Đơn giá: " & dg_nhap & "; Thành tiền: " & ttien_nhap & "; DV: " & dv & "; KM: " & km & "; ID: " & id
                 If ts_trukhohang = 1 Then
                     dg_nhap = dg_nhap + dg_nhap * Val(cobVat.EditValue) / 100
                     ttien_nhap = ttien_nhap + ttien_nhap * Val(cobVat.EditValue) / 100
                     If dv = 0 Then
-                        sql = "update tbl_tonkho set choxuat=choxuat-" & sl_nhap & ", xuat=xuat+" & sl_nhap & ", tienxuat=tienxuat+" & Replace(ttien_nhap, ",", ".") & ", toncuoi=toncuoi-" & sl_nhap & ", tientoncuoi=tientoncuoi-(giatoncuoi*" & sl_nhap & ") where id=" & id
+                        sql = "update tbl_tonkho set choxuat=choxuat-" & Replace(sl_nhap, ",", ".") & ", xuat=xuat+" & Replace(sl_nhap, ",", ".") & ", tienxuat=tienxuat+" & Replace(ttien_nhap, ",", ".") & ", toncuoi=toncuoi-" & Replace(sl_nhap, ",", ".") & ", tientoncuoi=tientoncuoi-(giatoncuoi*" & Replace(sl_nhap, ",", ".") & ") where id=" & id
                         dulieu.ExeCuteNonquery(sql)
                     End If
                 End If

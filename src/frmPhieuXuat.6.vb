@@ -23,7 +23,7 @@ Partial Public Class frmPhieuXuat
             If rdd.GetValue(2) = 0 Then
                 idtk = rdd.GetValue(0)
                 sls = rdd.GetValue(1)
-                sql = "update tbl_tonkho set xuattam=xuattam-" & sls & " where id=" & idtk
+                sql = "update tbl_tonkho set xuattam=xuattam-" & Replace(sls, ",", ".") & " where id=" & idtk
                 Conn.ExeCuteNonquery(sql)
             End If
         End While
@@ -44,7 +44,7 @@ Partial Public Class frmPhieuXuat
         For i = idd To GridView2.RowCount - 1
             idtk = Val(GridView2.GetRowCellValue(i, "ID"))
             sls = GridView2.GetRowCellValue(i, "SL")
-            sql = "update tbl_tonkho set choxuat=choxuat-" & sls & " where id=" & idtk
+            sql = "update tbl_tonkho set choxuat=choxuat-" & Replace(sls, ",", ".") & " where id=" & idtk
             Conn.ExeCuteNonquery(sql)
         Next
     End Sub
@@ -66,7 +66,7 @@ Partial Public Class frmPhieuXuat
             If rdd.GetValue(2) = 0 Then
                 idtk = rdd.GetValue(0)
                 sls = rdd.GetValue(1)
-                sql = "update tbl_tonkho set xuattam=xuattam+" & sls & ",choxuat=choxuat+" & sls & " where id=" & idtk
+                sql = "update tbl_tonkho set xuattam=xuattam+" & Replace(sls, ",", ".") & ",choxuat=choxuat+" & Replace(sls, ",", ".") & " where id=" & idtk
                 Conn.ExeCuteNonquery(sql)
             End If
         End While
@@ -97,7 +97,7 @@ Partial Public Class frmPhieuXuat
                 If rdd.GetValue(4) = 0 Then
                     ' A decimal comma would split the SQL numeric literal, so it is swapped for a
                     ' dot. The quantity goes back to toncuoi, valued at the stored giatoncuoi.
-                    sql = "update tbl_tonkho set xuat=xuat-" & sl & ", tienxuat=tienxuat-" & Replace(ttvat, ",", ".") & ",toncuoi=toncuoi+" & sl & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & sl & ") where id=" & idtk
+                    sql = "update tbl_tonkho set xuat=xuat-" & Replace(sl, ",", ".") & ", tienxuat=tienxuat-" & Replace(ttvat, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & Replace(sl, ",", ".") & ") where id=" & idtk
                     Conn.ExeCuteNonquery(sql)
                 End If
             End If

@@ -312,7 +312,7 @@ Public Class frmTheKho
             Dim datestr As String = dateTemp.Date.Month & "/" & dateTemp.Date.Day & "/" & dateTemp.Date.Year
             ' The values have no column list, so their order must match the table's columns: date,
             ' in, out.
-            mysql = "insert into tbl_inthekho values('" & datestr & "'," & GridView2.GetRowCellValue(countRow, "Nhập") & "," & GridView2.GetRowCellValue(countRow, "Xuất") & ")"
+            mysql = "insert into tbl_inthekho values('" & datestr & "'," & Replace(GridView2.GetRowCellValue(countRow, "Nhập"), ",", ".") & "," & Replace(GridView2.GetRowCellValue(countRow, "Xuất"), ",", ".") & ")"
             Cl.ExeCuteNonquery(mysql)
         Next
 

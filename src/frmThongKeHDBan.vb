@@ -1145,7 +1145,7 @@ Public Class frmThongKeHDBan
             ' rounded to whole units. Lines of 33,333.4 and 66,666.7 sum to 100,000.1, round to
             ' 100,000 and pass against a header of 100,000. An invoice with no detail lines
             ' produces no group, so it is never flagged.
-            sqlA = "SELECT id, ROUND(SUM(tt), 0) AS TT FROM dbo.tbl_ctHDXuat GROUP BY id HAVING (id = " & rdA.GetValue(0) & ") AND (ROUND(SUM(tt), 0) <> " & rdA.GetValue(1) & ")"
+            sqlA = "SELECT id, ROUND(SUM(tt), 0) AS TT FROM dbo.tbl_ctHDXuat GROUP BY id HAVING (id = " & rdA.GetValue(0) & ") AND (ROUND(SUM(tt), 0) <> " & Replace(rdA.GetValue(1), ",", ".") & ")"
             Dim rds As SqlClient.SqlDataReader = nm.ExeCuteReader(sqlA)
             If rds.Read Then
                 If lblKiemTra.Text = "" Then

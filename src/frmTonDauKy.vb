@@ -305,12 +305,12 @@ Public Class frmTonDauKy
             reader = dtv.ExeCuteReader(s)
 
             If reader.Read = True Then
-                s = "update tbl_tonkho set dongia=" & Replace(dongia, ",", ".") & ", giatondau=" & Replace(dongia, ",", ".") & ", tondau=tondau+" & sl & ",tientondau=tientondau+" & Replace(ps, ",", ".") & ",toncuoi=toncuoi+" & sl & ", tientoncuoi=tientoncuoi+" & Replace(ps, ",", ".") & " where id=" & reader.GetValue(0)
+                s = "update tbl_tonkho set dongia=" & Replace(dongia, ",", ".") & ", giatondau=" & Replace(dongia, ",", ".") & ", tondau=tondau+" & Replace(sl, ",", ".") & ",tientondau=tientondau+" & Replace(ps, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(ps, ",", ".") & " where id=" & reader.GetValue(0)
                 reader.Close()
                 dtv.ExeCuteNonquery(s)
             Else
                 reader.Close()
-                s = "insert into tbl_tonkho values(" & Val(Strings.Left(dThang.Text, 2)) & "," & Val(Strings.Right(dThang.Text, 4)) & ",N'" & Replace(mamh, "'", "''") & "'," & Replace(dongia, ",", ".") & ",N'" & Replace(solo, "'", "''") & "',N'" & Replace(handung, "'", "''") & "'," & sl & "," & Replace(dongia, ",", ".") & "," & Replace(ps, ",", ".") & ",0,0,0,0," & sl & "," & Replace(dongia, ",", ".") & "," & Replace(ps, ",", ".") & ",0,0,0)"
+                s = "insert into tbl_tonkho values(" & Val(Strings.Left(dThang.Text, 2)) & "," & Val(Strings.Right(dThang.Text, 4)) & ",N'" & Replace(mamh, "'", "''") & "'," & Replace(dongia, ",", ".") & ",N'" & Replace(solo, "'", "''") & "',N'" & Replace(handung, "'", "''") & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(ps, ",", ".") & ",0,0,0,0," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(ps, ",", ".") & ",0,0,0)"
                 dtv.ExeCuteNonquery(s)
 
             End If
@@ -383,13 +383,13 @@ Public Class frmTonDauKy
             reader = dtv.ExeCuteReader(s)
 
             If reader.Read = True Then
-                s = "update tbl_tonkho set dongia=" & Replace(dongia, ",", ".") & ", giatondau=" & Replace(dongia, ",", ".") & ", tondau=tondau+" & sl & ",tientondau=tientondau+" & Replace(ps, ",", ".") & ",toncuoi=toncuoi+" & sl & ", tientoncuoi=tientoncuoi+" & Replace(ps, ",", ".") & " where id=" & reader.GetValue(0)
+                s = "update tbl_tonkho set dongia=" & Replace(dongia, ",", ".") & ", giatondau=" & Replace(dongia, ",", ".") & ", tondau=tondau+" & Replace(sl, ",", ".") & ",tientondau=tientondau+" & Replace(ps, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+" & Replace(ps, ",", ".") & " where id=" & reader.GetValue(0)
                 reader.Close()
                 dtv.ExeCuteNonquery(s)
 
             Else
                 reader.Close()
-                s = "insert into tbl_tonkho values(" & Val(Strings.Left(dThang.Text, 2)) & "," & Val(Strings.Right(dThang.Text, 4)) & ",N'" & Replace(mamh, "'", "''") & "'," & Replace(dongia, ",", ".") & ",N'" & Replace(solo, "'", "''") & "',N'" & Replace(handung, "'", "''") & "'," & sl & "," & Replace(dongia, ",", ".") & "," & Replace(ps, ",", ".") & ",0,0,0,0," & sl & "," & Replace(dongia, ",", ".") & "," & Replace(ps, ",", ".") & ",0,0,0)"
+                s = "insert into tbl_tonkho values(" & Val(Strings.Left(dThang.Text, 2)) & "," & Val(Strings.Right(dThang.Text, 4)) & ",N'" & Replace(mamh, "'", "''") & "'," & Replace(dongia, ",", ".") & ",N'" & Replace(solo, "'", "''") & "',N'" & Replace(handung, "'", "''") & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(ps, ",", ".") & ",0,0,0,0," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(ps, ",", ".") & ",0,0,0)"
                 dtv.ExeCuteNonquery(s)
             End If
 

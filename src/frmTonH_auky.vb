@@ -442,9 +442,9 @@ Public Class frmTonHĐauky
             If dta.Read = True Then
                 'tồn này đúng nhưng chưa có tồn của tháng trước tạo ra nên k cập nhật đc tồn cuối
                 sql = "update tbl_tonkhohd set dongia=" & Replace(giaton, ",", ".") & ", giatondau=" & Replace(giaton, ",", ".") & _
-                    ", tondau=tondau+" & soluong & _
+                    ", tondau=tondau+" & Replace(soluong, ",", ".") & _
                     ",tientondau=tientondau+" & Replace(thanhtien, ",", ".") & _
-                    ",toncuoi=toncuoi+" & soluong & _
+                    ",toncuoi=toncuoi+" & Replace(soluong, ",", ".") & _
                     ", tientoncuoi=tientoncuoi+" & Replace(thanhtien, ",", ".") & " where id=" & dta.GetValue(0)
                 dta.Close()
                 myds.ExeCuteNonquery(sql)
@@ -453,7 +453,7 @@ Public Class frmTonHĐauky
                 ' The VALUES list is positional, so its 17 values must follow the column order of
                 ' tbl_tonkhohd. Replace(…, ",", ".") turns a decimal comma from the current
                 ' culture into the dot that SQL numeric literals need.
-                sql = "insert into tbl_tonkhohd values(" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & "," & Val(Microsoft.VisualBasic.Right(dThang.Text, 4)) & ",N'" & Replace(mamh, "'", "''") & "'," & Replace(giaton, ",", ".") & "," & soluong & "," & Replace(giaton, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0,0,0," & soluong & "," & Replace(giaton, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0,0)"
+                sql = "insert into tbl_tonkhohd values(" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & "," & Val(Microsoft.VisualBasic.Right(dThang.Text, 4)) & ",N'" & Replace(mamh, "'", "''") & "'," & Replace(giaton, ",", ".") & "," & Replace(soluong, ",", ".") & "," & Replace(giaton, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0,0,0," & Replace(soluong, ",", ".") & "," & Replace(giaton, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0,0)"
                 myds.ExeCuteNonquery(sql)
             End If
         Next
@@ -528,15 +528,15 @@ Public Class frmTonHĐauky
             If dta.Read = True Then
                 'tồn này đúng nhưng chưa có tồn của tháng trước tạo ra nên k cập nhật đc tồn cuối
                 sql = "update tbl_tonkhohd set dongia=" & Replace(giaton, ",", ".") & ", giatondau=" & Replace(giaton, ",", ".") & _
-                    ", tondau=tondau+" & soluong & _
+                    ", tondau=tondau+" & Replace(soluong, ",", ".") & _
                     ",tientondau=tientondau+" & Replace(thanhtien, ",", ".") & _
-                    ",toncuoi=toncuoi+" & soluong & _
+                    ",toncuoi=toncuoi+" & Replace(soluong, ",", ".") & _
                     ", tientoncuoi=tientoncuoi+" & Replace(thanhtien, ",", ".") & " where id=" & dta.GetValue(0)
                 dta.Close()
                 myds.ExeCuteNonquery(sql)
             Else
                 dta.Close()
-                sql = "insert into tbl_tonkhohd values(" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & "," & Val(Microsoft.VisualBasic.Right(dThang.Text, 4)) & ",N'" & Replace(mamh, "'", "''") & "'," & Replace(giaton, ",", ".") & "," & soluong & "," & Replace(giaton, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0,0,0," & soluong & "," & Replace(giaton, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0,0)"
+                sql = "insert into tbl_tonkhohd values(" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & "," & Val(Microsoft.VisualBasic.Right(dThang.Text, 4)) & ",N'" & Replace(mamh, "'", "''") & "'," & Replace(giaton, ",", ".") & "," & Replace(soluong, ",", ".") & "," & Replace(giaton, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0,0,0," & Replace(soluong, ",", ".") & "," & Replace(giaton, ",", ".") & "," & Replace(thanhtien, ",", ".") & ",0,0,0)"
                 myds.ExeCuteNonquery(sql)
             End If
         Next
