@@ -80,7 +80,7 @@ Partial Public Class frmPhieuNhapTra
         strcapnhatcu = "Số phiếu: " & "" & txtSoPhieu.Text & "" & _
                     "; ngày lập: " & dNgayLap.Text & _
                      "; Mã KH: " & txtMaKH.Text & _
-                     "; Tổng tiền: " & Replace(tsd, ",", ".") & _
+                     "; Tổng tiền: " & Replace(tiennos, ",", ".") & _
                     "; Tháng: " & dNgayLap.DateTime.Month & _
                     "; Năm: " & dNgayLap.DateTime.Year & _
                      " ["
@@ -140,7 +140,7 @@ Partial Public Class frmPhieuNhapTra
             Dim objctt As SqlClient.SqlDataReader
             ' Comma decimals are turned into dots so the numbers form valid SQL literals, for
             ' example 10,5 becomes 10.5. Single quotes are doubled inside text values.
-            sql = "select toncuoi+xuattam-choxuat from tbl_tonkho where mamh=N'" & Replace(mamhct, "'", "''") & "' and solo=N'" & Replace(solocts, "'", "''") & "' and handung=N'" & Replace(handct, "'", "''") & "' and giavon=" & Replace(giact, ",", ".") & " and dongia=" & Replace(spct, ",", ".") & " and thang=" & thang & " and nam=" & nam & " and toncuoi+xuattam-choxuat<" & sl
+            sql = "select toncuoi+xuattam-choxuat from tbl_tonkho where mamh=N'" & Replace(mamhct, "'", "''") & "' and solo=N'" & Replace(solocts, "'", "''") & "' and handung=N'" & Replace(handct, "'", "''") & "' and giavon=" & Replace(giact, ",", ".") & " and dongia=" & Replace(spct, ",", ".") & " and thang=" & thang & " and nam=" & nam & " and toncuoi+xuattam-choxuat<" & Replace(sl, ",", ".")
             objctt = ck.ExeCuteReader(sql)
             If objctt.Read = True Then
                 MsgBox("Mặt hàng: " & tenmh & "[" & mamhct & "] trong phiếu nhập trả này đã có xuất rồi, tồn cuổi chỉ còn:[" & objctt.GetValue(0) & "]" & vbCr & "Không thể sửa/xóa hóa đơn này được")
@@ -194,7 +194,7 @@ Partial Public Class frmPhieuNhapTra
             tttemp = CDbl(ob.GetValue(6))
             giatemp = dgiatemp + cptemp
 
-            sql = "update tbl_tonkho set nhap=nhap-" & sltemp & ",tiennhap=tiennhap-" & Replace(tttemp, ",", ".") & ", toncuoi=toncuoi-" & sltemp & ", tientoncuoi=tientoncuoi-" & Replace(tttemp, ",", ".") & " where mamh=N'" & Replace(mamhtemp, "'", "''") & "' and giavon=" & Replace(giatemp, ",", ".") & " and dongia=" & Replace(dgiatemp, ",", ".") & " and solo=N'" & Replace(solotemp, "'", "''") & "' and handung=N'" & Replace(handtemp, "'", "''") & "' and thang=" & thang & " and nam=" & nam
+            sql = "update tbl_tonkho set nhap=nhap-" & Replace(sltemp, ",", ".") & ",tiennhap=tiennhap-" & Replace(tttemp, ",", ".") & ", toncuoi=toncuoi-" & Replace(sltemp, ",", ".") & ", tientoncuoi=tientoncuoi-" & Replace(tttemp, ",", ".") & " where mamh=N'" & Replace(mamhtemp, "'", "''") & "' and giavon=" & Replace(giatemp, ",", ".") & " and dongia=" & Replace(dgiatemp, ",", ".") & " and solo=N'" & Replace(solotemp, "'", "''") & "' and handung=N'" & Replace(handtemp, "'", "''") & "' and thang=" & thang & " and nam=" & nam
             ocks.ExeCuteNonquery(sql)
 
         End While
