@@ -68,7 +68,7 @@ Partial Public Class frmPhieuNhapTra
                 Dim relationid As Integer
 
                 'Xác định giá trị cho biến strcapnhatcu
-                strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; ngày lập: " & dNgayLap.Text & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(thanhtien, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & " ["
+                strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; ngày lập: " & dNgayLap.Text & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(tiennos, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & " ["
 
                 Dim ngaysua As String
                 Dim ngay, dvt_moi, thang_moi As String
@@ -105,7 +105,7 @@ Partial Public Class frmPhieuNhapTra
                 ' The log row is written before anything is deleted, so strcapnhatcu still lists
                 ' the lines shown in GridView2. Single quotes in the account name and the text are
                 ' doubled. The new-value column is always empty for a delete.
-                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy hh:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Xoá phiếu nhập trả',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & strcapnhatmoi & "')"
+                sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Xoá phiếu nhập trả',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & strcapnhatmoi & "')"
                 data.ExeCuteNonquery(sql)
 
                 'xóa chi tiết phiếu nhập trả
