@@ -127,7 +127,7 @@ Partial Public Class frmPhieuNhapTra
                             txtMaMH.Text = dr.GetString(0)
                             txtTenMH.Text = dr.GetString(1)
                             txtDVT.Text = dr.GetString(2)
-                            txtDonGia.EditValue = dr.GetString(3)
+                            txtDonGia.EditValue = dr.GetValue(3)
                             ts_chiphi = dr.GetValue(4)
                             dr.Close()
                             If ts_nhapgia = 1 Then
@@ -291,10 +291,10 @@ Partial Public Class frmPhieuNhapTra
                 End If
             End If
             ' Quantity and unit price must both be greater than zero before a line is added.
-            If txtSL.Text <= 0 Then
+            If Val(txtSL.EditValue) <= 0 Then
                 MsgBox("Số lượng không hợp lệ")
                 txtSL.Focus()
-            ElseIf txtDonGia.Text <= 0 Then
+            ElseIf Val(txtDonGia.EditValue) <= 0 Then
                 MsgBox("Đơn giá không hợp lệ")
                 txtDonGia.Focus()
             Else
@@ -355,12 +355,12 @@ Partial Public Class frmPhieuNhapTra
                         Exit Sub
                     End If
                 End If
-                If txtSL.Text <= 0 Then
+                If Val(txtSL.EditValue) <= 0 Then
                     MsgBox("Số lượng không hợp lệ")
                     txtSL.Focus()
                     Exit Sub
                 End If
-                If txtDonGia.Text <= 0 Then
+                If Val(txtDonGia.EditValue) <= 0 Then
                     MsgBox("Đơn giá không hợp lệ")
                     txtDonGia.Focus()
                     Exit Sub
