@@ -39,8 +39,8 @@ Partial Public Class frmPhieuNhapTra
         ' If no customer row matches, the labels print with their captions only.
         If rd.Read Then
             rpdh.lblDonViTra.Text = "Đơn vị trả: " & rd.GetString(0)
-            rpdh.lblDiaChiTra.Text = "Địa chỉ: " & rd.GetString(1)
-            rpdh.lblDienThoaiTra.Text = "Điện thoại: " & rd.GetString(2)
+            rpdh.lblDiaChiTra.Text = "Địa chỉ: " & If(rd.IsDBNull(1), "", rd.GetString(1))
+            rpdh.lblDienThoaiTra.Text = "Điện thoại: " & If(rd.IsDBNull(2), "", rd.GetString(2))
         Else
             rpdh.lblDonViTra.Text = "Đơn vị trả: "
             rpdh.lblDiaChiTra.Text = "Địa chỉ: "
@@ -114,7 +114,7 @@ Partial Public Class frmPhieuNhapTra
         Dim rd As SqlDataReader = lcls.ExeCuteReader(strsql)
         If rd.Read Then
             rpdh.lblDonViTra.Text = "Đơn vị trả: " & rd.GetString(0)
-            rpdh.lblDiaChiTra.Text = "Địa chỉ: " & rd.GetString(1)
+            rpdh.lblDiaChiTra.Text = "Địa chỉ: " & If(rd.IsDBNull(1), "", rd.GetString(1))
         Else
             rpdh.lblDonViTra.Text = "Đơn vị trả: "
             rpdh.lblDiaChiTra.Text = "Địa chỉ: "
