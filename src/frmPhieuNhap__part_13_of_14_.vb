@@ -32,13 +32,13 @@ Partial Public Class frmPhieuNhap
                 Exit Sub
             End If
         End If
-        If txtSL.Text <= 0 Then
+        If Val(txtSL.EditValue) <= 0 Then
             MsgBox("Số lượng không hợp lệ")
             txtSL.Focus()
             Exit Sub
         End If
         If chkKM.Checked = False Then
-            If txtDonGia.Text <= 0 Then
+            If Val(txtDonGia.EditValue) <= 0 Then
                 MsgBox("Đơn giá không hợp lệ")
                 txtDonGia.Focus()
                 Exit Sub
@@ -108,13 +108,13 @@ Partial Public Class frmPhieuNhap
                     Exit Sub
                 End If
             End If
-            If txtSL.Text <= 0 Then
+            If Val(txtSL.EditValue) <= 0 Then
                 MsgBox("Số lượng không hợp lệ")
                 txtSL.Focus()
                 Exit Sub
             End If
             If chkKM.Checked = False Then
-                If txtDonGia.Text <= 0 Then
+                If Val(txtDonGia.EditValue) <= 0 Then
                     MsgBox("Đơn giá không hợp lệ")
                     txtDonGia.Focus()
                     Exit Sub
