@@ -20,6 +20,7 @@ Partial Public Class frmPhieuThu
         nhanflash = "Đang nạp dữ liệu..."
         frmFlash.Show()
         Application.DoEvents()
+        Try
 
         Dim sql1 As String
 
@@ -40,6 +41,7 @@ Partial Public Class frmPhieuThu
         ' Built month first with two-digit day and month, so day 5 of month 3 becomes "03/05/"
         ' followed by the year.
         Dim tungayTK As String = thangxuatbd & "/" & ngayxuatbd & "/" & dTuThang.DateTime.Year
+        If dTuThang.Text = "" Then tungayTK = System.Data.SqlTypes.SqlDateTime.MinValue.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
 
         Dim ngayxuatkt, thangxuatkt As String
         If dDenThang.DateTime.Day < 10 Then
@@ -53,6 +55,7 @@ Partial Public Class frmPhieuThu
             thangxuatkt = dDenThang.DateTime.Month
         End If
         Dim denngayTK As String = thangxuatkt & "/" & ngayxuatkt & "/" & dDenThang.DateTime.Year
+        If dDenThang.Text = "" Then denngayTK = System.Data.SqlTypes.SqlDateTime.MaxValue.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
 
         sort = ts_kieusort
 
@@ -208,8 +211,10 @@ Partial Public Class frmPhieuThu
         ' This runs in both branches, after the fields have been filled.
         LoadPhieuXuat()
 
+        Finally
         frmFlash.Close()
         Application.DoEvents()
+        End Try
     End Sub
 
 End Class
