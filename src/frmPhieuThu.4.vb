@@ -286,10 +286,10 @@ Partial Public Class frmPhieuThu
             sql = "update tbl_soquytienmat set thu=thu+" & soTien & ", cuoiky=cuoiky+" & soTien & " where stt=" & sttsoquy_ct_sq
             clsdl.ExeCuteNonquery(sql)
             'cap nhat chi tiet soquy
-            sql = "select thu from tbl_ctsoquy where CONVERT (VARCHAR(10), ngayps, 101)='" & strngayhachtoan & "'"
+            sql = "select thu from tbl_ctsoquy where CONVERT (VARCHAR(10), ngayps, 101)='" & strngayhachtoan & "' and stt=" & sttsoquy_ct_sq
             rd = clsdl.ExeCuteReader(sql)
             If (rd.Read) Then
-                sql = "update tbl_ctsoquy set thu=thu+" & soTien & " where CONVERT (VARCHAR(10), ngayps, 101)='" & strngayhachtoan & "'"
+                sql = "update tbl_ctsoquy set thu=thu+" & soTien & " where CONVERT (VARCHAR(10), ngayps, 101)='" & strngayhachtoan & "' and stt=" & sttsoquy_ct_sq
                 rd.Close()
                 clsdl.ExeCuteNonquery(sql)
             Else

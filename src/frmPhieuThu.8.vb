@@ -121,8 +121,10 @@ Partial Public Class frmPhieuThu
                 MsgBox("Cảnh báo nếu xóa phiếu thu này thì sổ quỹ tháng " & ts & " năm " & ns & " sẽ âm")
             End If
             dt.Close()
-            ' Detail rows are matched by date alone, not by receipt number.
-            sSQL = "update tbl_ctsoquy set thu=thu-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & Td & "'"
+            ' Detail rows are matched by date and by the receipt's own book (tiengui, ts, ns), not by
+            ' receipt number.
+            sSQL = "update tbl_ctsoquy set thu=thu-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & Td & "'" _
+                & " and stt in (select stt from tbl_soquytienmat where tiengui=" & tienguis & " and thang=" & ts & " and nam=" & ns & ")"
             p.ExeCuteNonquery(sSQL)
             sSQL = "update tbl_soquytienmat set thu=thu-" & Replace(tiennos, ",", ".") & ",cuoiky=cuoiky-" & Replace(tiennos, ",", ".") & " where tiengui=" & tienguis & " and thang=" & ts & " and nam=" & ns
             p.ExeCuteNonquery(sSQL)
