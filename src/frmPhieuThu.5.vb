@@ -17,36 +17,37 @@ Partial Public Class frmPhieuThu
     Public Function ngaythaotac() As String
         Dim namhienhanh, thanghienhanh, dudoana, ngayhienhanh As String
         Dim dodoiketquarasangchuoi As String
-        If DateTime.Now.Day < 10 Then
-            ngayhienhanh = "0" & CStr(DateTime.Now.Day)
+        Dim thoidiemhienhanh As DateTime = DateTime.Now
+        If thoidiemhienhanh.Day < 10 Then
+            ngayhienhanh = "0" & CStr(thoidiemhienhanh.Day)
         Else
-            ngayhienhanh = CStr(DateTime.Now.Day)
+            ngayhienhanh = CStr(thoidiemhienhanh.Day)
         End If
 
-        If DateTime.Now.Month < 10 Then
-            thanghienhanh = "0" & CStr(DateTime.Now.Month)
+        If thoidiemhienhanh.Month < 10 Then
+            thanghienhanh = "0" & CStr(thoidiemhienhanh.Month)
         Else
-            thanghienhanh = CStr(DateTime.Now.Month)
+            thanghienhanh = CStr(thoidiemhienhanh.Month)
         End If
-        namhienhanh = CStr(DateTime.Now.Year)
+        namhienhanh = CStr(thoidiemhienhanh.Year)
         ' Month comes before day, so anything reading this text back must parse it as
         ' month/day/year.
         dudoana = thanghienhanh & "/" & ngayhienhanh & "/" & namhienhanh
         ' Hour runs 0–23 with no AM/PM marker.
-        If DateTime.Now.Hour < 10 Then
-            dodoiketquarasangchuoi = dudoana + " 0" + CStr(DateTime.Now.Hour)
+        If thoidiemhienhanh.Hour < 10 Then
+            dodoiketquarasangchuoi = dudoana + " 0" + CStr(thoidiemhienhanh.Hour)
         Else
-            dodoiketquarasangchuoi = dudoana + " " + CStr(DateTime.Now.Hour)
+            dodoiketquarasangchuoi = dudoana + " " + CStr(thoidiemhienhanh.Hour)
         End If
-        If DateTime.Now.Minute < 10 Then
-            dodoiketquarasangchuoi = dodoiketquarasangchuoi + ":0" + CStr(DateTime.Now.Minute)
+        If thoidiemhienhanh.Minute < 10 Then
+            dodoiketquarasangchuoi = dodoiketquarasangchuoi + ":0" + CStr(thoidiemhienhanh.Minute)
         Else
-            dodoiketquarasangchuoi = dodoiketquarasangchuoi + ":" + CStr(DateTime.Now.Minute)
+            dodoiketquarasangchuoi = dodoiketquarasangchuoi + ":" + CStr(thoidiemhienhanh.Minute)
         End If
-        If DateTime.Now.Second < 10 Then
-            dodoiketquarasangchuoi = dodoiketquarasangchuoi + ":0" + CStr(DateTime.Now.Second)
+        If thoidiemhienhanh.Second < 10 Then
+            dodoiketquarasangchuoi = dodoiketquarasangchuoi + ":0" + CStr(thoidiemhienhanh.Second)
         Else
-            dodoiketquarasangchuoi = dodoiketquarasangchuoi + ":" + CStr(DateTime.Now.Second)
+            dodoiketquarasangchuoi = dodoiketquarasangchuoi + ":" + CStr(thoidiemhienhanh.Second)
         End If
         Return dodoiketquarasangchuoi
     End Function
