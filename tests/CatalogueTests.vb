@@ -309,6 +309,29 @@ Public Class CatalogueTests
         End Try
     End Sub
 
+    ' Import with Yes (replace) whose first row is refused for a blank required cell leaves the suppliers
+    ' and the customers in place.
+    <Fact> Public Sub ImportWithReplaceKeepsTheTableWhenTheFirstRowIsRefused()
+        Exec("insert into tbl_nhacungcap(mancc,tenncc,diachi) values(N'C-NR1',N'C nhà cung cấp giữ',N'C địa chỉ')")
+        Exec("insert into tbl_khachhang(makh,tenkh,diachi) values(N'C-KR1',N'C khách giữ',N'C địa chỉ')")
+        Dim s = Support.Open(New frmNhaCungCap), k = Support.Open(New frmKhachHang)
+        For Each c In {New With {.Form = CType(s, Form), .Sheet = "Nha_cung_cap", .Table = "tbl_nhacungcap"},
+                       New With {.Form = CType(k, Form), .Sheet = "Khach_hang", .Table = "tbl_khachhang"}}
+            Dim before = Count("select count(*) from " & c.Table)
+            Dim path = ImportFile(c.Sheet, {New Object() {"C-RB1", "C dòng thiếu địa chỉ", Nothing}})
+            Try
+                Support.Messages.Clear()
+                Import(c.Form, path, DialogResult.Yes)
+                Assert.Contains("Dữ liệu cột 1, 2, 3, 11 trong file dữ liệu không thể rổng", Support.Messages)
+                Assert.Equal(before, Count("select count(*) from " & c.Table))
+            Finally
+                IO.File.Delete(path)
+            End Try
+        Next
+        Exec("delete from tbl_nhacungcap where mancc=N'C-NR1'")
+        Exec("delete from tbl_khachhang where makh=N'C-KR1'")
+    End Sub
+
     ' Mẫu chuẩn opens the Import.xlsx template beside the program on the form's sheet, through the Excel
     ' stand-in, and puts the user's culture back.
     <Fact> Public Sub TemplateOpensFromBesideTheProgram()

@@ -347,6 +347,65 @@ Public Class EInvoiceTests
         End Using
     End Sub
 
+    ' Issue 25: an add with the quantity box empty (as it is after each line) shows the message instead of throwing.
+    <Fact> Public Sub AddWithAnEmptyQuantityShowsTheInvalidQuantityMessage()
+        Dim f = OpenForm()
+        f.cmdMoi.PerformClick()
+        f.txtMaKH.Text = "EKH1"
+        Leave(f.txtMaKH)
+        f.txtMaMH.Text = "EMH1"
+        Leave(f.txtMaMH)
+        f.txtSL.Text = ""
+        f.txtDonGia.EditValue = 100000
+        Support.Messages.Clear()
+        f.cmdAdd.PerformClick()
+        Assert.Equal({"Số lượng không hợp lệ"}, Support.Messages.ToArray())
+        Assert.Equal(0, f.GridView2.RowCount)
+        Assert.Equal(0.0, Num("select choxuat from tbl_tonkhohd where mamh=N'EMH1'"))
+        f.cmdBoQua.PerformClick()
+    End Sub
+
+    ' Issue 25: a customer name with an ampersand is escaped in the published XML, so the invoice is issued.
+    <Fact> Public Sub CustomerNameWithAnAmpersandIsPublished()
+        Exec("delete from tbl_khachhang where makh=N'EKH2'")
+        Exec("insert into tbl_khachhang (makh, tenkh, diachi, dienthoai, mst, stk, nganhang) values (N'EKH2', N'Công ty A & B', N'Số 2 phố E', N'0911000002', N'0100000002', N'1200002', N'Ngân hàng E')")
+        Dim f = OpenForm()
+        f.cmdMoi.PerformClick()
+        f.txtVat.Text = "10"
+        f.cobHTTT.Text = "Tiền mặt"
+        f.txtNguoiMua.Text = "Nguyễn Văn E"
+        f.txtMaKH.Text = "EKH2"
+        Leave(f.txtMaKH)
+        AddLine(f, "EMH1", 2, 100000)
+        Dim id = CInt(f.txtID.Text)
+        Support.Messages.Clear()
+        f.cmdLuu.PerformClick()
+        Assert.Contains("Lưu thành công", Support.Messages)
+        Assert.Equal(1.0, Num("select phathanh from tbl_hoadondientu where id=" & id))
+        Assert.Contains("Công ty A &amp; B", PortalPage(f.txtSoHD.Text))
+    End Sub
+
+    ' Issue 25: when deleting a paid invoice, the payment is undone at the service but the cancel fails; the stored
+    ' invoice then says unpaid as the service does, and a later delete goes through.
+    <Fact> Public Sub DeleteWhoseCancelFailsLeavesTheInvoiceUnpaidAsTheServiceHasIt()
+        Dim f = OpenForm()
+        Dim id = CreateInvoice(f)
+        Dim sohd = f.txtSoHD.Text
+        Assert.Equal(1.0, Num("select thanhtoan from tbl_hoadondientu where id=" & id))
+        ts_servicepublish = "http://127.0.0.1:9/publishservice.asmx"
+        Support.Messages.Clear()
+        f.cmdXoa.PerformClick()
+        Assert.Contains(Support.Messages, Function(m) m.StartsWith("Huỷ phát hành không thành công"))
+        Assert.Contains("chưa thanh toán", PortalPage(sohd))
+        Assert.Equal({1.0, 0.0, 0.0}, {Num("select phathanh from tbl_hoadondientu where id=" & id), Num("select thanhtoan from tbl_hoadondientu where id=" & id), Num("select xoa from tbl_hoadondientu where id=" & id)})
+        ts_servicepublish = "http://127.0.0.1:8090/publishservice.asmx"
+        Support.Messages.Clear()
+        f.cmdXoa.PerformClick()
+        Assert.DoesNotContain(Support.Messages, Function(m) m.StartsWith("Huỷ"))
+        Assert.Equal(1.0, Num("select xoa from tbl_hoadondientu where id=" & id))
+        Assert.Contains("ĐÃ BỊ HỦY", PortalPage(sohd))
+    End Sub
+
     <Fact> Public Sub InvoiceNumbersArePaddedToSevenDigits()
         Using f As New frmHoaDonDienTu
             Assert.Equal({"0000005", "0000042", "0000123", "1234567"}, {f.Ghepsohoadon(5), f.Ghepsohoadon(42), f.Ghepsohoadon(123), f.Ghepsohoadon(1234567)})

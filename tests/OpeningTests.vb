@@ -201,6 +201,54 @@ Public Class OpeningTests
         End Try
     End Sub
 
+    ' Issue 25: an entry made in one month and saved on viewing another month goes into the month it was
+    ' entered in; the month picked is loaded afterwards and keeps nothing of it.
+    <Fact> Public Sub CustomerDebtEnteredBeforePickingAnotherMonthIsSavedInItsOwnMonth()
+        Dim f = Support.Open(New frmNoKhachHangDauKy)
+        Try
+            f.dThang.Text = "08/" & Nam
+            f.cmdXem.PerformClick()
+            EnterCode(f.txtMaKH, "OKHA", f.txtTienNo)
+            f.txtTienNo.Text = "370000"
+            f.cmdAdd.PerformClick()
+            f.dThang.Text = "09/" & Nam
+            Support.AnswerBoxes(DialogResult.Yes)
+            f.cmdXem.PerformClick()
+            Assert.Equal(370000.0, Num("select dauky from tbl_congnoban where makh='OKHA' and thang=8 and nam=" & Nam))
+            Assert.Equal(0.0, Num("select count(*) from tbl_congnoban where makh='OKHA' and thang=9 and nam=" & Nam))
+            Assert.Equal("09/" & Nam, f.dThang.Text)
+            Assert.Equal(0, f.GridView1.RowCount)
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
+    ' Issue 25: saving while the grid is filtered keeps the opening debt of the suppliers the filter hides.
+    <Fact> Public Sub SavingAFilteredSupplierDebtGridKeepsTheHiddenSuppliers()
+        Exec("delete from tbl_nhacungcap where mancc = @p0", "ONCCB")
+        Exec("insert into tbl_nhacungcap (mancc, tenncc, diachi, dienthoai) values (@p0, @p1, @p2, @p3)", "ONCCB", "Nhà cung cấp O hai", "Số 3 phố O", "0903")
+        Dim f = Support.Open(New frmNoNhaCungCapDauKy)
+        Try
+            f.dThang.Text = "07/" & Nam
+            f.cmdXem.PerformClick()
+            EnterCode(f.txtMaNCC, "ONCCA", f.txtTienNo)
+            f.txtTienNo.Text = "110000"
+            f.cmdAdd.PerformClick()
+            EnterCode(f.txtMaNCC, "ONCCB", f.txtTienNo)
+            f.txtTienNo.Text = "220000"
+            f.cmdAdd.PerformClick()
+            f.cmdLuu.PerformClick()
+            f.GridView1.ActiveFilterString = "[Mã NCC] = 'ONCCA'"
+            f.cmdLuu.PerformClick()
+            Assert.Equal(110000.0, Num("select dauky from tbl_congnomua where mancc='ONCCA' and thang=7 and nam=" & Nam))
+            Assert.Equal(220000.0, Num("select dauky from tbl_congnomua where mancc='ONCCB' and thang=7 and nam=" & Nam))
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
     <Fact> Public Sub OpeningStockIsImportedFromTheTemplateIntoTheGrid()
         Dim path = Workbook("Ton_dau", {New Object() {"OMHB", "Hàng O thứ hai", "Cái", "L7", "12/31/2030", 7, 5000, 35000},
                                         New Object() {"OMHA", "Hàng O thứ nhất", "Hộp", "L8", "", 2, 12000, 24000}})

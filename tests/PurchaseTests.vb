@@ -216,6 +216,53 @@ Public Class PurchaseTests
         End Try
     End Sub
 
+    ' Cash and bank payments of one day keep to their own cash book rows: the month's first payment opens its
+    ' book at minus the amount, a later bank payment leaves the cash day row alone, and so does its edit.
+    <Fact> Public Sub CashAndBankPaymentsOfOneDayKeepToTheirOwnCashBookRows()
+        Dim saved = {ts_rangbuottienmat, ts_trunotheophieu}
+        ts_rangbuottienmat = 0 : ts_trunotheophieu = 0
+        Try
+            Dim ngay = New Date(2021, 3, 15)
+            Dim f = Open(Of frmPhieuChi)()
+            Dim pay = Function(tien As Double, tiengui As Boolean) As String
+                          Click(f.cmdMoi)
+                          f.dNgayLap.EditValue = ngay
+                          f.txtMaNCC.Text = "PNCC2"
+                          Leave(f.txtMaNCC)
+                          f.chkChiKhac.Checked = True
+                          f.chkTiengui.Checked = tiengui
+                          f.txtNoiDung.Text = "Chi P ngày 15/03"
+                          f.txtSoTien.EditValue = tien
+                          Dim so = f.txtSoPhieu.Text
+                          Click(f.cmdLuu)
+                          Return so
+                      End Function
+            Dim book = Function(tiengui As Integer) Num("select cuoiky from tbl_soquytienmat where tiengui=" & tiengui & " and thang=3 and nam=2021")
+            Dim day = Function(tiengui As Integer) Num("select coalesce(sum(c.chi), 0) from tbl_ctsoquy c inner join tbl_soquytienmat s on s.stt=c.stt where s.tiengui=" & tiengui & " and s.thang=3 and s.nam=2021")
+            pay(100000, False)
+            Assert.Equal(-100000.0, book(0))
+            pay(30000, True)
+            Dim sopc = pay(20000, True)
+            Assert.Equal(-50000.0, book(1))
+            Assert.Equal(100000.0, day(0))
+            Assert.Equal(50000.0, day(1))
+
+            f.chkThang.Checked = False
+            f.dTuThang.EditValue = ngay : f.dDenThang.EditValue = ngay
+            Click(f.cmdXem)
+            PickRow(f.GridView1, "Số phiếu", sopc)
+            Click(f.cmdSua)
+            f.txtSoTien.EditValue = 25000
+            Click(f.cmdLuu)
+            Assert.Contains("Sửa thành công", Support.Messages)
+            Assert.Equal(-55000.0, book(1))
+            Assert.Equal(100000.0, day(0))
+            Assert.Equal(55000.0, day(1))
+        Finally
+            ts_rangbuottienmat = saved(0) : ts_trunotheophieu = saved(1)
+        End Try
+    End Sub
+
     ' The supplier debt list for the month shows a credit receipt's debt; it prints, and its detail prints
     ' (overall and per receipt); a movement opens frmChitietCongNoMua, which reprints the receipt and an invoice.
     <Fact> Public Sub SupplierDebtListsAndDetailsAMonthsCreditPurchases()
@@ -275,6 +322,25 @@ Public Class PurchaseTests
         Assert.Contains("|600|Tiền thuế GTGT:|", invoice)
     End Sub
 
+    ' Issue 25: a supplier debt above the integer range (3 billion) is listed for a day range, and the
+    ' supplier's ledger carries it on, instead of the list or the ledger failing on the amount.
+    <Fact> Public Sub SupplierDebtOfADayRangeListsAndDetailsADebtAboveTwoBillion()
+        Exec("insert into tbl_nhacungcap (mancc, tenncc) values (N'PNCC6', N'Nhà cung cấp P6')")
+        Exec("insert into tbl_congnomua values(@p0, @p1, N'PNCC6', 3000000000, 250000, 0, 3000250000, 8906)", Now.Month, Now.Year)
+        Exec("insert into tbl_ctcnmua values(@p0, @p1, @p2, 250000, 0, N'PNCC6', 8906)", Now.Month, Now.Year, Now.Date)
+        Exec("insert into tbl_hoadonnhap (id, sohd, ngayhd, ngaynhap, mancc, httt, manv, tiencov) values (8906, N'P0008906', getdate(), getdate(), N'PNCC6', N'Công nợ', N'PNV1', 250000)")
+        Dim f = Open(Of frmNoNhaCungCap)()
+        f.cobLoai.Text = "Ngày"
+        f.dTungay.EditValue = Now : f.dDenngay.EditValue = Now
+        Click(f.cmdXem)
+        Dim h = Enumerable.Range(0, f.GridView1.RowCount).First(Function(r) "" & f.GridView1.GetRowCellValue(r, "Mã NCC") = "PNCC6")
+        Assert.Equal(3000000000.0, CDbl(f.GridView1.GetRowCellValue(h, "Đầu kỳ")))
+        Assert.Equal(3000250000.0, CDbl(f.GridView1.GetRowCellValue(h, "Cuối kỳ")))
+        PickRow(f.GridView1, "Mã NCC", "PNCC6")
+        Assert.Equal(1, f.GridView3.RowCount)
+        Assert.Equal(3000250000.0, CDbl(f.GridView3.GetRowCellValue(0, "Dư cuối")))
+    End Sub
+
     ' Customer returns: nothing in the program opens frmPhieuNhapTra, so it is opened directly; a return puts
     ' the goods back into stock and prints.
     <Fact> Public Sub CustomerReturnPutsGoodsBackIntoStock()
@@ -301,6 +367,23 @@ Public Class PurchaseTests
         Assert.Equal(1, ShownReport(Of rpPhieuNhapTra)().DisplayableRowCount)
         f.cmdInA5.PerformClick()
         Assert.Equal(1, ShownReport(Of rpPhieuNhapTraA5)().DisplayableRowCount)
+    End Sub
+
+    ' A customer return line with the quantity box left empty (as the previous line's add leaves it) is
+    ' refused with the form's message; nothing is added.
+    <Fact> Public Sub CustomerReturnLineWithAnEmptyQuantityIsRefused()
+        Dim f = Support.Open(New frmPhieuNhapTra)
+        Click(f.cmdMoi)
+        f.txtMaKH.Text = "PKH1"
+        Leave(f.txtMaKH)
+        f.txtMaMH.Text = "PMH6"
+        Leave(f.txtMaMH)
+        f.txtSL.Text = ""
+        f.txtDonGia.EditValue = 6000
+        Click(f.cmdAdd)
+        Assert.Equal("Số lượng không hợp lệ", Support.Messages.Last())
+        Assert.Equal(0, f.GridView2.RowCount)
+        Click(f.cmdBoQua)
     End Sub
 
     ' A goods receipt is refused while a required field is empty: a line without its lot when lots are
@@ -397,6 +480,118 @@ Public Class PurchaseTests
         Finally
             ts_dangnhap = saved(0) : ts_duyetphieu = saved(1) : ts_pathlogo = savedLogo
         End Try
+    End Sub
+
+    ' ---------- Edits of purchase invoices and goods receipts, and empty line quantities ----------
+
+    Private Shared seededEdits As Boolean
+
+    ' The suppliers PNCC6 to PNCC8 and items PMH8 to PMH10 of the cases below, used by no other case.
+    Private Shared Sub SeedEdits()
+        If seededEdits Then Return
+        For i = 6 To 8
+            Exec("insert into tbl_nhacungcap (mancc, tenncc) values (N'PNCC" & i & "', N'Nhà cung cấp P" & i & "')")
+            Exec("insert into tbl_mathang (mamh, tenmh, dvt, giamuavao, giabanra) values (N'PMH" & (i + 2) & "', N'Hàng P" & (i + 2) & "', N'Hộp', 1000, 1500)")
+        Next
+        seededEdits = True
+    End Sub
+
+    ' Makes a purchase invoice of one line at 1,000 without VAT through the form, listed by its import
+    ' date (today), and returns its id.
+    Private Shared Function NewInvoice(f As frmHoaDonNhap, mancc As String, httt As String, mamh As String, sl As Double, ngayhd As Date) As Integer
+        Click(f.cmdMoi)
+        f.chkTheoNgayNhap.Checked = True
+        f.txtKyHieuHD.Text = "PE/26"
+        f.txtMaNCC.Text = mancc
+        f.cobHTTT.Text = httt
+        f.txtVat.Text = "0"
+        f.dNgayHD.EditValue = ngayhd
+        f.txtMaMH.Text = mamh
+        Leave(f.txtMaMH)
+        f.txtSL.EditValue = sl
+        Click(f.cmdAdd)
+        Dim id = CInt(f.txtID.Text)
+        Click(f.cmdLuu)
+        Assert.Contains("Lưu thành công", Support.Messages)
+        PickRow(f.GridView1, "ID", id)
+        Return id
+    End Function
+
+    ' Moving an invoice's import date to another month while editing is refused: nothing is saved, the
+    ' invoice and its stock stay in their month.
+    <Fact> Public Sub PurchaseInvoiceEditRefusesAnotherImportMonth()
+        SeedEdits()
+        Dim f = Open(Of frmHoaDonNhap)()
+        Dim id = NewInvoice(f, "PNCC6", "Tiền mặt", "PMH8", 4, Today)
+        Click(f.cmdSua)
+        f.dNgayNhap.Focus()
+        f.dNgayNhap.EditValue = Today.AddMonths(-1)
+        Click(f.cmdLuu)
+        Assert.Equal("Tháng hóa đơn không được đổi sang tháng khác khi mặt hàng trong hóa đơn đang tồn tại", Support.Messages.Last())
+        Assert.DoesNotContain("Sửa thành công", Support.Messages)
+        Click(f.cmdBoQua)
+        Assert.Equal(Today, CDate(Scalar("select ngaynhap from tbl_hoadonnhap where id=" & id)).Date)
+        Assert.Equal(Today.Month, Num("select thang from tbl_hoadonnhap where id=" & id))
+        Assert.Equal(4, Num("select sum(toncuoi) from tbl_tonkhohd where mamh=N'PMH8' and thang=" & Today.Month & " and nam=" & Today.Year))
+    End Sub
+
+    ' A credit invoice dated last month but imported today owes its debt in the invoice's month; editing it
+    ' takes that debt back from the same month before adding it again, so the debt stays one invoice's.
+    <Fact> Public Sub CreditPurchaseInvoiceOfAnotherMonthKeepsItsDebtWhenEdited()
+        SeedEdits()
+        Dim f = Open(Of frmHoaDonNhap)()
+        Dim ngayhd = Today.AddMonths(-1)
+        NewInvoice(f, "PNCC7", "Công nợ", "PMH9", 3, ngayhd)
+        Dim debt = "select coalesce(sum(cuoiky), 0) from tbl_congnomua where mancc=N'PNCC7'"
+        Assert.Equal(3000, Num(debt))
+        Click(f.cmdSua)
+        Click(f.cmdLuu)
+        Assert.Contains("Sửa thành công", Support.Messages)
+        Assert.Equal(3000, Num(debt))
+        Assert.Equal(3000, Num(debt & " and thang=" & ngayhd.Month & " and nam=" & ngayhd.Year))
+    End Sub
+
+    ' Moving a goods receipt's date to another month while editing is refused: nothing is saved.
+    <Fact> Public Sub GoodsReceiptEditRefusesAnotherMonth()
+        SeedEdits()
+        Dim f = Open(Of frmPhieuNhap)()
+        Dim id = NewReceipt(f, "PNCC8", "Tiền mặt", "PMH10", 5, 1000)
+        Click(f.cmdSua)
+        f.dNgayLap.Focus()
+        f.dNgayLap.EditValue = Today.AddMonths(-1)
+        Click(f.cmdLuu)
+        Assert.Equal("Tháng lập phiếu nhập không được đổi sang tháng khác khi mặt hàng trong hóa đơn đang tồn tại", Support.Messages.Last())
+        Assert.DoesNotContain("Sửa thành công", Support.Messages)
+        Click(f.cmdBoQua)
+        Assert.Equal(Today, CDate(Scalar("select ngaylap from tbl_phieunhap where id=" & id)).Date)
+        Assert.Equal(5, Num("select sum(toncuoi) from tbl_tonkho where mamh=N'PMH10' and thang=" & Today.Month & " and nam=" & Today.Year))
+    End Sub
+
+    ' A line added with its quantity box empty is refused with a message, on a goods receipt and on a
+    ' purchase invoice.
+    <Fact> Public Sub LineWithAnEmptyQuantityIsRefused()
+        SeedEdits()
+        Dim p = Open(Of frmPhieuNhap)()
+        Click(p.cmdMoi)
+        p.txtMaMH.Text = "PMH8"
+        Leave(p.txtMaMH)
+        p.dHanDung.EditValue = New Date(2030, 6, 30)
+        p.txtSL.Text = ""
+        Click(p.cmdAdd)
+        Assert.Equal("Số lượng không hợp lệ", Support.Messages.Last())
+        Assert.Equal(0, p.GridView2.RowCount)
+        Click(p.cmdBoQua)
+        p.Close()
+
+        Dim f = Open(Of frmHoaDonNhap)()
+        Click(f.cmdMoi)
+        f.txtMaMH.Text = "PMH8"
+        Leave(f.txtMaMH)
+        f.txtSL.Text = ""
+        Click(f.cmdAdd)
+        Assert.Equal("Số lượng không hợp lệ", Support.Messages.Last())
+        Assert.Equal(0, f.GridView2.RowCount)
+        Click(f.cmdBoQua)
     End Sub
 
     ' Clicks the row of a grid whose column holds a value (the row click loads it into the form's boxes).

@@ -145,6 +145,34 @@ Public Class ReceiptTests
         Assert.Contains("|Khách RK5|", Printed())
     End Sub
 
+    ' A cash and a bank receipt of one day keep to their own cash book rows, also when the bank one is edited.
+    <Fact> Public Sub CashAndBankReceiptsOfOneDayKeepToTheirOwnCashBookRows()
+        Khach("RK11")
+        Dim ngay = New Date(2021, 5, 14)
+        Dim day = Function(tiengui As Integer) Num("select coalesce(sum(c.thu), 0) from tbl_ctsoquy c inner join tbl_soquytienmat s on s.stt=c.stt where s.tiengui=" & tiengui & " and s.thang=5 and s.nam=2021")
+        Dim f = Support.Open(My.Forms.frmPhieuThu)
+        For Each r In {("RPT111", False, "70000"), ("RPT112", True, "40000"), ("RPT113", True, "10000")}
+            NewReceipt(f, r.Item1, "RK11", "Thu tiền R ngày 14/05")
+            f.dNgayLap.EditValue = ngay
+            f.chkTienGui.Checked = r.Item2
+            f.txtSoTien.Text = r.Item3
+            f.cmdLuu.PerformClick()
+        Next
+        Assert.Equal(70000.0, day(0))
+        Assert.Equal(50000.0, day(1))
+        f.chkThang.Checked = False
+        f.dTuThang.EditValue = ngay : f.dDenThang.EditValue = ngay
+        f.cmdXem.PerformClick()
+        ClickRow(f.GridView1, RowOf(f.GridView1, "Số phiếu", "RPT113"))
+        f.cmdSua.PerformClick()
+        f.txtSoTien.Text = "15000"
+        f.cmdLuu.PerformClick()
+        Assert.Contains("Sửa thành công", Support.Messages)
+        Assert.Equal(70000.0, day(0))
+        Assert.Equal(55000.0, day(1))
+        Assert.Equal(55000.0, Num("select cuoiky from tbl_soquytienmat where tiengui=1 and thang=5 and nam=2021"))
+    End Sub
+
     ' "In phiếu" opens its menu on a click; its item prints the receipt, and on frmPhieuChi the payment voucher.
     <Fact> Public Sub InPhieuMenuPrintsTheReceiptAndThePaymentVoucher()
         Khach("RK10")
@@ -174,6 +202,37 @@ Public Class ReceiptTests
         Assert.Contains("Số phiếu: " & sopc, text)
         Assert.Contains("Họ tên người nhận: Nhà cung cấp R1", text)
         Assert.Contains("Số tiền: " & FormatNumber(42000, 0), text)
+    End Sub
+
+    ' A negative receipt and a negative payment print "Âm" followed by the amount in words, in every layout.
+    <Fact> Public Sub NegativeVouchersPrintTheirAmountInWords()
+        Khach("RK12")
+        Dim ngay = New Date(2021, 6, 10)
+        Dim f = Support.Open(My.Forms.frmPhieuThu)
+        NewReceipt(f, "RPT121", "RK12", "Điều chỉnh thu R")
+        f.dNgayLap.EditValue = ngay
+        f.chkThukhac.Checked = True
+        f.txtSoTien.Text = "-20000"
+        f.cmdLuu.PerformClick()
+        f.chkThang.Checked = False
+        f.dTuThang.EditValue = ngay : f.dDenThang.EditValue = ngay
+        f.cmdXem.PerformClick()
+        ClickRow(f.GridView1, RowOf(f.GridView1, "Số phiếu", "RPT121"))
+        f.cmdIn.PerformClick()
+        Support.PickFromMenu(f.PopupMenuIn, "Mẫu thường")
+        Assert.Contains("(Viết bằng chữ: Âm " & DoiDonVi.vndABC(20000) & ")", Printed())
+        Exec("insert into tbl_nhacungcap(mancc,tenncc,diachi,dienthoai,stk,nganhang) values(N'RNCC12',N'Nhà cung cấp R12',N'',N'',N'',N'')")
+        Exec("insert into tbl_phieuchi values(N'RPC121',@p0,N'RNCC12',N'Điều chỉnh chi R',-30000,0,6,2021,0,N'00001',N'',0,0,0,1,N'')", ngay)
+        Dim c = Support.Open(My.Forms.frmPhieuChi)
+        c.chkThang.Checked = False
+        c.dTuThang.EditValue = ngay : c.dDenThang.EditValue = ngay
+        c.cmdXem.PerformClick()
+        ClickRow(c.GridView1, RowOf(c.GridView1, "Số phiếu", "RPC121"))
+        For Each mau In {"Mẫu 01-TT", "Mẫu thường"}
+            c.cmdIn.PerformClick()
+            Support.PickFromMenu(c.PopupMenuIn, mau)
+            Assert.Contains("(Viết bằng chữ: Âm " & DoiDonVi.vndABC(30000) & ")", Printed())
+        Next
     End Sub
 
     ' ---------- 4. edit/delete requests and their approval ----------
@@ -294,6 +353,25 @@ Public Class ReceiptTests
         n.cmdXem.PerformClick()
         n.cmdInDS.PerformClick()
         Assert.Contains("Tháng " & Now.Month & " năm " & Now.Year, Printed())
+    End Sub
+
+    ' Issue 25: with e-invoices off, a day range's new debt counts the customer's credit invoices of that range.
+    <Fact> Public Sub CustomerDebtOfADayRangeCountsTheRangesCreditInvoices()
+        Dim sdhddt = ts_sdhddt
+        Try
+            ts_sdhddt = 0
+            Khach("RK9")
+            Slip("RPX91", "RK9", 100000)
+            Exec("insert into tbl_hoadonxuat (id, sohd, ngayhd, makh, httt, tiencov, thang, nam) values (9091, N'R0009091', @p0, N'RK9', N'Công nợ', 50000, @p1, @p2)", Now, Now.Month, Now.Year)
+            Dim n = Support.Open(My.Forms.frmNoKhachHang)
+            n.cobLoai.Text = "Ngày"
+            n.cmdXem.PerformClick()
+            Dim r = RowOf(n.GridView1, "Mã KH", "RK9")
+            Assert.Equal(150000.0, CDbl(n.GridView1.GetRowCellValue(r, "Phát sinh nợ")))
+            Assert.Equal(150000.0, CDbl(n.GridView1.GetRowCellValue(r, "Cuối kỳ")))
+        Finally
+            ts_sdhddt = sdhddt
+        End Try
     End Sub
 
     ' ---------- rules the jobs rest on ----------

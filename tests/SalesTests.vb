@@ -193,6 +193,25 @@ Public Class SalesTests
         f.Close()
     End Sub
 
+    ' The list reloaded after a save shows every quotation when only one of the two range dates is filled.
+    <Fact> Public Sub QuotationIsListedAfterASaveWithOnlyOneRangeDateFilled()
+        Hang("XB3", 700, 0) : Khach("XK9")
+        Dim f = Support.Open(DefaultForm(Of frmBaoGia)())
+        f.chkThang.Checked = False
+        f.dDenthang.EditValue = Nothing
+        f.cmdMoi.PerformClick()
+        f.txtMaKH.Text = "XK9"
+        f.txtMaMH.Text = "XB3"
+        Raise(f.txtMaMH, "Leave")
+        f.txtSL.Text = "3"
+        f.cmdAdd.PerformClick()
+        f.cmdLuu.PerformClick()
+        Dim id = Num("select id from tbl_baogia where makh='XK9'")
+        Assert.Equal(2100.0, Num("select tongtien from tbl_baogia where makh='XK9'"))
+        Assert.True(RowOf(f.GridView1, "ID", id) >= 0)
+        f.Close()
+    End Sub
+
     ' ---------- 3. paper VAT invoice ----------
 
     <Fact> Public Sub PaperInvoiceFromSalesSlipListPrintAndDelete()
@@ -346,6 +365,23 @@ Public Class SalesTests
         f.cmdXoa.PerformClick()
         Assert.Equal(0.0, Num("select count(*) from tbl_phieugiaohang where sophieu=N'" & so & "'"))
         Assert.Equal(0.0, Num("select count(*) from tbl_ctpgiaohang where sophieugiaohang=N'" & so & "'"))
+        f.Close()
+    End Sub
+
+    ' Issue 25: a range from December to January of the next year lists the notes in it.
+    <Fact> Public Sub DeliveryNoteListTakesARangeAcrossTheNewYear()
+        Dim nam = Now.Year - 1
+        Exec("delete from tbl_phieugiaohang where sophieu=N'XPGH-NAM'")
+        Exec("insert into tbl_phieugiaohang(sophieu,ngaylap,maxe,taixe,tongtien) values(N'XPGH-NAM',@p0,N'',N'Tài xế X',0)", New Date(nam, 12, 15))
+        Dim f = Support.Open(DefaultForm(Of frmPhieuGiaoHang)())
+        f.chkThang.Checked = False
+        f.dTuthang.EditValue = New Date(nam, 12, 1)
+        f.dDenthang.EditValue = New Date(nam + 1, 1, 31)
+        Support.Messages.Clear()
+        f.cmdXem.PerformClick()
+        Assert.Empty(Support.Messages)
+        Assert.NotEqual(-1, RowOf(f.GridView1, "Số phiếu", "XPGH-NAM"))
+        Exec("delete from tbl_phieugiaohang where sophieu=N'XPGH-NAM'")
         f.Close()
     End Sub
 

@@ -349,6 +349,35 @@ Public Class StatisticsTests
         End Try
     End Sub
 
+    ' Fix negative stock under a decimal-comma culture: a line worth a fraction moves its whole value from
+    ' the negative lot to the lot with stock.
+    <Fact> Public Sub NegativeStockLineWithAFractionalValueMovesUnderADecimalComma()
+        Exec("insert into tbl_mathang (mamh, tenmh, dvt, giamuavao, giabanra) values ('TMH8', N'Hàng T tám', N'Hộp', 2000, 3000)")
+        Exec("insert into tbl_tonkho (thang, nam, mamh, dongia, solo, nhap, tiennhap, xuat, tienxuat, toncuoi, tientoncuoi) values (7, 2023, 'TMH8', 2000, 'N8', 0, 0, 2, 6000.5, -2, -4000)")
+        Exec("insert into tbl_tonkho (thang, nam, mamh, dongia, solo, nhap, tiennhap, toncuoi, tientoncuoi) values (7, 2023, 'TMH8', 2000, 'P8', 10, 20000, 10, 20000)")
+        Dim idN = CInt(Support.Scalar("select id from tbl_tonkho where mamh='TMH8' and solo='N8'"))
+        Exec("insert into tbl_phieuxuat (id, sophieu, ngaylap, makh, httt, tongtien, thang, nam, manv) values (7508, 'TPX00008', '2023-07-02', 'TKH8', N'Tiền mặt', 6000.5, 7, 2023, 'TNV1')")
+        Exec("insert into tbl_ctpxuat (id, mamh, dvt, sl, dg, tt, idtk, stt) values (7508, 'TMH8', N'Hộp', 2, 3000.25, 6000.5, " & idN & ", 1)")
+        Dim saved = (loaichinham, idchinham, mamhchinham, thangchinham, namchinham, slchinham)
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        loaichinham = 1 : idchinham = idN : mamhchinham = "TMH8" : thangchinham = 7 : namchinham = 2023 : slchinham = -2
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Dim c = Open(New frmChinhAmKho)
+            c.GridView1.FocusedRowHandle = 0 : c.GridView2.FocusedRowHandle = 0
+            c.cmdCapnhat.PerformClick()
+            c.Close()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            loaichinham = saved.Item1 : idchinham = saved.Item2 : mamhchinham = saved.Item3 : thangchinham = saved.Item4 : namchinham = saved.Item5 : slchinham = saved.Item6
+        End Try
+        Dim lot = Function(solo As String, column As String) CDbl(Support.Scalar("select " & column & " from tbl_tonkho where mamh='TMH8' and solo='" & solo & "'"))
+        Assert.Equal(0.0, lot("N8", "tienxuat"))
+        Assert.Equal(6000.5, lot("P8", "tienxuat"))
+        Assert.Equal(2.0, lot("P8", "xuat"))
+        Assert.Equal(8.0, lot("P8", "toncuoi"))
+    End Sub
+
     ' Month-end: 08/2025 closing balances (stock, supplier and customer debt, cash) open 09/2025. The
     ' start month 10/2024 lies in an earlier year, so August passes the start-month check.
     <Fact> Public Sub CarryForwardMakesClosingBalancesNextOpening()

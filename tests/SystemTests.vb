@@ -421,6 +421,38 @@ Public Class SystemTests
         End Try
     End Sub
 
+    ' Collapsed menu groups hide their functions from the grid, not from the update: the rights read back
+    ' for the employee and the ones saved cover every function.
+    <Fact> Public Sub RightsInCollapsedMenuGroupsAreReadAndSavedWhole()
+        AddEmployee("S0003", "s-user3", "s123")
+        Dim savedLogin = ts_dangnhap
+        ts_dangnhap = 0
+        taikhoan = "admin" : manvdn = "00001"
+        Dim q = Support.Open(New frmPhanQuyen)
+        Try
+            RaiseRowClick(q.GridView1, "Mã NV", "S0003")
+            q.GridView2.ClearSelection()
+            For i = 0 To q.GridView2.DataRowCount - 1
+                Dim code = CStr(q.GridView2.GetRowCellValue(i, "Mã CN"))
+                If code = "mnNhatKy" OrElse code = "mnNhanVien" OrElse code = "mnMatHang" Then q.GridView2.SelectRow(i)
+            Next
+            q.GridView2.CollapseAllGroups()
+            Click(q.cmdCapNhat)
+            Assert.Contains("Phân quyền thành công", Support.Messages)
+            Assert.Equal(q.GridView2.DataRowCount, Count("select count(*) from tbl_quyen where manv=N'S0003'"))
+            Assert.Equal(3, Count("select count(*) from tbl_quyen where manv=N'S0003' and q=1"))
+            ' picked again while the groups stay collapsed, the employee's rights show and save unchanged
+            RaiseRowClick(q.GridView1, "Mã NV", "00001")
+            RaiseRowClick(q.GridView1, "Mã NV", "S0003")
+            Assert.Equal(3, q.GridView2.SelectedRowsCount)
+            Click(q.cmdCapNhat)
+            Assert.Equal(3, Count("select count(*) from tbl_quyen where manv=N'S0003' and q=1 and mamenu in (N'mnNhatKy',N'mnNhanVien',N'mnMatHang')"))
+        Finally
+            q.Close()
+            ts_dangnhap = savedLogin
+        End Try
+    End Sub
+
     <Fact> Public Sub ChangePasswordChecksTheOldOneAndTheConfirmation()
         AddEmployee("S0002", "s-user2", "old1")
         taikhoan = "s-user2" : manvdn = "S0002"
@@ -466,6 +498,27 @@ Public Class SystemTests
             Assert.True(Count("select count(*) from tbl_nhatky where thaotac=N'Xóa nhật ký'") >= 1)
         Finally
             f.Close()
+        End Try
+    End Sub
+
+    ' Delete removes the range on show, not the one the date boxes were changed to afterwards.
+    <Fact> Public Sub AuditLogDeleteKeepsToTheRangeOnShowAfterTheDatesChange()
+        Exec("delete from tbl_nhatky where taikhoan=N's-log2'")
+        Exec("insert into tbl_nhatky values(@p0, N's-log2', N'S thao tác tháng 5', N'', N'')", New Date(2017, 5, 10, 9, 0, 0))
+        Exec("insert into tbl_nhatky values(@p0, N's-log2', N'S thao tác tháng 6', N'', N'')", New Date(2017, 6, 10, 9, 0, 0))
+        Dim f = Support.Open(New frmNhatKy)
+        Try
+            f.dTuNgay.EditValue = New Date(2017, 5, 1) : f.dDenNgay.EditValue = New Date(2017, 5, 31)
+            Click(f.cmdXem)
+            Assert.Equal(1, f.GridView1.RowCount)
+            f.dTuNgay.EditValue = New Date(2017, 6, 1) : f.dDenNgay.EditValue = New Date(2017, 6, 30)
+            Click(f.cmdXoa, DialogResult.Yes)
+            Assert.Contains("Đã xóa xong", Support.Messages)
+            Assert.Equal(0, Count("select count(*) from tbl_nhatky where taikhoan=N's-log2' and thaotac=N'S thao tác tháng 5'"))
+            Assert.Equal(1, Count("select count(*) from tbl_nhatky where taikhoan=N's-log2' and thaotac=N'S thao tác tháng 6'"))
+        Finally
+            f.Close()
+            Exec("delete from tbl_nhatky where taikhoan=N's-log2'")
         End Try
     End Sub
 
