@@ -275,16 +275,7 @@ Partial Public Class frmHoaDonDienTu
                     Dim serial As String = "<Invoices><Inv><Serial><![CDATA[" & ts_khhd & "]]></Serial><InvNo>" & txtSoHD.Text & "</InvNo></Inv></Invoices>"
                     If "OK" <> SignTokenCore.VNPTEInvoiceSignToken.CancelInvoiceWithToken(ts_taikhoanhd, cm.Decrypt(ts_matkhauhd), serial, ts_taikhoanph, cm.Decrypt(ts_matkhauph), ts_mauhd, ts_servicepublish) Then
                         MsgBox("Huỷ phát hành không thành công, vui lòng kiểm tra lại đường truyền, chữ ký số và thông tin tài khoản")
-                        ' The payment was already unconfirmed above, so the row is marked unpaid as
-                        ' well and stays in step with the service.
-                        If thanhtoan = 1 Then
-                            Using cn As New SqlConnection(connectstring), lenh As New SqlCommand("update tbl_hoadondientu set thanhtoan=0 where id=@id", cn)
-                                lenh.Parameters.AddWithValue("@id", idsua)
-                                cn.Open()
-                                lenh.ExecuteNonQuery()
-                            End Using
-                            thanhtoan = 0
-                        End If
+                        DanhDauChuaThanhToan()
                         frmFlash.Close()
                         Application.DoEvents()
                         Exit Sub

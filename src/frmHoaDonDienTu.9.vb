@@ -125,16 +125,7 @@ Partial Public Class frmHoaDonDienTu
                             strhd = "<Invoices><Inv><Serial><![CDATA[" & ts_khhd & "]]></Serial><InvNo>" & txtSoHD.Text & "</InvNo></Inv></Invoices>"
                             If VNPTEInvoiceSignToken.CancelInvoiceWithToken(ts_taikhoanhd, clsdl.Decrypt(ts_matkhauhd), strhd, ts_taikhoanph, clsdl.Decrypt(ts_matkhauph), ts_mauhd, ts_servicepublish) <> "OK" Then
                                 MsgBox("Huỷ phát hành không thành công, vui lòng kiểm tra lại đường truyền, chữ ký số và thông tin tài khoản")
-                                ' The payment was already unconfirmed above, so the row is marked unpaid
-                                ' as well and stays in step with the service.
-                                If thanhtoan = 1 Then
-                                    Using cn As New SqlConnection(connectstring), cm As New SqlCommand("update tbl_hoadondientu set thanhtoan=0 where id=@id", cn)
-                                        cm.Parameters.AddWithValue("@id", idsua)
-                                        cn.Open()
-                                        cm.ExecuteNonQuery()
-                                    End Using
-                                    thanhtoan = 0
-                                End If
+                                DanhDauChuaThanhToan()
                                 frmFlash.Close()
                                 Application.DoEvents()
                                 Exit Sub
@@ -250,5 +241,19 @@ Partial Public Class frmHoaDonDienTu
                 End If
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' After a cancel that the service refused, the payment already unconfirmed there is marked
+    ''' on the local row too, so the two stay in step.
+    ''' </summary>
+    Private Sub DanhDauChuaThanhToan()
+        If thanhtoan <> 1 Then Exit Sub
+        Using cn As New SqlConnection(connectstring), cm As New SqlCommand("update tbl_hoadondientu set thanhtoan=0 where id=@id", cn)
+            cm.Parameters.AddWithValue("@id", idsua)
+            cn.Open()
+            cm.ExecuteNonQuery()
+        End Using
+        thanhtoan = 0
     End Sub
 End Class

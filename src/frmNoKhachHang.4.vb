@@ -248,8 +248,9 @@ Partial Public Class frmNoKhachHang
             ' Balance = previous balance + debit - credit. With dauky 1,000,000, a 500,000 invoice
             ' gives 1,500,000, and a following 200,000 receipt gives 1,300,000. RowCount counts
             ' only visible rows, so rows hidden by a filter are left out of the balance.
-            p = p + GridView3.GetRowCellValue(GridView3.GetVisibleRowHandle(i), "Phát sinh nợ") - GridView3.GetRowCellValue(GridView3.GetVisibleRowHandle(i), "Phát sinh có")
-            GridView3.SetRowCellValue(GridView3.GetVisibleRowHandle(i), GridView3.Columns(5), p)
+            Dim dong As Integer = GridView3.GetVisibleRowHandle(i)
+            p = p + GridView3.GetRowCellValue(dong, "Phát sinh nợ") - GridView3.GetRowCellValue(dong, "Phát sinh có")
+            GridView3.SetRowCellValue(dong, GridView3.Columns(5), p)
         Next
         'Da cot
         GridView3.BestFitColumns()

@@ -204,8 +204,9 @@ Partial Public Class frmNoNhaCungCap
         ' later 300,000 payment gives 1,200,000.
         Dim iSodu As Double = dauky
         For idx = 0 To GridView3.RowCount - 1
-            iSodu = iSodu + GridView3.GetRowCellValue(GridView3.GetVisibleRowHandle(idx), "Phát sinh nợ") - GridView3.GetRowCellValue(GridView3.GetVisibleRowHandle(idx), "Phát sinh có")
-            GridView3.SetRowCellValue(GridView3.GetVisibleRowHandle(idx), GridView3.Columns(5), iSodu)
+            Dim dong As Integer = GridView3.GetVisibleRowHandle(idx)
+            iSodu = iSodu + GridView3.GetRowCellValue(dong, "Phát sinh nợ") - GridView3.GetRowCellValue(dong, "Phát sinh có")
+            GridView3.SetRowCellValue(dong, GridView3.Columns(5), iSodu)
         Next idx
         GridView3.BestFitColumns()
         ' The description column gets a fixed width and a memo editor after best-fit, so long
