@@ -116,7 +116,7 @@ Partial Public Class frmPhieuXuat
                     End If
                 End If
                 If MsgBoxResult.Yes = MsgBox("Bạn có chắc xóa phiếu xuất này không?", MsgBoxStyle.YesNo) Then
-                    strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & dNgayLap.Text & "; Người mua: " & Replace(txtNguoiMua.Text, "'", "''") & "; Khách hàng: " & txtTenKH.Text & "; HTTT: " & cobHTTT.Text & "; Nhân viên lập: " & du.Laytendangnhap(manvdn) & "; Tổng tiền: " & Replace(thanhtien, ",", ".") & "; Xuất huỷ: " & chkHuy.CheckState & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & "; VAT: " & Val(cobVat.Text) & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có vat: " & Replace(txtTongtien.EditValue, ",", ".") & "; Nhân viên sell: " & du.Laytendangnhap(txtMaNV.Text) & " ["
+                    strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & dNgayLap.Text & "; Người mua: " & txtNguoiMua.Text & "; Khách hàng: " & txtTenKH.Text & "; HTTT: " & cobHTTT.Text & "; Nhân viên lập: " & du.Laytendangnhap(manvlap) & "; Tổng tiền: " & Replace(CDbl(GridView2.Columns(7).SummaryItem.SummaryValue), ",", ".") & "; Xuất huỷ: " & chkHuy.CheckState & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & "; VAT: " & Val(cobVat.Text) & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có vat: " & Replace(txtTongtien.EditValue, ",", ".") & "; Nhân viên sell: " & du.Laytendangnhap(txtMaNV.Text) & " ["
                     strcapnhatmoi = ""
                     For i As Integer = 0 To GridView2.RowCount - 1
                         mamh = GridView2.GetRowCellValue(i, "Mã MH")
@@ -192,8 +192,8 @@ Partial Public Class frmPhieuXuat
                         tiennos = CDbl(GridView1.GetRowCellValue(indext, "Tổng tiền"))
                         ts = GridView1.GetRowCellValue(indext, "Tháng")
                         ns = GridView1.GetRowCellValue(indext, "Năm")
-                        manv = GridView1.GetRowCellValue(indext, "Mã NV")
-                        manvlap = GridView1.GetRowCellValue(indext, "Mã NV Sell")
+                        manv = GridView1.GetRowCellValue(indext, "Mã NV Sell")
+                        manvlap = GridView1.GetRowCellValue(indext, "Mã NV")
                         truno = CInt(GridView1.GetRowCellValue(indext, "Trừ nợ"))
                         xuathuy = CInt(GridView1.GetRowCellValue(indext, "Huỷ"))
                         MoButtonP(True, False, False, True, True, True, False)
