@@ -57,7 +57,7 @@ Public Class frmPhucHoi
         ElseIf Me.txtPath.Text = "" Then
             MsgBox("Chưa chọn đường dẫn phục hồi")
         Else
-            query("restore database " & TenDatabase() & " from disk=@file")
+            query("restore database " & TenDatabase() & " from disk=@file with replace")
         End If
     End Sub
 
@@ -116,22 +116,24 @@ Public Class frmPhucHoi
 
         Dim cmd As SqlCommand
         Dim cnn As SqlConnection = Nothing
-        Dim cnn2 As SqlConnection
+        Dim cnn2 As SqlConnection = Nothing
         Try
             Dim strString As String = "Server=" & Me.txtMaychu.Text & ";Database='';User Id=" & taikhoankn & ";Password=" & matkhaukn & ""
             cnn = New SqlConnection(strString)
             cnn.Open()
 
             ' SINGLE_USER WITH ROLLBACK IMMEDIATE rolls back and disconnects every other session
-            ' so the DROP is not blocked. The existence check by name lets a restore into a
-            ' missing database skip the drop.
-            cmd = New SqlCommand("IF EXISTS (SELECT name FROM sys.databases WHERE name = @tencsdl) BEGIN ALTER DATABASE " & TenDatabase() & " SET SINGLE_USER WITH ROLLBACK IMMEDIATE ALTER DATABASE " & TenDatabase() & " SET MULTI_USER DROP DATABASE " & TenDatabase() & " END", cnn)
+            ' so the RESTORE is not blocked. The existence check by name lets a restore into a
+            ' missing database skip this step.
+            cmd = New SqlCommand("IF EXISTS (SELECT name FROM sys.databases WHERE name = @tencsdl) BEGIN ALTER DATABASE " & TenDatabase() & " SET SINGLE_USER WITH ROLLBACK IMMEDIATE END", cnn)
             cmd.Parameters.AddWithValue("@tencsdl", Me.txtDatabase.Text)
             cmd.ExecuteNonQuery()
             cmd = New SqlCommand(que, cnn)
             ' strfilename is set together with txtPath, which cannot be typed into, so a non-empty
             ' txtPath means a file was chosen.
             cmd.Parameters.AddWithValue("@file", If(strfilename, ""))
+            cmd.ExecuteNonQuery()
+            cmd = New SqlCommand("ALTER DATABASE " & TenDatabase() & " SET MULTI_USER", cnn)
             cmd.ExecuteNonQuery()
 
             'tạo nhật ký.............
@@ -154,9 +156,13 @@ Public Class frmPhucHoi
             ' A failure after the first command can leave the database in single-user mode, so it
             ' is set back to multi-user while the connection is still open.
             If cnn IsNot Nothing AndAlso cnn.State = ConnectionState.Open Then
-                cmd = New SqlCommand("ALTER DATABASE " & TenDatabase() & " SET MULTI_USER;", cnn)
+                cmd = New SqlCommand("IF EXISTS (SELECT name FROM sys.databases WHERE name = @tencsdl) ALTER DATABASE " & TenDatabase() & " SET MULTI_USER;", cnn)
+                cmd.Parameters.AddWithValue("@tencsdl", Me.txtDatabase.Text)
                 cmd.ExecuteNonQuery()
             End If
+        Finally
+            If cnn2 IsNot Nothing Then cnn2.Dispose()
+            If cnn IsNot Nothing Then cnn.Dispose()
         End Try
 
     End Sub
