@@ -452,7 +452,7 @@ Public Class frmSoQuyTienMat
         Next
         ' cmdInCT_Click slices this display text by position to rebuild the date, so changing this
         ' format changes what gets printed.
-        GridView2.Columns.Item(0).DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        GridView2.Columns.Item(0).DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
         GridView2.Columns.Item(0).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
         GridView2.Columns.Item(3).DisplayFormat.FormatString = "n0"
         GridView2.Columns.Item(3).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
@@ -1004,7 +1004,7 @@ Public Class frmSoQuyTienMat
         str_sql = "delete tbl_insoquy"
         danso.ExeCuteNonquery(str_sql)
         For i = 0 To GridView2.RowCount - 1
-            ' Turns the display "dd/MM/yyyy hh:mm:ss" into month-first text: "05/03/yyyy 09:15:30"
+            ' Turns the display "dd/MM/yyyy HH:mm:ss" into month-first text: "05/03/yyyy 09:15:30"
             ' becomes "03/05/yyyy 09:15:30", and Right(...,9) keeps " 09:15:30". Single quotes in
             ' text are doubled. With no column list, the values must follow the table order: ngay,
             ' sohieu, diengiai, thu, chi, ton.
