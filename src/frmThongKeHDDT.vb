@@ -439,6 +439,7 @@ Public Class frmThongKeHDDT
         item1.ShowInGroupColumnFooter = GridView2.Columns("Tiền Vat")
         item2.ShowInGroupColumnFooter = GridView2.Columns("Tiền có Vat")
 
+        GridView2.GroupSummary.Clear()
         GridView2.GroupSummary.Add(item)
         GridView2.GroupSummary.Add(item1)
         GridView2.GroupSummary.Add(item2)
@@ -501,6 +502,7 @@ Public Class frmThongKeHDDT
     ''' </summary>
     Private Sub XemTK()
         Dim sngay, sngayphieu As String
+        dk = ""
 
         ' The range bounds are written month first with two-digit day and month. For example, day
         ' 5 of month 3 becomes "03/05/" followed by the year, to match a month-day-year date
@@ -652,6 +654,10 @@ Public Class frmThongKeHDDT
         frmFlash.Show()
         Application.DoEvents()
         XemTK()
+        If dk = "" Then
+            frmFlash.Close()
+            Exit Sub
+        End If
         ThongKeTheoPhieu()
         ThongKeGroupPhieu()
         ThongKeChiTiet()
@@ -662,6 +668,9 @@ Public Class frmThongKeHDDT
         ' Rebuilds dk and gd from the current inputs, so the report uses what the form shows now,
         ' not necessarily what the grid last loaded.
         XemTK()
+        If dk = "" Then
+            Exit Sub
+        End If
 
         Dim _xoa, _dichvu As String
         If chkXoa.Checked = True Then
