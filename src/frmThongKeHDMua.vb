@@ -5,6 +5,7 @@ Public Class frmThongKeHDMua
     Dim dt_view As New DataView
     Dim dt_adapter As New SqlDataAdapter
     Dim gd, dk, strdv As String
+    Dim blnHopLe As Boolean
     ''' <summary>
     ''' Fonts are replaced only when a font name is configured. Focus colours and the layout below
     ''' are always applied.
@@ -387,6 +388,7 @@ Public Class frmThongKeHDMua
         summaryItem1.ShowInGroupColumnFooter = GridView2.Columns("Tiền chưa Vat")
         summaryItem2.ShowInGroupColumnFooter = GridView2.Columns("Tiền Vat")
         summaryItem3.ShowInGroupColumnFooter = GridView2.Columns("Tiền có Vat")
+        GridView2.GroupSummary.Clear()
         GridView2.GroupSummary.Add(summaryItem1)
         GridView2.GroupSummary.Add(summaryItem2)
         GridView2.GroupSummary.Add(summaryItem3)
@@ -447,6 +449,7 @@ Public Class frmThongKeHDMua
     Private Sub XemTK()
         Dim s, strngb, strnkt As String
         Dim m, d, d1, m1 As String
+        blnHopLe = False
         If dTuThang.DateTime.Day < 10 Then
             d = "0" & dTuThang.DateTime.Day
         Else
@@ -536,7 +539,7 @@ Public Class frmThongKeHDMua
                 cobQuy.Focus()
                 Exit Sub
             End If
-            If dNam.Text = "" Then
+            If Not Integer.TryParse(dNam.Text, Nothing) Then
                 MsgBox("Năm không hợp lệ")
                 dNam.Focus()
                 Exit Sub
@@ -575,7 +578,7 @@ Public Class frmThongKeHDMua
             End Select
 
         ElseIf s = "Năm" Then
-            If dNam.Text = "" Then
+            If Not Integer.TryParse(dNam.Text, Nothing) Then
                 MsgBox("Năm không hợp lệ")
                 dNam.Focus()
                 Exit Sub
@@ -587,6 +590,7 @@ Public Class frmThongKeHDMua
             End If
             gd = "Năm " & dNam.Text
         End If
+        blnHopLe = True
     End Sub
 
     Private Sub cmdXem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdXem.Click
@@ -595,6 +599,10 @@ Public Class frmThongKeHDMua
         ' Lets the loading form paint before the queries block the UI thread.
         Application.DoEvents()
         XemTK()
+        If Not blnHopLe Then
+            frmFlash.Close()
+            Exit Sub
+        End If
         ' The three grids are always filled together from the same dk, so the three tabs always
         ' describe the same period and goods type.
         ThongKeTheoPhieu()
@@ -608,6 +616,7 @@ Public Class frmThongKeHDMua
         ' them. The empty check below reads the grid rows loaded by the last Xem, not this new
         ' filter.
         XemTK()
+        If Not blnHopLe Then Exit Sub
         Dim sqlQuery, strgfrm As String
         ' Only promotional goods add a suffix to the title. "Tất cả" and "Hàng nhập" print the
         ' same heading.
@@ -918,6 +927,6 @@ Public Class frmThongKeHDMua
 
     Private Sub dNam_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dNam.SelectedIndexChanged
         ' Changing the year re-centres the month list on that year.
-        LoadThang()
+        If Integer.TryParse(dNam.Text, Nothing) Then LoadThang()
     End Sub
 End Class
