@@ -731,6 +731,6 @@ Public Class frmThongKeNhapXuatTon
     Private Sub dNam_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dNam.SelectedIndexChanged
         ' Changing the year rebuilds the month list around the new year and resets the month to
         ' the current month in that year.
-        LoadThang()
+        If Integer.TryParse(dNam.Text, Nothing) Then LoadThang()
     End Sub
 End Class
