@@ -68,6 +68,9 @@ Public Class frmTienMatDauKy
         txtTienMat.Text = ""
         chkTienGui.Checked = False
     End Sub
+    Private Function SoTienSql() As String
+        Return Val(Replace(txtTienMat.EditValue, ",", ".")).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
     Private Sub LoadTonDauKy(ByVal thang As Integer, ByVal nam As Integer)
         Dim sql As String = ""
         Dim i As Integer
@@ -85,7 +88,7 @@ Public Class frmTienMatDauKy
         dt_view = New DataView(dt_table)
         gv1.DataSource = dt_view
         For j As Integer = 0 To 1
-            GridView1.Columns.Item(i).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
+            GridView1.Columns.Item(j).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
         Next
         ' Column 0 is the amount because of the SELECT order; the footer sum is read from it when
         ' printing.
@@ -318,7 +321,7 @@ Public Class frmTienMatDauKy
             ' Values are positional, so they follow the column order of tbl_soquytienmat. The
             ' amount goes in third and sixth place. Commas in the amount's text become dots so the
             ' SQL number literal parses.
-            sql1 = "insert into tbl_soquytienmat values('" & dThang.DateTime.Month & "','" & dThang.DateTime.Year & "'," & Replace(txtTienMat.EditValue, ",", ".") & ",0,0," & Replace(txtTienMat.EditValue, ",", ".") & "," & tiengui & "," & sttql & ")"
+            sql1 = "insert into tbl_soquytienmat values('" & dThang.DateTime.Month & "','" & dThang.DateTime.Year & "'," & SoTienSql() & ",0,0," & SoTienSql() & "," & tiengui & "," & sttql & ")"
             Dl.ExeCuteNonquery(sql1)
             ' Nhật ký
             strcapnhatmoi = "Tháng: " & dThang.Text & "; Đầu kỳ:" & txtTienMat.EditValue & "; Loại tiền:" & loaitien
@@ -363,13 +366,13 @@ Public Class frmTienMatDauKy
             sql1 = "SELECT stt, dauky FROM dbo.tbl_soquytienmat WHERE tiengui=" & tiengui & " and thang = " & dThang.DateTime.Month & " And nam = " & dThang.DateTime.Year
             Rs1 = Dl.ExeCuteReader(sql1)
             If Rs1.Read Then
-                sql1 = "update tbl_soquytienmat set dauky=" & Replace(txtTienMat.EditValue, ",", ".") & ",cuoiky=cuoiky+" & Replace(txtTienMat.EditValue, ",", ".") & " where stt=" & Rs1.GetValue(0)
+                sql1 = "update tbl_soquytienmat set dauky=" & SoTienSql() & ",cuoiky=cuoiky+" & SoTienSql() & " where stt=" & Rs1.GetValue(0)
                 Rs1.Close()
                 Dl.ExeCuteNonquery(sql1)
             Else
                 Rs1.Close()
                 sttql = Dl.MaxStt("tbl_soquytienmat")
-                sql1 = "insert into tbl_soquytienmat values('" & dThang.DateTime.Month & "','" & dThang.DateTime.Year & "'," & Replace(txtTienMat.EditValue, ",", ".") & ",0,0," & Replace(txtTienMat.EditValue, ",", ".") & "," & tiengui & "," & sttql & ")"
+                sql1 = "insert into tbl_soquytienmat values('" & dThang.DateTime.Month & "','" & dThang.DateTime.Year & "'," & SoTienSql() & ",0,0," & SoTienSql() & "," & tiengui & "," & sttql & ")"
                 Dl.ExeCuteNonquery(sql1)
             End If
             sql1 = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & Replace(ModuleBien.taikhoan, "'", "''") & "',N'Cập nhật tiền mặt đầu kỳ',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
