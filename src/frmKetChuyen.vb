@@ -166,10 +166,10 @@ Public Class frmKetChuyen
             ' Clears the target month's earlier opening stock before anything is added, so a
             ' repeated run does not double it. Closing figures lose the old opening, e.g. tondau 5
             ' and toncuoi 12 become tondau 0 and toncuoi 7.
-            SQl = "update tbl_tonkho set toncuoi=toncuoi-tondau, tientoncuoi=tientoncuoi-(giatoncuoi*tondau),tondau=0, tientondau=0 where thang=" & Val(Microsoft.VisualBasic.Left(dThang2.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang2.Text, 4)) & ""
+            SQl = "update tbl_tonkho set toncuoi=toncuoi-tondau, tientoncuoi=tientoncuoi-(giatondau*tondau),tondau=0, tientondau=0 where thang=" & Val(Microsoft.VisualBasic.Left(dThang2.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang2.Text, 4)) & ""
             cn.ExeCuteNonquery(SQl)
 
-            SQl = "update tbl_tonkhohd set toncuoi=toncuoi-tondau, tientoncuoi=tientoncuoi-(giatoncuoi*tondau),tondau=0, tientondau=0 where thang=" & Val(Microsoft.VisualBasic.Left(dThang2.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang2.Text, 4)) & ""
+            SQl = "update tbl_tonkhohd set toncuoi=toncuoi-tondau, tientoncuoi=tientoncuoi-(giatondau*tondau),tondau=0, tientondau=0 where thang=" & Val(Microsoft.VisualBasic.Left(dThang2.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang2.Text, 4)) & ""
             cn.ExeCuteNonquery(SQl)
 
             ' This delete has no month filter, so it removes all-zero rows in every month, not

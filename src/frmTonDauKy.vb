@@ -284,7 +284,7 @@ Public Class frmTonDauKy
         strcapnhatmoi = "Tháng: " & dThang.Text & " ["
         Dim nam, dongia, mamh As String, i As Integer, solo, handung As String, sl As Double, ps As Double, tt As Double
         Dim rows, rowcount As Integer
-        Dim s As String = "update tbl_tonkho set toncuoi=toncuoi-tondau,tientoncuoi=tientoncuoi-(tondau*giatoncuoi),tondau=0,tientondau=0 where thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
+        Dim s As String = "update tbl_tonkho set toncuoi=toncuoi-tondau,tientoncuoi=tientoncuoi-(tondau*giatondau),tondau=0,tientondau=0 where thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
         dtv.ExeCuteNonquery(s)
         s = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0"
         dtv.ExeCuteNonquery(s)
@@ -360,7 +360,7 @@ Public Class frmTonDauKy
         Dim nam, dongia, mamh, solo, handung, s As String, i As Integer, sl As Double, ps As Double, tt As Double
         Dim rows, rowcount As Integer
 
-        s = "update tbl_tonkho set toncuoi=toncuoi-tondau,tientoncuoi=tientoncuoi-(tondau*giatoncuoi),tondau=0,tientondau=0 where thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
+        s = "update tbl_tonkho set toncuoi=toncuoi-tondau,tientoncuoi=tientoncuoi-(tondau*giatondau),tondau=0,tientondau=0 where thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
         dtv.ExeCuteNonquery(s)
         s = "delete tbl_tonkho where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0"
         dtv.ExeCuteNonquery(s)
@@ -912,6 +912,7 @@ Public Class frmTonDauKy
                 Dim lstCells As New List(Of Object)
 
                 GridView2.AddNewRow()
+                them = True
                 For j = 1 To myRow.Cells.Count()
                     myCell = myWorkSheet.Cells(i, j)
                     Dim rowhandle As Integer = GridView2.GetRowHandle(GridView2.DataRowCount)

@@ -407,7 +407,7 @@ Public Class frmTonHĐauky
         strcapnhatmoi = "Tháng: " & dThang.Text & " ["
 
         'trừ đi dữ liệu cũ
-        sql = "update tbl_tonkhohd set toncuoi=toncuoi-tondau,tientoncuoi=tientoncuoi-(tondau*giatoncuoi),tondau=0,tientondau=0 where thang=" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4))
+        sql = "update tbl_tonkhohd set toncuoi=toncuoi-tondau,tientoncuoi=tientoncuoi-(tondau*giatondau),tondau=0,tientondau=0 where thang=" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4))
         myds.ExeCuteNonquery(sql)
 
         sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0"
@@ -499,7 +499,7 @@ Public Class frmTonHĐauky
         strcapnhatmoi = "Tháng: " & dThang.Text & " ["
 
         'trừ đi dữ liệu cũ
-        sql = "update tbl_tonkhohd set toncuoi=toncuoi-tondau,tientoncuoi=tientoncuoi-(tondau*giatoncuoi),tondau=0,tientondau=0 where thang=" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4))
+        sql = "update tbl_tonkhohd set toncuoi=toncuoi-tondau,tientoncuoi=tientoncuoi-(tondau*giatondau),tondau=0,tientondau=0 where thang=" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4))
         myds.ExeCuteNonquery(sql)
 
         sql = "delete tbl_tonkhohd where tondau=0 and nhap=0 and xuat=0 and toncuoi=0 and tonthucte=0"
@@ -1093,8 +1093,10 @@ Public Class frmTonHĐauky
             xlWorkSheets = xlWorkBook.Sheets
             xlWorkSheet = xlWorkSheets("Ton_dau_HD")
             'Đọc từng dòng
-            xlCellValues = xlWorkSheet.UsedRange.CurrentRegion
+            xlRange = xlWorkSheet.UsedRange
+            xlCellValues = xlRange.CurrentRegion
             For rIndex As Integer = 2 To xlCellValues.Rows.Count
+                If xlCellValuesRow IsNot Nothing Then releaseObject(xlCellValuesRow)
                 xlCellValuesRow = xlCellValues.Rows(rIndex)
 
                 'Đọc dữ liệu từng ô
@@ -1102,7 +1104,9 @@ Public Class frmTonHĐauky
                 Dim indexrow As Integer
                 ' The handle of the row added here is read again for each cell.
                 GridView1.AddNewRow()
+                them = True
                 For cIndex As Integer = 1 To xlCellValuesRow.Cells.Count
+                    If xlCellValue IsNot Nothing Then releaseObject(xlCellValue)
                     xlCellValue = xlCellValues.Cells(rIndex, cIndex)
                     indexrow = GridView1.GetRowHandle(GridView1.DataRowCount)
                     If cIndex <> 6 And cIndex <> 7 And cIndex <> 8 Then
@@ -1139,6 +1143,7 @@ Public Class frmTonHĐauky
             releaseObject(xlCellValue)
             releaseObject(xlCellValuesRow)
             releaseObject(xlCellValues)
+            releaseObject(xlRange)
             xlWorkBook.Close()
             xlApp.Quit()
             releaseObject(xlWorkSheets)
@@ -1153,6 +1158,7 @@ Public Class frmTonHĐauky
             releaseObject(xlCellValue)
             releaseObject(xlCellValuesRow)
             releaseObject(xlCellValues)
+            releaseObject(xlRange)
             If xlWorkBook IsNot Nothing Then xlWorkBook.Close()
             xlApp.Quit()
             releaseObject(xlWorkSheets)
