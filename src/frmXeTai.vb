@@ -460,7 +460,7 @@ Public Class frmXeTai
                 txtTaiTrong.Text = GridView1.GetRowCellValue(indext, "Tải trọng")
                 chkMacDinh.Checked = GridView1.GetRowCellValue(indext, "Mặc định")
 
-                MoButton(False, True, True, False, False, False)
+                MoButton(True, False, False, True, True, True)
             End If
             Exit Sub
         End If
@@ -478,6 +478,7 @@ Public Class frmXeTai
 
         If MsgBoxResult.Yes = MsgBox("Bạn có chắc xóa xe tải này không?", MsgBoxStyle.YesNo) Then
             Dim clsdulieu0 As New ClsDuLieu
+            strcapnhatmoi = ""
             strcapnhatcu = "Mã xe: " & txtMaXe.Text & "; tên xe: " & txtTenXe.Text & "; biển số: " & txtBienSo.Text & "; tải trọng: " & txtTaiTrong.EditValue & "; mặc định: " & chkMacDinh.CheckState
 
 
