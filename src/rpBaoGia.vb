@@ -32,7 +32,7 @@ Public Class rpBaoGia
         If ts_pathlogo <> "" Then
             If IO.File.Exists(ts_pathlogo) Then
                 ' The logo from the resources stays when no path is set or the file is missing.
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
