@@ -109,7 +109,7 @@ Partial Class rpCTNoKhachHang
         Me.XrTableCell2.StylePriority.UseTextAlignment = False
         XrSummary3.FormatString = "{0:n0}"
         XrSummary3.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell2.Summary = XrSummary3
         Me.XrTableCell2.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell2.Weight = 0.75757575757575757R
@@ -440,7 +440,7 @@ Partial Class rpCTNoKhachHang
         Me.XrTableCell10.StylePriority.UseBorders = False
         Me.XrTableCell10.StylePriority.UseTextAlignment = False
         XrSummary1.FormatString = "{0:n0}"
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell10.Summary = XrSummary1
         Me.XrTableCell10.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell10.Weight = 0.96012776594119851R
@@ -453,7 +453,7 @@ Partial Class rpCTNoKhachHang
         Me.XrTableCell11.StylePriority.UseBorders = False
         Me.XrTableCell11.StylePriority.UseTextAlignment = False
         XrSummary2.FormatString = "{0:n0}"
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell11.Summary = XrSummary2
         Me.XrTableCell11.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell11.Weight = 0.84888353860580328R
