@@ -200,7 +200,8 @@ Partial Public Class frmHoaDonNhap
         ' The total is rounded to a whole amount before it is written in words.
         Dim tien As String = (Math.Round(txtTongTienP.EditValue, 0))
         rptInHoaDonNhap.lblBangChu.Text = "Số tiền bằng chữ: " & DoiDonVi.vndABC(tien)
-        rptInHoaDonNhap.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+        Dim ngayIn As Date = Now
+        rptInHoaDonNhap.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
 
         Dim dataSource As New MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, MsSqlAuthorizationType.SqlServer)
         Dim sqlDataSource1 As New SqlDataSource(dataSource)

@@ -20,18 +20,19 @@ Partial Public Class frmBaoGia
         Dim thangtd As String
         Dim ngaytd As String
         Dim namtd As String
-        If Now.Date.Day < 10 Then
+        Dim homNay As Date = Now
+        If homNay.Date.Day < 10 Then
             Dim ngay0 As String = "0"
-            ngaytd = ngay0 & Now.Date.Day
-        Else : ngaytd = Now.Date.Day
+            ngaytd = ngay0 & homNay.Date.Day
+        Else : ngaytd = homNay.Date.Day
         End If
 
-        If Now.Date.Month < 10 Then
+        If homNay.Date.Month < 10 Then
             Dim thang0 As String = "0"
-            thangtd = thang0 & Now.Date.Month
-        Else : thangtd = Now.Date.Month
+            thangtd = thang0 & homNay.Date.Month
+        Else : thangtd = homNay.Date.Month
         End If
-        namtd = Now.Year
+        namtd = homNay.Year
         ' Day and month are zero-padded so the string matches SQL Server CONVERT style 101
         ' (mm/dd/yyyy). For example, day 5 of month 3 gives "03/05/" plus the year. Without the
         ' padding, "3/5/..." would never equal the converted value.

@@ -236,11 +236,12 @@ Partial Public Class frmBaoGia
         Else
             dTuthang.Enabled = True
             dDenthang.Enabled = True
+            Dim homNay As Date = Now
             ' This gives the first day of the current month. For example, on day 17 it adds -16
             ' days.
-            Dim d1 As Date = DateAdd("d", -Now.Date.Day + 1, Now.Date)
+            Dim d1 As Date = DateAdd("d", -homNay.Day + 1, homNay.Date)
             dTuthang.EditValue = d1
-            dDenthang.EditValue = Now.Date
+            dDenthang.EditValue = homNay.Date
         End If
     End Sub
 

@@ -556,20 +556,21 @@ Public Class frmBophan
         Dim rpDS As New rpDanhSachBoPhan
         Dim dl As New ClsDuLieu
         Dim kieusort, sngay, sthang As String
-        If Now.Day < 10 Then
-            sngay = "0" & Now.Day
+        Dim ngayIn As Date = Now
+        If ngayIn.Day < 10 Then
+            sngay = "0" & ngayIn.Day
         Else
-            sngay = Now.Day.ToString()
+            sngay = ngayIn.Day.ToString()
         End If
-        If Now.Month < 10 Then
-            sthang = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            sthang = "0" & ngayIn.Month
         Else
-            sthang = Now.Month.ToString()
+            sthang = ngayIn.Month.ToString()
         End If
         rpDS.lblDonVi.Text = ts_tendonvi
         rpDS.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         rpDS.lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        rpDS.lblNgayin.Text = ts_diadanh & ", ngày " & sngay & " tháng " & sthang & " năm " & Now.Year
+        rpDS.lblNgayin.Text = ts_diadanh & ", ngày " & sngay & " tháng " & sthang & " năm " & ngayIn.Year
         rpDS.lblTuade.Text = "DANH SÁCH BỘ PHẬN"
         Select Case ts_kieusort
             Case "Tăng dần"

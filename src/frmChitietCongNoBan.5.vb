@@ -293,21 +293,21 @@ Partial Public Class frmChitietCongNoBan
             ngay1 = Now()
             ' Day and month are zero-padded to two digits, e.g. day 5 prints as "05".
             If ngay1.Day < 10 Then
-                ngay2 = "0" & Now.Day
+                ngay2 = "0" & ngay1.Day
             Else
-                ngay2 = Now.Day
+                ngay2 = ngay1.Day
             End If
-            thang1 = Now()
+            thang1 = ngay1
             If thang1.Month < 10 Then
-                thang2 = "0" & Now.Month
+                thang2 = "0" & thang1.Month
             Else
-                thang2 = Now.Month
+                thang2 = thang1.Month
             End If
 
             rpt.lblTuaDe.Text = "PHIẾU THU"
             rpt.lblTaikhoanTao.Text = "Tài khoản tạo: " & xl.Laytendangnhap(manv)
             rpt.lblNgayLap.Text = "Ngày lập " & ngaylapthu
-            rpt.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay2 & " tháng " & thang2 & " năm " & Now.Year
+            rpt.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay2 & " tháng " & thang2 & " năm " & ngay1.Year
             rpt.lblSoPhieu.Text = "Số phiếu: " & sophieuthu
             rpt.lblTenNguoiNop.Text = "Họ tên người nộp: " & txtKH.Text
             rpt.lblDiaChiNop.Text = "Địa chỉ: " & txtDiachi.Text

@@ -21,21 +21,22 @@ Partial Public Class frmChitietCongNoBan
         Dim duLieu As New ClsDuLieu
 
         Dim ngay, thang As String
+        Dim ngayIn As Date = Now
         ' Pads to two digits, so day 5 prints as "05".
-        If Now.Day < 10 Then
-            ngay = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            ngay = "0" & ngayIn.Day
         Else
-            ngay = Now.Day
+            ngay = ngayIn.Day
         End If
-        If Now.Month < 10 Then
-            thang = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            thang = "0" & ngayIn.Month
         Else
-            thang = Now.Month
+            thang = ngayIn.Month
         End If
         rp.lblTaikhoanTao.Text = "Tài khoản tạo: " & duLieu.Laytendangnhap(manv)
         rp.lblTuaDe.Text = "PHIẾU THU"
         rp.lblNgayLap.Text = "Ngày lập " & ngaylapthu
-        rp.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Now.Year
+        rp.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
         rp.lblSoPhieu.Text = "Số phiếu: " & sophieuthu
         rp.lblTenNguoiNop.Text = "Họ tên người nộp: " & txtKH.Text
         rp.lblDiaChiNop.Text = "Địa chỉ: " & txtDiachi.Text

@@ -267,9 +267,10 @@ Partial Public Class frmChitietCongNoMua
             ' rounding, so an exact .5 goes to the even neighbour (2.5 becomes 2).
             strtien = Math.Round(GridView1.Columns(2).SummaryItem.SummaryValue, 0)
             Reportpn.lblBangchu.Text = "Số tiền bằng chữ: " & DoiDonVi.vndABC(strtien)
+            Dim ngayIn As Date = Now
             ' This prints the current date, not the voucher's own date, which appears in
             ' lblNgaylap.
-            Reportpn.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+            Reportpn.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
 
             ' The report opens its own connection with SQL Server authentication from the shared
             ' settings, separate from connectstring.
@@ -337,7 +338,8 @@ Partial Public Class frmChitietCongNoMua
             Reportpn.txtDongia.DataBindings.AddRange(New XRBinding() {New XRBinding("Text", Nothing, "CustomSqlQuery.Đơn giá", "{0:n" & ts_sole & "}")})
             strtien = Math.Round(GridView1.Columns(2).SummaryItem.SummaryValue, 0)
             Reportpn.lblBangChu.Text = "Số tiền bằng chữ: " & DoiDonVi.vndABC(strtien)
-            Reportpn.lblNgayin.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+            Dim ngayIn As Date = Now
+            Reportpn.lblNgayin.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
 
             Dim NASCOcalrorexConnection As New MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, MsSqlAuthorizationType.SqlServer)
             Dim NASCOcalrorexSqlDataSource As New Sql.SqlDataSource(NASCOcalrorexConnection)

@@ -60,7 +60,8 @@ Partial Public Class frmChitietCongNoMua
         MyReport.txtTongTien.Text = GridView3.Columns(4).SummaryItem.SummaryValue
         Dim str_tienchu As String = Math.Round(Math.Round(GridView3.Columns(4).SummaryItem.SummaryValue, 0), 0)
         MyReport.lblBangChu.Text = "Số tiền bằng chữ: " & DoiDonVi.vndABC(str_tienchu)
-        MyReport.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+        Dim ngayIn As Date = Now
+        MyReport.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
 
         Dim conn As New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, DevExpress.DataAccess.ConnectionParameters.MsSqlAuthorizationType.SqlServer)
         Dim ds As New DevExpress.DataAccess.Sql.SqlDataSource(conn)

@@ -21,21 +21,22 @@ Partial Public Class frmChitietCongNoMua
             Dim rp As New rpPhieuChiThuong
             Dim l As New ClsDuLieu
             Dim day, month As String
+            Dim ngayIn As Date = Now
             ' Day and month are zero-padded to two digits, e.g. 5 becomes "05".
-            If Now.Day < 10 Then
-                day = "0" & Now.Day
+            If ngayIn.Day < 10 Then
+                day = "0" & ngayIn.Day
             Else
-                day = Now.Day
+                day = ngayIn.Day
             End If
-            If Now.Month < 10 Then
-                month = "0" & Now.Month
+            If ngayIn.Month < 10 Then
+                month = "0" & ngayIn.Month
             Else
-                month = Now.Month
+                month = ngayIn.Month
             End If
             rp.lblTaikhoanTao.Text = "Tài khoản tạo: " & l.Laytendangnhap(manv)
             rp.lblTuaDe.Text = "PHIẾU CHI"
             rp.lblNgayLap.Text = "Ngày lập " & ngaylap
-            rp.lblNgayIn.Text = ts_diadanh & ", ngày " & day & " tháng " & month & " năm " & Now.Year
+            rp.lblNgayIn.Text = ts_diadanh & ", ngày " & day & " tháng " & month & " năm " & ngayIn.Year
             rp.lblSoPhieu.Text = "Số phiếu: " & sophieu
             rp.lblTenNguoiNop.Text = "Họ tên người nhận: " + txtKH.Text
             rp.lblDiaChiNop.Text = "Địa chỉ: " + txtDiachi.Text
@@ -86,20 +87,21 @@ Partial Public Class frmChitietCongNoMua
             Dim rp As New rpPhieuChi
             Dim l As New ClsDuLieu
             Dim day, month As String
-            If Now.Day < 10 Then
-                day = "0" & Now.Day
+            Dim ngayIn As Date = Now
+            If ngayIn.Day < 10 Then
+                day = "0" & ngayIn.Day
             Else
-                day = Now.Day
+                day = ngayIn.Day
             End If
-            If Now.Month < 10 Then
-                month = "0" & Now.Month
+            If ngayIn.Month < 10 Then
+                month = "0" & ngayIn.Month
             Else
-                month = Now.Month
+                month = ngayIn.Month
             End If
             rp.lblTaikhoanTao.Text = "Tài khoản tạo: " & l.Laytendangnhap(manv)
             rp.lblTuaDe.Text = "PHIẾU CHI"
             rp.lblNgayLap.Text = "Ngày lập " & ngaylap
-            rp.lblNgayIn.Text = ts_diadanh & ", ngày " & day & " tháng " & month & " năm " & Now.Year
+            rp.lblNgayIn.Text = ts_diadanh & ", ngày " & day & " tháng " & month & " năm " & ngayIn.Year
             rp.lblSoPhieu.Text = "Số phiếu: " & sophieu
             rp.lblTenNguoiNop.Text = "Họ tên người nhận: " + txtKH.Text
             rp.lblDiaChiNop.Text = "Địa chỉ: " + txtDiachi.Text

@@ -618,8 +618,9 @@ Public Class frmDoanhThu
         Application.DoEvents()
 
         Dim Report As New rpDoanhThu
+        Dim ngayIn As Date = Now
         ' Day and month are not zero-padded here, unlike the query dates.
-        Report.lblNgay.Text = "Ngày " & Date.Now.Date.Day & " tháng " & Date.Now.Date.Month & " năm " & Date.Now.Date.Year
+        Report.lblNgay.Text = "Ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
         Report.lblGiaiDoan.Text = gd
         Report.lblDonVi.Text = ts_tendonvi
         Report.lblDiaChi.Text = ts_diachidonvi

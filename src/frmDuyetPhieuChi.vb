@@ -429,22 +429,23 @@ Public Class frmDuyetPhieuChi
         Dim cls As New ClsDuLieu
         ' Cac bien
         Dim sort, ngay, thang, ngaylap, ngaygui, tienbangchu As String
+        Dim ngayIn As Date = Now
         'Ngay hoan tat
-        If Now.Day < 10 Then
-            ngay = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            ngay = "0" & ngayIn.Day
         Else
-            ngay = CStr(Now.Day)
+            ngay = CStr(ngayIn.Day)
         End If
-        If Now.Month < 10 Then
-            thang = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            thang = "0" & ngayIn.Month
         Else
-            thang = CStr(Now.Month)
+            thang = CStr(ngayIn.Month)
         End If
         ' Set nhay the tren treport
         danhsachDV.lblDonVi.Text = ts_tendonvi
         danhsachDV.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         danhsachDV.lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        danhsachDV.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Now.Year
+        danhsachDV.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
         danhsachDV.lblTuade.Text = "DANH SÁCH"
 
         If chkDaDuyet.Checked = True Then ' da duyet

@@ -409,20 +409,21 @@ Public Class frmDuyetPhieuNhap
         Dim rpDuyetPhieu As New rpDanhSachPhieuDuyet
         Dim clsdl As New ClsDuLieu
         Dim ngay, thang, strsort, nam, ngayvao As String
-        If Now.Day < 10 Then
-            ngay = "0" & Now.Day
+        Dim ngayIn As Date = Now
+        If ngayIn.Day < 10 Then
+            ngay = "0" & ngayIn.Day
         Else
-            ngay = CStr(Now.Day)
+            ngay = CStr(ngayIn.Day)
         End If
-        If Now.Month < 10 Then
-            thang = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            thang = "0" & ngayIn.Month
         Else
-            thang = CStr(Now.Month)
+            thang = CStr(ngayIn.Month)
         End If
         rpDuyetPhieu.lblDonVi.Text = ts_tendonvi
         rpDuyetPhieu.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         rpDuyetPhieu.lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        rpDuyetPhieu.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Now.Year
+        rpDuyetPhieu.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
         rpDuyetPhieu.lblTuade.Text = "DANH SÁCH"
         If chkDaDuyet.Checked = True Then
             If rdoYCXoa.Checked = True Then

@@ -407,15 +407,16 @@ Public Class frmDuyetPhieuThu
             Dim rp As New rpDanhSachPhieuDuyet
             Dim thaotac As New ClsDuLieu
             Dim sngay, sthang, kieu As String
-            If Now.Day < 10 Then
-                sngay = "0" & Now.Day
+            Dim ngayIn As Date = Now
+            If ngayIn.Day < 10 Then
+                sngay = "0" & ngayIn.Day
             Else
-                sngay = CStr(Now.Day)
+                sngay = CStr(ngayIn.Day)
             End If
-            If Now.Month < 10 Then
-                sthang = "0" & Now.Month
+            If ngayIn.Month < 10 Then
+                sthang = "0" & ngayIn.Month
             Else
-                sthang = CStr(Now.Month)
+                sthang = CStr(ngayIn.Month)
             End If
 
             rp.lblDonVi.Text = ts_tendonvi
@@ -424,7 +425,7 @@ Public Class frmDuyetPhieuThu
 
             ' sngay and sthang are reused here for the print date and overwritten later with the
             ' filter date.
-            rp.lblNgayin.Text = ts_diadanh & ", ngày " & sngay & " tháng " & sthang & " năm " & Now.Year
+            rp.lblNgayin.Text = ts_diadanh & ", ngày " & sngay & " tháng " & sthang & " năm " & ngayIn.Year
 
             rp.lblTuade.Text = "DANH SÁCH"
             If chkDaDuyet.Checked Then

@@ -412,21 +412,22 @@ Public Class frmDuyetPhieuXuat
         rpt1 = New rpDanhSachPhieuDuyet
         Dim clsDL As New ClsDuLieu
         Dim ngay, thang As String
-        If Now.Day < 10 Then
-            ngay = "0" & Now.Day
+        Dim ngayIn As Date = Now
+        If ngayIn.Day < 10 Then
+            ngay = "0" & ngayIn.Day
         Else
-            ngay = CStr(Now.Day)
+            ngay = CStr(ngayIn.Day)
         End If
-        If Now.Month < 10 Then
-            thang = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            thang = "0" & ngayIn.Month
         Else
-            thang = CStr(Now.Month)
+            thang = CStr(ngayIn.Month)
         End If
         'Chèn đơn vị, địa chỉ, điện thoại, thu ngân
         rpt1.lblDonVi.Text = ts_tendonvi
         rpt1.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         rpt1.lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        rpt1.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Now.Year
+        rpt1.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
         rpt1.lblTuade.Text = "DANH SÁCH"
         If chkDaDuyet.Checked Then
             If rdoYCXoa.Checked Then

@@ -139,10 +139,11 @@ Partial Public Class frmHoaDonDienTu
         Else
             dTuthang.Enabled = True
             dDenthang.Enabled = True
+            Dim homNay As Date = Now
             ' This sets the start to the first of the current month. On the 17th, for example, it
             ' subtracts 16 days.
-            dTuthang.EditValue = DateAdd("d", -Now.Date.Day + 1, Now.Date)
-            dDenthang.EditValue = Now.Date
+            dTuthang.EditValue = DateAdd("d", -homNay.Day + 1, homNay.Date)
+            dDenthang.EditValue = homNay.Date
         End If
     End Sub
 

@@ -20,23 +20,24 @@ Partial Public Class frmHoaDonDienTu
         Dim template As RepositoryItemMemoEdit
         Dim ngay As String
 
+        Dim homNay As Date = Now
         ' Day and month are padded to two digits so they line up with style 101 output; day 5 of
         ' month 3 becomes "03/05/" followed by the year.
-        If (Now.Date.Day < 10) Then
-            ngay = "0" & Now.Date.Day
+        If (homNay.Day < 10) Then
+            ngay = "0" & homNay.Day
         Else
-            ngay = Now.Date.Day
+            ngay = homNay.Day
         End If
 
-        If (Now.Date.Month < 10) Then
-            str_thang = "0" & Now.Date.Month
+        If (homNay.Month < 10) Then
+            str_thang = "0" & homNay.Month
         Else
-            str_thang = Now.Date.Month
+            str_thang = homNay.Month
         End If
 
         ' CONVERT style 101 renders hd.ngayhd as mm/dd/yyyy text, so today's filter is an exact
         ' string match and must be built in that same month-first, zero-padded shape.
-        str_queryTuOn = str_thang & "/" & ngay & "/" & Now.Date.Year
+        str_queryTuOn = str_thang & "/" & ngay & "/" & homNay.Year
 
         If (dTuthang.DateTime.Day < 10) Then
             ngay = "0" & dTuthang.DateTime.Day

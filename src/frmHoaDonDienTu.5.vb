@@ -64,20 +64,21 @@ Partial Public Class frmHoaDonDienTu
         End If
         ngayps_c = thanhtoan_C & "/" & ngaypss_c & "/" & dNgayHD.DateTime.Year
 
+        Dim homNay As Date = Now
         ' ngays_c is today's date in the same MM/dd/yyyy form: day 5, month 3 gives "03/05/"
         ' plus the year. The thanhtoan_C and ngaypss_c temporaries are reused from the block
         ' above.
-        If Date.Now.Day < 10 Then
-            ngaypss_c = "0" & Date.Now.Day
+        If homNay.Day < 10 Then
+            ngaypss_c = "0" & homNay.Day
         Else
-            ngaypss_c = Date.Now.Day
+            ngaypss_c = homNay.Day
         End If
-        If Date.Now.Month < 10 Then
-            thanhtoan_C = "0" & Date.Now.Month
+        If homNay.Month < 10 Then
+            thanhtoan_C = "0" & homNay.Month
         Else
-            thanhtoan_C = Date.Now.Month
+            thanhtoan_C = homNay.Month
         End If
-        ngays_c = thanhtoan_C & "/" & ngaypss_c & "/" & Date.Now.Year
+        ngays_c = thanhtoan_C & "/" & ngaypss_c & "/" & homNay.Year
 
         If moi = True Then
             ' The save stops if the typed ID already exists. The next free ID is put in the box,

@@ -44,14 +44,15 @@ Partial Public Class frmHoaDonDienTu
         ' String(33) declares 34 slots, 0 to 33. Adding a fragment means raising this bound.
         Dim xml = New String(33) {}
         xml(0) = "<DSHDon><HDon><key>"
+        Dim bayGio As Date = Now
         ' The key joins year, month, day, hour, minute and second without separators or padding.
         ' Two invoices built in the same second get the same key.
-        xml(1) = Now.Year
-        xml(2) = Now.Month
-        xml(3) = Now.Day
-        xml(4) = Now.Hour
-        xml(5) = Now.Minute
-        xml(6) = Now.Second
+        xml(1) = bayGio.Year
+        xml(2) = bayGio.Month
+        xml(3) = bayGio.Day
+        xml(4) = bayGio.Hour
+        xml(5) = bayGio.Minute
+        xml(6) = bayGio.Second
         xml(7) = "</key><DLHDon><TTChung><SHDon></SHDon><MHSo></MHSo><SBKe></SBKe><NBKe></NBKe><DVTTe>VNĐ</DVTTe><TGia></TGia><HTTToan>"
         xml(8) = httt
         xml(9) = "</HTTToan></TTChung><NDHDon><NBan><Ten>"

@@ -119,8 +119,9 @@ Partial Public Class frmHoaDonDienTu
                     Exit Sub
                 End If
             Else
+                Dim homNay As Date = Now
                 ' The month and the year are compared with today.
-                If Date.Now.Month <> dNgayHD.DateTime.Month Or Date.Now.Year <> dNgayHD.DateTime.Year Then
+                If homNay.Month <> dNgayHD.DateTime.Month Or homNay.Year <> dNgayHD.DateTime.Year Then
                     MsgBox("Không chỉnh được hoá đơn chưa phát hành khác tháng hiện tại")
                     Exit Sub
                 End If

@@ -59,20 +59,21 @@ Partial Public Class frmHoaDonNhap
         Dim strSQL As String
         Dim expCheckReg As RepositoryItemMemoEdit
         Dim _ngay, _ngaythangbd, _ngaythangkt, _thang, _thangbatdaubb As String
+        Dim homNay As Date = Now
         ' Day and month are zero-padded to build an MM/dd/yyyy string. For example, day 5 of month
         ' 3 gives "03/05/" followed by the year. This is the same shape CONVERT style 101
         ' produces, so the text comparison matches the whole day whatever the time of day.
-        If Now.Date.Day < 10 Then
-            _ngay = "0" & Now.Date.Day
+        If homNay.Day < 10 Then
+            _ngay = "0" & homNay.Day
         Else
-            _ngay = Now.Date.Day
+            _ngay = homNay.Day
         End If
-        If Now.Date.Month < 10 Then
-            _thang = "0" & Now.Date.Month
+        If homNay.Month < 10 Then
+            _thang = "0" & homNay.Month
         Else
-            _thang = Now.Date.Month
+            _thang = homNay.Month
         End If
-        _ngaythangbd = _thang & "/" & _ngay & "/" & Now.Date.Year
+        _ngaythangbd = _thang & "/" & _ngay & "/" & homNay.Year
         If dTuthang.DateTime.Day < 10 Then
             _ngay = "0" & dTuthang.DateTime.Day
         Else

@@ -39,10 +39,11 @@ Partial Public Class frmHoaDonNhap
             dTuthang.Enabled = True
             dDenthang.Enabled = True
             Dim dDau As Date
-            dDau = DateAdd("d", -Now.Date.Day + 1, Now.Date)
+            Dim homNay As Date = Now
+            dDau = DateAdd("d", -homNay.Day + 1, homNay.Date)
             dDau = DateAdd("m", -dDau.Date.Month + 1, dDau.Date)
             dTuthang.EditValue = dDau
-            dDenthang.EditValue = Now.Date
+            dDenthang.EditValue = homNay.Date
         End If
     End Sub
 

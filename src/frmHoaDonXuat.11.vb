@@ -153,8 +153,9 @@ Partial Public Class frmHoaDonXuat
         Else
             dTuthang.Enabled = True
             dDenthang.Enabled = True
-            dTuthang.EditValue = DateAdd("d", -Now.Date.Day + 1, Now.Date)
-            dDenthang.EditValue = Now.Date
+            Dim homNay As Date = Now
+            dTuthang.EditValue = DateAdd("d", -homNay.Day + 1, homNay.Date)
+            dDenthang.EditValue = homNay.Date
         End If
     End Sub
 

@@ -178,21 +178,22 @@ Partial Public Class frmHoaDonXuat
         Dim thangs As String
         Dim thangc As String
         dim arr_str as String()
+        Dim homNay As Date = Now
         ' Style 101 in the today query yields a two-digit month and day, so both are zero-padded
         ' here; without padding the string comparison never matches.
-        If Now.Date.Day < 10 Then
-            sqlngayd = "0" & Now.Date.Day
+        If homNay.Day < 10 Then
+            sqlngayd = "0" & homNay.Day
         Else
-            sqlngayd = Now.Date.Day
+            sqlngayd = homNay.Day
         End If
-        If Now.Date.Month < 10 Then
-            thangs = "0" & Now.Date.Month
+        If homNay.Month < 10 Then
+            thangs = "0" & homNay.Month
         Else
-            thangs = Now.Date.Month
+            thangs = homNay.Month
         End If
         ' Builds today as MM/dd/yyyy to equal CONVERT style 101, e.g. month 3 and day 5 give
         ' "03/05/" followed by the year.
-        arr_str = New String(4) {thangs, "/", sqlngayd, "/", Now.Date.Year}
+        arr_str = New String(4) {thangs, "/", sqlngayd, "/", homNay.Year}
         sqlmode = String.Concat(arr_str)
 
         If dTuthang.DateTime.Day < 10 Then

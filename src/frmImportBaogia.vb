@@ -84,20 +84,21 @@ Public Class frmImportBaogia
         Dim query As String
         Dim t1, t2 As String
         Dim d, m As String
+        Dim homNay As Date = Now
         ' Day and month are zero-padded because SQL Server style 101 gives mm/dd/yyyy with leading
         ' zeros, and the today filter compares text exactly. Day 5 of month 3 becomes "03/05/"
         ' plus the year; "3/5/" would never match.
-        If Date.Now.Date.Day < 10 Then
-            d = "0" & Date.Now.Day
+        If homNay.Date.Day < 10 Then
+            d = "0" & homNay.Day
         Else
-            d = Date.Now.Day
+            d = homNay.Day
         End If
-        If Date.Now.Date.Month < 10 Then
-            m = "0" & Date.Now.Date.Month
+        If homNay.Date.Month < 10 Then
+            m = "0" & homNay.Date.Month
         Else
-            m = Date.Now.Date.Month
+            m = homNay.Date.Month
         End If
-        tungay = m & "/" & d & "/" & Date.Now.Date.Year
+        tungay = m & "/" & d & "/" & homNay.Date.Year
 
         If dTuthang.DateTime.Day < 10 Then
             d = "0" & dTuthang.DateTime.Day
@@ -331,13 +332,14 @@ Public Class frmImportBaogia
             dTuthang.Enabled = True
             dDenthang.Enabled = True
             Dim nday As Date
+            Dim homNay As Date = Now
             ' First step: back to day 1 of this month. Second step: back to month 1. On day 17 of
             ' month 8, going back 16 days gives day 1, and going back 7 months gives the first of
             ' January.
-            nday = DateAdd("d", -Date.Now.Date.Day + 1, Date.Now.Date)
+            nday = DateAdd("d", -homNay.Day + 1, homNay.Date)
             nday = DateAdd("m", -nday.Date.Month + 1, nday.Date)
             dTuthang.EditValue = nday
-            dDenthang.EditValue = Date.Now.Date
+            dDenthang.EditValue = homNay.Date
         End If
     End Sub
 

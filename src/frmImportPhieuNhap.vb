@@ -100,18 +100,18 @@ Public Class frmImportPhieuNhap
         Dim ngay As String
         Dim ngayht = Now.Date
         If ngayht.Day < 10 Then
-            ngay = "0" & Now.Date.Day
+            ngay = "0" & ngayht.Day
         Else
-            ngay = Now.Date.Day
+            ngay = ngayht.Day
         End If
-        If Now.Date.Month < 10 Then
-            thangn = "0" & Now.Date.Month
+        If ngayht.Month < 10 Then
+            thangn = "0" & ngayht.Month
         Else
-            thangn = Now.Date.Month
+            thangn = ngayht.Month
         End If
         ' Month first and zero-padded, to match CONVERT style 101 (mm/dd/yyyy) in the today query.
         ' Day 5 of month 3 gives "03/05/" plus the year.
-        Dim ngayhomnay As String = thangn & "/" & ngay & "/" & Now.Date.Year
+        Dim ngayhomnay As String = thangn & "/" & ngay & "/" & ngayht.Year
         Dim tungay, denngay As String
         If dTuthang.DateTime.Day < 10 Then
             ngay = "0" & dTuthang.DateTime.Day
@@ -380,13 +380,14 @@ Public Class frmImportPhieuNhap
         Else
             dTuthang.Enabled = True
             dDenthang.Enabled = True
+            Dim homNay As Date = Now
             ' First day of the current month: on day 17, 16 days are subtracted.
-            Dim ngsau As Date = DateAdd("d", 0 - Now.Date.Day + 1, Now.Date)
+            Dim ngsau As Date = DateAdd("d", 0 - homNay.Day + 1, homNay.Date)
             ' Steps back to month 1, so "Từ ngày" defaults to the first of January of the current
             ' year.
             Dim dauthang As Date = DateAdd("m", 0 - ngsau.Date.Month + 1, ngsau.Date)
             dTuthang.EditValue = dauthang
-            dDenthang.EditValue = Now.Date
+            dDenthang.EditValue = homNay.Date
         End If
     End Sub
 

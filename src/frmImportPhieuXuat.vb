@@ -80,16 +80,17 @@ Public Class frmImportPhieuXuat
         Dim So_cot As Integer
         Dim memoColumn As RepositoryItemMemoEdit
 
+        Dim homNay As Date = Now
         ' Pads day and month to two digits so the text matches the CONVERT style 101 output above.
-        sodau = Now.Date.Day.ToString
-        If Now.Date.Day < 10 Then
-            sodau = "0" & Now.Date.Day
+        sodau = homNay.Day.ToString
+        If homNay.Day < 10 Then
+            sodau = "0" & homNay.Day
         End If
-        thangdau = Now.Date.Month.ToString
-        If Now.Date.Month < 10 Then
-            thangdau = "0" & Now.Date.Month
+        thangdau = homNay.Month.ToString
+        If homNay.Month < 10 Then
+            thangdau = "0" & homNay.Month
         End If
-        ngaydau = thangdau & "/" & sodau & "/" & Now.Date.Year
+        ngaydau = thangdau & "/" & sodau & "/" & homNay.Year
 
         sodau = dTuthang.DateTime.Day.ToString
         If dTuthang.DateTime.Day < 10 Then
@@ -336,12 +337,13 @@ Public Class frmImportPhieuXuat
             dTuthang.Enabled = True
             dDenthang.Enabled = True
             Dim ngayMacdinh As New Date
+            Dim homNay As Date = Now
             ' These two steps give the first day of the current year. For example, day 17 of month
             ' 8 moves back 16 days to day 1, then back 7 months to month 1.
-            ngayMacdinh = DateAdd("d", (-Now.Date.Day) + 1, Now.Date)
+            ngayMacdinh = DateAdd("d", (-homNay.Day) + 1, homNay.Date)
             ngayMacdinh = DateAdd("m", -ngayMacdinh.Date.Month + 1, ngayMacdinh.Date)
             dTuthang.EditValue = ngayMacdinh
-            dDenthang.EditValue = Now.Date
+            dDenthang.EditValue = homNay.Date
         End If
     End Sub
 

@@ -3,20 +3,21 @@ Public Class frmInButBox
     Private Sub cmdDongy_Click(sender As Object, e As EventArgs) Handles cmdDongy.Click
         Dim dl As New ClsDuLieu
         Dim ngaygiohientai, ngaylap, ngayhientai, truyvan, thanghientai As String
-        If (Now.Date.Day < 10) Then
-            ngayhientai = "0" & Now.Date.Day
+        Dim homNay As Date = Now
+        If (homNay.Day < 10) Then
+            ngayhientai = "0" & homNay.Day
         Else
-            ngayhientai = Now.Date.Day
+            ngayhientai = homNay.Day
         End If
-        If (Now.Date.Month < 10) Then
-            thanghientai = "0" & Now.Date.Month
+        If (homNay.Month < 10) Then
+            thanghientai = "0" & homNay.Month
         Else
-            thanghientai = Now.Date.Month
+            thanghientai = homNay.Month
         End If
         ' Today's date as MM/dd/yyyy with zero padding. For example, month 3 and day 5 give
         ' "03/05/" followed by the year. It is built before the Select because each case reuses
         ' ngayhientai and thanghientai for the voucher date.
-        ngaygiohientai = CStr(thanghientai & "/" & ngayhientai & "/" & Now.Date.Year)
+        ngaygiohientai = CStr(thanghientai & "/" & ngayhientai & "/" & homNay.Year)
         ' A value of ts_guiyeucau not listed here writes nothing, and the form still closes.
         Select Case ts_guiyeucau
             Case "guixoaphieunhap"

@@ -37,18 +37,19 @@ Public Class frmKetChuyen
         dThang1.Properties.Items.Clear()
         dThang2.Properties.Items.Clear()
         Dim ngaySau As Date
+        Dim homNay As Date = Now
         'Tạm lấy ngày sau bằng cách lấy ngày hiện tại cộng thêm 1 tháng
-        ngaySau = DateAdd(DateInterval.Month, 1, Now.Date)
+        ngaySau = DateAdd(DateInterval.Month, 1, homNay.Date)
 
         Dim tuthang, denthang As String
-        If Now.Date.Month < 10 Then
-            tuthang = "0" & Now.Date.Month & "/" & Now.Date.Year
+        If homNay.Month < 10 Then
+            tuthang = "0" & homNay.Month & "/" & homNay.Year
         Else
-            tuthang = Now.Date.Month & "/" & Now.Date.Year
+            tuthang = homNay.Month & "/" & homNay.Year
         End If
 
         Dim namHT As Integer
-        namHT = Now.Date.Year
+        namHT = homNay.Year
 
         If ngaySau.Date.Month < 10 Then
             denthang = "0" & ngaySau.Date.Month & "/" & ngaySau.Date.Year

@@ -317,23 +317,24 @@ Partial Public Class frmKhachHang
             Dim strngaythangnam As String
             Dim strsort As String
             Dim strngay, strthang As String
+            Dim ngayIn As Date = Now
             ' Day and month are padded to two digits, for example 5 becomes "05".
-            If Now.Day < 10 Then
-                strngay = "0" & Now.Day
+            If ngayIn.Day < 10 Then
+                strngay = "0" & ngayIn.Day
             Else
-                strngay = CStr(Now.Day)
+                strngay = CStr(ngayIn.Day)
             End If
-            If Now.Month < 10 Then
-                strthang = "0" & Now.Month
+            If ngayIn.Month < 10 Then
+                strthang = "0" & ngayIn.Month
             Else
-                strthang = CStr(Now.Month)
+                strthang = CStr(ngayIn.Month)
             End If
             Dim strdiadanh As String
             strdiadanh = ts_diadanh
             rpt.lblDonVi.Text = ts_tendonvi
             rpt.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
             rpt.lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-            rpt.lblNgayin.Text = strdiadanh & ", ngày " & strngay & " tháng " & strthang & " năm " & Now.Year
+            rpt.lblNgayin.Text = strdiadanh & ", ngày " & strngay & " tháng " & strthang & " năm " & ngayIn.Year
             rpt.lblTuade.Text = "DANH SÁCH KHÁCH HÀNG"
             strsort = ts_kieusort
             ' Only these two settings give an explicit direction. Anything else leaves the ORDER

@@ -615,20 +615,21 @@ Public Class frmLoaiHang
     Dim rpt As New rpDanhSachLoaiHang
     Dim cls As New ClsDuLieu
     Dim nam, thang, ngay As String
-    If Date.Now.Day < 10 Then
-      ngay = "0" & Date.Now.Day
+    Dim ngayIn As Date = Now
+    If ngayIn.Day < 10 Then
+      ngay = "0" & ngayIn.Day
     Else
-      ngay = CStr(Date.Now.Day)
+      ngay = CStr(ngayIn.Day)
     End If
-    If Date.Now.Month < 10 Then
-      thang = "0" & Date.Now.Month
+    If ngayIn.Month < 10 Then
+      thang = "0" & ngayIn.Month
     Else
-      thang = CStr(Date.Now.Month)
+      thang = CStr(ngayIn.Month)
     End If
     rpt.lblDonVi.Text = ts_tendonvi
     rpt.lblDiaChi.Text = "Địa chỉ: " + ts_diachidonvi
     rpt.lblDienThoai.Text = "Điện thoại: " + ts_dienthoaidv
-    rpt.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Date.Now.Year
+    rpt.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
     rpt.lblTuade.Text = "DANH SÁCH LOẠI HÀNG HÓA"
     Dim sort As String
     Select Case ts_kieusort

@@ -381,24 +381,25 @@ Partial Public Class frmMatHang
             Dim _truycap As New ClsDuLieu
             Dim ngay, thang As String
 
+            Dim ngayIn As Date = Now
             ' Pads day and month to two digits, e.g. 5 becomes "05".
-            If Now.Day < 10 Then
-                ngay = "0" & Now.Day
+            If ngayIn.Day < 10 Then
+                ngay = "0" & ngayIn.Day
             Else
-                ngay = CStr(Now.Day)
+                ngay = CStr(ngayIn.Day)
             End If
 
-            If Now.Month < 10 Then
-                thang = "0" & Now.Month
+            If ngayIn.Month < 10 Then
+                thang = "0" & ngayIn.Month
             Else
-                thang = CStr(Now.Month)
+                thang = CStr(ngayIn.Month)
             End If
 
 
             xr.lblDonVi.Text = ts_tendonvi
             xr.lblDiaChi.Text = "Địa chỉ: " + ts_diachidonvi
             xr.lblDienThoai.Text = "Điện thoại: " + ts_dienthoaidv
-            xr.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Now.Year
+            xr.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
             xr.lblTuade.Text = "DANH SÁCH MẶT HÀNG"
 
             Dim s As String

@@ -917,20 +917,21 @@ Public Class frmNhaCungCap
         Dim rp As New rpDanhSachNhaCungCap
         Dim dl As New ClsDuLieu
         Dim strngayin, strthangin As String
-        If Now.Day < 10 Then
-            strngayin = "0" & Now.Day
+        Dim ngayIn As Date = Now
+        If ngayIn.Day < 10 Then
+            strngayin = "0" & ngayIn.Day
         Else
-            strngayin = CStr(Now.Day)
+            strngayin = CStr(ngayIn.Day)
         End If
-        If Now.Month < 10 Then
-            strthangin = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            strthangin = "0" & ngayIn.Month
         Else
-            strthangin = CStr(Now.Month)
+            strthangin = CStr(ngayIn.Month)
         End If
         rp.lblDonVi.Text = ts_tendonvi
         rp.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         rp.lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        rp.lblNgayin.Text = ts_diadanh & ", ngày " & strngayin & " tháng " & strthangin & " năm " & Now.Year
+        rp.lblNgayin.Text = ts_diadanh & ", ngày " & strngayin & " tháng " & strthangin & " năm " & ngayIn.Year
         rp.lblTuade.Text = "DANH SÁCH NHÀ CUNG CẤP"
         Dim tselect As String
         Select Case ts_kieusort

@@ -638,20 +638,21 @@ Public Class frmNhaSanXuat
             '____tạo các đối tượng
             Dim du As New ClsDuLieu
             Dim ngay, thang As String
-            If DateTime.Now.Day < 10 Then
-                ngay = "0" & DateTime.Now.Day
+            Dim ngayIn As Date = Now
+            If ngayIn.Day < 10 Then
+                ngay = "0" & ngayIn.Day
             Else
-                ngay = DateTime.Now.Day.ToString()
+                ngay = ngayIn.Day.ToString()
             End If
-            If DateTime.Now.Month < 10 Then
-                thang = "0" & DateTime.Now.Month
+            If ngayIn.Month < 10 Then
+                thang = "0" & ngayIn.Month
             Else
-                thang = DateTime.Now.Month.ToString()
+                thang = ngayIn.Month.ToString()
             End If
             report.lblDonVi.Text = ts_tendonvi
             report.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
             report.lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-            report.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & DateTime.Now.Year
+            report.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
             report.lblTuade.Text = "DANH SÁCH NHÀ SẢN XUẤT"
             '___sắp xếp
             Dim kieusapxep As String

@@ -1079,20 +1079,21 @@ Public Class frmNhanVien
         Dim rpdsnv As New rpDanhSachNhanVien
         Dim ts_dl As New ClsDuLieu
         Dim ngay_thang, thang_thang, ts_sql, ts_tu, ts_den, ts_sort As String
-        If DateTime.Now.Day < 10 Then
-            ngay_thang = "0" & DateTime.Now.Day
+        Dim ngayIn As Date = Now
+        If ngayIn.Day < 10 Then
+            ngay_thang = "0" & ngayIn.Day
         Else
-            ngay_thang = CStr(DateTime.Now.Day)
+            ngay_thang = CStr(ngayIn.Day)
         End If
-        If DateTime.Now.Month < 10 Then
-            thang_thang = "0" & DateTime.Now.Month
+        If ngayIn.Month < 10 Then
+            thang_thang = "0" & ngayIn.Month
         Else
-            thang_thang = CStr(DateTime.Now.Month)
+            thang_thang = CStr(ngayIn.Month)
         End If
         rpdsnv.lblDonVi.Text = ts_tendonvi
         rpdsnv.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         rpdsnv.lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        rpdsnv.lblNgayin.Text = ts_diadanh & ", ngày " & ngay_thang & " tháng " & thang_thang & " năm " & DateTime.Now.Year
+        rpdsnv.lblNgayin.Text = ts_diadanh & ", ngày " & ngay_thang & " tháng " & thang_thang & " năm " & ngayIn.Year
         rpdsnv.lblTuade.Text = "DANH SÁCH NHÂN VIÊN"
 
         Select Case ts_kieusort

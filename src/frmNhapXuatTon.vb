@@ -136,10 +136,11 @@ Public Class frmNhapXuatTon
         Dim year As Integer
         Dim month As Integer
         Dim text As String
-        If (Now.Date.Month < 10) Then
-            text = "0" & Now.Date.Month & "/" & dNam.Text
+        Dim homNay As Date = Now
+        If (homNay.Month < 10) Then
+            text = "0" & homNay.Month & "/" & dNam.Text
         Else
-            text = Now.Date.Month & "/" & dNam.Text
+            text = homNay.Month & "/" & dNam.Text
         End If
         Dim dam As Integer
         dam = dNam.Text
@@ -199,13 +200,14 @@ Public Class frmNhapXuatTon
                 dThang.Enabled = False
                 cobQuy.Enabled = True
                 dNam.Enabled = True
-                If Now.Date.Month >= 1 And Now.Date.Month <= 3 Then
+                Dim homNay As Date = Now
+                If homNay.Month >= 1 And homNay.Month <= 3 Then
                     cobQuy.Text = 1
                 Else
-                    If Now.Date.Month >= 4 And Now.Date.Month <= 6 Then
+                    If homNay.Month >= 4 And homNay.Month <= 6 Then
                         cobQuy.Text = 2
                     Else
-                        If Now.Date.Month >= 7 And Now.Date.Month <= 9 Then
+                        If homNay.Month >= 7 And homNay.Month <= 9 Then
                             cobQuy.Text = 3
                         Else
                             cobQuy.Text = 4
@@ -530,7 +532,8 @@ Public Class frmNhapXuatTon
             frmFlash.Show()
             Application.DoEvents()
             Dim xtNhapXuatTon As New rpNhapXuatTon()
-            xtNhapXuatTon.lblNgay.Text = "Ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+            Dim ngayIn As Date = Now
+            xtNhapXuatTon.lblNgay.Text = "Ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
             xtNhapXuatTon.lblGiaiDoan.Text = gd
             xtNhapXuatTon.lblDonVi.Text = ts_tendonvi
             xtNhapXuatTon.lblDiaChi.Text = ts_diachidonvi
@@ -613,7 +616,8 @@ Public Class frmNhapXuatTon
             frmFlash.Show()
             Application.DoEvents()
             Dim xtNhapXuatTon As New rpNhapXuatTon()
-            xtNhapXuatTon.lblNgay.Text = "Ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+            Dim ngayIn As Date = Now
+            xtNhapXuatTon.lblNgay.Text = "Ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
             xtNhapXuatTon.lblGiaiDoan.Text = gd
             xtNhapXuatTon.lblDonVi.Text = ts_tendonvi
             xtNhapXuatTon.lblDiaChi.Text = ts_diachidonvi

@@ -123,13 +123,13 @@ Public Class frmNoKhachHangDauKy
             ' The month is zero-padded so every entry has the form "MM/yyyy". Callers read the
             ' month with Left(text, 2) and the year with Right(text, 4); for example "03/yyyy"
             ' gives month 3.
-            giatri = "0" & Now.Date.Month & "/" & Now.Date.Year
+            giatri = "0" & _date.Month & "/" & _date.Year
         Else
-            giatri = Now.Date.Month & "/" & Now.Date.Year
+            giatri = _date.Month & "/" & _date.Year
         End If
-        nam = Now.Date.Year - 1
+        nam = _date.Year - 1
 
-        send = Now.Date.Year + 1
+        send = _date.Year + 1
         Do While nam <= send
             thang = 1
             Do While thang <= 12
@@ -702,7 +702,8 @@ Public Class frmNoKhachHangDauKy
         rp.DataSource = source
         rp.DataMember = "CustomSqlQuery"
         rp.lblGiaiDoan.Text = "Tháng " & dThang.Text
-        rp.lblNgay.Text = "Ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+        Dim ngayIn As Date = Now
+        rp.lblNgay.Text = "Ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
         rp.lblDonVi.Text = ts_tendonvi
         rp.lblDiaChi.Text = ts_diachidonvi
         rp.lblDienThoai.Text = ts_dienthoaidv

@@ -136,17 +136,18 @@ Partial Public Class frmNoNhaCungCap
                 cobThang.Enabled = False
                 cobQuy.Enabled = True
                 cobNam.Enabled = True
+                Dim homNay As Date = Now
                 ' Preselects the quarter holding today's month, e.g. month 5 gives quarter 2.
-                If Now.Date.Month >= 1 And Now.Date.Month <= 3 Then
+                If homNay.Month >= 1 And homNay.Month <= 3 Then
                     cobQuy.Text = 1
-                ElseIf Now.Date.Month >= 4 And Now.Date.Month <= 6 Then
+                ElseIf homNay.Month >= 4 And homNay.Month <= 6 Then
                     cobQuy.Text = 2
-                ElseIf Now.Date.Month >= 7 And Now.Date.Month <= 9 Then
+                ElseIf homNay.Month >= 7 And homNay.Month <= 9 Then
                     cobQuy.Text = 3
                 Else
                     cobQuy.Text = 4
                 End If
-                cobNam.Text = Now.Date.Year
+                cobNam.Text = homNay.Year
             Case "Năm"
                 dTungay.Enabled = False
                 dDenngay.Enabled = False

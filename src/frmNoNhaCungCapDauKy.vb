@@ -125,15 +125,16 @@ Public Class frmNoNhaCungCapDauKy
     ''' </summary>
     Private Sub LoadThang()
         dThang.Properties.Items.Clear()
-        Dim nam As Integer = Now.Date.Year
+        Dim homNay As Date = Now
+        Dim nam As Integer = homNay.Year
         Dim thangnay As String
-        If Now.Date.Month < 10 Then
-            thangnay = "0" & Now.Date.Month & "/" & Now.Date.Year
+        If homNay.Month < 10 Then
+            thangnay = "0" & homNay.Month & "/" & homNay.Year
         Else
-            thangnay = Now.Date.Month & "/" & Now.Date.Year
+            thangnay = homNay.Month & "/" & homNay.Year
         End If
-        Dim batdau As Integer = Now.Date.Year - 1
-        Dim ketthuc As Integer = Now.Date.Year + 1
+        Dim batdau As Integer = homNay.Year - 1
+        Dim ketthuc As Integer = homNay.Year + 1
 
         For i = batdau To ketthuc
             For j = 1 To 12
@@ -757,7 +758,8 @@ Public Class frmNoNhaCungCapDauKy
         rp.DataMember = "CustomSqlQuery"
 
         rp.lblGiaiDoan.Text = "Tháng " & dThang.Text
-        rp.lblNgay.Text = "Ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+        Dim ngayIn As Date = Now
+        rp.lblNgay.Text = "Ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
         rp.lblDonVi.Text = ts_tendonvi
         rp.lblDiaChi.Text = ts_diachidonvi
         rp.lblDienThoai.Text = ts_dienthoaidv

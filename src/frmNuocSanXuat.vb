@@ -633,21 +633,22 @@ Public Class frmNuocSanXuat
         Dim rp As New rpDanhSachNuocSX
         Dim id As New ClsDuLieu
         Dim ngay As String
-        If Date.Now.Day < 10 Then
-            ngay = "0" & Date.Now.Day
+        Dim ngayIn As Date = Now
+        If ngayIn.Day < 10 Then
+            ngay = "0" & ngayIn.Day
         Else
-            ngay = Date.Now.Day.ToString()
+            ngay = ngayIn.Day.ToString()
         End If
         Dim thang As String
-        If Date.Now.Month < 10 Then
-            thang = "0" & Date.Now.Month
+        If ngayIn.Month < 10 Then
+            thang = "0" & ngayIn.Month
         Else
-            thang = Date.Now.Month.ToString()
+            thang = ngayIn.Month.ToString()
         End If
         rp.lblDonVi.Text = ts_tendonvi
         rp.lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         rp.lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        rp.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Date.Now.Year
+        rp.lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
         rp.lblTuade.Text = "DANH SÁCH NƯỚC SẢN XUẤT"
 
         Dim kieu As String

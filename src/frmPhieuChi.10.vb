@@ -18,23 +18,24 @@ Partial Public Class frmPhieuChi
             Dim rp As New rpPhieuChiThuong
             Dim dl As New ClsDuLieu
             Dim ngay As String
+            Dim ngayIn As Date = Now
             ' Zero-pads the print date, e.g. day 5 becomes "05". The creation date below uses
             ' dNgayLap unpadded.
-            If Now.Day < 10 Then
-                ngay = "0" & Now.Day
+            If ngayIn.Day < 10 Then
+                ngay = "0" & ngayIn.Day
             Else
-                ngay = Now.Day
+                ngay = ngayIn.Day
             End If
             Dim thang As String
-            If Now.Month < 10 Then
-                thang = "0" & Now.Month
+            If ngayIn.Month < 10 Then
+                thang = "0" & ngayIn.Month
             Else
-                thang = Now.Month
+                thang = ngayIn.Month
             End If
             rp.lblTaikhoanTao.Text = "Tài khoản tạo: " & dl.Laytendangnhap(manv)
             rp.lblTuaDe.Text = "PHIẾU CHI"
             rp.lblNgayLap.Text = "Ngày " & dNgayLap.DateTime.Day & " tháng " & dNgayLap.DateTime.Month & " năm " & dNgayLap.DateTime.Year
-            rp.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Now.Year
+            rp.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
             rp.lblSoPhieu.Text = "Số phiếu: " & txtSoPhieu.Text
             rp.lblTenNguoiNop.Text = "Họ tên người nhận: " & txtTenNCC.Text
             'thongtinnganhang
@@ -99,21 +100,22 @@ Partial Public Class frmPhieuChi
             Dim rp As New rpPhieuChi
             Dim dl As New ClsDuLieu
             Dim ngay As String
-            If Now.Day < 10 Then
-                ngay = "0" & Now.Day
+            Dim ngayIn As Date = Now
+            If ngayIn.Day < 10 Then
+                ngay = "0" & ngayIn.Day
             Else
-                ngay = Now.Day
+                ngay = ngayIn.Day
             End If
             Dim thang As String
-            If Now.Month < 10 Then
-                thang = "0" & Now.Month
+            If ngayIn.Month < 10 Then
+                thang = "0" & ngayIn.Month
             Else
-                thang = Now.Month
+                thang = ngayIn.Month
             End If
             rp.lblTaikhoanTao.Text = "Tài khoản tạo: " & dl.Laytendangnhap(manv)
             rp.lblTuaDe.Text = "PHIẾU CHI"
             rp.lblNgayLap.Text = "Ngày " & dNgayLap.DateTime.Day & " tháng " & dNgayLap.DateTime.Month & " năm " & dNgayLap.DateTime.Year
-            rp.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Now.Year
+            rp.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
             rp.lblSoPhieu.Text = "Số phiếu: " & txtSoPhieu.Text
             rp.lblTenNguoiNop.Text = "Họ tên người nhận: " & txtTenNCC.Text
             'thongtinnganhang

@@ -18,17 +18,18 @@ Partial Public Class frmPhieuChi
         Dim rpDMSPham As New rpDanhSachThuChi
         Dim clsDuLieu As New ClsDuLieu
         Dim ngay As String
+        Dim ngayIn As Date = Now
         ' Day and month are padded to two digits, e.g. 5 becomes "05".
-        If Now.Day < 10 Then
-            ngay = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            ngay = "0" & ngayIn.Day
         Else
-            ngay = Now.Day
+            ngay = ngayIn.Day
         End If
         Dim thang As String
-        If Now.Month < 10 Then
-            thang = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            thang = "0" & ngayIn.Month
         Else
-            thang = Now.Month
+            thang = ngayIn.Month
         End If
         rpDMSPham.lblDonVi.Text = ts_tendonvi
         rpDMSPham.lblDiaChi.Text = ts_diachidonvi
@@ -39,7 +40,7 @@ Partial Public Class frmPhieuChi
         rpDMSPham.lblWebsite.Text = "Website: " & website
         rpDMSPham.lblTuaDe.Text = "DANH SÁCH PHIẾU CHI"
         rpDMSPham.lblDaidien.Text = "Đại diện " & tenviettat
-        rpDMSPham.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Now.Year
+        rpDMSPham.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
         rpDMSPham.lblTaikhoan.Text = "Người lập: " & clsDuLieu.Laytendangnhap(manv)
         Dim userParameters As New MsSqlConnectionParameters(servername, databasename, _
             taikhoankn, matkhaukn, MsSqlAuthorizationType.SqlServer)

@@ -131,13 +131,14 @@ Partial Public Class frmPhieuChi
             dTuThang.Enabled = True
             dDenThang.Enabled = True
             Dim ngaythang As Date
+            Dim homNay As Date = Now
             ' Gives the first day of the current year. On day 17 of month 5, subtracting 16 days
             ' gives day 1 of month 5. The next line then subtracts 4 months to reach day 1 of
             ' month 1.
-            ngaythang = DateAdd("d", -Now.Date.Day + 1, Now.Date)
+            ngaythang = DateAdd("d", -homNay.Day + 1, homNay.Date)
             ngaythang = DateAdd("m", -ngaythang.Date.Month + 1, ngaythang.Date)
             dTuThang.EditValue = ngaythang
-            dDenThang.EditValue = Now.Date
+            dDenThang.EditValue = homNay.Date
         End If
     End Sub
 

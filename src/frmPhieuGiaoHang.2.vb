@@ -209,10 +209,11 @@ Partial Public Class frmPhieuGiaoHang
         ' When chkThang is checked, the filter uses the current month of the machine clock, and
         ' dTuthang and dDenthang are ignored.
         If chkThang.Checked Then
+            Dim homNay As Date = Now
             sql = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], p.maxe as [Mã xe], p.taixe AS [Tài xế], p.nhanvien1 AS [Nhân viên 1], p.nhanvien2 AS [Nhân viên 2], " & _
                                               "p.tongtien AS [Tổng tiền] " & _
                                         "FROM dbo.tbl_phieugiaohang AS p " & _
-                                        "where month(p.ngaylap)=" & Date.Now.Date.Month & " and year(p.ngaylap)=" & Date.Now.Date.Year & _
+                                        "where month(p.ngaylap)=" & homNay.Month & " and year(p.ngaylap)=" & homNay.Year & _
                                         " order by p.sophieu " & sl
         ElseIf dTuthang.Text = "" Or dDenthang.Text = "" Then
             sql = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], p.maxe as [Mã xe], p.taixe AS [Tài xế], p.nhanvien1 AS [Nhân viên 1], p.nhanvien2 AS [Nhân viên 2], " & _

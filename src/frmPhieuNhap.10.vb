@@ -62,9 +62,10 @@ Partial Public Class frmPhieuNhap
         ' line then shows a whole amount, while txtTongtien keeps its own text.
         giatri = Math.Round(txtTongtien.EditValue, 0)
         xrpt.lblBangChu.Text = "Số tiền bằng chữ: " & DoiDonVi.vndABC(giatri)
+        Dim ngayIn As Date = Now
         ' This is the printing date from the local clock, not the receipt date shown in
         ' lblNgaylap.
-        xrpt.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+        xrpt.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
         Dim masterConnectionParameters As New MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, MsSqlAuthorizationType.SqlServer)
         Dim masterDataSource As New SqlDataSource(DirectCast(masterConnectionParameters, DataConnectionParametersBase))
         Dim masterQuery As New CustomSqlQuery()
@@ -137,7 +138,8 @@ Partial Public Class frmPhieuNhap
 
         giatri = Math.Round(txtTongtien.EditValue, 0)
         xrpt.lblBangChu.Text = "Số tiền bằng chữ: " & DoiDonVi.vndABC(giatri)
-        xrpt.lblNgayin.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+        Dim ngayIn As Date = Now
+        xrpt.lblNgayin.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
 
         Dim masterConnectionParameters As New MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, MsSqlAuthorizationType.SqlServer)
         Dim masterDataSource As New SqlDataSource(DirectCast(masterConnectionParameters, DataConnectionParametersBase))

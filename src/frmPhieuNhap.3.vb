@@ -11,17 +11,18 @@ Partial Public Class frmPhieuNhap
         frmFlash.Show()
         System.Windows.Forms.Application.DoEvents()
 
-        If Now.Date.Day < 10 Then
-            ngay = "0" & CStr(Now.Date.Day)
+        Dim hienTai As Date = Now
+        If hienTai.Day < 10 Then
+            ngay = "0" & CStr(hienTai.Day)
         Else
-            ngay = CStr(Now.Date.Day)
+            ngay = CStr(hienTai.Day)
         End If
-        If Now.Date.Month < 10 Then
-            thang = "0" & CStr(Now.Date.Month)
+        If hienTai.Month < 10 Then
+            thang = "0" & CStr(hienTai.Month)
         Else
-            thang = CStr(Now.Date.Month)
+            thang = CStr(hienTai.Month)
         End If
-        homnay = thang & "/" & ngay & "/" & CStr(Now.Date.Year)
+        homnay = thang & "/" & ngay & "/" & CStr(hienTai.Year)
 
         If dTuthang.DateTime.Day < 10 Then
             ngay = "0" & CStr(dTuthang.DateTime.Day)

@@ -101,14 +101,15 @@ Partial Public Class frmPhieuNhap
             dDenthang.Enabled = True
 
             Dim dateThang As Date
-            dateThang = DateAdd("d", (-(Now.Date.Day) + 1), Now.Date)
+            Dim homNay As Date = Now
+            dateThang = DateAdd("d", (-(homNay.Day) + 1), homNay.Date)
             ' Together with the line above, this gives the first day of the current year. Example:
             ' day 17 of month 5 first moves back 16 days to day 1 of month 5, then back 4 months
             ' to day 1 of month 1. The range therefore defaults to that day through today.
             dateThang = DateAdd("m", (-(dateThang.Date.Month) + 1), dateThang.Date)
 
             dTuthang.EditValue = dateThang
-            dDenthang.EditValue = Now.Date
+            dDenthang.EditValue = homNay.Date
         End If
     End Sub
 

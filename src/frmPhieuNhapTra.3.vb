@@ -30,7 +30,8 @@ Partial Public Class frmPhieuNhapTra
         End Select
         ' The month filter uses the system clock's month and year, not the date pickers.
         If chkThang.Checked Then
-            sql = "select pn.sophieu as [Số phiếu], pn.ngaylap as [Ngày lập], kh.tenkh as [Đơn vị trả], pn.tongtien as [Tổng tiền], pn.thang as [Tháng], pn.nam as [Năm], pn.makh as [makh],pn.id as [ID], pn.manv as [Mã NV] from tbl_phieunhaptra pn, tbl_khachhang kh where kh.makh=pn.makh and pn.thang=" & Now.Date.Month & " and pn.nam=" & Now.Date.Year & " order by pn.id " & sap
+            Dim homNay As Date = Now
+            sql = "select pn.sophieu as [Số phiếu], pn.ngaylap as [Ngày lập], kh.tenkh as [Đơn vị trả], pn.tongtien as [Tổng tiền], pn.thang as [Tháng], pn.nam as [Năm], pn.makh as [makh],pn.id as [ID], pn.manv as [Mã NV] from tbl_phieunhaptra pn, tbl_khachhang kh where kh.makh=pn.makh and pn.thang=" & homNay.Month & " and pn.nam=" & homNay.Year & " order by pn.id " & sap
         Else
             ' Either picker blank means all receipts with no date filter.
             If dTuthang.Text = "" Or dDenthang.Text = "" Then

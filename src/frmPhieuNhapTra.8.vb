@@ -63,8 +63,9 @@ Partial Public Class frmPhieuNhapTra
         ' gives 12344.
         thanhtien = Math.Round(GridView2.Columns(8).SummaryItem.SummaryValue, 0)
         rpdh.lblBangChu.Text = "Số tiền bằng chữ: " & DoiDonVi.TienBangChu(thanhtien)
+        Dim ngayIn As Date = Now
         ' This is the print date, which is separate from the receipt date set above.
-        rpdh.lblNgay.Text = "Ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+        rpdh.lblNgay.Text = "Ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
         Dim ms = New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, DevExpress.DataAccess.ConnectionParameters.MsSqlAuthorizationType.SqlServer)
         Dim ds = New DevExpress.DataAccess.Sql.SqlDataSource(ms)
         Dim query = New DevExpress.DataAccess.Sql.CustomSqlQuery()
@@ -128,7 +129,8 @@ Partial Public Class frmPhieuNhapTra
         rpdh.FilterString = "[ID]=" & Val(txtID.Text)
         thanhtien = Math.Round(GridView2.Columns(8).SummaryItem.SummaryValue, 0)
         rpdh.lblBangChu.Text = "Số tiền bằng chữ: " & DoiDonVi.TienBangChu(thanhtien)
-        rpdh.lblNgay.Text = "Ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+        Dim ngayIn As Date = Now
+        rpdh.lblNgay.Text = "Ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
         Dim ms = New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, DevExpress.DataAccess.ConnectionParameters.MsSqlAuthorizationType.SqlServer)
         Dim ds = New DevExpress.DataAccess.Sql.SqlDataSource(ms)
         Dim query = New DevExpress.DataAccess.Sql.CustomSqlQuery()

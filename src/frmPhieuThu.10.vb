@@ -16,22 +16,23 @@ Partial Public Class frmPhieuThu
         Dim rep As New rpPhieuThu
         Dim objDuLieu As New ClsDuLieu
         Dim day1, month1 As String
+        Dim ngayIn As Date = Now
         ' The print date is zero-padded to two digits, while lblNgayLap prints the receipt date
         ' unpadded.
-        If Now.Day < 10 Then
-            day1 = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            day1 = "0" & ngayIn.Day
         Else
-            day1 = Now.Day
+            day1 = ngayIn.Day
         End If
-        If Now.Month < 10 Then
-            month1 = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            month1 = "0" & ngayIn.Month
         Else
-            month1 = Now.Month
+            month1 = ngayIn.Month
         End If
         rep.lblTaikhoanTao.Text = "Tài khoản tạo: " & objDuLieu.Laytendangnhap(manv)
         rep.lblTuaDe.Text = "PHIẾU THU"
         rep.lblNgayLap.Text = "Ngày " & dNgayLap.DateTime.Day & " tháng " & dNgayLap.DateTime.Month & " năm " & dNgayLap.DateTime.Year
-        rep.lblNgayIn.Text = ts_diadanh & ", ngày " & day1 & " tháng " & month1 & " năm " & Now.Year
+        rep.lblNgayIn.Text = ts_diadanh & ", ngày " & day1 & " tháng " & month1 & " năm " & ngayIn.Year
         rep.lblSoPhieu.Text = "Số phiếu: " & txtSoPhieu.Text
         rep.lblTenNguoiNop.Text = "Họ tên người nộp: " & txtTenKH.Text
         rep.lblDiaChiNop.Text = "Địa chỉ: " & txtDiaChi.Text
@@ -224,15 +225,16 @@ Partial Public Class frmPhieuThu
         Dim rep As New rpDanhSachThuChi
         Dim objDuLieu As New ClsDuLieu
         Dim day1, month1 As String
-        If Now.Day < 10 Then
-            day1 = "0" & Now.Day
+        Dim ngayIn As Date = Now
+        If ngayIn.Day < 10 Then
+            day1 = "0" & ngayIn.Day
         Else
-            day1 = Now.Day
+            day1 = ngayIn.Day
         End If
-        If Now.Month < 10 Then
-            month1 = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            month1 = "0" & ngayIn.Month
         Else
-            month1 = Now.Month
+            month1 = ngayIn.Month
         End If
         rep.lblDonVi.Text = ts_tendonvi
         rep.lblDiaChi.Text = ts_diachidonvi
@@ -243,7 +245,7 @@ Partial Public Class frmPhieuThu
         rep.lblWebsite.Text = "Website: " & website
         rep.lblTuaDe.Text = "DANH SÁCH PHIẾU THU"
         rep.lblDaidien.Text = "Đại diện " & tenviettat
-        rep.lblNgayIn.Text = ts_diadanh & ", ngày " & day1 & " tháng " & month1 & " năm " & Now.Year
+        rep.lblNgayIn.Text = ts_diadanh & ", ngày " & day1 & " tháng " & month1 & " năm " & ngayIn.Year
         rep.lblTaikhoan.Text = "Người lập: " & objDuLieu.Laytendangnhap(manv)
         rep.txtBH.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "CustomSqlQuery.Người nộp")})
         ' The list rows come from running sqlIn on a new connection with SQL Server

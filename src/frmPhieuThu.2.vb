@@ -71,18 +71,19 @@ Partial Public Class frmPhieuThu
         ' The month box filters on the current month and year from the clock, not on the date
         ' pickers.
         If chkThang.Checked = True Then
+            Dim homNay As Date = Now
             ' The CROSS JOIN with kh.makh=p.makh in the WHERE acts as an inner join, so a receipt
             ' whose makh has no customer row is left out of the list.
             sql1 = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], kh.tenkh AS [Người nộp], kh.diachi AS [Địa chỉ], p.noidung AS [Nội dung], p.sotien AS [Tổng tiền], p.soctgoc AS [Số CT Gốc], " & _
                    "p.idphieuxuat AS [Số phiếu trừ nợ], strtien as [Tiền từng phiếu], p.makh, p.thang AS Tháng, p.nam AS Năm, CASE WHEN p.thukhac = 1 THEN N'Thu khác' ELSE N'' END AS [Thu khác], " & _
                    "CASE WHEN p.truno = 1 THEN N'Trừ nợ' ELSE N'' END AS [Trừ nợ], CASE WHEN p.tiengui = 1 THEN N'Tiền gửi' ELSE N'Tiền mặt' END AS [Loại tiền], p.manv AS [Mã NV] " & _
-                   "FROM dbo.tbl_phieuthu AS p CROSS JOIN dbo.tbl_khachhang AS kh where kh.makh=p.makh and p.thang=" & Now.Date.Month & " and p.nam=" & Now.Date.Year & " order by p.stt " & nha
+                   "FROM dbo.tbl_phieuthu AS p CROSS JOIN dbo.tbl_khachhang AS kh where kh.makh=p.makh and p.thang=" & homNay.Month & " and p.nam=" & homNay.Year & " order by p.stt " & nha
             ' sqlIn always gets the same text as sql1. It is not used in this method but stays in
             ' the field after loading.
             sqlIn = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], kh.tenkh AS [Người nộp], kh.diachi AS [Địa chỉ], p.noidung AS [Nội dung], p.sotien AS [Tổng tiền], p.soctgoc AS [Số CT Gốc], " & _
                    "p.idphieuxuat AS [Số phiếu trừ nợ], strtien as [Tiền từng phiếu], p.makh, p.thang AS Tháng, p.nam AS Năm, CASE WHEN p.thukhac = 1 THEN N'Thu khác' ELSE N'' END AS [Thu khác], " & _
                    "CASE WHEN p.truno = 1 THEN N'Trừ nợ' ELSE N'' END AS [Trừ nợ], CASE WHEN p.tiengui = 1 THEN N'Tiền gửi' ELSE N'Tiền mặt' END AS [Loại tiền], p.manv AS [Mã NV] " & _
-                   "FROM dbo.tbl_phieuthu AS p CROSS JOIN dbo.tbl_khachhang AS kh where kh.makh=p.makh and p.thang=" & Now.Date.Month & " and p.nam=" & Now.Date.Year & " order by p.stt " & nha
+                   "FROM dbo.tbl_phieuthu AS p CROSS JOIN dbo.tbl_khachhang AS kh where kh.makh=p.makh and p.thang=" & homNay.Month & " and p.nam=" & homNay.Year & " order by p.stt " & nha
         Else
             ' The date range applies only when at least one picker has text. With both blank,
             ' every receipt is listed.

@@ -367,23 +367,24 @@ Partial Public Class frmPhieuThu
         Dim rp As New rpPhieuThuThuong
         Dim clsdulieu As New ClsDuLieu
         Dim ngay, thang As String
+        Dim ngayIn As Date = Now
         ' Pads day and month to two digits. For example, 5 becomes "05" and 12 stays "12".
-        If Now.Day < 10 Then
-            ngay = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            ngay = "0" & ngayIn.Day
         Else
-            ngay = Now.Day
+            ngay = ngayIn.Day
         End If
 
-        If Now.Month < 10 Then
-            thang = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            thang = "0" & ngayIn.Month
         Else
-            thang = Now.Month
+            thang = ngayIn.Month
         End If
         rp.lblTuaDe.Text = "PHIẾU THU"
         ' The name is looked up from manv, which is set only by selecting a row.
         rp.lblTaikhoanTao.Text = "Tài khoản tạo: " & clsdulieu.Laytendangnhap(manv)
         rp.lblNgayLap.Text = "Ngày " & dNgayLap.DateTime.Day & " tháng " & dNgayLap.DateTime.Month & " năm " & dNgayLap.DateTime.Year
-        rp.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Now.Year
+        rp.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
         rp.lblSoPhieu.Text = "Số phiếu: " & txtSoPhieu.Text
         rp.lblTenNguoiNop.Text = "Họ tên người nộp: " & txtTenKH.Text
         rp.lblDiaChiNop.Text = "Địa chỉ: " & txtDiaChi.Text

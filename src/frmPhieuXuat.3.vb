@@ -19,14 +19,15 @@ Partial Public Class frmPhieuXuat
         '-------thay 0 đằng trước----------
         Dim ngayhientai, tungay, denngay As String
         Dim ngh, nth, ttu, nhh, tth, dth As String
+        Dim homNay As Date = Now
         ' Day and month get a leading zero so the string matches CONVERT style 101 (mm/dd/yyyy)
         ' exactly. Day 5 of month 3 gives "03/05/yyyy"; without padding it would read "3/5/yyyy"
         ' and match no slip.
-        If Now.Date.Day < 10 Then ngh = "0" & Now.Date.Day Else ngh = Now.Date.Day
-        If Now.Date.Month < 10 Then nth = "0" & Now.Date.Month Else nth = Now.Date.Month
+        If homNay.Day < 10 Then ngh = "0" & homNay.Day Else ngh = homNay.Day
+        If homNay.Month < 10 Then nth = "0" & homNay.Month Else nth = homNay.Month
         ' This is month first, then day, in the same order as style 101. Swapping the parts would
         ' select the wrong day or none.
-        ngayhientai = nth & "/" & ngh & "/" & Now.Date.Year
+        ngayhientai = nth & "/" & ngh & "/" & homNay.Year
         '-----------------------------------
         If dTuthang.DateTime.Day < 10 Then tth = "0" & dTuthang.DateTime.Day Else tth = dTuthang.DateTime.Day
         If dTuthang.DateTime.Month < 10 Then ttu = "0" & dTuthang.DateTime.Month Else ttu = dTuthang.DateTime.Month

@@ -119,11 +119,12 @@ Partial Public Class frmPhieuXuat
         Else
             dTuthang.Enabled = True
             dDenthang.Enabled = True
+            Dim homNay As Date = Now
             ' This gives the first day of the current month. On the 17th, -17 + 1 = -16 days back
             ' lands on the 1st.
-            Dim d1 As Date = DateAdd("d", -Now.Date.Day + 1, Now.Date)
+            Dim d1 As Date = DateAdd("d", -homNay.Day + 1, homNay.Date)
             dTuthang.EditValue = d1
-            dDenthang.EditValue = Now.Date
+            dDenthang.EditValue = homNay.Date
         End If
     End Sub
 

@@ -940,17 +940,18 @@ Public Class frmSoQuyTienMat
                 dNam.Enabled = True
                 dTungay.Enabled = False
                 dDenngay.Enabled = False
+                Dim homNay As Date = Now
                 ' Month to quarter: month 5 gives quarter 2.
-                If Now.Date.Month >= 1 And Now.Date.Month <= 3 Then
+                If homNay.Month >= 1 And homNay.Month <= 3 Then
                     cobQuy.Text = 1
-                ElseIf Now.Date.Month >= 4 And Now.Date.Month <= 6 Then
+                ElseIf homNay.Month >= 4 And homNay.Month <= 6 Then
                     cobQuy.Text = 2
-                ElseIf Now.Date.Month >= 7 And Now.Date.Month <= 9 Then
+                ElseIf homNay.Month >= 7 And homNay.Month <= 9 Then
                     cobQuy.Text = 3
                 Else
                     cobQuy.Text = 4
                 End If
-                dNam.Text = Now.Date.Year
+                dNam.Text = homNay.Year
             Case "Năm"
                 dThang.Enabled = False
                 cobQuy.Enabled = False

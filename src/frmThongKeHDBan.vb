@@ -151,10 +151,11 @@ Public Class frmThongKeHDBan
         dThang.Properties.Items.Clear()
         Dim i, d, e, thangA As Integer
         Dim t, namA As String
-        If Now.Date.Month < 10 Then
-            t = "0" & Now.Date.Month & "/" & dNam.Text
+        Dim homNay As Date = Now
+        If homNay.Month < 10 Then
+            t = "0" & homNay.Month & "/" & dNam.Text
         Else
-            t = Now.Date.Month & "/" & dNam.Text
+            t = homNay.Month & "/" & dNam.Text
         End If
 
         thangA = dNam.Text
@@ -240,17 +241,18 @@ Public Class frmThongKeHDBan
                 dNam.Enabled = True
                 dTuThang.Enabled = False
                 dDenThang.Enabled = False
+                Dim homNay As Date = Now
                 ' Preselects the quarter that holds today, so month 5 gives quarter 2.
-                If Now.Date.Month >= 1 And Now.Date.Month <= 3 Then
+                If homNay.Month >= 1 And homNay.Month <= 3 Then
                     cobQuy.Text = 1
-                ElseIf Now.Date.Month >= 4 And Now.Date.Month <= 6 Then
+                ElseIf homNay.Month >= 4 And homNay.Month <= 6 Then
                     cobQuy.Text = 2
-                ElseIf Now.Date.Month >= 7 And Now.Date.Month <= 9 Then
+                ElseIf homNay.Month >= 7 And homNay.Month <= 9 Then
                     cobQuy.Text = 3
                 Else
                     cobQuy.Text = 4
                 End If
-                dNam.Text = Now.Date.Year
+                dNam.Text = homNay.Year
             Case "Năm"
                 dThang.Enabled = False
                 cobQuy.Enabled = False
@@ -767,7 +769,8 @@ Public Class frmThongKeHDBan
                 rp.lblDiaChi.Text = ts_diachidonvi
                 rp.lblDienThoai.Text = ts_dienthoaidv
                 rp.lblGiaiDoan.Text = gd
-                rp.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+                Dim ngayIn As Date = Now
+                rp.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
                 rp.CreateDocument()
                 Dim f As New frmIn
                 f.Text = "in thống kê hóa đơn bán ra"
@@ -820,7 +823,8 @@ Public Class frmThongKeHDBan
                 rp.lblDiaChi.Text = ts_diachidonvi
                 rp.lblDienThoai.Text = ts_dienthoaidv
                 rp.lblGiaiDoan.Text = gd
-                rp.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+                Dim ngayIn As Date = Now
+                rp.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
                 rp.CreateDocument()
                 Dim f As New frmIn
                 f.Text = "In thống kê HĐ hóa đơn bán ra"
@@ -870,7 +874,8 @@ Public Class frmThongKeHDBan
                 rp.lblDiaChi.Text = ts_diachidonvi
                 rp.lblDienThoai.Text = ts_dienthoaidv
                 rp.lblGiaiDoan.Text = gd
-                rp.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+                Dim ngayIn As Date = Now
+                rp.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
                 rp.CreateDocument()
                 Dim f As New frmIn
                 f.Text = "In thống kê HĐ hàng hoá bán ra"

@@ -242,17 +242,18 @@ Public Class frmThongKeHDDT
                 dTuThang.Enabled = False
                 dDenThang.Enabled = False
 
+                Dim homNay As Date = Now
                 ' Maps the current month to its quarter; for example, month 8 gives quarter 3.
-                If Now.Date.Month >= 1 And Now.Date.Month <= 3 Then
+                If homNay.Month >= 1 And homNay.Month <= 3 Then
                     cobQuy.Text = 1
-                ElseIf Now.Date.Month >= 4 And Now.Date.Month <= 6 Then
+                ElseIf homNay.Month >= 4 And homNay.Month <= 6 Then
                     cobQuy.Text = 2
-                ElseIf Now.Date.Month >= 7 And Now.Date.Month <= 9 Then
+                ElseIf homNay.Month >= 7 And homNay.Month <= 9 Then
                     cobQuy.Text = 3
                 Else
                     cobQuy.Text = 4
                 End If
-                dNam.Text = Now.Date.Year
+                dNam.Text = homNay.Year
             Case "Năm"
                 dThang.Enabled = False
                 cobQuy.Enabled = False
@@ -738,8 +739,9 @@ Public Class frmThongKeHDDT
                 rpThongKeHoaDonXuat.lblDiaChi.Text = ts_diachidonvi
                 rpThongKeHoaDonXuat.lblDienThoai.Text = ts_dienthoaidv
                 rpThongKeHoaDonXuat.lblGiaiDoan.Text = gd
+                Dim ngayIn As Date = Now
                 ' Gives the place name followed by "ngày d tháng m năm y" for today.
-                rpThongKeHoaDonXuat.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+                rpThongKeHoaDonXuat.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
 
                 rpThongKeHoaDonXuat.CreateDocument()
                 Dim frm As New frmIn()
@@ -797,7 +799,8 @@ Public Class frmThongKeHDDT
                 rpThongKeHoaDonXuatGroup.lblDiaChi.Text = ts_diachidonvi
                 rpThongKeHoaDonXuatGroup.lblDienThoai.Text = ts_dienthoaidv
                 rpThongKeHoaDonXuatGroup.lblGiaiDoan.Text = gd
-                rpThongKeHoaDonXuatGroup.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+                Dim ngayIn As Date = Now
+                rpThongKeHoaDonXuatGroup.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
 
                 rpThongKeHoaDonXuatGroup.CreateDocument()
                 Dim frm As New frmIn()
@@ -851,7 +854,8 @@ Public Class frmThongKeHDDT
                 rpThongKeHoaDonXuatCT.lblDiaChi.Text = ts_diachidonvi
                 rpThongKeHoaDonXuatCT.lblDienThoai.Text = ts_dienthoaidv
                 rpThongKeHoaDonXuatCT.lblGiaiDoan.Text = gd
-                rpThongKeHoaDonXuatCT.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+                Dim ngayIn As Date = Now
+                rpThongKeHoaDonXuatCT.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
 
                 rpThongKeHoaDonXuatCT.CreateDocument()
                 Dim frm As New frmIn()

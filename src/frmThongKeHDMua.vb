@@ -160,10 +160,11 @@ Public Class frmThongKeHDMua
         dThang.Properties.Items.Clear()
         Dim y, m, n As Integer
         Dim s As String
-        If Now.Date.Month < 10 Then
-            s = "0" & Now.Date.Month & "/" & dNam.Text
+        Dim homNay As Date = Now
+        If homNay.Month < 10 Then
+            s = "0" & homNay.Month & "/" & dNam.Text
         Else
-            s = Now.Date.Month & "/" & dNam.Text
+            s = homNay.Month & "/" & dNam.Text
         End If
         ' Converts dNam's text to an integer implicitly. This needs dNam to hold a year.
         n = dNam.Text
@@ -227,18 +228,19 @@ Public Class frmThongKeHDMua
             dDenThang.EditValue = DateAdd(DateInterval.Month, 1, dTuThang.EditValue)
         ElseIf s = "Quý" Then
             dThang.Enabled = False : cobQuy.Enabled = True : dNam.Enabled = True : dTuThang.Enabled = False : dDenThang.Enabled = False
+            Dim homNay As Date = Now
             ' Maps today's month to its quarter: January to March is 1, April to June is 2, July
             ' to September is 3, and the rest is 4.
-            If Now.Date.Month >= 1 And Now.Date.Month <= 3 Then
+            If homNay.Month >= 1 And homNay.Month <= 3 Then
                 cobQuy.Text = 1
-            ElseIf Now.Date.Month >= 4 And Now.Date.Month <= 6 Then
+            ElseIf homNay.Month >= 4 And homNay.Month <= 6 Then
                 cobQuy.Text = 2
-            ElseIf Now.Date.Month >= 7 And Now.Date.Month <= 9 Then
+            ElseIf homNay.Month >= 7 And homNay.Month <= 9 Then
                 cobQuy.Text = 3
             Else
                 cobQuy.Text = 4
             End If
-            dNam.Text = Now.Date.Year
+            dNam.Text = homNay.Year
         ElseIf s = "Năm" Then
             dThang.Enabled = False : cobQuy.Enabled = False : dNam.Enabled = True : dTuThang.Enabled = False : dDenThang.Enabled = False
             dNam.Text = Now.Date.Year
@@ -660,7 +662,8 @@ Public Class frmThongKeHDMua
                     rpThongKeHoaDonNhap.lblDiaChi.Text = ts_diachidonvi
                     rpThongKeHoaDonNhap.lblDienThoai.Text = ts_dienthoaidv
                     rpThongKeHoaDonNhap.lblGiaiDoan.Text = gd
-                    rpThongKeHoaDonNhap.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+                    Dim ngayIn As Date = Now
+                    rpThongKeHoaDonNhap.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
                     rpThongKeHoaDonNhap.CreateDocument()
                     Dim frm As New frmIn()
                     frm.Text = "In thống kê hóa đơn mua vào"
@@ -703,7 +706,8 @@ Public Class frmThongKeHDMua
                     rpThongKeHoaDonNhapGroup.lblDiaChi.Text = ts_diachidonvi
                     rpThongKeHoaDonNhapGroup.lblDienThoai.Text = ts_dienthoaidv
                     rpThongKeHoaDonNhapGroup.lblGiaiDoan.Text = gd
-                    rpThongKeHoaDonNhapGroup.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+                    Dim ngayIn As Date = Now
+                    rpThongKeHoaDonNhapGroup.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
                     rpThongKeHoaDonNhapGroup.CreateDocument()
                     Dim frm1 As New frmIn()
                     frm1.Text = "In thống kê hóa đơn mua vào"
@@ -742,7 +746,8 @@ Public Class frmThongKeHDMua
                     rpThongKeHoaDonNhapCT.lblDiaChi.Text = ts_diachidonvi
                     rpThongKeHoaDonNhapCT.lblDienThoai.Text = ts_dienthoaidv
                     rpThongKeHoaDonNhapCT.lblGiaiDoan.Text = gd
-                    rpThongKeHoaDonNhapCT.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+                    Dim ngayIn As Date = Now
+                    rpThongKeHoaDonNhapCT.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
                     rpThongKeHoaDonNhapCT.CreateDocument()
                     Dim frm2 As New frmIn()
                     frm2.Text = "In thống kê hàng hoá mua vào"

@@ -199,10 +199,11 @@ Public Class frmThongKeNhap
         Dim min As Integer
         Dim max As Integer
         Dim giatrithangmacdinh As String
-        If DateAndTime.Now.Date.Month < 10 Then
-            giatrithangmacdinh = "0" + DateAndTime.Now.Date.Month.ToString + "/" + dNam.Text
+        Dim homNay As Date = Now
+        If homNay.Month < 10 Then
+            giatrithangmacdinh = "0" + homNay.Month.ToString + "/" + dNam.Text
         Else
-            giatrithangmacdinh = DateAndTime.Now.Date.Month.ToString + "/" + dNam.Text
+            giatrithangmacdinh = homNay.Month.ToString + "/" + dNam.Text
         End If
         NamNow = CType(dNam.Text, Integer)
         min = NamNow - 1
@@ -276,18 +277,19 @@ Public Class frmThongKeNhap
                 dNam.Enabled = True
                 dTuThang.Enabled = False
                 dDenThang.Enabled = False
+                Dim homNay As Date = Now
                 ' Picks the quarter holding the current month. For example, August gives quarter
                 ' 3.
-                If DateAndTime.Now.Date.Month >= 1 And DateAndTime.Now.Date.Month <= 3 Then
+                If homNay.Month >= 1 And homNay.Month <= 3 Then
                     cobQuy.Text = 1
-                ElseIf DateAndTime.Now.Date.Month >= 4 And DateAndTime.Now.Date.Month <= 6 Then
+                ElseIf homNay.Month >= 4 And homNay.Month <= 6 Then
                     cobQuy.Text = 2
-                ElseIf DateAndTime.Now.Date.Month >= 7 And DateAndTime.Now.Date.Month <= 9 Then
+                ElseIf homNay.Month >= 7 And homNay.Month <= 9 Then
                     cobQuy.Text = 3
                 Else
                     cobQuy.Text = 4
                 End If
-                dNam.Text = DateAndTime.Now.Date.Year
+                dNam.Text = homNay.Year
             Case "Năm"
                 dThang.Enabled = False
                 cobQuy.Enabled = False
@@ -790,7 +792,8 @@ Public Class frmThongKeNhap
                 rpt.lblDiaChi.Text = ts_diachidonvi
                 rpt.lblDienThoai.Text = ts_dienthoaidv
                 rpt.lblGiaiDoan.Text = gd
-                rpt.lblNgay.Text = ts_diadanh + ", ngày " + Now.Date.Day.ToString + " tháng " + Now.Date.Month.ToString + " năm " + Now.Date.Year.ToString
+                Dim ngayIn As Date = Now
+                rpt.lblNgay.Text = ts_diadanh + ", ngày " + ngayIn.Day.ToString + " tháng " + ngayIn.Month.ToString + " năm " + ngayIn.Year.ToString
                 rpt.CreateDocument()
 
                 frm = New frmIn
@@ -860,7 +863,8 @@ Public Class frmThongKeNhap
                 rptg.lblDiaChi.Text = ts_diachidonvi
                 rptg.lblDienThoai.Text = ts_dienthoaidv
                 rptg.lblGiaiDoan.Text = gd
-                rptg.lblNgay.Text = ts_diadanh + ", ngày " + Now.Date.Day.ToString + " tháng " + Now.Date.Month.ToString + " năm " + Now.Date.Year.ToString
+                Dim ngayIn As Date = Now
+                rptg.lblNgay.Text = ts_diadanh + ", ngày " + ngayIn.Day.ToString + " tháng " + ngayIn.Month.ToString + " năm " + ngayIn.Year.ToString
                 rptg.CreateDocument()
 
                 frmg = New frmIn
@@ -924,7 +928,8 @@ Public Class frmThongKeNhap
                 rptct.lblDiaChi.Text = ts_diachidonvi
                 rptct.lblDienThoai.Text = ts_dienthoaidv
                 rptct.lblGiaiDoan.Text = gd
-                rptct.lblNgay.Text = ts_diadanh + ", ngày " + Now.Date.Day.ToString + " tháng " + Now.Date.Month.ToString + " năm " + Now.Date.Year.ToString
+                Dim ngayIn As Date = Now
+                rptct.lblNgay.Text = ts_diadanh + ", ngày " + ngayIn.Day.ToString + " tháng " + ngayIn.Month.ToString + " năm " + ngayIn.Year.ToString
                 rptct.CreateDocument()
 
                 frmct = New frmIn

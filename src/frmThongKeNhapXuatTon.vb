@@ -144,12 +144,13 @@ Public Class frmThongKeNhapXuatTon
         Dim thangtest As String
 
         dThang.Properties.Items.Clear()
+        Dim homNay As Date = Now
         ' Months below 10 are zero-padded to match the list items built below and to keep the
         ' "MM/yyyy" shape that the queries slice with Left and Right.
-        If Now().Date.Month < 10 Then
-            thangtest = "0" & Now.Date.Month & "/" & dNam.Text
+        If homNay.Month < 10 Then
+            thangtest = "0" & homNay.Month & "/" & dNam.Text
         Else
-            thangtest = Now.Date.Month & "/" & dNam.Text
+            thangtest = homNay.Month & "/" & dNam.Text
         End If
         ' dNam.Text must already hold a year here, which is why LoadNam runs before LoadThang in
         ' Load.
@@ -223,13 +224,14 @@ Public Class frmThongKeNhapXuatTon
                 dThang.Enabled = False
                 cobQuy.Enabled = True
                 dNam.Enabled = True
+                Dim homNay As Date = Now
                 ' The current quarter is derived from today's month. For example, May (5) falls in
                 ' 4–6, so the quarter is 2.
-                If Now().Date.Month >= 1 And Now().Date.Month <= 3 Then
+                If homNay.Month >= 1 And homNay.Month <= 3 Then
                     cobQuy.Text = CStr(1)
-                ElseIf Now().Date.Month >= 4 And Now().Date.Month <= 6 Then
+                ElseIf homNay.Month >= 4 And homNay.Month <= 6 Then
                     cobQuy.Text = CStr(2)
-                ElseIf Now().Date.Month >= 7 And Now().Date.Month <= 9 Then
+                ElseIf homNay.Month >= 7 And homNay.Month <= 9 Then
                     cobQuy.Text = CStr(3)
                 Else
                     cobQuy.Text = CStr(4)
@@ -585,8 +587,9 @@ Public Class frmThongKeNhapXuatTon
             frmFlash.Show()
             Application.DoEvents()
             report = New rpNhapXuatTon
+            Dim ngayIn As Date = Now
             ' The report date is today's date, not the period being reported.
-            report.lblNgay.Text = "Ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+            report.lblNgay.Text = "Ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
             report.lblGiaiDoan.Text = gd
             report.lblDonVi.Text = ts_tendonvi
             report.lblDiaChi.Text = ts_diachidonvi
@@ -675,7 +678,8 @@ Public Class frmThongKeNhapXuatTon
             frmFlash.Show()
             Application.DoEvents()
             report = New rpNhapXuatTon
-            report.lblNgay.Text = "Ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+            Dim ngayIn As Date = Now
+            report.lblNgay.Text = "Ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
             report.lblGiaiDoan.Text = gd
             report.lblDonVi.Text = ts_tendonvi
             report.lblDiaChi.Text = ts_diachidonvi

@@ -93,7 +93,8 @@ Partial Public Class frmThongKeXuat
                 rpTKPXK.lblDienThoai.Text = ts_dienthoaidv
                 rpTKPXK.lblGiaiDoan.Text = gd
                 rpTKPXK.lblBoLoc.Text = strboloc
-                rpTKPXK.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+                Dim ngayIn As Date = Now
+                rpTKPXK.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
                 rpTKPXK.CreateDocument()
                 Dim frm As New frmIn
                 frm.Text = "In thống kê phiếu xuất"
@@ -179,7 +180,8 @@ Partial Public Class frmThongKeXuat
                 rpTKPXK.lblDiaChi.Text = ts_diachidonvi
                 rpTKPXK.lblDienThoai.Text = ts_dienthoaidv
                 rpTKPXK.lblGiaiDoan.Text = gd
-                rpTKPXK.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+                Dim ngayIn As Date = Now
+                rpTKPXK.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
                 rpTKPXK.CreateDocument()
                 Dim frm2 As New frmIn
                 frm2.Text = "In thống kê phiếu xuất"
@@ -267,7 +269,8 @@ Partial Public Class frmThongKeXuat
                 rpTKPXK.lblDiaChi.Text = ts_diachidonvi
                 rpTKPXK.lblDienThoai.Text = ts_dienthoaidv
                 rpTKPXK.lblGiaiDoan.Text = gd
-                rpTKPXK.lblNgay.Text = ts_diadanh & ", ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+                Dim ngayIn As Date = Now
+                rpTKPXK.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
                 rpTKPXK.CreateDocument()
                 Dim frm3 As New frmIn
                 frm3.Text = "In thống kê hàng hoá xuất kho"

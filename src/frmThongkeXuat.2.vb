@@ -333,12 +333,13 @@ Partial Public Class frmThongKeXuat
         Dim i As Integer
         Dim j As Integer
         Dim nam As Integer
+        Dim homNay As Date = Now
         ' The month is zero-padded to match the list entries, so month 3 becomes "03/" followed by
         ' the year from dNam.
-        If Now.Date.Month < 10 Then
-            lb_thang = "0" & Now.Date.Month & "/" & dNam.Text
+        If homNay.Month < 10 Then
+            lb_thang = "0" & homNay.Month & "/" & dNam.Text
         Else
-            lb_thang = Now.Date.Month & "/" & dNam.Text
+            lb_thang = homNay.Month & "/" & dNam.Text
         End If
 
         ' dNam.Text must hold a whole number here; CInt throws otherwise.
@@ -430,20 +431,21 @@ Partial Public Class frmThongKeXuat
                 dNam.Enabled = True
                 dTuThang.Enabled = False
                 dDenThang.Enabled = False
+                Dim homNay As Date = Now
                 ' Maps the current month to its quarter, three months each: month 8 falls in 7 to
                 ' 9 and gives quarter 3.
-                If Now.Date.Month >= 1 And Now.Date.Month <= 3 Then
+                If homNay.Month >= 1 And homNay.Month <= 3 Then
                     cobQuy.Text = CStr(1)
-                ElseIf Now.Date.Month >= 4 And Now.Date.Month <= 6 Then
+                ElseIf homNay.Month >= 4 And homNay.Month <= 6 Then
                     cobQuy.Text = CStr(2)
-                ElseIf Now.Date.Month >= 7 And Now.Date.Month <= 9 Then
+                ElseIf homNay.Month >= 7 And homNay.Month <= 9 Then
                     cobQuy.Text = CStr(3)
                 Else
                     cobQuy.Text = CStr(4)
                 End If
                 ' Choosing Quý or Năm always resets the year to the current one, discarding any
                 ' year picked earlier.
-                dNam.Text = CStr(Now.Date.Year)
+                dNam.Text = CStr(homNay.Year)
             Case "Năm"
                 dThang.Enabled = False
                 cobQuy.Enabled = False

@@ -441,7 +441,8 @@ Public Class frmTienMatDauKy
 
         ' Set thông số lên báo biểu
         report.lblGiaiDoan.Text = "Tháng " & dThang.Text
-        report.lblNgayin.Text = "Ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+        Dim ngayIn As Date = Now
+        report.lblNgayin.Text = "Ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
 
         report.lblDonVi.Text = ts_tendonvi
         report.lblDiaChi.Text = ts_diachidonvi

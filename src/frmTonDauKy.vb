@@ -182,9 +182,10 @@ Public Class frmTonDauKy
 
         Dim i, j, nam As Integer
         Dim thangcu As String
-        If Now.Month < 10 Then thangcu = "0" & Now.Date.Month & "/" & Now.Date.Year Else thangcu = Now.Date.Month & "/" & Now.Date.Year
+        Dim homNay As Date = Now
+        If homNay.Month < 10 Then thangcu = "0" & homNay.Date.Month & "/" & homNay.Date.Year Else thangcu = homNay.Date.Month & "/" & homNay.Date.Year
 
-        nam = Now.Date.Year
+        nam = homNay.Date.Year
         Dim max As Integer = nam + 1
         For j = nam - 1 To max
             For i = 1 To 12
@@ -825,7 +826,8 @@ Public Class frmTonDauKy
         rpt.DataMember = "CustomSqlQuery"
 
         rpt.lblGiaiDoan.Text = "Tháng " & dThang.Text
-        rpt.lblNgay.Text = "Ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+        Dim ngayIn As Date = Now
+        rpt.lblNgay.Text = "Ngày " & ngayIn.Date.Day & " tháng " & ngayIn.Date.Month & " năm " & ngayIn.Date.Year
 
         rpt.lblDonVi.Text = ts_tendonvi
         rpt.lblDiaChi.Text = ts_diachidonvi

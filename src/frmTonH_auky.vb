@@ -234,14 +234,15 @@ Public Class frmTonHĐauky
         Dim mynamhientai As Integer
         Dim thanghientai As String
 
-        If Now.Date.Month < 10 Then
-            thanghientai = "0" & Now.Date.Month & "/" & Now.Date.Year
+        Dim homNay As Date = Now
+        If homNay.Month < 10 Then
+            thanghientai = "0" & homNay.Month & "/" & homNay.Year
         Else
-            thanghientai = Now.Date.Month & "/" & Now.Date.Year
+            thanghientai = homNay.Month & "/" & homNay.Year
         End If
 
 
-        mynamhientai = Now.Date.Year
+        mynamhientai = homNay.Year
         For i = mynamhientai - 1 To mynamhientai + 1
             For j = 1 To 12
                 If j < 10 Then
@@ -995,7 +996,8 @@ Public Class frmTonHĐauky
 
         rp.lblGiaiDoan.Text = "Tháng " & dThang.Text
 
-        rp.lblNgay.Text = "Ngày " & Now.Date.Day & " tháng " & Now.Date.Month & " năm " & Now.Date.Year
+        Dim ngayIn As Date = Now
+        rp.lblNgay.Text = "Ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
         rp.lblDonVi.Text = ts_tendonvi
         rp.lblDiaChi.Text = ts_diachidonvi
         rp.lblDienThoai.Text = ts_dienthoaidv

@@ -8,19 +8,19 @@ Public Class rpCTNoKhachHang
         tsngayhientai = Now
         ' Pads day and month to two digits, e.g. 5 March gives "05" and "03".
         If tsngayhientai.Day < 10 Then
-            tsngay = "0" & Now.Day
+            tsngay = "0" & tsngayhientai.Day
         Else
-            tsngay = CStr(Now.Day)
+            tsngay = CStr(tsngayhientai.Day)
         End If
-        If Now.Month < 10 Then
-            tsthang = "0" & Now.Month
+        If tsngayhientai.Month < 10 Then
+            tsthang = "0" & tsngayhientai.Month
         Else
-            tsthang = CStr(Now.Month)
+            tsthang = CStr(tsngayhientai.Month)
         End If
         lblDonVi.Text = ts_tendonvi
         lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        lblNgayin.Text = ts_diadanh & ", ngày " & tsngay & " tháng " & tsthang & " năm " & Now.Year
+        lblNgayin.Text = ts_diadanh & ", ngày " & tsngay & " tháng " & tsthang & " năm " & tsngayhientai.Year
 
         ' Without a configured report font name, every label keeps its designer font. The unit
         ' name and title use the configured size plus 2, e.g. 10 becomes 12.
@@ -49,7 +49,7 @@ Public Class rpCTNoKhachHang
         ' embedded in the report resources stays.
         If ts_pathlogo <> "" Then
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = System.Drawing.Image.FromFile(ts_pathlogo)
+                plogo.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub

@@ -7,22 +7,23 @@ Public Class rpCTNoKhachHangTungPhieu
     ''' </summary>
     Private Sub xtrChiTietNoMua_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles MyBase.BeforePrint
         Dim strngay, strthang As String
+        Dim ngayIn As Date = Now
         ' Pads single digits, so day 7 prints as "07".
-        If Now.Day < 10 Then
-            strngay = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            strngay = "0" & ngayIn.Day
         Else
-            strngay = CStr(Now.Day)
+            strngay = CStr(ngayIn.Day)
 
         End If
-        If Now.Month < 10 Then
-            strthang = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            strthang = "0" & ngayIn.Month
         Else
-            strthang = CStr(Now.Month)
+            strthang = CStr(ngayIn.Month)
         End If
         lblDonVi.Text = ts_tendonvi
         lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        lblNgayin.Text = ts_diadanh & ", ngày " & strngay & " tháng " & strthang & " năm " & Now.Year
+        lblNgayin.Text = ts_diadanh & ", ngày " & strngay & " tháng " & strthang & " năm " & ngayIn.Year
         ' With no report font name set, the designer fonts stay; the unit name and title get two
         ' points more than the rest.
         If ts_fontNamerp <> "" Then

@@ -4,22 +4,23 @@ Public Class rpCTNoNhaCungCap
 
     Private Sub xtrChiTietNoMua_BeforePrint(sender As Object, e As Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         Dim strngay As String
+        Dim ngayIn As Date = Now
         ' Pads the day to two digits, e.g. 5 becomes "05". The month below is padded the same way.
-        If (Now.Day < 10) Then
-            strngay = "0" & Now.Day
+        If (ngayIn.Day < 10) Then
+            strngay = "0" & ngayIn.Day
         Else
-            strngay = CStr(Now.Day)
+            strngay = CStr(ngayIn.Day)
         End If
         Dim strthang As String
-        If (Now.Month < 10) Then
-            strthang = "0" & Now.Month
+        If (ngayIn.Month < 10) Then
+            strthang = "0" & ngayIn.Month
         Else
-            strthang = CStr(Now.Month)
+            strthang = CStr(ngayIn.Month)
         End If
         lblDonVi.Text = ts_tendonvi
         lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        lblNgayin.Text = ts_diadanh & ", ngày " & strngay & " tháng " & strthang & " năm " & Now.Year
+        lblNgayin.Text = ts_diadanh & ", ngày " & strngay & " tháng " & strthang & " năm " & ngayIn.Year
         ' With no configured font name, the designer's Tahoma fonts stay. Headings use the
         ' configured size + 2, e.g. 10 gives 12.
         If ts_fontNamerp <> "" Then

@@ -7,23 +7,24 @@ Public Class rpCTNoNhaCungCapTungPhieu
     Private Sub xtrChiTietNoMua_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         Dim datengay As String
         Dim thangng As String
+        Dim ngayIn As Date = Now
         ' Day and month are padded to two digits, so the 5th prints as 05.
-        If Now.Day < 10 Then
-            datengay = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            datengay = "0" & ngayIn.Day
         Else
-            datengay = CStr(Now.Day)
+            datengay = CStr(ngayIn.Day)
         End If
-        If Now.Month < 10 Then
-            thangng = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            thangng = "0" & ngayIn.Month
         Else
-            thangng = CStr(Now.Month)
+            thangng = CStr(ngayIn.Month)
         End If
         lblDonVi.Text = ts_tendonvi
 
         lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
 
-        lblNgayin.Text = ts_diadanh & ", ngày " & datengay & " tháng " & thangng & " năm " & Now.Year
+        lblNgayin.Text = ts_diadanh & ", ngày " & datengay & " tháng " & thangng & " năm " & ngayIn.Year
 
         ' With no report font name set, every label keeps its designer font. Titles use the base
         ' size plus two, so size 10 gives 12 bold.

@@ -1,21 +1,22 @@
 Public Class rpChiTietSoQuy
     Private Sub xtrChiTietNoMua_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         Dim day, month As String
+        Dim ngayIn As Date = Now
         ' Pads to two digits, so the 5th prints as "05".
-        If Now.Day < 10 Then
-            day = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            day = "0" & ngayIn.Day
         Else
-            day = CStr(Now.Day)
+            day = CStr(ngayIn.Day)
         End If
-        If Now.Month < 10 Then
-            month = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            month = "0" & ngayIn.Month
         Else
-            month = CStr(Now.Month)
+            month = CStr(ngayIn.Month)
         End If
         lblDonVi.Text = ts_tendonvi
         lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        lblNgayin.Text = ts_diadanh & ", ngày " & day & " tháng " & month & " năm " & Now.Year
+        lblNgayin.Text = ts_diadanh & ", ngày " & day & " tháng " & month & " năm " & ngayIn.Year
         ' With no configured font name, the designer's Tahoma fonts stay.
         If ts_fontNamerp <> "" Then
             ' Unit name and title print two points above the configured size.

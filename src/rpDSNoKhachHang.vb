@@ -8,23 +8,24 @@ Public Class rpDSNoKhachHang
 
         ''xử lý ngày tháng
         Dim djn As String
+        Dim ngayIn As Date = Now
         ' Day and month are padded to two digits, e.g. day 5 becomes "05".
-        If Now.Day < 10 Then
-            djn = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            djn = "0" & ngayIn.Day
         Else
-            djn = CStr(Now.Day)
+            djn = CStr(ngayIn.Day)
         End If
         Dim dtn As String
-        If Now.Month < 10 Then
-            dtn = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            dtn = "0" & ngayIn.Month
         Else
-            dtn = CStr(Now.Month)
+            dtn = CStr(ngayIn.Month)
         End If
 
         lblDonVi.Text = ts_tendonvi
         lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        lblNgayin.Text = ts_diadanh & ", ngày " & djn & " tháng " & dtn & " năm " & Now.Year
+        lblNgayin.Text = ts_diadanh & ", ngày " & djn & " tháng " & dtn & " năm " & ngayIn.Year
 
         ' With no report font name set, the designer's Tahoma fonts stay; title labels get two
         ' points more than the set size.

@@ -4,22 +4,23 @@ Imports DevExpress.XtraEditors
 Public Class rpDSNoNhaCungCap
     Private Sub xtrDanhSachNoMua_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
         Dim bd As String
+        Dim ngayIn As Date = Now
         ' Day and month are padded to two digits, so 5 becomes "05".
-        If Now.Day < 10 Then
-            bd = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            bd = "0" & ngayIn.Day
         Else
-            bd = CStr(Now.Day)
+            bd = CStr(ngayIn.Day)
         End If
         Dim bm As String
-        If Now.Month < 10 Then
-            bm = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            bm = "0" & ngayIn.Month
         Else
-            bm = CStr(Now.Month)
+            bm = CStr(ngayIn.Month)
         End If
         lblDonVi.Text = ts_tendonvi
         lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        lblNgayin.Text = ts_diadanh & ", ngày " & bd & " tháng " & bm & " năm " & Now.Year
+        lblNgayin.Text = ts_diadanh & ", ngày " & bd & " tháng " & bm & " năm " & ngayIn.Year
         ' Only a non-empty font name replaces the designer fonts. The unit name and title get two
         ' points more, so size 10 becomes 12 bold.
         If Not ts_fontNamerp = "" Then

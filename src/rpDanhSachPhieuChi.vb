@@ -4,21 +4,22 @@ Public Class rpDanhSachPhieuChi
     Private Sub xtrDanhSachNoMua_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
 
         Dim td1 As String
+        Dim ngayIn As Date = Now
         ' Pads to two digits, so day 5 prints as "05".
-        If (Now.Day < 10) Then
-            td1 = "0" & Now.Day
-        Else : td1 = CStr(Now.Day)
+        If (ngayIn.Day < 10) Then
+            td1 = "0" & ngayIn.Day
+        Else : td1 = CStr(ngayIn.Day)
         End If
         Dim td2 As String
-        If (Now.Month < 10) Then
-            td2 = "0" & Now.Month
-        Else : td2 = CStr(Now.Month)
+        If (ngayIn.Month < 10) Then
+            td2 = "0" & ngayIn.Month
+        Else : td2 = CStr(ngayIn.Month)
         End If
 
         lblDonVi.Text = ts_tendonvi
         lblDiaChi.Text = "Địa chỉ: " + ts_diachidonvi
         lblDienThoai.Text = "Điện thoại: " + ts_dienthoaidv
-        lblNgayin.Text = ts_diadanh + ", ngày " & td1 & " tháng " & td2 & " năm " & Now.Year
+        lblNgayin.Text = ts_diadanh + ", ngày " & td1 & " tháng " & td2 & " năm " & ngayIn.Year
         ' With no report font name set, the designer's Tahoma fonts are kept; headings use the
         ' base size plus 2.
         If Not ts_fontNamerp = "" Then

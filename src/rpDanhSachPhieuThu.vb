@@ -7,23 +7,24 @@ Public Class rpDanhSachPhieuThu
     ''' </summary>
     Private Sub xtrDanhSachNoMua_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
         Dim dateNgay As String
+        Dim ngayIn As Date = Now
         ' Day and month are zero-padded to two digits, so 5 March prints as "05" and "03".
-        If Now.Day < 10 Then
-            dateNgay = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            dateNgay = "0" & ngayIn.Day
         Else
-            dateNgay = CStr(Now.Day)
+            dateNgay = CStr(ngayIn.Day)
         End If
 
         Dim dateThang As String
-        If Now.Month < 10 Then
-            dateThang = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            dateThang = "0" & ngayIn.Month
         Else
-            dateThang = CStr(Now.Month)
+            dateThang = CStr(ngayIn.Month)
         End If
         lblDonVi.Text = ts_tendonvi
         lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        lblNgayin.Text = ts_diadanh & ", ngày " & dateNgay & " tháng " & dateThang & " năm " & Now.Year
+        lblNgayin.Text = ts_diadanh & ", ngày " & dateNgay & " tháng " & dateThang & " năm " & ngayIn.Year
 
         ' With no font name set, the designer's Tahoma fonts stay. Titles get two points more, so
         ' a size of 10 gives 12.

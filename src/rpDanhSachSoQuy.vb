@@ -3,22 +3,23 @@ Public Class rpDanhSachSoQuy
 
     Private Sub xtrDanhSachNoMua_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
         Dim ngayInchuso, thangInchuso As String
+        Dim ngayIn As Date = Now
         ' Pads day and month to two digits, e.g. 5 becomes "05".
-        If Now.Day < 10 Then
-            ngayInchuso = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            ngayInchuso = "0" & ngayIn.Day
         Else
-            ngayInchuso = CStr(Now.Day)
+            ngayInchuso = CStr(ngayIn.Day)
         End If
-        If Now.Month < 10 Then
-            thangInchuso = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            thangInchuso = "0" & ngayIn.Month
         Else
-            thangInchuso = CStr(Now.Month)
+            thangInchuso = CStr(ngayIn.Month)
         End If
 
         lblDonVi.Text = ts_tendonvi
         lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        lblNgayin.Text = ts_diadanh & ", ngày " & ngayInchuso & " tháng " & thangInchuso & " năm " & Now.Year
+        lblNgayin.Text = ts_diadanh & ", ngày " & ngayInchuso & " tháng " & thangInchuso & " năm " & ngayIn.Year
         ' With no font name set, the designer fonts stay; otherwise the unit name and title are
         ' two points larger, e.g. size 10 gives 12.
         If ts_fontNamerp <> "" Then

@@ -3,23 +3,24 @@ Public Class rpTheKho
         Dim Ngay As String
         Dim Thang As String
 
+        Dim ngayIn As Date = Now
         ' Pads day and month to two digits, so 5 March prints as "05" and "03".
-        If Now.Day < 10 Then
-            Ngay = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            Ngay = "0" & ngayIn.Day
         Else
-            Ngay = CStr(Now.Day)
+            Ngay = CStr(ngayIn.Day)
         End If
 
-        If Now.Month < 10 Then
-            Thang = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            Thang = "0" & ngayIn.Month
         Else
-            Thang = CStr(Now.Month)
+            Thang = CStr(ngayIn.Month)
         End If
 
         lblDonVi.Text = ts_tendonvi
         lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
-        lblNgayin.Text = ts_diadanh & ", ngày " & Ngay & " tháng " & Thang & " năm " & Now.Year
+        lblNgayin.Text = ts_diadanh & ", ngày " & Ngay & " tháng " & Thang & " năm " & ngayIn.Year
 
         ' Fonts change only when a report font name is set; otherwise the designer fonts stay.
         ' Company name and title get the configured size plus 2.

@@ -5,24 +5,25 @@ Public Class rpTienMatDauKy
     Private Sub xtrRpTienMatDauKy_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
         Dim ngay As String
         Dim thang As String
+        Dim ngayIn As Date = Now
         ' Day and month are padded to two digits, e.g. 5 becomes "05".
-        If Now.Day < 10 Then
-            ngay = "0" & Now.Day
+        If ngayIn.Day < 10 Then
+            ngay = "0" & ngayIn.Day
         Else
-            ngay = CStr(Now.Day)
+            ngay = CStr(ngayIn.Day)
         End If
 
-        If Now.Month < 10 Then
-            thang = "0" & Now.Month
+        If ngayIn.Month < 10 Then
+            thang = "0" & ngayIn.Month
         Else
-            thang = CStr(Now.Month)
+            thang = CStr(ngayIn.Month)
         End If
         lblDonVi.Text = ts_tendonvi
         lblDiaChi.Text = "Địa chỉ: " & ts_diachidonvi
         lblDienThoai.Text = "Điện thoại: " & ts_dienthoaidv
 
 
-        lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & Now.Year
+        lblNgayin.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
 
         ' Fonts change only when a report font name is set; otherwise the Tahoma fonts from the
         ' designer stay. The company name and title get two points more, e.g. size 10 gives 12.
