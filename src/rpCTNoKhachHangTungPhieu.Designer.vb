@@ -112,11 +112,11 @@ Partial Class rpCTNoKhachHangTungPhieu
         '
         'XrTableCell2
         '
-        Me.XrTableCell2.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tbl_Inctcongno.Ngày phát sinh")})
+        Me.XrTableCell2.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tbl_Inctcongno.sohieu")})
         Me.XrTableCell2.Name = "XrTableCell2"
         Me.XrTableCell2.StylePriority.UseTextAlignment = False
         XrSummary1.FormatString = "{0:n0}"
-        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
+        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
         XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell2.Summary = XrSummary1
         Me.XrTableCell2.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
