@@ -47,7 +47,7 @@ Public Class rpCTNoNhaCungCap
         ' The built-in logo is kept unless the path is set and the file exists.
         If ts_pathlogo <> "" Then
             If (System.IO.File.Exists(ts_pathlogo)) Then
-                plogo.Image = System.Drawing.Bitmap.FromFile((ts_pathlogo))
+                plogo.Image = System.Drawing.Bitmap.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
