@@ -54,7 +54,7 @@ Public Class rpCTNoNhaCungCapTungPhieu
         ' missing file never throws here.
         If ts_pathlogo <> "" Then
             If File.Exists(ts_pathlogo) Then
-                Me.plogo.Image = System.Drawing.Image.FromFile(ts_pathlogo)
+                Me.plogo.Image = System.Drawing.Image.FromStream(New MemoryStream(File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
