@@ -38,7 +38,7 @@ Public Class rpChiTietSoQuy
         ' The designer logo stays unless the path is set and the file exists.
         If ts_pathlogo <> "" Then
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
