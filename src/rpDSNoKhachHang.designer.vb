@@ -118,8 +118,8 @@ Partial Class rpDSNoKhachHang
         Me.XrTableCell1.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
         Me.XrTableCell1.StylePriority.UseTextAlignment = False
         XrSummary2.FormatString = "{0:n0}"
-        XrSummary2.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell1.Summary = XrSummary2
         Me.XrTableCell1.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell1.Weight = 0.18732196655922081R
@@ -491,7 +491,7 @@ Partial Class rpDSNoKhachHang
         Me.XrTableCell21.StylePriority.UsePadding = False
         Me.XrTableCell21.StylePriority.UseTextAlignment = False
         XrSummary3.FormatString = "{0:n0}"
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell21.Summary = XrSummary3
         Me.XrTableCell21.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell21.Weight = 1.261082216513788R
@@ -506,7 +506,7 @@ Partial Class rpDSNoKhachHang
         Me.XrTableCell17.StylePriority.UsePadding = False
         Me.XrTableCell17.StylePriority.UseTextAlignment = False
         XrSummary1.FormatString = "{0:n0}"
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell17.Summary = XrSummary1
         Me.XrTableCell17.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell17.Weight = 1.0965929744314131R
@@ -521,7 +521,7 @@ Partial Class rpDSNoKhachHang
         Me.XrTableCell18.StylePriority.UsePadding = False
         Me.XrTableCell18.StylePriority.UseTextAlignment = False
         XrSummary4.FormatString = "{0:n0}"
-        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell18.Summary = XrSummary4
         Me.XrTableCell18.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell18.Weight = 1.0965923711000025R
@@ -536,7 +536,7 @@ Partial Class rpDSNoKhachHang
         Me.XrTableCell19.StylePriority.UsePadding = False
         Me.XrTableCell19.StylePriority.UseTextAlignment = False
         XrSummary5.FormatString = "{0:n0}"
-        XrSummary5.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary5.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell19.Summary = XrSummary5
         Me.XrTableCell19.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell19.Weight = 1.3002859468172687R
