@@ -47,7 +47,7 @@ Public Class rpDSNoKhachHang
         ' A missing or unset logo path keeps the logo embedded in the designer resources.
         If Not ts_pathlogo = "" Then
             If System.IO.File.Exists(ts_pathlogo) = True Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
