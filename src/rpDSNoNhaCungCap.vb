@@ -42,7 +42,7 @@ Public Class rpDSNoNhaCungCap
         ' Without a path or an existing file, the logo embedded in the report resources is kept.
         If ts_pathlogo <> "" Then
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
