@@ -24,7 +24,7 @@ Public Class rpDanhSachBoPhan
         If ts_pathlogo <> "" Then
             ' A missing file keeps the logo embedded at design time, so printing does not fail.
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = System.Drawing.Image.FromFile(ts_pathlogo)
+                plogo.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
