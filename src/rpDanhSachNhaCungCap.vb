@@ -20,7 +20,7 @@ Public Class rpDanhSachNhaCungCap
         ' Only an existing file replaces the logo embedded in the designer resources.
         If ts_pathlogo <> "" Then
             If IO.File.Exists(ts_pathlogo) Then
-                Me.plogo.Image = System.Drawing.Image.FromFile(ts_pathlogo)
+                Me.plogo.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
