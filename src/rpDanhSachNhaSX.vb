@@ -24,7 +24,7 @@ Public Class rpDanhSachNhaSX
         If ts_pathlogo <> "" Then
             ' A missing file leaves the logo embedded in the report resources.
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
