@@ -18,7 +18,7 @@ Partial Public Class rpDanhSachNhanVien
         ' Without a set, existing logo file, the embedded designer logo prints.
         If ts_pathlogo <> "" Then
             If IO.File.Exists(ts_pathlogo) = True Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
