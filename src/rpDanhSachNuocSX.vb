@@ -21,7 +21,7 @@ Public Class rpDanhSachNuocSX
 
         If Not (ts_pathlogo = "") Then
             ' Without an existing file, the logo embedded in the designer resources stays.
-            If (System.IO.File.Exists(ts_pathlogo)) Then plogo.Image = Image.FromFile(ts_pathlogo)
+            If (System.IO.File.Exists(ts_pathlogo)) Then plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
         End If
    
     End Sub
