@@ -47,7 +47,7 @@ Public Class rpDanhSachPhieuChi
         ' Without a usable logo path, the logo embedded in the designer stays.
         If Not ts_pathlogo = "" Then
             If File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
