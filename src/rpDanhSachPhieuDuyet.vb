@@ -29,7 +29,7 @@ Public Class rpDanhSachPhieuDuyet
         ' stays.
         If ModuleBien.ts_pathlogo <> "" Then
             If File.Exists(ModuleBien.ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ModuleBien.ts_pathlogo)
+                plogo.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(ModuleBien.ts_pathlogo)))
             End If
         End If
 
