@@ -115,7 +115,7 @@ Partial Class rpDanhSachPhieuThu
         Me.XrTableCell1.StylePriority.UseTextAlignment = False
         XrSummary1.FormatString = "{0:n0}"
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell1.Summary = XrSummary1
         Me.XrTableCell1.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell1.Weight = 0.19127471535650373R
@@ -516,7 +516,7 @@ Partial Class rpDanhSachPhieuThu
         Me.XrTableCell18.StylePriority.UseBackColor = False
         Me.XrTableCell18.StylePriority.UseTextAlignment = False
         XrSummary2.FormatString = "{0:n0}"
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell18.Summary = XrSummary2
         Me.XrTableCell18.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell18.Weight = 1.4961142056441237R
