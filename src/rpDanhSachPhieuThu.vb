@@ -48,7 +48,7 @@ Public Class rpDanhSachPhieuThu
         ' The logo embedded at design time stays unless a path is set and the file exists.
         If ts_pathlogo <> "" Then
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = System.Drawing.Image.FromFile(ts_pathlogo)
+                plogo.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
