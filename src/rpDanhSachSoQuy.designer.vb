@@ -23,6 +23,7 @@ Partial Class rpDanhSachSoQuy
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(rpDanhSachSoQuy))
         Dim XrSummary2 As DevExpress.XtraReports.UI.XRSummary = New DevExpress.XtraReports.UI.XRSummary()
         Dim XrSummary3 As DevExpress.XtraReports.UI.XRSummary = New DevExpress.XtraReports.UI.XRSummary()
+        Dim XrSummary4 As DevExpress.XtraReports.UI.XRSummary = New DevExpress.XtraReports.UI.XRSummary()
         Dim MsSqlConnectionParameters1 As DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters = New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters()
         Dim CustomSqlQuery1 As DevExpress.DataAccess.Sql.CustomSqlQuery = New DevExpress.DataAccess.Sql.CustomSqlQuery()
         Me.Detail = New DevExpress.XtraReports.UI.DetailBand()
@@ -115,7 +116,7 @@ Partial Class rpDanhSachSoQuy
         Me.XrTableCell1.StylePriority.UseTextAlignment = False
         XrSummary1.FormatString = "{0:n0}"
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell1.Summary = XrSummary1
         Me.XrTableCell1.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell1.Weight = 0.18732196655922081R
@@ -479,7 +480,7 @@ Partial Class rpDanhSachSoQuy
         Me.XrTableCell17.StylePriority.UseBackColor = False
         Me.XrTableCell17.StylePriority.UseTextAlignment = False
         XrSummary2.FormatString = "{0:n0}"
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell17.Summary = XrSummary2
         Me.XrTableCell17.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell17.Weight = 2.2040928500078505R
@@ -493,6 +494,9 @@ Partial Class rpDanhSachSoQuy
         Me.XrTableCell2.StylePriority.UseBackColor = False
         Me.XrTableCell2.StylePriority.UsePadding = False
         Me.XrTableCell2.StylePriority.UseTextAlignment = False
+        XrSummary4.FormatString = "{0:n0}"
+        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        Me.XrTableCell2.Summary = XrSummary4
         Me.XrTableCell2.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell2.Weight = 2.052131467936022R
         '
@@ -505,7 +509,7 @@ Partial Class rpDanhSachSoQuy
         Me.XrTableCell18.StylePriority.UseBackColor = False
         Me.XrTableCell18.StylePriority.UseTextAlignment = False
         XrSummary3.FormatString = "{0:n0}"
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell18.Summary = XrSummary3
         Me.XrTableCell18.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell18.Weight = 2.337872076610881R
