@@ -22,7 +22,7 @@ Public Class rpDanhsachKhachHang
         ' exists.
         If ts_pathlogo <> "" Then
             If System.IO.File.Exists(ModuleBien.ts_pathlogo) Then
-                Me.plogo.Image = Image.FromFile(ModuleBien.ts_pathlogo)
+                Me.plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ModuleBien.ts_pathlogo)))
             End If
         End If
 
