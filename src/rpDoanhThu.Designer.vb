@@ -128,8 +128,8 @@ Partial Class rpDoanhThu
         Me.XrTableCell4.Name = "XrTableCell4"
         Me.XrTableCell4.StylePriority.UseTextAlignment = False
         XrSummary1.FormatString = "{0:n0}"
-        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell4.Summary = XrSummary1
         Me.XrTableCell4.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell4.Weight = 0.5208333969116211R
@@ -433,7 +433,7 @@ Partial Class rpDoanhThu
         Me.XrTableCell34.Name = "XrTableCell34"
         Me.XrTableCell34.StylePriority.UseTextAlignment = False
         XrSummary4.FormatString = "{0:n0}"
-        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell34.Summary = XrSummary4
         Me.XrTableCell34.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell34.Weight = 0.8664316880169343R
@@ -453,7 +453,7 @@ Partial Class rpDoanhThu
         Me.XrTableCell36.Name = "XrTableCell36"
         Me.XrTableCell36.StylePriority.UseTextAlignment = False
         XrSummary6.FormatString = "{0:n0}"
-        XrSummary6.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary6.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell36.Summary = XrSummary6
         Me.XrTableCell36.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell36.Weight = 0.9686927246855345R
@@ -464,7 +464,7 @@ Partial Class rpDoanhThu
         Me.XrTableCell37.Name = "XrTableCell37"
         Me.XrTableCell37.StylePriority.UseTextAlignment = False
         XrSummary7.FormatString = "{0:n0}"
-        XrSummary7.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary7.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell37.Summary = XrSummary7
         Me.XrTableCell37.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell37.Weight = 0.9094232552576481R
