@@ -44,7 +44,7 @@ Public Class rpHoaDonNhap
         ' designer image stays.
         If ts_pathlogo <> "" Then
             If System.IO.File.Exists(ts_pathlogo) Then
-                Me.plogo.Image = Image.FromFile(ts_pathlogo)
+                Me.plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
 
