@@ -190,7 +190,7 @@ Partial Class rpHoaDonXuat
         Me.lblstt.StylePriority.UseTextAlignment = False
         SummaryRunning1.FormatString = "{0:n0}"
         SummaryRunning1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        SummaryRunning1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        SummaryRunning1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.lblstt.Summary = SummaryRunning1
         Me.lblstt.TextAlignment = DevExpress.XtraPrinting.TextAlignment.BottomCenter
         '
@@ -513,7 +513,7 @@ Partial Class rpHoaDonXuat
         Me.lblCongtien.StylePriority.UseFont = False
         Me.lblCongtien.StylePriority.UseTextAlignment = False
         SummaryRunning7.FormatString = "{0:n0}"
-        SummaryRunning7.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        SummaryRunning7.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.lblCongtien.Summary = SummaryRunning7
         Me.lblCongtien.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         '
