@@ -109,6 +109,7 @@ Public Class rpHoaDonXuat
         ' ve line
         If lblCongtien.TopF > 56 Then
             line.HeightF = lblCongtien.TopF - 5
+            line.Visible = True
         Else
 
             line.Visible = False
