@@ -32,7 +32,7 @@ Public Class rpNoKhachHangDK
         ' With an empty path or a missing file, the embedded designer logo stays.
         If ts_pathlogo <> "" Then
             If System.IO.File.Exists(ts_pathlogo) = True Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
 
