@@ -26,7 +26,7 @@ Public Class rpNoNhaCungCapDK
         ' The logo is replaced only when a path is set and the file exists. Otherwise the logo
         ' embedded at design time prints.
         If ts_pathlogo <> "" Then
-            If IO.File.Exists(ts_pathlogo) Then plogo.Image = System.Drawing.Image.FromFile(ts_pathlogo)
+            If IO.File.Exists(ts_pathlogo) Then plogo.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
         End If
     End Sub
 End Class
