@@ -61,7 +61,7 @@ Public Class rpPhieuChi
         ' The embedded designer logo stays when no path is set or the file is missing.
         If ts_pathlogo <> "" Then
             If IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
