@@ -37,9 +37,7 @@ Public Class rpPhieuChi
 
             lblNgayIn.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Italic)
             lblGiamDoc.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
-            ' This later assignment replaces the +2 title font above, so the title prints at the
-            ' base size.
-            lblTuaDe.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
+            lblTuaDe.Font = New Font(ts_fontNamerp, ts_fontsizerp + 2, FontStyle.Bold)
 
             lblKetoan.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
             lblNguoiNop.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)

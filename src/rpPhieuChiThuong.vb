@@ -42,7 +42,7 @@ Public Class rpPhieuChiThuong
             Me.lblNgayIn.Font = New System.Drawing.Font(ModuleBien.ts_fontNamerp, ModuleBien.ts_fontsizerp, System.Drawing.FontStyle.Italic)
 
             Me.lblGiamDoc.Font = New System.Drawing.Font(ModuleBien.ts_fontNamerp, ModuleBien.ts_fontsizerp, System.Drawing.FontStyle.Bold)
-            Me.lblTuaDe.Font = New System.Drawing.Font(ModuleBien.ts_fontNamerp, ModuleBien.ts_fontsizerp, System.Drawing.FontStyle.Bold)
+            Me.lblTuaDe.Font = New System.Drawing.Font(ModuleBien.ts_fontNamerp, ModuleBien.ts_fontsizerp + 2, System.Drawing.FontStyle.Bold)
             Me.lblNguoiNop.Font = New System.Drawing.Font(ModuleBien.ts_fontNamerp, ModuleBien.ts_fontsizerp, System.Drawing.FontStyle.Bold)
             Me.lblThuQuy.Font = New System.Drawing.Font(ModuleBien.ts_fontNamerp, ModuleBien.ts_fontsizerp, System.Drawing.FontStyle.Bold)
 
@@ -57,7 +57,7 @@ Public Class rpPhieuChiThuong
 
             ' A missing file keeps the logo embedded in the report resources instead of failing.
             If IO.File.Exists(ModuleBien.ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ModuleBien.ts_pathlogo)
+                plogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ModuleBien.ts_pathlogo)))
             End If
         End If
 
