@@ -46,7 +46,7 @@ Public Class rpPhieuGiaoHangA5
             ' If the logo file is missing, the embedded resource image stays instead of the load
             ' failing.
             If File.Exists(ts_pathlogo) Then
-                plogo.Image = Drawing.Image.FromFile(ts_pathlogo)
+                plogo.Image = Drawing.Image.FromStream(New MemoryStream(File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
 
