@@ -47,7 +47,7 @@ Public Class rpPhieuNhap
         If ts_pathlogo <> "" Then
             ' A missing logo file leaves the designer's embedded logo in place.
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = System.Drawing.Image.FromFile(ts_pathlogo)
+                plogo.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
 
