@@ -41,7 +41,7 @@ Public Class rpPhieuNhapA5
             ' If the logo path is missing or points to no file, the logo from the report resources
             ' stays.
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
