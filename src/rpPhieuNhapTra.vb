@@ -40,7 +40,7 @@ Public Class rpPhieuNhapTra
         ' A blank path or a missing file keeps the logo embedded in the designer.
         If ts_pathlogo <> "" Then
             If File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
