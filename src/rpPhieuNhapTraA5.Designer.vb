@@ -124,8 +124,8 @@ Partial Class rpPhieuNhapTraA5
         Me.XrTableCell4.Name = "XrTableCell4"
         Me.XrTableCell4.StylePriority.UseTextAlignment = False
         XrSummary1.FormatString = "{0:n0}"
-        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell4.Summary = XrSummary1
         Me.XrTableCell4.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell4.Weight = 0.4242323097463284R
@@ -518,7 +518,7 @@ Partial Class rpPhieuNhapTraA5
         Me.txtCongTien.StylePriority.UseFont = False
         Me.txtCongTien.StylePriority.UseTextAlignment = False
         XrSummary2.FormatString = "{0:n0}"
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.txtCongTien.Summary = XrSummary2
         Me.txtCongTien.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         '
