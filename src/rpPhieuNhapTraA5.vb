@@ -38,7 +38,7 @@ Public Class rpPhieuNhapTraA5
             ' If the configured logo file is missing, the logo embedded by the designer stays in
             ' place instead of failing.
             If File.Exists(ModuleBien.ts_pathlogo) Then
-                Me.plogo.Image = Image.FromFile(ModuleBien.ts_pathlogo)
+                Me.plogo.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(ModuleBien.ts_pathlogo)))
             End If
         End If
     End Sub
