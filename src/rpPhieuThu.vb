@@ -31,7 +31,7 @@ Public Class rpPhieuThu
             chkTienGui.Font = ts_myFontrp
             lblNgayIn.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Italic)
             lblGiamDoc.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
-            lblTuaDe.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
+            lblTuaDe.Font = New Font(ts_fontNamerp, ts_fontsizerp + 2, FontStyle.Bold)
             lblKetoan.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
             lblNguoiNop.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
             lblNguoiLap.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
@@ -45,7 +45,7 @@ Public Class rpPhieuThu
         ' Without a path or an existing file, the logo embedded in the resources stays.
         If ts_pathlogo <> "" Then
             If IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub

@@ -36,7 +36,7 @@ Public Class rpPhieuThuThuong
 
             lblNgayIn.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Italic)
             lblGiamDoc.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
-            lblTuaDe.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
+            lblTuaDe.Font = New Font(ts_fontNamerp, ts_fontsizerp + 2, FontStyle.Bold)
             lblNguoiNop.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
             lblThuQuy.Font = New Font(ts_fontNamerp, ts_fontsizerp, FontStyle.Bold)
         End If
