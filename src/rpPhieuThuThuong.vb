@@ -49,7 +49,7 @@ Public Class rpPhieuThuThuong
         ' The designer's embedded logo stays unless a path is set and the file exists.
         If ts_pathlogo <> "" Then
             If File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
