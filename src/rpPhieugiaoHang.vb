@@ -44,7 +44,7 @@ Public Class rpPhieugiaoHang
         ' The logo stored with the report stays unless a path is set and that file exists.
         If Not ts_pathlogo = "" Then
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = System.Drawing.Image.FromFile(ts_pathlogo)
+                plogo.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
 
 
