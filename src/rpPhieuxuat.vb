@@ -59,7 +59,7 @@ Public Class rpPhieuxuat
         ' the embedded designer image stays and no error is raised.
         If ts_pathlogo <> "" Then
             If IO.File.Exists(ts_pathlogo) = True Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
