@@ -56,7 +56,7 @@ Public Class rpPhieuxuatA5
         ' Without a configured path or an existing file, the logo embedded in the report stays.
         If Not ts_pathlogo = "" Then
             If IO.File.Exists(ts_pathlogo) Then
-                Me.plogo.Image = Image.FromFile(ts_pathlogo)
+                Me.plogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
