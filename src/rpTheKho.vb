@@ -48,7 +48,7 @@ Public Class rpTheKho
         ' The designer logo stays unless the path is non-empty and the file exists.
         If ts_pathlogo <> "" Then
             If IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
