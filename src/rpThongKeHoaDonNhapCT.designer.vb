@@ -126,8 +126,8 @@ Partial Class rpThongKeHoaDonNhapCT
         Me.XrTableCell1.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "vThongKeMuaVaoChiTiet.Mã hàng")})
         Me.XrTableCell1.Name = "XrTableCell1"
         Me.XrTableCell1.StylePriority.UseTextAlignment = False
-        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell1.Summary = XrSummary1
         Me.XrTableCell1.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell1.Weight = 0.45004927863450788R
@@ -476,7 +476,7 @@ Partial Class rpThongKeHoaDonNhapCT
         Me.XrTableCell22.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 2, 0, 0, 100.0!)
         Me.XrTableCell22.StylePriority.UsePadding = False
         XrSummary2.FormatString = "{0:n0}"
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell22.Summary = XrSummary2
         Me.XrTableCell22.Weight = 0.64263876530067935R
         '
@@ -487,7 +487,7 @@ Partial Class rpThongKeHoaDonNhapCT
         Me.XrTableCell23.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 2, 0, 0, 100.0!)
         Me.XrTableCell23.StylePriority.UsePadding = False
         XrSummary3.FormatString = "{0:n0}"
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell23.Summary = XrSummary3
         Me.XrTableCell23.Weight = 0.42245432568930696R
         '
@@ -498,7 +498,7 @@ Partial Class rpThongKeHoaDonNhapCT
         Me.XrTableCell24.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 2, 0, 0, 100.0!)
         Me.XrTableCell24.StylePriority.UsePadding = False
         XrSummary4.FormatString = "{0:n0}"
-        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell24.Summary = XrSummary4
         Me.XrTableCell24.Weight = 0.52152509281499947R
         '
