@@ -22,7 +22,7 @@ Public Class rpThongKeHoaDonNhapCT
         ' An empty or missing logo path keeps the logo embedded at design time.
         If ts_pathlogo <> "" Then
             If System.IO.File.Exists(ts_pathlogo) Then
-                Me.plogo.Image = Image.FromFile(ts_pathlogo)
+                Me.plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
