@@ -117,7 +117,7 @@ Partial Class rpThongKeHoaDonXuat
         Me.XrTableCell28.Name = "XrTableCell28"
         Me.XrTableCell28.StylePriority.UseTextAlignment = False
         XrSummary5.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary5.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary5.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell28.Summary = XrSummary5
         Me.XrTableCell28.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell28.Weight = 0.4168668800840979R
@@ -473,7 +473,7 @@ Partial Class rpThongKeHoaDonXuat
         Me.XrTableCell24.StylePriority.UsePadding = False
         Me.XrTableCell24.StylePriority.UseTextAlignment = False
         XrSummary1.FormatString = "{0:n0}"
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell24.Summary = XrSummary1
         Me.XrTableCell24.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell24.Weight = 0.37603158890766475R
@@ -486,7 +486,7 @@ Partial Class rpThongKeHoaDonXuat
         Me.XrTableCell25.StylePriority.UsePadding = False
         Me.XrTableCell25.StylePriority.UseTextAlignment = False
         XrSummary2.FormatString = "{0:n0}"
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell25.Summary = XrSummary2
         Me.XrTableCell25.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell25.Weight = 0.35466830793825122R
@@ -499,7 +499,7 @@ Partial Class rpThongKeHoaDonXuat
         Me.XrTableCell26.StylePriority.UsePadding = False
         Me.XrTableCell26.StylePriority.UseTextAlignment = False
         XrSummary3.FormatString = "{0:n0}"
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell26.Summary = XrSummary3
         Me.XrTableCell26.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.XrTableCell26.Weight = 0.45333976979384079R
