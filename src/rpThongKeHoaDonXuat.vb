@@ -23,7 +23,7 @@ Public Class rpThongKeHoaDonXuat
         ' An empty path or a missing file keeps the logo embedded at design time.
         If ts_pathlogo <> "" Then
             If IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Drawing.Image.FromFile(ts_pathlogo)
+                plogo.Image = Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
