@@ -126,7 +126,7 @@ Partial Class rpThongKeHoaDonXuatCT
         Me.XrTableCell1.Name = "XrTableCell1"
         Me.XrTableCell1.StylePriority.UseTextAlignment = False
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell1.Summary = XrSummary1
         Me.XrTableCell1.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell1.Weight = 0.39055823767891484R
@@ -486,7 +486,7 @@ Partial Class rpThongKeHoaDonXuatCT
         Me.XrTableCell22.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 0, 0, 0, 100.0!)
         Me.XrTableCell22.StylePriority.UsePadding = False
         XrSummary2.FormatString = "{0:n0}"
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell22.Summary = XrSummary2
         Me.XrTableCell22.Weight = 0.5230931501684546R
         '
@@ -497,7 +497,7 @@ Partial Class rpThongKeHoaDonXuatCT
         Me.XrTableCell23.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 0, 0, 0, 100.0!)
         Me.XrTableCell23.StylePriority.UsePadding = False
         XrSummary3.FormatString = "{0:n0}"
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell23.Summary = XrSummary3
         Me.XrTableCell23.Weight = 0.4517624863539838R
         '
@@ -508,7 +508,7 @@ Partial Class rpThongKeHoaDonXuatCT
         Me.XrTableCell24.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 0, 0, 0, 100.0!)
         Me.XrTableCell24.StylePriority.UsePadding = False
         XrSummary4.FormatString = "{0:n0}"
-        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell24.Summary = XrSummary4
         Me.XrTableCell24.Weight = 0.5134449270865202R
         '
