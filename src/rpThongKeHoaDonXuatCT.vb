@@ -23,7 +23,7 @@ Public Class rpThongKeHoaDonXuatCT
         ' An empty or nonexistent logo path leaves the logo embedded by the designer in place.
         If ts_pathlogo <> "" Then
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = System.Drawing.Image.FromFile(ts_pathlogo)
+                plogo.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
