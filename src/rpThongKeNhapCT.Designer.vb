@@ -114,7 +114,7 @@ Partial Class rpThongKeNhapCT
         Me.XrTableCell1.Name = "XrTableCell1"
         Me.XrTableCell1.StylePriority.UseTextAlignment = False
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell1.Summary = XrSummary1
         Me.XrTableCell1.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell1.Weight = 0.37716235245510543R
@@ -472,7 +472,7 @@ Partial Class rpThongKeNhapCT
         Me.XrTableCell22.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 2, 0, 0, 100.0!)
         Me.XrTableCell22.StylePriority.UsePadding = False
         XrSummary2.FormatString = "{0:n0}"
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell22.Summary = XrSummary2
         Me.XrTableCell22.Weight = 0.5165275906296607R
         '
@@ -483,7 +483,7 @@ Partial Class rpThongKeNhapCT
         Me.XrTableCell19.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 2, 0, 0, 100.0!)
         Me.XrTableCell19.StylePriority.UsePadding = False
         XrSummary3.FormatString = "{0:n0}"
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell19.Summary = XrSummary3
         Me.XrTableCell19.Weight = 0.47587110211998224R
         '
@@ -494,7 +494,7 @@ Partial Class rpThongKeNhapCT
         Me.XrTableCell20.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 2, 0, 0, 100.0!)
         Me.XrTableCell20.StylePriority.UsePadding = False
         XrSummary4.FormatString = "{0:n0}"
-        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell20.Summary = XrSummary4
         Me.XrTableCell20.Weight = 0.5387042754607586R
         '
