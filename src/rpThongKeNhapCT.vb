@@ -21,7 +21,7 @@ Public Class rpThongKeNhapCT
         ' With no path set or the file missing, the logo embedded in the designer resources stays.
         If (ts_pathlogo <> "") Then
             If (System.IO.File.Exists(ts_pathlogo)) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
