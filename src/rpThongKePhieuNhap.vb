@@ -25,7 +25,7 @@ Public Class rpThongKePhieuNhap
         ' An empty or missing logo path leaves the logo embedded in the report's resources.
         If ts_pathlogo <> "" Then
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
