@@ -28,7 +28,7 @@ Public Class rpThongKePhieuXuat
         ' is kept.
         If ts_pathlogo <> "" Then
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
 
