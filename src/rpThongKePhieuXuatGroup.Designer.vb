@@ -151,7 +151,7 @@ Partial Class rpThongKePhieuXuatGroup
         Me.XrTableCell21.Name = "XrTableCell21"
         Me.XrTableCell21.StylePriority.UseTextAlignment = False
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell21.Summary = XrSummary1
         Me.XrTableCell21.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell21.Weight = 0.41839953238467237R
@@ -617,7 +617,7 @@ Partial Class rpThongKePhieuXuatGroup
         Me.lblTongtien.StylePriority.UseFont = False
         Me.lblTongtien.StylePriority.UsePadding = False
         XrSummary2.FormatString = "{0:n0}"
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.lblTongtien.Summary = XrSummary2
         Me.lblTongtien.Weight = 0.5259403378126744R
         '
@@ -630,7 +630,7 @@ Partial Class rpThongKePhieuXuatGroup
         Me.XrTableCell33.StylePriority.UseFont = False
         Me.XrTableCell33.StylePriority.UsePadding = False
         XrSummary3.FormatString = "{0:n0}"
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell33.Summary = XrSummary3
         Me.XrTableCell33.Weight = 0.4207525314502897R
         '
@@ -643,7 +643,7 @@ Partial Class rpThongKePhieuXuatGroup
         Me.XrTableCell34.StylePriority.UseFont = False
         Me.XrTableCell34.StylePriority.UsePadding = False
         XrSummary4.FormatString = "{0:n0}"
-        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell34.Summary = XrSummary4
         Me.XrTableCell34.Weight = 0.5259409860005788R
         '
@@ -656,7 +656,7 @@ Partial Class rpThongKePhieuXuatGroup
         Me.XrTableCell26.StylePriority.UseFont = False
         Me.XrTableCell26.StylePriority.UsePadding = False
         XrSummary5.FormatString = "{0:n0}"
-        XrSummary5.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary5.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell26.Summary = XrSummary5
         Me.XrTableCell26.Weight = 0.5259403554206015R
         '
@@ -669,7 +669,7 @@ Partial Class rpThongKePhieuXuatGroup
         Me.XrTableCell27.StylePriority.UseFont = False
         Me.XrTableCell27.StylePriority.UsePadding = False
         XrSummary6.FormatString = "{0:n0}"
-        XrSummary6.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary6.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell27.Summary = XrSummary6
         Me.XrTableCell27.Weight = 0.5259403626831011R
         '
@@ -682,7 +682,7 @@ Partial Class rpThongKePhieuXuatGroup
         Me.XrTableCell29.StylePriority.UseFont = False
         Me.XrTableCell29.StylePriority.UsePadding = False
         XrSummary7.FormatString = "{0:n0}"
-        XrSummary7.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary7.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell29.Summary = XrSummary7
         Me.XrTableCell29.Weight = 0.5259416356608533R
         '
@@ -695,7 +695,7 @@ Partial Class rpThongKePhieuXuatGroup
         Me.XrTableCell30.StylePriority.UseFont = False
         Me.XrTableCell30.StylePriority.UsePadding = False
         XrSummary8.FormatString = "{0:n0}"
-        XrSummary8.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary8.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell30.Summary = XrSummary8
         Me.XrTableCell30.Weight = 0.5259407638102591R
         '
