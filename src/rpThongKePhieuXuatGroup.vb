@@ -32,7 +32,7 @@ Public Class rpThongKePhieuXuatGroup
         ' kept.
         If ModuleBien.ts_pathlogo <> "" Then
             If (System.IO.File.Exists(ModuleBien.ts_pathlogo)) Then
-                plogo.Image = Image.FromFile(ModuleBien.ts_pathlogo)
+                plogo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ModuleBien.ts_pathlogo)))
             End If
         End If
     End Sub
