@@ -118,7 +118,7 @@ Partial Class rpThongKeXuatCT
         Me.XrTableCell1.Name = "XrTableCell1"
         Me.XrTableCell1.StylePriority.UseTextAlignment = False
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell1.Summary = XrSummary1
         Me.XrTableCell1.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell1.Weight = 0.50775862280839949R
@@ -533,7 +533,7 @@ Partial Class rpThongKeXuatCT
         Me.XrTableCell22.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 2, 0, 0, 100.0!)
         Me.XrTableCell22.StylePriority.UsePadding = False
         XrSummary2.FormatString = "{0:n0}"
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell22.Summary = XrSummary2
         Me.XrTableCell22.Weight = 0.50357180444507566R
         '
@@ -544,7 +544,7 @@ Partial Class rpThongKeXuatCT
         Me.XrTableCell19.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 2, 0, 0, 100.0!)
         Me.XrTableCell19.StylePriority.UsePadding = False
         XrSummary3.FormatString = "{0:n0}"
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell19.Summary = XrSummary3
         Me.XrTableCell19.Weight = 0.50357180444507566R
         '
@@ -555,7 +555,7 @@ Partial Class rpThongKeXuatCT
         Me.XrTableCell20.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 2, 0, 0, 100.0!)
         Me.XrTableCell20.StylePriority.UsePadding = False
         XrSummary4.FormatString = "{0:n0}"
-        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell20.Summary = XrSummary4
         Me.XrTableCell20.Weight = 0.50357180444507566R
         '
