@@ -38,7 +38,7 @@ Public Class rpThongKeXuatCT
         ' stays in place.
         If ts_pathlogo <> "" Then
             If System.IO.File.Exists(ts_pathlogo) = True Then
-                plogo.Image = System.Drawing.Image.FromFile(ts_pathlogo)
+                plogo.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
 
