@@ -50,7 +50,7 @@ Public Class rpTienMatDauKy
         ' Without a path or an existing file, the logo embedded in the designer is kept.
         If ts_pathlogo <> "" Then
             If IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
