@@ -117,7 +117,7 @@ Partial Class rpTonDauKy
         Me.XrTableCell4.StylePriority.UseTextAlignment = False
         XrSummary9.FormatString = "{0:n0}"
         XrSummary9.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary9.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary9.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell4.Summary = XrSummary9
         Me.XrTableCell4.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.XrTableCell4.Weight = 0.36720156348859806R
@@ -440,7 +440,7 @@ Partial Class rpTonDauKy
         Me.txtTongCong.StylePriority.UseFont = False
         Me.txtTongCong.StylePriority.UseTextAlignment = False
         XrSummary11.FormatString = "{0:n0}"
-        XrSummary11.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary11.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.txtTongCong.Summary = XrSummary11
         Me.txtTongCong.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.txtTongCong.Weight = 1.1796883388016048R
