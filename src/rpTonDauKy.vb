@@ -27,7 +27,7 @@ Public Class rpTonDauKy
         If ts_pathlogo <> "" Then
             ' An empty path or a missing file leaves the logo embedded in the designer resources.
             If IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Drawing.Image.FromFile(ts_pathlogo)
+                plogo.Image = Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
