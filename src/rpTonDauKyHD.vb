@@ -29,7 +29,7 @@ Public Class rpTonDauKyHD
         ' If the path is empty or the file is missing, the logo from the designer resources stays.
         If ts_pathlogo <> "" Then
             If File.Exists(ts_pathlogo) Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(ts_pathlogo)))
             Else
             End If
         Else
