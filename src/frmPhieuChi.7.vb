@@ -80,11 +80,11 @@ Partial Public Class frmPhieuChi
                 Exit Sub
             End If
             If sua = True Then
-                ' When editing for the same supplier, the debt already carries this voucher's old
-                ' deduction, so tiennos is added back. For example, a debt of 1,000 with an old
+                ' When editing a voucher that deducted debt for the same supplier and month, the debt
+                ' already carries its old deduction, so tiennos is added back. For example, a debt of 1,000 with an old
                 ' amount of 400 allows up to 1,400.
                 Dim tienhoan As Double = 0
-                If mnccs = txtMaNCC.Text Then tienhoan = tiennos
+                If nos = 1 AndAlso mnccs = txtMaNCC.Text AndAlso ts = dNgayLap.DateTime.Month AndAlso ns = dNgayLap.DateTime.Year Then tienhoan = tiennos
                 If dr.GetValue(0) + tienhoan < Val(txtSoTien.EditValue) Then
                     MsgBox("Số tiền nợ nhà cung cấp còn: " & FormatNumber(dr.GetValue(0) + tienhoan, 0) & " số tiền trừ nợ không thể > số nợ cuối kỳ đang nợ")
                     txtSoTien.Focus()

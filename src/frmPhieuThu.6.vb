@@ -77,11 +77,12 @@ Partial Public Class frmPhieuThu
                 Exit Sub
             Else
                 If sua = True Then
-                    ' When editing for the same customer, this voucher's earlier amount (tiennos)
-                    ' was already taken off the closing debt, so it is added back before comparing.
-                    ' Otherwise re-saving the same amount could fail the check.
+                    ' When editing a voucher that already deducted debt for the same customer and
+                    ' month, its earlier amount (tiennos) was already taken off the closing debt,
+                    ' so it is added back before comparing. Otherwise re-saving the same amount
+                    ' could fail the check.
                     Dim tienhoan As Double = 0
-                    If makhs = txtMaKH.Text Then tienhoan = tiennos
+                    If nos = 1 AndAlso makhs = txtMaKH.Text AndAlso ts = dNgayLap.DateTime.Date.Month AndAlso ns = dNgayLap.DateTime.Date.Year Then tienhoan = tiennos
                     If dr.GetValue(0) + tienhoan < Val(txtSoTien.EditValue) Then
                         MsgBox("Số tiền khách hàng còn nợ: " & FormatNumber(dr.GetValue(0) + tienhoan, 0) & " số tiền trừ nợ không thể > số nợ cuối kỳ đang nợ")
                         txtSoTien.Focus()
@@ -103,9 +104,8 @@ Partial Public Class frmPhieuThu
                 End If
             End If
         End If
-        ' Built from the values kept at the last load or save (spsua, ngays, tiennos, nos), not
-        ' from the edit fields.
-        strcapnhatmoi = "Số phiếu: " & spsua & "; Ngày: " & Format(ngays, "dd/MM/yyyy") & "; Người trả: " & txtTenKH.Text & "; Số tiền: " & FormatNumber(tiennos, 0) & "; Trừ nợ: " & nos & "; Số phiếu trừ nợ: " & txtSoPhieuTN.Text
+        ' Built from the edit fields, i.e. the values being saved.
+        strcapnhatmoi = "Số phiếu: " & txtSoPhieu.Text & "; Ngày: " & Format(dNgayLap.DateTime, "dd/MM/yyyy") & "; Người trả: " & txtTenKH.Text & "; Số tiền: " & FormatNumber(Val(txtSoTien.EditValue), 0) & "; Trừ nợ: " & flag & "; Số phiếu trừ nợ: " & txtSoPhieuTN.Text
         If moi = True Then
             ngayl = "select sophieu from tbl_phieuthu where sophieu=N'" & Replace(txtSoPhieu.Text, "'", "''") & "'"
             dr2 = cnn.ExeCuteReader(ngayl)
