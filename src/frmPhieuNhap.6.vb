@@ -144,7 +144,7 @@ Partial Public Class frmPhieuNhap
         ' Snapshot of the old values for the change log, built before anything can be changed.
         ' Decimal commas become dots, and line details are appended inside the bracket closed
         ' below.
-        strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & dNgayLap.Text & "; Nhân viên lập: " & cn.Laytendangnhap(manvlap) & "; Người bán: " & Replace(txtNguoiBan.Text, "'", "''") & "; Nhà CC: " & txtTenNCC.Text & "; HTTT: " & cobHTTT.Text & "; Tổng tiền: " & Replace(tien, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & ": VAT: " & Val(cobVat.Text) & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có VAT: " & Replace(txtTongtien.EditValue, ",", ".") & "; Mã nhân viên Sell: " & txtMaNV.Text & " ["
+        strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & dNgayLap.Text & "; Nhân viên lập: " & cn.Laytendangnhap(manvlap) & "; Người bán: " & txtNguoiBan.Text & "; Nhà CC: " & txtTenNCC.Text & "; HTTT: " & cobHTTT.Text & "; Tổng tiền: " & Replace(tien, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & ": VAT: " & Val(cobVat.Text) & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có VAT: " & Replace(txtTongtien.EditValue, ",", ".") & "; Mã nhân viên Sell: " & txtMaNV.Text & " ["
         For i As Integer = 0 To GridView2.RowCount - 1
             Dim mact As String = GridView2.GetRowCellValue(i, "Mã MH")
             Dim dvtt As String = GridView2.GetRowCellValue(i, "ĐVT")
