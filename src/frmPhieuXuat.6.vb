@@ -247,15 +247,14 @@ Partial Public Class frmPhieuXuat
                 Dim dg, tt, sl As Double
                 Dim mah, dvt, seri As String
                 ' Snapshot of the voucher before it is edited, kept for the audit trail. It must
-                ' be built before the fields are unlocked. Quotes in the buyer name are doubled so
-                ' the text can sit inside a SQL literal.
+                ' be built before the fields are unlocked.
                 strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text _
                     & "; Ngày lập: " & dNgayLap.Text _
-                    & "; Người mua: " & Replace(txtNguoiMua.Text, "'", "''") _
+                    & "; Người mua: " & txtNguoiMua.Text _
                     & "; Khách hàng: " & txtTenKH.Text _
                     & "; HTTT: " & cobHTTT.Text _
-                    & "; Nhân viên lập: " & Conn.Laytendangnhap(manvdn) _
-                    & "; Tổng tiền: " & Replace(tt, ",", ".") _
+                    & "; Nhân viên lập: " & Conn.Laytendangnhap(manvlap) _
+                    & "; Tổng tiền: " & Replace(CDbl(GridView2.Columns(7).SummaryItem.SummaryValue), ",", ".") _
                     & "; Xuất huỷ: " & CStr(chkHuy.CheckState) _
                     & "; Tháng: " & dNgayLap.DateTime.Month _
                     & "; Năm: " & dNgayLap.DateTime.Year _
