@@ -47,10 +47,10 @@ Partial Public Class frmHoaDonDienTu
             Dim soluong As Integer = Val(txtSL.EditValue)
             If ts_trukhohd = 1 Then
                 If loaidvsua = 0 Then
-                    ' Only the stock row idsuact is matched, and only while it has stock
-                    ' available. If no row is read, the grid row stays unchanged, but the totals
-                    ' are still recalculated and the form is reset below.
-                    sqlt = "select id,toncuoi+xuattam-choxuat,mamh,dongia,choxuat from tbl_tonkhohd where (toncuoi+xuattam-choxuat)>0 and mamh=N'" & Replace(txtMaMH.Text, "'", "''") & "' and thang=" & dNgayHD.DateTime.Month & " and nam=" & dNgayHD.DateTime.Year & " and id=" & idsuact
+                    ' Only the stock row idsuact is matched. If no row is read, the grid row
+                    ' stays unchanged, but the totals are still recalculated and the form is reset
+                    ' below.
+                    sqlt = "select id,toncuoi+xuattam-choxuat,mamh,dongia,choxuat from tbl_tonkhohd where mamh=N'" & Replace(txtMaMH.Text, "'", "''") & "' and thang=" & dNgayHD.DateTime.Month & " and nam=" & dNgayHD.DateTime.Year & " and id=" & idsuact
                     reader = cnn.ExeCuteReader(sqlt)
 
                     If reader.Read Then

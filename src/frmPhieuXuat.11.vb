@@ -46,7 +46,7 @@ Partial Public Class frmPhieuXuat
                     ' Available stock is toncuoi + xuattam - choxuat, read only from the
                     ' tbl_tonkho row this line already reserved (id = idsuact), in the voucher's
                     ' month and year.
-                    sqlxuat = "select id,toncuoi+xuattam-choxuat,mamh,dongia,choxuat from tbl_tonkho where (toncuoi+xuattam-choxuat)>0 and mamh=N'" & Replace(txtMaMH.Text, "'", "''") & "' and thang=" & dNgayLap.DateTime.Month & " and nam=" & dNgayLap.DateTime.Year & " and id=" & idsuact
+                    sqlxuat = "select id,toncuoi+xuattam-choxuat,mamh,dongia,choxuat from tbl_tonkho where mamh=N'" & Replace(txtMaMH.Text, "'", "''") & "' and thang=" & dNgayLap.DateTime.Month & " and nam=" & dNgayLap.DateTime.Year & " and id=" & idsuact
                     reader = tim.ExeCuteReader(sqlxuat)
                     If reader.Read = True Then
                         If reader.GetValue(1) + sls < sl Then
