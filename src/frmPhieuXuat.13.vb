@@ -217,14 +217,15 @@ Partial Public Class frmPhieuXuat
     End Function
     ''' <summary>
     ''' The checks run only while cmdLuu is enabled. Restoring Checked below raises this handler
-    ''' again for the restored state.
+    ''' again, and that call is skipped, so the restored state is not checked a second time.
     ''' </summary>
     Private Sub chkHuy_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkHuy.CheckStateChanged
-        If cmdLuu.Enabled = True Then
+        Static tralai As Boolean
+        If cmdLuu.Enabled = True And Not tralai Then
             If chkHuy.Checked = True Then
                 If ChonXH() = True Then
                     MsgBox("Trong phiếu đã có mặt hàng xuất khuyến mãi hoặc dịch vụ nên không thể xuất huỷ được, nên chọn chức năng bỏ qua để lập lại phiếu khác")
-                    chkHuy.Checked = False
+                    tralai = True : chkHuy.Checked = False : tralai = False
                     Exit Sub
                 Else
                     ' A write-off slip cannot also be promotional, so KM is cleared and locked.
@@ -234,7 +235,7 @@ Partial Public Class frmPhieuXuat
             Else
                 If BoChonXH() = True Then
                     MsgBox("Trong phiếu đã có mặt hàng xuất huỷ với giá <=0 nên không thể bỏ chọn xuất huỷ được, nên chọn chức năng bỏ qua để lập lại phiếu khác")
-                    chkHuy.Checked = True
+                    tralai = True : chkHuy.Checked = True : tralai = False
                     Exit Sub
                 Else
                     ' Leaving write-off clears KM and makes it available again.
