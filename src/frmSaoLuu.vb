@@ -78,8 +78,8 @@ Public Class frmSaoLuu
         Dim col As SqlCommand
         ' The connection names no database; the BACKUP statement names it instead.
         Dim cnn As New SqlConnection("Server=" + txtMaychu.Text + ";Database='';User Id=" + taikhoankn + ";Password=" + matkhaukn)
-        cnn.Open()
         Try
+            cnn.Open()
             col = New SqlCommand(que, cnn)
             col.ExecuteNonQuery()
             Dim clsKetnoi As New ClsDuLieu
@@ -92,6 +92,8 @@ Public Class frmSaoLuu
             frmFlash.Close()
             Application.DoEvents()
             MsgBox("Lỗi trong quá trình sao lưu dữ liệu: " & ex.Message)
+        Finally
+            cnn.Dispose()
         End Try
 
     End Sub
