@@ -127,6 +127,20 @@ Public Class CashRevenueTests
         Assert.Equal({"QPT03"}, Col(f.GridView2, "Số hiệu").Select(Function(x) CStr(x)).ToArray())
     End Sub
 
+    ' Issue 27: the detail print keeps an afternoon voucher's time (07/2023, cash row 9603).
+    <Fact> Public Sub CashBookDetailPrintKeepsAnAfternoonVouchersTime()
+        Exec("insert into tbl_soquytienmat values(7,2023,0,40000,0,40000,0,9603)")
+        Exec("insert into tbl_ctsoquy values(7,2023,'07/06/2023',40000,0,9603)")
+        Exec("insert into tbl_phieuthu values(N'QPT71','07/06/2023 15:30:00',N'QKH1',N'Thu tiền hàng Q chiều',40000,0,7,2023,0,N'admin',N'',0,0,0,0,N'')")
+        Dim f = Open(New frmSoQuyTienMat)
+        f.cobLoai.Text = "Tháng" : f.dThang.Text = "07" : f.dNam.Text = "2023"
+        f.cmdXem.PerformClick()
+        ClickRow(f.GridView1, Col(f.GridView1, "Loại tiền").FindIndex(Function(v) CStr(v) = "Tiền mặt"))
+        f.cmdInCT.PerformClick()
+        TakeReport()
+        Assert.Equal(New Date(2023, 7, 6, 15, 30, 0), CDate(Support.Scalar("select ngay from tbl_insoquy where sohieu=N'QPT71'")))
+    End Sub
+
     ' By days: the opening balance takes in the month's vouchers dated before the first day, the range
     ' only those between; days of two months are refused.
     <Fact> Public Sub CashBookByDaysOpensWithTheMonthsEarlierVouchers()

@@ -156,6 +156,24 @@ Public Class OpeningTests
         End Try
     End Sub
 
+    <Fact> Public Sub CashEditedToAnEmptyAmountSavesZeroAndKeepsTheMonthsReceipts()
+        Exec("delete from tbl_soquytienmat where thang=11 and nam=@p0", Nam)
+        Exec("insert into tbl_soquytienmat values(11, @p0, 5000000, 2000000, 0, 7000000, 0, 9701)", Nam)
+        Dim f = Support.Open(New frmTienMatDauKy)
+        Try
+            f.dThang.EditValue = New Date(Nam, 11, 1)
+            f.cmdXem.PerformClick()
+            f.cmdSua.PerformClick()
+            f.txtTienMat.Text = ""
+            f.cmdLuu.PerformClick()
+            Assert.Equal(0.0, CDbl(Support.Scalar("select dauky from tbl_soquytienmat where tiengui=0 and thang=11 and nam=" & Nam)))
+            Assert.Equal(2000000.0, CDbl(Support.Scalar("select cuoiky from tbl_soquytienmat where tiengui=0 and thang=11 and nam=" & Nam)))
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
     <Fact> Public Sub CustomerDebtIsEnteredSavedListedAndPrinted()
         Dim f = Support.Open(New frmNoKhachHangDauKy)
         Try
@@ -282,6 +300,40 @@ Public Class OpeningTests
             Assert.Equal("Import thành công", Support.Messages.Last())
             Assert.Equal(1, f.GridView1.RowCount)
             Assert.Equal(90000.0, CDbl(f.GridView1.GetRowCellValue(0, "Thành tiền")))
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact> Public Sub InvoiceOpeningStockImportedAndNotSavedIsOfferedForSavingOnClose()
+        Exec("delete from tbl_tonkhohd where mamh=@p0 and thang=8 and nam=@p1", "OMHHD", Nam)
+        Dim path = Workbook("Ton_dau_HD", {New Object() {"OMHHD", "Hàng O hoá đơn", "Thùng", 2, 30000, 60000}})
+        Dim f = Support.Open(New frmTonHĐauky)
+        Try
+            f.dThang.Text = "08/" & Nam
+            f.cmdXem.PerformClick()
+            AnswerFileDialog(f.OpenFileDialog1, path)
+            f.mnImportTD.PerformClick()
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+        Assert.Equal(60000.0, Num("select tientondau from tbl_tonkhohd where mamh='OMHHD' and thang=8 and nam=" & Nam))
+    End Sub
+
+    ' An item bought at another price after its opening stock: its closing price is the average, so saving
+    ' the month's opening stock again must take the old opening value out at the opening price.
+    <Fact> Public Sub InvoiceOpeningStockSavedAgainAfterAPurchaseKeepsTheClosingValue()
+        Exec("delete from tbl_tonkhohd where mamh=@p0 and thang=9 and nam=@p1", "OMHHD", Nam)
+        Exec("insert into tbl_tonkhohd values(9, @p0, N'OMHHD', 32000, 3, 30000, 90000, 2, 70000, 0, 0, 5, 32000, 160000, 0, 0, 0)", Nam)
+        Dim f = Support.Open(New frmTonHĐauky)
+        Try
+            f.dThang.Text = "09/" & Nam
+            f.cmdXem.PerformClick()
+            Assert.Equal(1, f.GridView1.RowCount)
+            f.cmdLuu.PerformClick()
+            Assert.Equal(160000.0, Num("select sum(tientoncuoi) from tbl_tonkhohd where mamh='OMHHD' and thang=9 and nam=" & Nam))
         Finally
             f.Close()
             f.Dispose()

@@ -404,6 +404,36 @@ Public Class ReceiptTests
         Assert.Equal(tienmat, SoQuy(0))
     End Sub
 
+    ' Issue 27: a receipt that did not deduct debt, edited into a debt deduction, is capped by the debt alone.
+    <Fact> Public Sub ReceiptEditedIntoADebtDeductionIsCappedByTheDebtAlone()
+        Khach("RK13")
+        Slip("RPX131", "RK13", 100000)
+        Dim f = Support.Open(My.Forms.frmPhieuThu)
+        NewReceipt(f, "RPT131", "RK13", "Thu tiền R13")
+        f.txtSoTien.Text = "80000"
+        f.cmdLuu.PerformClick()
+        f.cmdSua.PerformClick()
+        f.chkTruNo.Checked = True
+        f.txtSoTien.Text = "150000"
+        f.cmdLuu.PerformClick()
+        Assert.Contains(Support.Messages, Function(m) m.StartsWith("Số tiền khách hàng còn nợ: " & FormatNumber(100000, 0)))
+        Assert.Equal(100000.0, Num("select cuoiky from tbl_congnoban where makh='RK13'"))
+    End Sub
+
+    ' Issue 27: the log's new-values entry holds the number and amount being saved.
+    <Fact> Public Sub ReceiptLogRecordsTheSavedValues()
+        Khach("RK14")
+        Dim f = Support.Open(My.Forms.frmPhieuThu)
+        NewReceipt(f, "RPT141", "RK14", "Thu tiền R14")
+        f.txtSoTien.Text = "60000"
+        f.cmdLuu.PerformClick()
+        f.cmdSua.PerformClick()
+        f.txtSoTien.Text = "65000"
+        f.cmdLuu.PerformClick()
+        Assert.Equal(1.0, Num("select count(*) from tbl_nhatky where thaotac=N'Lập mới phiếu thu' and noidungmoi like N'Số phiếu: RPT141;%Số tiền: " & FormatNumber(60000, 0) & ";%'"))
+        Assert.Equal(1.0, Num("select count(*) from tbl_nhatky where thaotac=N'Cập nhật phiếu thu' and noidungmoi like N'Số phiếu: RPT141;%Số tiền: " & FormatNumber(65000, 0) & ";%'"))
+    End Sub
+
     ' SoTienSql writes the amount as an invariant number, whatever the culture the amount was typed in.
     <Fact> Public Sub ReceiptAmountTypedWithADecimalCommaIsStoredExactly()
         Khach("RK9")

@@ -193,6 +193,27 @@ Public Class SalesTests
         f.Close()
     End Sub
 
+    ' Issue 27: a quotation of 40 lines runs onto a second page; its lines are numbered 1 to 40 without
+    ' restarting and the report-footer total is that of all 40 lines, not of the last page.
+    <Fact> Public Sub QuotationOverTwoPagesNumbersAndTotalsEveryLine()
+        Hang("XB4", 100, 0) : Khach("XK7")
+        Exec("insert into tbl_baogia values(9502,N'XBG2',@p0,N'XK7',4000,@p1,@p2,N'')", Now, Now.Month, Now.Year)
+        For i = 1 To 40
+            Exec("insert into tbl_ctbaogia values(9502,N'XB4',N'Cái',N'',1,100,100,@p0)", i)
+        Next
+        Dim f = Support.Open(DefaultForm(Of frmBaoGia)())
+        ClickRow(f.GridView1, RowOf(f.GridView1, "ID", 9502))
+        Dim rp = Printed(Sub() f.cmdIn.PerformClick())
+        Dim items = LaidOut(rp)
+        Assert.Equal(1, items.Max(Function(i) i.Page))
+        ' each line's number is the leftmost text on its row
+        Dim numbers = From l In items Where l.Text = "Hàng XB4"
+                      Select items.Where(Function(i) i.Page = l.Page AndAlso i.Bounds.Y = l.Bounds.Y).OrderBy(Function(i) i.Bounds.X).First().Text
+        Assert.Equal(Enumerable.Range(1, 40).Select(Function(n) n.ToString()), numbers)
+        Assert.Contains("|" & FormatNumber(4000, 0) & "|", ReportText(rp))
+        f.Close()
+    End Sub
+
     ' The list reloaded after a save shows every quotation when only one of the two range dates is filled.
     <Fact> Public Sub QuotationIsListedAfterASaveWithOnlyOneRangeDateFilled()
         Hang("XB3", 700, 0) : Khach("XK9")
@@ -368,6 +389,18 @@ Public Class SalesTests
         f.Close()
     End Sub
 
+    ' Issue 27: deleting a truck after saving another logs no new values.
+    <Fact> Public Sub TruckDeleteLogsNoNewValues()
+        Dim d = Support.Open(New frmXeTai)
+        d.cmdMoi.PerformClick()
+        d.txtTenXe.Text = "Xe X9" : d.txtBienSo.Text = "29X-009" : d.txtTaiTrong.Text = "900"
+        d.cmdLuu.PerformClick()
+        Support.AnswerBoxes(DialogResult.Yes)
+        d.cmdXoa.PerformClick()
+        Assert.Equal(0.0, Num("select count(*) from tbl_xetai where tenxe=N'Xe X9'"))
+        Assert.Equal(1.0, Num("select count(*) from tbl_nhatky where thaotac=N'Xoá xe tải' and noidungcu like N'%tên xe: Xe X9;%' and noidungmoi=N''"))
+    End Sub
+
     ' Issue 25: a range from December to January of the next year lists the notes in it.
     <Fact> Public Sub DeliveryNoteListTakesARangeAcrossTheNewYear()
         Dim nam = Now.Year - 1
@@ -442,6 +475,52 @@ Public Class SalesTests
         f.cmdXoa.PerformClick()
         Assert.Equal(138.0, Num("select cuoiky from tbl_congnoban where makh='XK6'"))
         Assert.Equal(138.0, Num("select psno from tbl_ctcnban where makh='XK6'"))
+        f.Close()
+    End Sub
+
+    ' A slip edited and deleted by another user: both logs name its creator and its total, and keep the buyer's apostrophe single.
+    <Fact> Public Sub SalesSlipLogsNameTheCreatorAndTheTotalWhenAnotherUserEditsAndDeletes()
+        ts_trukhohang = 0
+        Hang("XG1", 1000, 0) : Khach("XK8")
+        Dim f = Support.Open(DefaultForm(Of frmPhieuXuat)())
+        f.cmdMoi.PerformClick()
+        f.txtMaKH.Text = "XK8" : f.txtMaNV.Text = "XNV1" : f.txtNguoiMua.Text = "O'Neil"
+        f.cobHTTT.Text = "Tiền mặt" : f.cobVat.Text = "10"
+        AddLine(f, "XG1", 2)
+        f.cmdLuu.PerformClick()
+        Dim id = Num("select id from tbl_phieuxuat where makh='XK8'")
+        manvdn = "XNV1"
+        ClickRow(f.GridView1, RowOf(f.GridView1, "ID", id))
+        f.cmdSua.PerformClick()
+        f.cmdLuu.PerformClick()
+        ClickRow(f.GridView1, RowOf(f.GridView1, "ID", id))
+        Support.AnswerBoxes(DialogResult.Yes)
+        f.cmdXoa.PerformClick()
+        manvdn = "00001"
+        Dim sua = "from tbl_nhatky where thaotac=N'Cập nhật phiếu xuất' and noidungcu like N'%Khách XK8%'"
+        For Each s In {CStr(Scalar("select noidungcu " & sua)), CStr(Scalar("select noidungmoi " & sua)), CStr(Scalar("select noidungcu from tbl_nhatky where thaotac=N'Xoá phiếu xuất' and noidungcu like N'%Khách XK8%'"))}
+            Assert.Contains("Người mua: O'Neil;", s)
+            Assert.Contains("Nhân viên lập: administrator;", s)
+            Assert.Contains("Tổng tiền: 2000;", s)
+        Next
+        f.Close()
+    End Sub
+
+    ' A line whose reservation took all of its stock row can be saved again with a lower quantity.
+    <Fact> Public Sub SalesSlipLineHoldingAllTheStockCanBeLowered()
+        ts_trukhohang = 1
+        Hang("XH1", 1000, 3)
+        Dim f = Support.Open(DefaultForm(Of frmPhieuXuat)())
+        f.cmdMoi.PerformClick()
+        AddLine(f, "XH1", 3)
+        f.gv2.Focus()
+        ClickRow(f.GridView2, 0)
+        f.cmdUpdate.PerformClick()
+        f.txtSL.Text = "2"
+        f.cmdDelete.PerformClick()
+        Assert.Equal(2.0, CDbl(f.GridView2.GetRowCellValue(0, "SL")))
+        Assert.Equal(2.0, Num("select choxuat from tbl_tonkho where mamh='XH1'"))
+        f.cmdBoQua.PerformClick()
         f.Close()
     End Sub
 End Class

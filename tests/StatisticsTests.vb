@@ -269,6 +269,48 @@ Public Class StatisticsTests
         Next
     End Sub
 
+    ' The texts a GridControl's table shows in a column: data rows, group rows and group footers.
+    Private Shared Function Shown(grid As Control, caption As String) As List(Of String)
+        Dim t = grid.Controls.OfType(Of DataGridView)().First()
+        Dim c = t.Columns.Cast(Of DataGridViewColumn)().First(Function(x) x.HeaderText = caption).Index
+        Return t.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(c).FormattedValue)).ToList()
+    End Function
+
+    ' A second view still shows each group's total once in its footer (one data line plus the footer).
+    <Fact> Public Sub GroupFootersShowEachTotalOnceAfterASecondView()
+        Dim m = Open(New frmThongKeHDMua)
+        m.cobLoai.Text = "Tháng" : m.dThang.Text = "03/2025"
+        m.cmdXem.PerformClick() : m.cmdXem.PerformClick()
+        m.XtraTabControl1.SelectedTabPageIndex = 1
+        Assert.Equal(2, Shown(m.gv2, "Tiền có Vat").Where(Function(s) s = String.Format("{0:n0}", 11000)).Count())
+        Dim n = Open(New frmThongKeNhap)
+        n.cobLoai.Text = "Tháng" : n.dThang.Text = "03/2025"
+        n.cmdXem.PerformClick() : n.cmdXem.PerformClick()
+        n.XtraTabControl1.SelectedTabPageIndex = 1
+        Assert.Equal(2, Shown(n.gv2, "Tiền có vat").Where(Function(s) s = String.Format("{0:n0}", 20000)).Count())
+    End Sub
+
+    ' A refused period shows its message and neither loads (even on the first view) nor prints.
+    <Fact> Public Sub RefusedPeriodLoadsAndPrintsNothing()
+        Dim f = Open(New frmThongKeHDDT)
+        f.cobLoai.Text = "Giai đoạn" : f.dTuThang.EditValue = New Date(2025, 3, 1) : f.dDenThang.EditValue = New Date(2025, 3, 20)
+        f.cmdXem.PerformClick()
+        Assert.Contains("Ngày bắt đầu và ngày kết thúc không hợp lệ", Support.Messages)
+        f.cobLoai.Text = "Tháng" : f.dThang.Text = "03/2025" : f.cmdXem.PerformClick()
+        f.cobLoai.Text = "Giai đoạn" : f.dTuThang.EditValue = New Date(2025, 3, 1) : f.dDenThang.EditValue = New Date(2025, 3, 20)
+        f.cmdIn.PerformClick()
+        Application.DoEvents()
+        Assert.Empty(DefaultForm(Of frmMain)().MdiChildren.OfType(Of frmIn)().Concat(Application.OpenForms.OfType(Of frmIn)()))
+    End Sub
+
+    ' A year typed as text is refused with a message.
+    <Fact> Public Sub TypedYearThatIsNotANumberIsRefused()
+        Dim f = Open(New frmThongKeHDMua)
+        f.cobLoai.Text = "Năm" : f.dNam.Text = "20x5"
+        f.cmdXem.PerformClick()
+        Assert.Contains("Năm không hợp lệ", Support.Messages)
+    End Sub
+
     Private Shared Function Stock(lot As String, column As String) As Double
         Return CDbl(Support.Scalar("select " & column & " from tbl_tonkho where mamh='TMH2' and solo='" & lot & "'"))
     End Function

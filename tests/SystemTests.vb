@@ -562,6 +562,47 @@ Public Class SystemTests
         End Using
     End Sub
 
+    <Fact> Public Sub BackupToAServerThatDoesNotAnswerReportsTheError()
+        Dim b = Support.Open(New frmSaoLuu)
+        Try
+            b.txtMaychu.Text = "127.0.0.1,1"
+            b.txtPath.Text = Path.Combine(Path.GetTempPath(), TestDb & "_x.bak") : SetPrivate(b, "strfilename", b.txtPath.Text)
+            Click(b.cmdSaoLuu)
+            Assert.Contains(Support.Messages, Function(m) m.StartsWith("Lỗi trong quá trình sao lưu dữ liệu"))
+        Finally
+            b.Close()
+        End Try
+    End Sub
+
+    <Fact> Public Sub RestoreFromAFileThatIsNotABackupKeepsTheDatabase()
+        Dim copy = TestDb & "_d"
+        Dim bak = Path.Combine(Path.GetTempPath(), TestDb & "_d.bak")
+        Dim junk = Path.Combine(Path.GetTempPath(), TestDb & "_d.txt")
+        IO.File.WriteAllText(junk, "not a backup")
+        Dim other = "Server=" & Server & ";Database='';User Id=" & SqlUser & ";Password=" & SqlPass
+        Using cn As New SqlConnection(other), cm As New SqlCommand("backup database [" & TestDb & "] to disk=@f", cn)
+            cm.Parameters.AddWithValue("@f", bak)
+            cn.Open()
+            cm.ExecuteNonQuery()
+            cm.CommandText = "restore database [" & copy & "] from disk=@f with replace"
+            cm.ExecuteNonQuery()
+        End Using
+        Dim p = Support.Open(New frmPhucHoi)
+        Try
+            p.txtDatabase.Text = copy
+            p.txtPath.Text = junk : SetPrivate(p, "strfilename", junk)
+            Click(p.cmdPhuchoi)
+            Assert.Contains(Support.Messages, Function(m) m.StartsWith("Đã xãy ra lỗi dữ liệu trong quá trình phục hồi"))
+        Finally
+            p.Close()
+        End Try
+        Using cn As New SqlConnection("Server=" & Server & ";Database=" & copy & ";User Id=" & SqlUser & ";Password=" & SqlPass),
+              cm As New SqlCommand("select count(*) from tbl_confighethong", cn)
+            cn.Open()
+            Assert.True(CInt(cm.ExecuteScalar()) > 0)
+        End Using
+    End Sub
+
     ' ---------- 7. about, and the update checks without network ----------
 
     <Fact> Public Sub AboutShowsTheVersionAndUpdateChecksFailHarmlesslyWithoutNetwork()
