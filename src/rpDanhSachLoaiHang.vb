@@ -25,7 +25,7 @@ Public Class rpDanhSachLoaiHang
         If ts_pathlogo <> "" Then
             ' If the file is missing, the logo embedded in the report resources stays.
             If System.IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = System.Drawing.Image.FromFile(ts_pathlogo)
+                plogo.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub

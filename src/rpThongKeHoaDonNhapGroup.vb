@@ -20,7 +20,7 @@ Public Class rpThongKeHoaDonNhapGroup
         ' The logo shows only when a path is set and the file exists.
         If ts_pathlogo <> "" Then
             If IO.File.Exists(ts_pathlogo) Then
-                plogo.Image = Drawing.Image.FromFile(ts_pathlogo)
+                plogo.Image = Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
