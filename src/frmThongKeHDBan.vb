@@ -450,6 +450,7 @@ Public Class frmThongKeHDBan
         grupitem1.ShowInGroupColumnFooter = GridView2.Columns("Tiền chưa Vat")
         grupitem2.ShowInGroupColumnFooter = GridView2.Columns("Tiền Vat")
         grupitem3.ShowInGroupColumnFooter = GridView2.Columns("Tiền có Vat")
+        GridView2.GroupSummary.Clear()
         GridView2.GroupSummary.Add(grupitem1) 'Đưa vào Grouprow
         GridView2.GroupSummary.Add(grupitem2) 'Đưa vào Grouprow
         GridView2.GroupSummary.Add(grupitem3) 'Đưa vào Grouprow
@@ -540,12 +541,11 @@ Public Class frmThongKeHDBan
     End Sub
     ''' <summary>
     ''' Builds the shared WHERE clause dk, the period caption gd and the filter caption strboloc
-    ''' from the controls. On a failed check it exits without touching dk or gd, so the caller goes
-    ''' on with the previous values. Before any run dk is Nothing, which VB's &amp; treats as an
-    ''' empty string.
+    ''' from the controls. On a failed check it exits with dk empty, and the callers stop.
     ''' </summary>
     Private Sub XemTK()
         Dim ngay, thang, ngaychuan, ngaydau As String
+        dk = ""
         If dTuThang.DateTime.Day < 10 Then
             ngaydau = "0" & dTuThang.DateTime.Day
         Else
@@ -697,6 +697,10 @@ Public Class frmThongKeHDBan
         System.Windows.Forms.Application.DoEvents()
         ' XemTK must run first, because the three builders below read the dk it sets.
         XemTK()
+        If dk = "" Then
+            frmFlash.Close()
+            Exit Sub
+        End If
         ThongKeTheoPhieu()
         ThongKeGroupPhieu()
         ThongKeChiTiet()
@@ -707,6 +711,7 @@ Public Class frmThongKeHDBan
         ' XemTK is rerun so the printout follows the current controls even if Xem was not pressed
         ' after a change. The row-count checks below still look at the grids from the last Xem.
         XemTK()
+        If dk = "" Then Exit Sub
         Dim sqlstring, strdichvu, strxoa As String
         If chkXoa.Checked = True Then
             strxoa = " ĐÃ XÓA"

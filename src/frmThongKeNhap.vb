@@ -454,10 +454,11 @@ Public Class frmThongKeNhap
         GridView2.Columns("Số phiếu").GroupIndex = 0
 
         Dim groupSummaryItem2 As New GridGroupSummaryItem
-        groupSummaryItem2.FieldName = "Tổng tiền"
+        groupSummaryItem2.FieldName = "Tiền có vat"
         groupSummaryItem2.SummaryType = DevExpress.Data.SummaryItemType.Sum
         groupSummaryItem2.DisplayFormat = "{0:n0}"
-        groupSummaryItem2.ShowInGroupColumnFooter = GridView2.Columns("Tổng tiền")
+        groupSummaryItem2.ShowInGroupColumnFooter = GridView2.Columns("Tiền có vat")
+        GridView2.GroupSummary.Clear()
         GridView2.GroupSummary.Add(groupSummaryItem2)
 
         GridView2.ExpandAllGroups()
@@ -539,10 +540,11 @@ Public Class frmThongKeNhap
     ''' Builds dk and gd from the current inputs. Every query appends dk after its joins and before
     ''' GROUP BY, so dk must start with " WHERE" and hold only conditions on hd and ct. It must run
     ''' before ThongKeTheoPhieu, ThongKeGroupPhieu, ThongKeChiTiet and each print query, which all
-    ''' read dk and gd.
+    ''' read dk and gd. dk is left empty when an input is refused.
     ''' </summary>
     Private Sub XemTK()
         Dim strtuthang, strdenthang, strthang, strdenthangnam, strsql As String
+        dk = ""
 
         If dTuThang.DateTime.Day < 10 Then
             strtuthang = "0" + dTuThang.DateTime.Day.ToString
@@ -676,7 +678,7 @@ Public Class frmThongKeNhap
         System.Windows.Forms.Application.DoEvents()
 
         Dim dv As New ClsDuLieu
-        Dim reader As SqlDataReader
+        Dim reader As SqlDataReader = Nothing
         Dim sort As String
         ' Any other ts_kieusort value leaves the direction out, which SQL Server treats as
         ' ascending.
@@ -689,21 +691,24 @@ Public Class frmThongKeNhap
                 sort = ""
         End Select
         Dim cmd As String = "SELECT manv, hoten FROM dbo.tbl_nhanvien order by stt " + sort
-        reader = dv.ExeCuteReader(cmd)
-        ' All four lists are filled from the same rows in the same order. The name-to-code lookup
-        ' in the TextChanged handlers relies on this.
-        cobMaNVLap.Properties.Items.Clear()
-        cobMaNVSel.Properties.Items.Clear()
-        cobNhanVienLap.Properties.Items.Clear()
-        cobNhanVienSell.Properties.Items.Clear()
-        While reader.Read
-            cobMaNVLap.Properties.Items.Add(reader.GetString(0))
-            cobMaNVSel.Properties.Items.Add(reader.GetString(0))
-            cobNhanVienLap.Properties.Items.Add(reader.GetString(1))
-            cobNhanVienSell.Properties.Items.Add(reader.GetString(1))
-        End While
-        reader.Close()
-        frmFlash.Close()
+        Try
+            reader = dv.ExeCuteReader(cmd)
+            ' All four lists are filled from the same rows in the same order. The name-to-code lookup
+            ' in the TextChanged handlers relies on this.
+            cobMaNVLap.Properties.Items.Clear()
+            cobMaNVSel.Properties.Items.Clear()
+            cobNhanVienLap.Properties.Items.Clear()
+            cobNhanVienSell.Properties.Items.Clear()
+            While reader.Read
+                cobMaNVLap.Properties.Items.Add(reader.GetString(0))
+                cobMaNVSel.Properties.Items.Add(reader.GetString(0))
+                cobNhanVienLap.Properties.Items.Add(reader.GetString(1))
+                cobNhanVienSell.Properties.Items.Add(reader.GetString(1))
+            End While
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            frmFlash.Close()
+        End Try
         System.Windows.Forms.Application.DoEvents()
     End Sub
     ''' <summary>
@@ -715,6 +720,10 @@ Public Class frmThongKeNhap
         System.Windows.Forms.Application.DoEvents()
 
         XemTK()
+        If dk = "" Then
+            frmFlash.Close()
+            Exit Sub
+        End If
 
         ThongKeTheoPhieu()
 
@@ -730,6 +739,7 @@ Public Class frmThongKeNhap
         ' Rebuilds dk and gd from the current inputs for the report query. The RowCount checks
         ' below still reflect the grids as filled by the last Xem.
         XemTK()
+        If dk = "" Then Exit Sub
         If rdoHangKM.Checked = True Then
             khuyenmai = " KHUYẾN MÃI"
         Else

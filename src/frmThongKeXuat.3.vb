@@ -274,10 +274,10 @@ Partial Public Class frmThongKeXuat
         GridView2.Columns("Số phiếu").GroupIndex = 0
         ' Tính tổng tiền
         Dim summaryTongTien As DevExpress.XtraGrid.GridGroupSummaryItem = New DevExpress.XtraGrid.GridGroupSummaryItem()
-        summaryTongTien.FieldName = "Tổng tiền"
+        summaryTongTien.FieldName = "Tiền có vat"
         summaryTongTien.SummaryType = DevExpress.Data.SummaryItemType.Sum
         summaryTongTien.DisplayFormat = "{0:n0}"
-        summaryTongTien.ShowInGroupColumnFooter = GridView2.Columns("Tổng tiền")
+        summaryTongTien.ShowInGroupColumnFooter = GridView2.Columns("Tiền có vat")
 
         ' Each group summary sums its column within one slip group and shows in the group footer
         ' under that column.
@@ -307,6 +307,7 @@ Partial Public Class frmThongKeXuat
 
 
         ' Tổng hợp
+        GridView2.GroupSummary.Clear()
         GridView2.GroupSummary.Add(summaryTongTien)
         GridView2.GroupSummary.Add(summaryckhoan)
         GridView2.GroupSummary.Add(summarytienmat)

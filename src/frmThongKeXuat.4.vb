@@ -90,6 +90,7 @@ Partial Public Class frmThongKeXuat
 
     Private Sub XemTK()
         Dim thangtmp, ngaytmp, denngay2, tungay2 As String
+        dk = ""
         ' Day and month are zero-padded to build an MM/dd/yyyy literal; day 5 of month 3 becomes
         ' "03/05/" followed by the year.
         If dTuThang.DateTime.Day < 10 Then
@@ -176,7 +177,7 @@ Partial Public Class frmThongKeXuat
                 gd = "Từ ngày " & dTuThang.Text & " đến ngày " & dDenThang.Text
             Case "Quý"
                 ' Val returns 0 for non-numeric text, so that case is rejected here. Numbers above
-                ' 4 pass this check but match no Case below, which leaves dk as it was.
+                ' 4 pass this check but match no Case below, which leaves dk empty.
                 If Val(cobQuy.Text) <= 0 Then
                     MsgBox("Quý không hợp lệ")
                     cobQuy.Focus()
@@ -218,9 +219,12 @@ Partial Public Class frmThongKeXuat
         nhanflash = "Đang nạp dữ liệu..."
         My.Forms.frmFlash.Show()
         Application.DoEvents()
-        ' XemTK signals no failure. When it exits on a validation message, the loads below still
-        ' run with the dk already held, which is empty on first use.
+        ' XemTK leaves dk empty when it exits on a validation message; nothing is loaded then.
         XemTK()
+        If dk = "" Then
+            My.Forms.frmFlash.Close()
+            Exit Sub
+        End If
         ThongKeTheoPhieu()
         ThongKeGroupPhieu()
         ThongKeChiTiet()

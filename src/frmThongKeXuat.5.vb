@@ -13,6 +13,7 @@ Partial Public Class frmThongKeXuat
 
     Private Sub cmdIn_Click(sender As System.Object, e As System.EventArgs) Handles cmdIn.Click
         XemTK()
+        If dk = "" Then Exit Sub
 
         Select Case XtraTabControl1.SelectedTabPageIndex
             Case 0
