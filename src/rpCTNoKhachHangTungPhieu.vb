@@ -54,7 +54,7 @@ Public Class rpCTNoKhachHangTungPhieu
         ' Without a path or an existing file, the logo embedded in the designer is kept.
         If ts_pathlogo <> "" Then
             If IO.File.Exists(ts_pathlogo) = True Then
-                plogo.Image = Image.FromFile(ts_pathlogo)
+                plogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ts_pathlogo)))
             End If
         End If
     End Sub
