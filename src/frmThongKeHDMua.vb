@@ -5,7 +5,6 @@ Public Class frmThongKeHDMua
     Dim dt_view As New DataView
     Dim dt_adapter As New SqlDataAdapter
     Dim gd, dk, strdv As String
-    Dim blnHopLe As Boolean
     ''' <summary>
     ''' Fonts are replaced only when a font name is configured. Focus colours and the layout below
     ''' are always applied.
@@ -445,13 +444,12 @@ Public Class frmThongKeHDMua
     ''' <summary>
     ''' Turns the filter controls into two form-level strings. dk is a WHERE clause starting with a
     ''' space, and gd is the period caption used in report and Excel headers. Every query method
-    ''' splices dk in, so this must run before them. On a validation message it exits without
-    ''' touching dk or gd.
+    ''' splices dk in, so this must run before them. dk is left empty when an input is refused.
     ''' </summary>
     Private Sub XemTK()
         Dim s, strngb, strnkt As String
         Dim m, d, d1, m1 As String
-        blnHopLe = False
+        dk = ""
         If dTuThang.DateTime.Day < 10 Then
             d = "0" & dTuThang.DateTime.Day
         Else
@@ -592,7 +590,6 @@ Public Class frmThongKeHDMua
             End If
             gd = "Năm " & dNam.Text
         End If
-        blnHopLe = True
     End Sub
 
     Private Sub cmdXem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdXem.Click
@@ -601,7 +598,7 @@ Public Class frmThongKeHDMua
         ' Lets the loading form paint before the queries block the UI thread.
         Application.DoEvents()
         XemTK()
-        If Not blnHopLe Then
+        If dk = "" Then
             frmFlash.Close()
             Exit Sub
         End If
@@ -618,7 +615,7 @@ Public Class frmThongKeHDMua
         ' them. The empty check below reads the grid rows loaded by the last Xem, not this new
         ' filter.
         XemTK()
-        If Not blnHopLe Then Exit Sub
+        If dk = "" Then Exit Sub
         Dim sqlQuery, strgfrm As String
         ' Only promotional goods add a suffix to the title. "Tất cả" and "Hàng nhập" print the
         ' same heading.
