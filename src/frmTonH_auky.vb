@@ -1049,9 +1049,10 @@ Public Class frmTonHĐauky
 
     ''' <summary>
     ''' Drops the COM reference so the Excel process can end. Failures are only printed, so cleanup
-    ''' can go on with the remaining objects.
+    ''' can go on with the remaining objects. The import loop releases each row and cell without
+    ''' the garbage collection, which would otherwise run for every cell.
     ''' </summary>
-    Public Sub releaseObject(ByVal obj As Object)
+    Public Sub releaseObject(ByVal obj As Object, Optional ByVal thuGomRac As Boolean = True)
         Try
             System.Runtime.InteropServices.Marshal.FinalReleaseComObject(obj)
             obj = Nothing
@@ -1059,7 +1060,7 @@ Public Class frmTonHĐauky
             Debug.Print(ex.ToString())
             obj = Nothing
         Finally
-            GC.Collect()
+            If thuGomRac Then GC.Collect()
         End Try
     End Sub
 
@@ -1098,7 +1099,7 @@ Public Class frmTonHĐauky
             xlRange = xlWorkSheet.UsedRange
             xlCellValues = xlRange.CurrentRegion
             For rIndex As Integer = 2 To xlCellValues.Rows.Count
-                If xlCellValuesRow IsNot Nothing Then releaseObject(xlCellValuesRow)
+                If xlCellValuesRow IsNot Nothing Then releaseObject(xlCellValuesRow, False)
                 xlCellValuesRow = xlCellValues.Rows(rIndex)
 
                 'Đọc dữ liệu từng ô
@@ -1108,7 +1109,7 @@ Public Class frmTonHĐauky
                 GridView1.AddNewRow()
                 them = True
                 For cIndex As Integer = 1 To xlCellValuesRow.Cells.Count
-                    If xlCellValue IsNot Nothing Then releaseObject(xlCellValue)
+                    If xlCellValue IsNot Nothing Then releaseObject(xlCellValue, False)
                     xlCellValue = xlCellValues.Cells(rIndex, cIndex)
                     indexrow = GridView1.GetRowHandle(GridView1.DataRowCount)
                     If cIndex <> 6 And cIndex <> 7 And cIndex <> 8 Then
