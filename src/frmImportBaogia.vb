@@ -80,7 +80,7 @@ Public Class frmImportBaogia
         nhanflash = "Đang nạp dữ liệu..."
         frmFlash.Show()
         Application.DoEvents()
-        Dim tungay As String
+        Dim ngayhomnay As String
         Dim query As String
         Dim t1, t2 As String
         Dim d, m As String
@@ -98,7 +98,7 @@ Public Class frmImportBaogia
         Else
             m = homNay.Date.Month
         End If
-        tungay = m & "/" & d & "/" & homNay.Date.Year
+        ngayhomnay = m & "/" & d & "/" & homNay.Date.Year
 
         If dTuthang.DateTime.Day < 10 Then
             d = "0" & dTuthang.DateTime.Day
@@ -125,7 +125,7 @@ Public Class frmImportBaogia
         t2 = m & "/" & d & "/" & dDenthang.DateTime.Year
         ' Checked: only quotations dated today, so the date editors are ignored.
         If chkThang.Checked = True Then
-            query = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], kh.tenkh as [Đơn vị mua], px.tongtien as [Tổng tiền], px.thang as [Tháng], px.nam as [Năm], px.makh as [Mã KH],px.id as [ID] from dbo.tbl_baogia AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh=px.makh and CONVERT (VARCHAR(10), px.ngaylap, 101)=N'" & tungay & "' order by px.id desc"
+            query = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], kh.tenkh as [Đơn vị mua], px.tongtien as [Tổng tiền], px.thang as [Tháng], px.nam as [Năm], px.makh as [Mã KH],px.id as [ID] from dbo.tbl_baogia AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh=px.makh and CONVERT (VARCHAR(10), px.ngaylap, 101)=N'" & ngayhomnay & "' order by px.id desc"
         Else
             ' Both editors empty: every quotation, with no date filter.
             If dTuthang.Text = "" And dDenthang.Text = "" Then
@@ -240,14 +240,14 @@ Public Class frmImportBaogia
     ''' <summary>
     ''' KeyPreview lets Escape close the form even while a grid has focus.
     ''' </summary>
-    Private Sub frmPhieuXuat_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmImportBaogia_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             If cmdThoat.Enabled = True Then cmdThoat_Click(sender, e)
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmPhieuXuat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmImportBaogia_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Checking the box raises CheckedChanged, which disables and clears both date editors, so
         ' the first load lists only today's quotations.
         chkThang.Checked = True
@@ -259,18 +259,18 @@ Public Class frmImportBaogia
     ''' Shows 1-based row numbers; negative handles such as the filter row get none.
     ''' </summary>
     Private Sub GridView1_CustomDrawRowIndicator(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs) Handles GridView1.CustomDrawRowIndicator
-        Dim nha As Int32 = e.RowHandle
-        If nha >= 0 Then
-            nha += 1
-            e.Info.DisplayText = nha.ToString
+        Dim stt As Int32 = e.RowHandle
+        If stt >= 0 Then
+            stt += 1
+            e.Info.DisplayText = stt.ToString
         End If
     End Sub
 
     Private Sub GridView2_CustomDrawRowIndicator(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs) Handles GridView2.CustomDrawRowIndicator
-        Dim nha As Int32 = e.RowHandle
-        If nha >= 0 Then
-            nha += 1
-            e.Info.DisplayText = nha.ToString
+        Dim stt As Int32 = e.RowHandle
+        If stt >= 0 Then
+            stt += 1
+            e.Info.DisplayText = stt.ToString
         End If
     End Sub
 
