@@ -2,7 +2,7 @@ Public Class frmChonPhieuXuat
     Dim dt_table As New DataTable
     Dim dt_view As New DataView
     Dim dt_adapter As New System.Data.SqlClient.SqlDataAdapter
-    Private Sub LoadXN()
+    Private Sub LoadPhieuXuat()
         Dim cls As New ClsDuLieu
         ' Inner joins keep only slips that have a customer and at least one detail line whose item
         ' exists. TL adds the item weight once per detail line.
@@ -34,8 +34,8 @@ Public Class frmChonPhieuXuat
         GridView1.BestFitColumns()
     End Sub
 
-    Private Sub frmChonXN_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        LoadXN()
+    Private Sub frmChonPhieuXuat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        LoadPhieuXuat()
     End Sub
 
     Private Sub cmdChapNhan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChapNhan.Click
