@@ -157,7 +157,7 @@ Public Class frmXeTai
     ''' indext is out of range it falls back to row 0. An empty table clears the fields and leaves
     ''' only Mới enabled.
     ''' </summary>
-    Private Sub LoadLoai()
+    Private Sub LoadXeTai()
 
         nhanflash = "Đang nạp dữ liệu..."
         frmFlash.Show()
@@ -246,7 +246,7 @@ Public Class frmXeTai
         sua = False
         MoText(False)
         MoButton(True, False, False, False, False, False)
-        LoadLoai()
+        LoadXeTai()
 
         If bienchonloai <> "" Then
             If GridView1.RowCount > 0 Then
@@ -342,7 +342,7 @@ Public Class frmXeTai
 
             End If
 
-            LoadLoai()
+            LoadXeTai()
 
             MsgBox("Lưu thành công")
             MoText(False)
@@ -567,7 +567,7 @@ Public Class frmXeTai
     ''' text.
     ''' </summary>
     Private Sub GridView1_CustomDrawRowIndicator(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs) Handles GridView1.CustomDrawRowIndicator
-        Dim v_RowHandle As Integer = DirectCast(e, DevExpress.XtraGrid.Views.Base.RowObjectCustomDrawEventArgs).RowHandle
+        Dim v_RowHandle As Integer = e.RowHandle
         If v_RowHandle >= 0 Then
             v_RowHandle += 1
             e.Info.DisplayText = v_RowHandle.ToString()
@@ -611,13 +611,13 @@ Public Class frmXeTai
 
     End Sub
 
-    Private Sub txtMaLoai_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtMaXe.KeyDown
+    Private Sub txtMaXe_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtMaXe.KeyDown
         If e.KeyCode = Keys.Enter Then
             txtTenXe.Focus()
         End If
     End Sub
 
-    Private Sub txtTenLoai_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtTenXe.KeyDown
+    Private Sub txtTenXe_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtTenXe.KeyDown
         If e.KeyCode = Keys.Enter Then
             txtBienSo.Focus()
         End If
@@ -657,7 +657,7 @@ Public Class frmXeTai
     ''' Applies the casing chosen in ts_dinhdangvb on every key release. The caret position is saved
     ''' and restored because setting Text moves it.
     ''' </summary>
-    Private Sub txtTenLoai_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtTenXe.KeyUp
+    Private Sub txtTenXe_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtTenXe.KeyUp
         Select Case ts_dinhdangvb
             Case "Chữ hoa"
                 Dim start_Pos1 As Integer = txtTenXe.SelectionStart
