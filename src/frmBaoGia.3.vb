@@ -22,14 +22,12 @@ Partial Public Class frmBaoGia
         Dim namtd As String
         Dim homNay As Date = Now
         If homNay.Date.Day < 10 Then
-            Dim ngay0 As String = "0"
-            ngaytd = ngay0 & homNay.Date.Day
+            ngaytd = "0" & homNay.Date.Day
         Else : ngaytd = homNay.Date.Day
         End If
 
         If homNay.Date.Month < 10 Then
-            Dim thang0 As String = "0"
-            thangtd = thang0 & homNay.Date.Month
+            thangtd = "0" & homNay.Date.Month
         Else : thangtd = homNay.Date.Month
         End If
         namtd = homNay.Year
@@ -39,14 +37,12 @@ Partial Public Class frmBaoGia
         mangayd = (thangtd & "/" & ngaytd & "/" & namtd)
 
         If dTuthang.DateTime.Day < 10 Then
-            Dim ngay0 As String = "0"
-            ngaytd = ngay0 & dTuthang.DateTime.Day
+            ngaytd = "0" & dTuthang.DateTime.Day
         Else : ngaytd = dTuthang.DateTime.Day
         End If
 
         If dTuthang.DateTime.Month < 10 Then
-            Dim thang0 As String = "0"
-            thangtd = thang0 & dTuthang.DateTime.Month
+            thangtd = "0" & dTuthang.DateTime.Month
         Else : thangtd = dTuthang.DateTime.Month
         End If
         namtd = dTuthang.DateTime.Year
@@ -55,14 +51,12 @@ Partial Public Class frmBaoGia
 
 
         If dDenthang.DateTime.Day < 10 Then
-            Dim ngay0 As String = "0"
-            ngaytd = ngay0 & dDenthang.DateTime.Day
+            ngaytd = "0" & dDenthang.DateTime.Day
         Else : ngaytd = dDenthang.DateTime.Day
         End If
 
         If dDenthang.DateTime.Month < 10 Then
-            Dim thang0 As String = "0"
-            thangtd = thang0 & dDenthang.DateTime.Month
+            thangtd = "0" & dDenthang.DateTime.Month
         Else : thangtd = dDenthang.DateTime.Month
         End If
         namtd = dDenthang.DateTime.Year
@@ -215,7 +209,7 @@ Partial Public Class frmBaoGia
     ''' Escape first cancels a pending add or edit, but only while the cancel button is enabled, and
     ''' then closes the form.
     ''' </summary>
-    Private Sub frmPhieuXuat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmBaoGia_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If cmdBoQua.Enabled = True Then
                 cmdBoQua_Click(sender, e)
@@ -224,7 +218,7 @@ Partial Public Class frmBaoGia
         End If
     End Sub
 
-    Private Sub frmPhieuXuat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBaoGia_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Checked before LoadPhieu runs, so the first load lists only today's quotes.
         chkThang.Checked = True
         SetFont()
@@ -377,14 +371,12 @@ Partial Public Class frmBaoGia
         Dim ngay, thang, nam As String
         Dim bayGio As Date = Now
         If bayGio.Day < 10 Then
-            Dim ngay0 As String = "0"
-            ngay = ngay0 & bayGio.Day
+            ngay = "0" & bayGio.Day
         Else : ngay = bayGio.Day
         End If
 
         If bayGio.Month < 10 Then
-            Dim thang0 As String = "0"
-            thang = thang0 & bayGio.Month
+            thang = "0" & bayGio.Month
         Else : thang = bayGio.Month
         End If
         nam = bayGio.Year

@@ -6,7 +6,7 @@ Partial Public Class frmBaoGia
     Private Sub cmdLuu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLuu.Click
         'bien du lieu
         Dim d As ClsDuLieu
-        Dim sql, ngay, tenhang, serial, dvt, thang As String
+        Dim sql, ngay, mahang, serial, dvt, thang As String
         Dim dongia, thanhtien, sl, tongtien As Double
         Dim dtr As SqlDataReader
         Dim ngaythang, ngaysua As String
@@ -58,15 +58,15 @@ Partial Public Class frmBaoGia
                 d.ExeCuteNonquery(sql)
                 strcapnhatmoi = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & ngay & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(tongtien, ",", ".") & "; Tháng: " & .dNgayLap.DateTime.Month & "; Năm: " & .dNgayLap.DateTime.Year & " ["
                 For i As Integer = 0 To GridView2.RowCount - 1
-                    tenhang = GridView2.GetRowCellValue(i, "Mã MH")
+                    mahang = GridView2.GetRowCellValue(i, "Mã MH")
                     dvt = GridView2.GetRowCellValue(i, "ĐVT")
                     serial = GridView2.GetRowCellValue(i, "Serial")
                     dongia = GridView2.GetRowCellValue(i, "Đơn giá")
                     sl = GridView2.GetRowCellValue(i, "SL")
                     thanhtien = GridView2.GetRowCellValue(i, "Thành tiền")
-                    sql = "insert into tbl_ctbaogia values(" & Val(txtID.Text) & ",N'" & Replace(tenhang, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(serial, "'", "''") & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & i + 1 & ")"
+                    sql = "insert into tbl_ctbaogia values(" & Val(txtID.Text) & ",N'" & Replace(mahang, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(serial, "'", "''") & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & i + 1 & ")"
                     d.ExeCuteNonquery(sql)
-                    strcapnhatmoi &= " Mã MH: " & tenhang & " Serial: " & serial & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien
+                    strcapnhatmoi &= " Mã MH: " & mahang & " Serial: " & serial & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien
                 Next
                 strcapnhatmoi &= "]"
                 strcapnhatcu = ""
@@ -126,15 +126,15 @@ Partial Public Class frmBaoGia
                 'ct
                 strcapnhatmoi = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & ngay & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(tongtien, ",", ".") & "; Tháng: " & .dNgayLap.DateTime.Month & "; Năm: " & .dNgayLap.DateTime.Year & " ["
                 For i As Integer = 0 To GridView2.RowCount - 1
-                    tenhang = GridView2.GetRowCellValue(i, "Mã MH")
+                    mahang = GridView2.GetRowCellValue(i, "Mã MH")
                     dvt = GridView2.GetRowCellValue(i, "ĐVT")
                     serial = GridView2.GetRowCellValue(i, "Serial")
                     dongia = GridView2.GetRowCellValue(i, "Đơn giá")
                     sl = GridView2.GetRowCellValue(i, "SL")
                     thanhtien = GridView2.GetRowCellValue(i, "Thành tiền")
-                    sql = "insert into tbl_ctbaogia values(" & Val(txtID.Text) & ",N'" & Replace(tenhang, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(serial, "'", "''") & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & i + 1 & ")"
+                    sql = "insert into tbl_ctbaogia values(" & Val(txtID.Text) & ",N'" & Replace(mahang, "'", "''") & "',N'" & Replace(dvt, "'", "''") & "',N'" & Replace(serial, "'", "''") & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(thanhtien, ",", ".") & "," & i + 1 & ")"
                     d.ExeCuteNonquery(sql)
-                    strcapnhatmoi &= " Mã MH: " & tenhang & " Serial: " & serial & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien
+                    strcapnhatmoi &= " Mã MH: " & mahang & " Serial: " & serial & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien
                 Next
                 strcapnhatmoi &= "]"
 
@@ -207,21 +207,21 @@ Partial Public Class frmBaoGia
                 Exit Sub
             End If
             'neu so phieu ghi ra
-            Dim tenhang, serial, dvt As String
+            Dim mahang, serial, dvt As String
             Dim thanhtien, dongia As Double
             Dim idct As Integer
             Dim sl, tongtien As Double
             tongtien = GridView2.Columns(7).SummaryItem.SummaryValue
             strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & .dNgayLap.Text & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(tongtien, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & .dNgayLap.DateTime.Year & " ["
             For i As Integer = 0 To GridView2.RowCount - 1
-                tenhang = GridView2.GetRowCellValue(i, "Mã MH")
+                mahang = GridView2.GetRowCellValue(i, "Mã MH")
                 dvt = GridView2.GetRowCellValue(i, "ĐVT")
                 serial = GridView2.GetRowCellValue(i, "Serial")
                 dongia = GridView2.GetRowCellValue(i, "Đơn giá")
                 sl = GridView2.GetRowCellValue(i, "SL")
                 thanhtien = GridView2.GetRowCellValue(i, "Thành tiền")
                 idct = Val(GridView2.GetRowCellValue(i, "ID"))
-                strcapnhatcu &= " Mã MH: " & tenhang & " Serial: " & serial & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien
+                strcapnhatcu &= " Mã MH: " & mahang & " Serial: " & serial & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien
             Next
             strcapnhatcu &= "]"
             'end

@@ -49,7 +49,7 @@ Partial Public Class frmBaoGia
 
                 Dim cd As New ClsDuLieu
                 Dim strsql, ngs As String
-                Dim s_tien_tra As String, i_sl_ban As Double
+                Dim s_dvt As String, i_sl_ban As Double
                 Dim s_ngay, s_thang, mas As String
                 Dim st As Double
                 strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & dNgayLap.Text & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(tientra, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & " ["
@@ -58,7 +58,7 @@ Partial Public Class frmBaoGia
                 ' log text.
                 For i = 0 To GridView2.RowCount - 1
                     mas = GridView2.GetRowCellValue(i, "Mã MH")
-                    s_tien_tra = GridView2.GetRowCellValue(i, "ĐVT")
+                    s_dvt = GridView2.GetRowCellValue(i, "ĐVT")
                     Dim serial1 As String = GridView2.GetRowCellValue(i, "Serial")
                     st = GridView2.GetRowCellValue(i, "Đơn giá")
                     i_sl_ban = GridView2.GetRowCellValue(i, "SL")
@@ -131,7 +131,7 @@ Partial Public Class frmBaoGia
                     strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; Ngày lập: " & dNgayLap.Text & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(tientra, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & " ["
                     For i = 0 To GridView2.RowCount - 1
                         mas = GridView2.GetRowCellValue(i, "Mã MH")
-                        s_tien_tra = GridView2.GetRowCellValue(i, "ĐVT")
+                        s_dvt = GridView2.GetRowCellValue(i, "ĐVT")
                         Dim serial1 As String = GridView2.GetRowCellValue(i, "Serial")
                         st = GridView2.GetRowCellValue(i, "Đơn giá")
                         i_sl_ban = GridView2.GetRowCellValue(i, "SL")

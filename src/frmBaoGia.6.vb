@@ -320,7 +320,7 @@ Partial Public Class frmBaoGia
         ' DoEvents lets the splash form paint before the report is built on the UI thread.
         System.Windows.Forms.Application.DoEvents()
         Dim rep As New rpBaoGia
-        Dim checklv As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         rep.lblDonVi.Text = ts_tendonvi
         rep.lblDiaChi.Text = ts_diachidonvi
         rep.lblDienThoai.Text = "ĐT: " & ts_dienthoaidv
@@ -335,7 +335,7 @@ Partial Public Class frmBaoGia
         rep.lblKinhGui.Text = tenviettat & " xin gửi đến quý khách hàng bảng báo giá chi tiết như sau:"
         Dim SQL1 As String = "select tenkh, diachi, dienthoai from tbl_khachhang where makh=N'" & Replace(txtMaKH.Text, "'", "''") & "'"
         Dim rd As SqlClient.SqlDataReader
-        rd = checklv.ExeCuteReader(SQL1)
+        rd = dl.ExeCuteReader(SQL1)
         ' If no customer matches, only the label captions are printed.
         If rd.Read = True Then
             rep.lblDonViMua.Text = "Khách hàng: " & rd.GetString(0)
@@ -347,7 +347,7 @@ Partial Public Class frmBaoGia
             rep.lblDT.Text = "Điện thoại:"
         End If
         rd.Close()
-        rep.lblTaikhoan.Text = "Người lập: " & checklv.Laytendangnhap(manvdn)
+        rep.lblTaikhoan.Text = "Người lập: " & dl.Laytendangnhap(manvdn)
         rep.lblNdGhichu.Text = txtGhichu.Text
         rep.txtDonGia.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() { _
                                             New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "CustomSqlQuery.dg", "{0:n" & ts_sole & "}")})
