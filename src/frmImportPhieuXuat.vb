@@ -75,48 +75,48 @@ Public Class frmImportPhieuXuat
         frmFlash.Show()
         Application.DoEvents()
         ' End
-        Dim str_sqlview As String, sodau As String
-        Dim thangdau, ngaycuoi, ngaydau, ngaytu As String
+        Dim str_sqlview As String, ngay As String
+        Dim thang, ngaycuoi, ngayhomnay, ngaytu As String
         Dim So_cot As Integer
         Dim memoColumn As RepositoryItemMemoEdit
 
         Dim homNay As Date = Now
         ' Pads day and month to two digits so the text matches the CONVERT style 101 output above.
-        sodau = homNay.Day.ToString
+        ngay = homNay.Day.ToString
         If homNay.Day < 10 Then
-            sodau = "0" & homNay.Day
+            ngay = "0" & homNay.Day
         End If
-        thangdau = homNay.Month.ToString
+        thang = homNay.Month.ToString
         If homNay.Month < 10 Then
-            thangdau = "0" & homNay.Month
+            thang = "0" & homNay.Month
         End If
-        ngaydau = thangdau & "/" & sodau & "/" & homNay.Year
+        ngayhomnay = thang & "/" & ngay & "/" & homNay.Year
 
-        sodau = dTuthang.DateTime.Day.ToString
+        ngay = dTuthang.DateTime.Day.ToString
         If dTuthang.DateTime.Day < 10 Then
-            sodau = "0" & dTuthang.DateTime.Day
+            ngay = "0" & dTuthang.DateTime.Day
         End If
-        thangdau = dTuthang.DateTime.Month.ToString
+        thang = dTuthang.DateTime.Month.ToString
         If dTuthang.DateTime.Month < 10 Then
-            thangdau = "0" & dTuthang.DateTime.Month
+            thang = "0" & dTuthang.DateTime.Month
         End If
-        ngaytu = thangdau & "/" & sodau & "/" & dTuthang.DateTime.Year
+        ngaytu = thang & "/" & ngay & "/" & dTuthang.DateTime.Year
 
-        sodau = dDenthang.DateTime.Day.ToString
+        ngay = dDenthang.DateTime.Day.ToString
         If dDenthang.DateTime.Day < 10 Then
-            sodau = "0" & dDenthang.DateTime.Day
+            ngay = "0" & dDenthang.DateTime.Day
         End If
-        thangdau = dDenthang.DateTime.Month.ToString
+        thang = dDenthang.DateTime.Month.ToString
         If dDenthang.DateTime.Month < 10 Then
-            thangdau = "0" & dDenthang.DateTime.Month
+            thang = "0" & dDenthang.DateTime.Month
         End If
-        ngaycuoi = thangdau & "/" & sodau & "/" & dDenthang.DateTime.Year
+        ngaycuoi = thang & "/" & ngay & "/" & dDenthang.DateTime.Year
 
         If chkThang.Checked = True Then
-            ' Style 101 turns ngaylap into mm/dd/yyyy text, so ngaydau must be built month first
+            ' Style 101 turns ngaylap into mm/dd/yyyy text, so ngayhomnay must be built month first
             ' with two-digit parts or no row matches. For example, day 5 of month 3 gives "03/05/"
             ' followed by the year.
-            str_sqlview = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], kh.tenkh as [Đơn vị mua], px.tongtien as [Tổng tiền], px.thang as [Tháng], px.nam as [Năm],px.id as [ID] from  dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh=px.makh and CONVERT (VARCHAR(10), px.ngaylap, 101)=N'" & ngaydau & "' order by px.id desc"
+            str_sqlview = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], kh.tenkh as [Đơn vị mua], px.tongtien as [Tổng tiền], px.thang as [Tháng], px.nam as [Năm],px.id as [ID] from  dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh=px.makh and CONVERT (VARCHAR(10), px.ngaylap, 101)=N'" & ngayhomnay & "' order by px.id desc"
         Else
             ' Both dates empty lists every slip. The check on Xem only rejects the case where one
             ' date is empty.
@@ -124,7 +124,7 @@ Public Class frmImportPhieuXuat
                 str_sqlview = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], kh.tenkh as [Đơn vị mua], px.tongtien as [Tổng tiền], px.thang as [Tháng], px.nam as [Năm],px.id as [ID] from  dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh=px.makh order by px.id desc"
             Else
                 ' The end bound is 23:59:59 so slips from any time on the last chosen day are
-                ' included. The date literals are built month first, like ngaydau.
+                ' included. The date literals are built month first, like ngayhomnay.
                 str_sqlview = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], kh.tenkh as [Đơn vị mua], px.tongtien as [Tổng tiền], px.thang as [Tháng], px.nam as [Năm],px.id as [ID] from  dbo.tbl_phieuxuat AS px INNER JOIN dbo.tbl_khachhang AS kh ON px.makh = kh.makh where kh.makh=px.makh and px.ngaylap BETWEEN '" & ngaytu & " 00:00:00 AM' and '" & ngaycuoi & " 23:59:59 PM' order by px.id desc"
             End If
         End If
@@ -247,13 +247,13 @@ Public Class frmImportPhieuXuat
         End With
     End Sub
 
-    Private Sub frmPhieuXuat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmImportPhieuXuat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             If cmdThoat.Enabled Then cmdThoat_Click(sender, e)
             Me.Close()
         End If
     End Sub
-    Private Sub frmPhieuXuat_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmImportPhieuXuat_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This runs before LoadPhieu so the editors are disabled and the first load shows only
         ' today's slips.
         chkThang.Checked = True
