@@ -282,7 +282,7 @@ Public Class frmImportPhieuNhap
         GridView2.Columns(4).ColumnEdit = RepositoryItemMemoEdit2
     End Sub
 
-    Private Sub frmPhieuNhap_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmImportPhieuNhap_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             If cmdThoat.Enabled Then
                 ' KeyPreview is on, so Escape reaches the form whichever control has focus.
@@ -292,7 +292,7 @@ Public Class frmImportPhieuNhap
         End If
     End Sub
 
-    Private Sub frmPhieuNhap_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmImportPhieuNhap_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Runs before LoadPhieu so the first load shows today's receipts. The change event also
         ' disables and blanks the pickers.
         chkThang.Checked = True
@@ -382,11 +382,11 @@ Public Class frmImportPhieuNhap
             dDenthang.Enabled = True
             Dim homNay As Date = Now
             ' First day of the current month: on day 17, 16 days are subtracted.
-            Dim ngsau As Date = DateAdd("d", 0 - homNay.Day + 1, homNay.Date)
+            Dim ngaydauthang As Date = DateAdd("d", 0 - homNay.Day + 1, homNay.Date)
             ' Steps back to month 1, so "Từ ngày" defaults to the first of January of the current
             ' year.
-            Dim dauthang As Date = DateAdd("m", 0 - ngsau.Date.Month + 1, ngsau.Date)
-            dTuthang.EditValue = dauthang
+            Dim ngaydaunam As Date = DateAdd("m", 0 - ngaydauthang.Date.Month + 1, ngaydauthang.Date)
+            dTuthang.EditValue = ngaydaunam
             dDenthang.EditValue = homNay.Date
         End If
     End Sub
