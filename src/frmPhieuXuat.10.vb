@@ -10,7 +10,7 @@ Partial Public Class frmPhieuXuat
     Public Sub Import(mahang As String, tenhang As String, dvt As String, bh As Integer, serial As String, sl As Integer, gia As Double, tt As Double)
         Dim rs As SqlClient.SqlDataReader
         Dim dl As New ClsDuLieu
-        Dim check As String, id As Integer
+        Dim sqlgiuhang As String, id As Integer
 
         Dim sql As String
 
@@ -39,8 +39,8 @@ Partial Public Class frmPhieuXuat
                         rs.Close()
                         ' Adds the quantity to choxuat before the row is added, so later checks in
                         ' this method see less stock available.
-                        check = "update tbl_tonkho set choxuat=choxuat+" & sl & " where id=" & id
-                        dl.ExeCuteNonquery(check)
+                        sqlgiuhang = "update tbl_tonkho set choxuat=choxuat+" & sl & " where id=" & id
+                        dl.ExeCuteNonquery(sqlgiuhang)
 
                         GridView2.AddNewRow()
                         Dim rowHandle As Integer = GridView2.GetRowHandle(GridView2.DataRowCount)

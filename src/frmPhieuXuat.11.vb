@@ -50,7 +50,7 @@ Partial Public Class frmPhieuXuat
                     reader = tim.ExeCuteReader(sqlxuat)
                     If reader.Read = True Then
                         If reader.GetValue(1) + sls < sl Then
-                            MsgBox("Số lượng mặt hàng: " & txtTenMH.Text & "[" & txtMaMH.Text & "]" & " trong kho tháng " & dNgayLap.DateTime.Month & "/" & dNgayLap.DateTime.Year & " chỉ còn " & reader.GetValue(1) + sls & Chr(13) & "Không đủ xuất với số lượng " & CInt(sl))
+                            MsgBox("Số lượng mặt hàng: " & txtTenMH.Text & "[" & txtMaMH.Text & "]" & " trong kho tháng " & dNgayLap.DateTime.Month & "/" & dNgayLap.DateTime.Year & " chỉ còn " & reader.GetValue(1) + sls & Chr(13) & "Không đủ xuất với số lượng " & sl)
                             reader.Close()
                             txtSL.Focus()
                             Exit Sub
@@ -65,7 +65,7 @@ Partial Public Class frmPhieuXuat
                             sqlxuat = "update tbl_tonkho set choxuat=choxuat+" & sl & " where id=" & idadd
                             tim.ExeCuteNonquery(sqlxuat)
 
-                            sqlnhap = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật phiếu xuất, sửa chi tiết hàng đổi thành hàng khác" & "',N' -Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & CInt(sls) & "; ID sửa: " & idsuact & "',N' -Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idadd & "')"
+                            sqlnhap = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật phiếu xuất, sửa chi tiết hàng đổi thành hàng khác" & "',N' -Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N' -Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idadd & "')"
                             tim.ExeCuteNonquery(sqlnhap)
                             GridView2.SetRowCellValue(indextct, GridView2.Columns(0), txtMaMH.Text)
                             GridView2.SetRowCellValue(indextct, GridView2.Columns(1), txtTenMH.Text)
@@ -83,7 +83,7 @@ Partial Public Class frmPhieuXuat
                         End If
                         ' sls now holds the new quantity, so a later release or save on this line
                         ' uses the amount currently reserved.
-                        sls = CInt(sl)
+                        sls = sl
                     Else
                         MsgBox("Không tìm thấy mặt hàng: " & txtTenMH.Text & "[" & txtMaMH.Text & "]" & " trong kho tháng " & dNgayLap.DateTime.Month & "/" & dNgayLap.DateTime.Year)
                         reader.Close()
@@ -92,7 +92,7 @@ Partial Public Class frmPhieuXuat
                 Else
                     ' Lines with a nonzero DV reserve no stock. Only the log, serial, quantity,
                     ' price, total and promotion flag change; idadd is still 0 here.
-                    sqlnhap = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật phiếu xuất, sửa chi tiết hàng đổi thành hàng khác" & "',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & CInt(sls) & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idadd & "')"
+                    sqlnhap = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật phiếu xuất, sửa chi tiết hàng đổi thành hàng khác" & "',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idadd & "')"
                     tim.ExeCuteNonquery(sqlnhap)
 
                     GridView2.SetRowCellValue(indextct, GridView2.Columns(4), txtSeriAll.Text)
@@ -106,7 +106,7 @@ Partial Public Class frmPhieuXuat
             Else
                 ' With stock tracking off, the log records the new ID as 0.
                 idadd = 0
-                sqlnhap = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật phiếu xuất, sửa chi tiết hàng đổi thành hàng khác" & "',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & CInt(sls) & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idadd & "')"
+                sqlnhap = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Cập nhật phiếu xuất, sửa chi tiết hàng đổi thành hàng khác" & "',N'Mã hàng sửa: " & Replace(mamhs, "'", "''") & "; Số lượng sửa: " & sls & "; ID sửa: " & idsuact & "',N'Mã hàng mới: " & Replace(txtMaMH.Text, "'", "''") & "; Số lượng mới: " & Replace(txtSL.Text, "'", "''") & "; ID mới: " & idadd & "')"
                 tim.ExeCuteNonquery(sqlnhap)
 
                 GridView2.SetRowCellValue(indextct, GridView2.Columns(4), txtSeriAll.Text)
@@ -216,7 +216,7 @@ Partial Public Class frmPhieuXuat
         Me.Close()
     End Sub
 
-    Private Sub txtNguoiBan_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtNguoiMua.KeyUp
+    Private Sub txtNguoiMua_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtNguoiMua.KeyUp
         Dim pos As Integer
         ' The caret is saved because assigning Text moves it.
         pos = txtNguoiMua.SelectionStart

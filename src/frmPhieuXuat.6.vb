@@ -255,7 +255,7 @@ Partial Public Class frmPhieuXuat
                     & "; HTTT: " & cobHTTT.Text _
                     & "; Nhân viên lập: " & Conn.Laytendangnhap(manvlap) _
                     & "; Tổng tiền: " & Replace(CDbl(GridView2.Columns(7).SummaryItem.SummaryValue), ",", ".") _
-                    & "; Xuất huỷ: " & CStr(chkHuy.CheckState) _
+                    & "; Xuất huỷ: " & chkHuy.CheckState _
                     & "; Tháng: " & dNgayLap.DateTime.Month _
                     & "; Năm: " & dNgayLap.DateTime.Year _
                     & "; Ghi chú: " & txtGhichu.Text _

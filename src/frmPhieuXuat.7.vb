@@ -151,7 +151,7 @@ Partial Public Class frmPhieuXuat
                     If nos = 1 Then
                         ten = "update tbl_ctcnban set psno=psno-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & ngayxuat & "' and makh=N'" & Replace(makhs, "'", "''") & "'"
                         du.ExeCuteNonquery(ten)
-                        ten = "update tbl_congnoban set psno=psno-" & Replace(tiennos, ",", ".") & ",cuoiky=cuoiky-" & Replace(tiennos, ",", ".") & " where thang=" & CInt(ts) & " and nam=" & CInt(ns) & " and makh=N'" & Replace(makhs, "'", "''") & "'"
+                        ten = "update tbl_congnoban set psno=psno-" & Replace(tiennos, ",", ".") & ",cuoiky=cuoiky-" & Replace(tiennos, ",", ".") & " where thang=" & ts & " and nam=" & ns & " and makh=N'" & Replace(makhs, "'", "''") & "'"
                         du.ExeCuteNonquery(ten)
                         ten = "delete tbl_ctcnban where psno=0 and psco=0"
                         du.ExeCuteNonquery(ten)
