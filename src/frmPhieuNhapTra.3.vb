@@ -81,7 +81,7 @@ Partial Public Class frmPhieuNhapTra
             dNgayLap.EditValue = GridView1.GetRowCellValue(indext, "Ngày lập")
             ngays = dNgayLap.EditValue
             txtMaKH.Text = GridView1.GetRowCellValue(indext, "makh")
-            mnccs = txtMaKH.Text
+            makhs = txtMaKH.Text
             tiennos = CDbl(GridView1.GetRowCellValue(indext, "Tổng tiền"))
             ts = GridView1.GetRowCellValue(indext, "Tháng")
             ns = GridView1.GetRowCellValue(indext, "Năm")
@@ -133,7 +133,7 @@ Partial Public Class frmPhieuNhapTra
         GridView2.BestFitColumns()
     End Sub
 
-    Private Sub frmPhieuNhap_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPhieuNhapTra_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape first cancels any pending new receipt or edit, then always closes the form.
         If e.KeyCode = Keys.Escape Then
             If cmdBoQua.Enabled Then
@@ -143,7 +143,7 @@ Partial Public Class frmPhieuNhapTra
         End If
     End Sub
 
-    Private Sub frmPhieuNhap_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPhieuNhapTra_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This is set before LoadPhieu, so the first list shown is the current month.
         chkThang.Checked = True
         SetFont()
@@ -219,7 +219,7 @@ Partial Public Class frmPhieuNhapTra
                     dNgayLap.EditValue = GridView1.GetRowCellValue(indext, "Ngày lập")
                     ngays = dNgayLap.EditValue
                     txtMaKH.Text = GridView1.GetRowCellValue(indext, "makh")
-                    mnccs = txtMaKH.Text
+                    makhs = txtMaKH.Text
                     tiennos = CDbl(GridView1.GetRowCellValue(indext, "Tổng tiền"))
                     ts = GridView1.GetRowCellValue(indext, "Tháng")
                     ns = GridView1.GetRowCellValue(indext, "Năm")
@@ -237,7 +237,7 @@ Partial Public Class frmPhieuNhapTra
                     dNgayLap.EditValue = GridView1.GetRowCellValue(indext, "Ngày lập")
                     ngays = dNgayLap.EditValue
                     txtMaKH.Text = GridView1.GetRowCellValue(indext, "makh")
-                    mnccs = txtMaKH.Text
+                    makhs = txtMaKH.Text
                     tiennos = CDbl(GridView1.GetRowCellValue(indext, "Tổng tiền"))
                     ts = GridView1.GetRowCellValue(indext, "Tháng")
                     ns = GridView1.GetRowCellValue(indext, "Năm")
@@ -261,7 +261,7 @@ Partial Public Class frmPhieuNhapTra
             dNgayLap.EditValue = GridView1.GetRowCellValue(indext, "Ngày lập")
             ngays = dNgayLap.EditValue
             txtMaKH.Text = GridView1.GetRowCellValue(indext, "makh")
-            mnccs = txtMaKH.Text
+            makhs = txtMaKH.Text
             tiennos = CDbl(GridView1.GetRowCellValue(indext, "Tổng tiền"))
             ts = GridView1.GetRowCellValue(indext, "Tháng")
             ns = GridView1.GetRowCellValue(indext, "Năm")

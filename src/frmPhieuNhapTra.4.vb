@@ -17,7 +17,7 @@ Partial Public Class frmPhieuNhapTra
         End If
         Dim dl As New ClsDuLieu
         Dim mh, dvt As String
-        Dim co, songay, thang, ngay As String
+        Dim co, ngaylapmoi, thang, ngay As String
 
         If dNgayLap.DateTime.Day < 10 Then
             ngay = "0" & dNgayLap.DateTime.Day
@@ -29,7 +29,7 @@ Partial Public Class frmPhieuNhapTra
         Else
             thang = dNgayLap.DateTime.Month
         End If
-        songay = thang & "/" & ngay & "/" & dNgayLap.DateTime.Year
+        ngaylapmoi = thang & "/" & ngay & "/" & dNgayLap.DateTime.Year
         If moi = True Then
             co = "select id from tbl_phieunhaptra where id=" & Val(txtID.Text)
             Dim dre As SqlDataReader = dl.ExeCuteReader(co)
@@ -48,9 +48,9 @@ Partial Public Class frmPhieuNhapTra
             Dim ngayhandung, solo As String
             Dim ii, idctp, idn, idm As Integer
             thanhtiencong = GridView2.Columns(8).SummaryItem.SummaryValue
-            co = "insert into tbl_phieunhaptra values(" & Val(txtID.Text) & ",N'" & Replace(txtSoPhieu.Text, "'", "''") & "','" & songay & "',N'" & Replace(txtMaKH.Text, "'", "''") & "'," & Replace(thanhtiencong, ",", ".") & "," & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(manvdn, "'", "''") & "')"
+            co = "insert into tbl_phieunhaptra values(" & Val(txtID.Text) & ",N'" & Replace(txtSoPhieu.Text, "'", "''") & "','" & ngaylapmoi & "',N'" & Replace(txtMaKH.Text, "'", "''") & "'," & Replace(thanhtiencong, ",", ".") & "," & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & ",N'" & Replace(manvdn, "'", "''") & "')"
             dl.ExeCuteNonquery(co)
-            strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; ngày lập: " & songay & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(thanhtiencong, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & " ["
+            strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; ngày lập: " & ngaylapmoi & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(thanhtiencong, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & " ["
             For ii = 0 To GridView2.RowCount - 1
                 mh = GridView2.GetRowCellValue(ii, "Mã MH")
                 dvt = GridView2.GetRowCellValue(ii, "ĐVT")
@@ -87,7 +87,7 @@ Partial Public Class frmPhieuNhapTra
             ns = dNgayLap.DateTime.Year
             nos = dunoheo
             tiennos = Math.Round(GridView2.Columns(8).SummaryItem.SummaryValue, 0)
-            mnccs = txtMaKH.Text
+            makhs = txtMaKH.Text
             ngays = dNgayLap.EditValue
             idsua = txtID.Text
             socts = txtSoPhieu.Text
@@ -112,27 +112,27 @@ Partial Public Class frmPhieuNhapTra
             If KiemTraSLTonDaXuat(ts, ns) = True Then
                 Exit Sub
             End If
-            Dim giomm, phutmm, sgiovao, giovao, ngaylap, ngayhandung, solo As String
+            Dim giomm, phutmm, thangcu, ngaycu, ngaylap, ngayhandung, solo As String
             If ngays.Date.Day < 10 Then
-                giovao = "0" & ngays.Date.Day
+                ngaycu = "0" & ngays.Date.Day
             Else
-                giovao = ngays.Date.Day
+                ngaycu = ngays.Date.Day
             End If
             If ngays.Date.Month < 10 Then
-                sgiovao = "0" & ngays.Date.Month
+                thangcu = "0" & ngays.Date.Month
             Else
-                sgiovao = ngays.Date.Month
+                thangcu = ngays.Date.Month
             End If
-            ngaylap = sgiovao & "/" & giovao & "/" & ngays.Date.Year
+            ngaylap = thangcu & "/" & ngaycu & "/" & ngays.Date.Year
             nhanflash = "Đang thực hiện..."
             frmFlash.Show()
             Application.DoEvents()
             Call XoaChiTiet(Val(txtID.Text), ts, ns)
             Dim dongia, dg, chiphi, thanhtien, thanhtiencong, stong, soluong As Double
             thanhtiencong = Math.Round(GridView2.Columns(8).SummaryItem.SummaryValue, 0)
-            co = "update tbl_phieunhaptra set ngaylap='" & songay & "',makh=N'" & Replace(txtMaKH.Text, "'", "''") & "',tongtien=" & Replace(thanhtiencong, ",", ".") & ", thang=" & dNgayLap.DateTime.Month & ",nam=" & dNgayLap.DateTime.Year & " where id=" & Val(idsua)
+            co = "update tbl_phieunhaptra set ngaylap='" & ngaylapmoi & "',makh=N'" & Replace(txtMaKH.Text, "'", "''") & "',tongtien=" & Replace(thanhtiencong, ",", ".") & ", thang=" & dNgayLap.DateTime.Month & ",nam=" & dNgayLap.DateTime.Year & " where id=" & idsua
             dl.ExeCuteNonquery(co)
-            strcapnhatmoi = "Số phiếu: " & txtSoPhieu.Text & "; ngày lập: " & songay & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(thanhtiencong, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & " ["
+            strcapnhatmoi = "Số phiếu: " & txtSoPhieu.Text & "; ngày lập: " & ngaylapmoi & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(thanhtiencong, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & " ["
             Dim ii, ictp, idn, idm As Integer
             For ii = 0 To GridView2.RowCount - 1
                 mh = GridView2.GetRowCellValue(ii, "Mã MH")
@@ -174,7 +174,7 @@ Partial Public Class frmPhieuNhapTra
             ns = dNgayLap.DateTime.Year
             nos = dunoheo
             tiennos = Math.Round(GridView2.Columns(8).SummaryItem.SummaryValue, 0)
-            mnccs = txtMaKH.Text
+            makhs = txtMaKH.Text
             ngays = dNgayLap.EditValue
             idsua = txtID.Text
             socts = txtSoPhieu.Text

@@ -27,7 +27,7 @@ Partial Public Class frmPhieuNhapTra
                     dNgayLap.EditValue = GridView1.GetRowCellValue(indext, "Ngày lập")
                     ngays = dNgayLap.EditValue
                     txtMaKH.Text = GridView1.GetRowCellValue(indext, "makh")
-                    mnccs = txtMaKH.Text
+                    makhs = txtMaKH.Text
                     tiennos = CDbl(GridView1.GetRowCellValue(indext, "Tổng tiền"))
                     ' ts and ns hold the stored month and year. The stock check uses these, not
                     ' the date currently shown in dNgayLap.
@@ -48,7 +48,7 @@ Partial Public Class frmPhieuNhapTra
                     dNgayLap.EditValue = GridView1.GetRowCellValue(indext, "Ngày lập")
                     ngays = dNgayLap.EditValue
                     txtMaKH.Text = GridView1.GetRowCellValue(indext, "makh")
-                    mnccs = txtMaKH.Text
+                    makhs = txtMaKH.Text
                     tiennos = CDbl(GridView1.GetRowCellValue(indext, "Tổng tiền"))
                     ts = CInt(GridView1.GetRowCellValue(indext, "Tháng"))
                     ns = CInt(GridView1.GetRowCellValue(indext, "Năm"))

@@ -17,7 +17,7 @@ Partial Public Class frmPhieuNhapTra
                     dNgayLap.EditValue = GridView1.GetRowCellValue(indext, "Ngày lập")
                     ngays = dNgayLap.EditValue
                     txtMaKH.Text = GridView1.GetRowCellValue(indext, "makh")
-                    mnccs = txtMaKH.Text
+                    makhs = txtMaKH.Text
                     tiennos = GridView1.GetRowCellValue(indext, "Tổng tiền")
                     ts = GridView1.GetRowCellValue(indext, "Tháng")
                     ns = GridView1.GetRowCellValue(indext, "Năm")
@@ -35,7 +35,7 @@ Partial Public Class frmPhieuNhapTra
                     dNgayLap.EditValue = GridView1.GetRowCellValue(indext, "Ngày lập")
                     ngays = dNgayLap.EditValue
                     txtMaKH.Text = GridView1.GetRowCellValue(indext, "makh")
-                    mnccs = txtMaKH.Text
+                    makhs = txtMaKH.Text
                     tiennos = GridView1.GetRowCellValue(indext, "Tổng tiền")
                     ts = GridView1.GetRowCellValue(indext, "Tháng")
                     ns = GridView1.GetRowCellValue(indext, "Năm")
@@ -64,25 +64,25 @@ Partial Public Class frmPhieuNhapTra
                 Dim thanhtien As Double
                 Dim tiencp, dongia, soluong As Double
                 Dim mamh, dvt As String
-                Dim soct, sql As String
+                Dim solo, sql As String
                 Dim relationid As Integer
 
                 'Xác định giá trị cho biến strcapnhatcu
                 strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; ngày lập: " & dNgayLap.Text & "; Mã KH: " & txtMaKH.Text & "; Tổng tiền: " & Replace(tiennos, ",", ".") & "; Tháng: " & dNgayLap.DateTime.Month & "; Năm: " & dNgayLap.DateTime.Year & " ["
 
-                Dim ngaysua As String
-                Dim ngay, dvt_moi, thang_moi As String
+                Dim handung As String
+                Dim ngay, ngayphieu, thang As String
                 For i = 0 To GridView2.RowCount - 1
                     mamh = GridView2.GetRowCellValue(i, "Mã MH")
                     dvt = GridView2.GetRowCellValue(i, "ĐVT")
-                    soct = GridView2.GetRowCellValue(i, "Số lô")
-                    ngaysua = GridView2.GetRowCellValue(i, "Hạn dùng")
+                    solo = GridView2.GetRowCellValue(i, "Số lô")
+                    handung = GridView2.GetRowCellValue(i, "Hạn dùng")
                     tiencp = GridView2.GetRowCellValue(i, "Chi phí")
                     dongia = GridView2.GetRowCellValue(i, "Đơn giá")
                     soluong = GridView2.GetRowCellValue(i, "SL")
                     thanhtien = GridView2.GetRowCellValue(i, "Thành tiền")
                     relationid = Val(GridView2.GetRowCellValue(i, "ID"))
-                    strcapnhatcu = strcapnhatcu & " Mã MH: " & mamh & "; Số lô: " & soct & "; HD: " & ngaysua & "; SL: " & soluong & "; CP: " & tiencp & "; "
+                    strcapnhatcu = strcapnhatcu & " Mã MH: " & mamh & "; Số lô: " & solo & "; HD: " & handung & "; SL: " & soluong & "; CP: " & tiencp & "; "
                 Next
                 strcapnhatcu = strcapnhatcu & "]"
 
@@ -94,12 +94,12 @@ Partial Public Class frmPhieuNhapTra
                     ngay = ngays.Date.Day
                 End If
                 If ngays.Date.Month < 10 Then
-                    thang_moi = "0" & ngays.Date.Month
+                    thang = "0" & ngays.Date.Month
                 Else
-                    thang_moi = ngays.Date.Month
+                    thang = ngays.Date.Month
                 End If
 
-                dvt_moi = thang_moi & "/" & ngay & "/" & ngays.Date.Year
+                ngayphieu = thang & "/" & ngay & "/" & ngays.Date.Year
 
                 strcapnhatmoi = ""
                 ' The log row is written before anything is deleted, so strcapnhatcu still lists
@@ -140,7 +140,7 @@ Partial Public Class frmPhieuNhapTra
                     dNgayLap.EditValue = GridView1.GetRowCellValue(indext, "Ngày lập")
                     ngays = dNgayLap.EditValue
                     txtMaKH.Text = GridView1.GetRowCellValue(indext, "makh")
-                    mnccs = txtMaKH.Text
+                    makhs = txtMaKH.Text
                     tiennos = GridView1.GetRowCellValue(indext, "Tổng tiền")
                     ts = GridView1.GetRowCellValue(indext, "Tháng")
                     ns = GridView1.GetRowCellValue(indext, "Năm")
@@ -154,13 +154,13 @@ Partial Public Class frmPhieuNhapTra
                     For i = 0 To GridView2.RowCount - 1
                         mamh = GridView2.GetRowCellValue(i, "Mã MH")
                         dvt = GridView2.GetRowCellValue(i, "ĐVT")
-                        soct = GridView2.GetRowCellValue(i, "Số lô")
-                        ngaysua = GridView2.GetRowCellValue(i, "Hạn dùng")
+                        solo = GridView2.GetRowCellValue(i, "Số lô")
+                        handung = GridView2.GetRowCellValue(i, "Hạn dùng")
                         dongia = GridView2.GetRowCellValue(i, "Đơn giá")
                         soluong = GridView2.GetRowCellValue(i, "SL")
                         thanhtien = GridView2.GetRowCellValue(i, "Thành tiền")
                         relationid = Val(GridView2.GetRowCellValue(i, "ID"))
-                        strcapnhatcu = strcapnhatcu & " Mã MH: " & mamh & "; Số lô: " & soct & "; HD: " & ngaysua & "; SL: " & soluong & " ;"
+                        strcapnhatcu = strcapnhatcu & " Mã MH: " & mamh & "; Số lô: " & solo & "; HD: " & handung & "; SL: " & soluong & " ;"
                     Next
                     strcapnhatcu = strcapnhatcu & "]"
                 Else
@@ -186,7 +186,7 @@ Partial Public Class frmPhieuNhapTra
             dNgayLap.EditValue = GridView1.GetRowCellValue(indext, "Ngày lập")
             ngays = dNgayLap.EditValue
             txtMaKH.Text = GridView1.GetRowCellValue(indext, "makh")
-            mnccs = txtMaKH.Text
+            makhs = txtMaKH.Text
             tiennos = GridView1.GetRowCellValue(indext, "Tổng tiền")
             ts = GridView1.GetRowCellValue(indext, "Tháng")
             ns = GridView1.GetRowCellValue(indext, "Năm")
@@ -208,7 +208,7 @@ Partial Public Class frmPhieuNhapTra
             dNgayLap.EditValue = GridView1.GetRowCellValue(indext, "Ngày lập")
             ngays = dNgayLap.EditValue
             txtMaKH.Text = GridView1.GetRowCellValue(indext, "makh")
-            mnccs = txtMaKH.Text
+            makhs = txtMaKH.Text
             tiennos = GridView1.GetRowCellValue(indext, "Tổng tiền")
             ts = GridView1.GetRowCellValue(indext, "Tháng")
             ns = GridView1.GetRowCellValue(indext, "Năm")
@@ -297,10 +297,10 @@ Partial Public Class frmPhieuNhapTra
     End Sub
 
     Private Sub txtMaKH_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMaKH.Enter
-        ' mncccu keeps the code shown on entry, so Leave looks the customer up only when the code
+        ' makhcu keeps the code shown on entry, so Leave looks the customer up only when the code
         ' changed or the name is blank.
         cochon = False
-        mncccu = txtMaKH.Text
+        makhcu = txtMaKH.Text
         ToolTip.Show("Nhấn phím Enter để chọn đơn vị cung cấp", txtMaKH)
     End Sub
 
@@ -334,7 +334,7 @@ Partial Public Class frmPhieuNhapTra
         ToolTip.RemoveAll()
         ' An empty code is left as it is, with no lookup and no message.
         If txtMaKH.Text <> "" Then
-            If txtMaKH.Text <> mncccu Then
+            If txtMaKH.Text <> makhcu Then
                 ' While cochon is True, the typed code is not checked against tbl_khachhang.
                 If Not cochon Then
                     Dim sql As String

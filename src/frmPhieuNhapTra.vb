@@ -73,7 +73,7 @@ Partial Public Class frmPhieuNhapTra
     ''' </summary>
     Public nos As Integer
     Public tiennos As Double
-    Public mnccs, mncccu, manv As String
+    Public makhs, makhcu, manv As String
     ''' <summary>
     ''' Until it is assigned, this holds DateTime.MinValue, not Nothing.
     ''' </summary>
