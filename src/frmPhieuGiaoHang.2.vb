@@ -186,25 +186,25 @@ Partial Public Class frmPhieuGiaoHang
         Application.DoEvents()
 
         Dim i, ss As Integer
-        Dim sql, sl As String
+        Dim sql, sapxep As String
         ' The range runs from day 1 of the start month to the last day of the end month, e.g. Feb
         ' 2024 to Mar 2024 gives '2/01/2024' and '3/31/2024', and a 2024 end in February gives day
         ' 29.
-        Dim ngaylso31 As Integer = DateTime.DaysInMonth(dDenthang.DateTime.Year, dDenthang.DateTime.Month)
+        Dim songay As Integer = DateTime.DaysInMonth(dDenthang.DateTime.Year, dDenthang.DateTime.Month)
         ' Dates are built as month/day/year text and spliced into the SQL, so the server's date
         ' parsing decides how they are read.
         Dim thangtu As String = CStr(dTuthang.DateTime.Month) + "/01/" + CStr(dTuthang.DateTime.Year)
-        Dim thangden As String = CStr(dDenthang.DateTime.Month) + "/" + CStr(ngaylso31) + "/" + CStr(dDenthang.DateTime.Year)
+        Dim thangden As String = CStr(dDenthang.DateTime.Month) + "/" + CStr(songay) + "/" + CStr(dDenthang.DateTime.Year)
 
         ' Any other ts_kieusort value leaves the direction empty, so ORDER BY uses the server
         ' default, which is ascending.
         Select Case ts_kieusort
             Case "Tăng dần"
-                sl = "ASC"
+                sapxep = "ASC"
             Case "Giảm dần"
-                sl = "DESC"
+                sapxep = "DESC"
             Case Else
-                sl = ""
+                sapxep = ""
         End Select
         ' When chkThang is checked, the filter uses the current month of the machine clock, and
         ' dTuthang and dDenthang are ignored.
@@ -214,18 +214,18 @@ Partial Public Class frmPhieuGiaoHang
                                               "p.tongtien AS [Tổng tiền] " & _
                                         "FROM dbo.tbl_phieugiaohang AS p " & _
                                         "where month(p.ngaylap)=" & homNay.Month & " and year(p.ngaylap)=" & homNay.Year & _
-                                        " order by p.sophieu " & sl
+                                        " order by p.sophieu " & sapxep
         ElseIf dTuthang.Text = "" Or dDenthang.Text = "" Then
             sql = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], p.maxe as [Mã xe], p.taixe AS [Tài xế], p.nhanvien1 AS [Nhân viên 1], p.nhanvien2 AS [Nhân viên 2], " & _
                                               "p.tongtien AS [Tổng tiền] " & _
                                         "FROM dbo.tbl_phieugiaohang AS p " & _
-                                        "order by p.sophieu " & sl
+                                        "order by p.sophieu " & sapxep
         Else
             sql = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], p.maxe as [Mã xe], p.taixe AS [Tài xế], p.nhanvien1 AS [Nhân viên 1], p.nhanvien2 AS [Nhân viên 2], " & _
                                               "p.tongtien AS [Tổng tiền] " & _
                                         "FROM dbo.tbl_phieugiaohang AS p " & _
                                         "where p.ngaylap BETWEEN '" & thangtu & "' and '" & thangden & "' " & _
-                                        "order by p.sophieu " & sl
+                                        "order by p.sophieu " & sapxep
         End If
 
         ' These shared fields are reassigned by LoadCTP, so after LoadPhieu returns they hold the

@@ -229,7 +229,7 @@ Partial Public Class frmPhieuGiaoHang
         ToolTip.Show("Nhấn phím Enter để chọn xe tải", txtMaXe)
     End Sub
 
-    Private Sub txtMaMe_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtMaXe.KeyDown
+    Private Sub txtMaXe_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtMaXe.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter on an empty code opens the truck picker. After the dialog closes, code, name
             ' and weight are read from maloaichon, tenloaichon and ts_tlxe. bienchonloai is set
