@@ -67,7 +67,7 @@ Partial Public Class frmPhieuNhap
         ' lblNgaylap.
         xrpt.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
         Dim masterConnectionParameters As New MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, MsSqlAuthorizationType.SqlServer)
-        Dim masterDataSource As New SqlDataSource(DirectCast(masterConnectionParameters, DataConnectionParametersBase))
+        Dim masterDataSource As New SqlDataSource(masterConnectionParameters)
         Dim masterQuery As New CustomSqlQuery()
         ' This name must match DataMember below and the "CustomSqlQuery." prefix in the price
         ' binding, or the detail rows and prices come out blank.
@@ -142,7 +142,7 @@ Partial Public Class frmPhieuNhap
         xrpt.lblNgayin.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
 
         Dim masterConnectionParameters As New MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, MsSqlAuthorizationType.SqlServer)
-        Dim masterDataSource As New SqlDataSource(DirectCast(masterConnectionParameters, DataConnectionParametersBase))
+        Dim masterDataSource As New SqlDataSource(masterConnectionParameters)
         Dim masterQuery As New CustomSqlQuery()
         masterQuery.Name = "CustomSqlQuery"
         masterQuery.Sql = "SELECT * FROM vPhieuNhap where id=" & Val(txtID.Text) & " order by stt"

@@ -81,11 +81,11 @@ Partial Public Class frmPhieuNhap
             End If
         Else
             Dim thongbaoloi As String
-            Dim tongtienxuat As Double
+            Dim thanhtien As Double
             Dim mamh, dvt, solo, hansudung As String
-            Dim psxuat As Double
-            Dim dongiaxuat As Double
-            Dim i, sakm As Integer
+            Dim soluong As Double
+            Dim dongia As Double
+            Dim i, km As Integer
 
             Dim clsdulieu As New ClsDuLieu()
 
@@ -139,12 +139,12 @@ Partial Public Class frmPhieuNhap
                         dvt = GridView2.GetRowCellValue(i, "ĐVT")
                         solo = GridView2.GetRowCellValue(i, "Số lô")
                         hansudung = GridView2.GetRowCellValue(i, "Hạn dùng")
-                        dongiaxuat = GridView2.GetRowCellValue(i, "Đơn giá")
-                        psxuat = GridView2.GetRowCellValue(i, "SL")
-                        tongtienxuat = GridView2.GetRowCellValue(i, "Thành tiền")
-                        sakm = Val(GridView2.GetRowCellValue(i, "KM"))
+                        dongia = GridView2.GetRowCellValue(i, "Đơn giá")
+                        soluong = GridView2.GetRowCellValue(i, "SL")
+                        thanhtien = GridView2.GetRowCellValue(i, "Thành tiền")
+                        km = Val(GridView2.GetRowCellValue(i, "KM"))
 
-                        strcapnhatcu = strcapnhatcu & " -Mã hàng: " & mamh & "; Số lô: " & solo & "; Hạn dùng: " & hansudung & "; Số lương: " & psxuat & "; Đơn giá: " & dongiaxuat & "; Thành tiền: " & tongtienxuat & "; KM: " & sakm
+                        strcapnhatcu = strcapnhatcu & " -Mã hàng: " & mamh & "; Số lô: " & solo & "; Hạn dùng: " & hansudung & "; Số lương: " & soluong & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien & "; KM: " & km
                     Next
                     strcapnhatcu = strcapnhatcu & "]"
 

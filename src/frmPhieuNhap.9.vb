@@ -155,11 +155,11 @@ Partial Public Class frmPhieuNhap
                         End If
                     End If
 
-                ElseIf e.KeyCode < 48 Then
+                ElseIf e.KeyCode < Keys.D0 Then
                     number = True
-                ElseIf e.KeyCode > 57 And e.KeyCode < 96 Then
+                ElseIf e.KeyCode > Keys.D9 And e.KeyCode < Keys.NumPad0 Then
                     number = True
-                ElseIf e.KeyCode > 105 Then
+                ElseIf e.KeyCode > Keys.NumPad9 Then
                     number = True
                 End If
             End If

@@ -229,17 +229,17 @@ Partial Public Class frmPhieuNhap
         ' Any other style value leaves the name exactly as typed.
         Select Case ts_dinhdangvb
             Case "Hoa đầu từ"
-                ' Key codes 65–90 are the letter keys A–Z. Backspace and Space also trigger
+                ' Keys.A to Keys.Z are the letter keys. Backspace and Space also trigger
                 ' recasing, while digits and punctuation leave the text untouched.
-                If (e.KeyCode >= 65 And e.KeyCode <= 90) Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then
+                If (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then
                     txtNguoiBan.Text = StrConv(txtNguoiBan.Text, VbStrConv.ProperCase)
                 End If
             Case "Chữ thường"
-                If (e.KeyCode >= 65 And e.KeyCode <= 90) Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then
+                If (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then
                     txtNguoiBan.Text = StrConv(txtNguoiBan.Text, VbStrConv.Lowercase)
                 End If
             Case "Chữ hoa"
-                If (e.KeyCode >= 65 And e.KeyCode <= 90) Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then
+                If (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then
                     txtNguoiBan.Text = StrConv(txtNguoiBan.Text, VbStrConv.Uppercase)
                 End If
         End Select
