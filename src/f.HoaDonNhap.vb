@@ -254,16 +254,15 @@ Partial Public Class frmHoaDonNhap
     End Sub
 
     Private Sub txtNguoiBan_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles txtNguoiBan.KeyUp
-        ' Reassigning Text moves the caret, so its position is saved and restored. Key codes 65 to
-        ' 90 are A to Z.
+        ' Reassigning Text moves the caret, so its position is saved and restored.
         Dim vitri As Integer = txtNguoiBan.SelectionStart
         Select Case ts_dinhdangvb
             Case "Hoa đầu từ"
-                If (e.KeyCode >= 65 And e.KeyCode <= 90) Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then txtNguoiBan.Text = StrConv(txtNguoiBan.Text, VbStrConv.ProperCase)
+                If (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then txtNguoiBan.Text = StrConv(txtNguoiBan.Text, VbStrConv.ProperCase)
             Case "Chữ thường"
-                If (e.KeyCode >= 65 And e.KeyCode <= 90) Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then txtNguoiBan.Text = StrConv(txtNguoiBan.Text, VbStrConv.Lowercase)
+                If (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then txtNguoiBan.Text = StrConv(txtNguoiBan.Text, VbStrConv.Lowercase)
             Case "Chữ hoa"
-                If (e.KeyCode >= 65 And e.KeyCode <= 90) Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then txtNguoiBan.Text = StrConv(txtNguoiBan.Text, VbStrConv.Uppercase)
+                If (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then txtNguoiBan.Text = StrConv(txtNguoiBan.Text, VbStrConv.Uppercase)
         End Select
         txtNguoiBan.SelectionStart = vitri
     End Sub
