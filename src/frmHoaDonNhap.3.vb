@@ -57,7 +57,7 @@ Partial Public Class frmHoaDonNhap
         frmFlash.Show()
         Application.DoEvents()
         Dim strSQL As String
-        Dim expCheckReg As RepositoryItemMemoEdit
+        Dim memoEdit As RepositoryItemMemoEdit
         Dim _ngay, _ngaythangbd, _ngaythangkt, _thang, _thangbatdaubb As String
         Dim homNay As Date = Now
         ' Day and month are zero-padded to build an MM/dd/yyyy string. For example, day 5 of month
@@ -208,7 +208,7 @@ Partial Public Class frmHoaDonNhap
         GridView1.Columns(8).Width = 120
         GridView1.Columns(9).Width = 100
         GridView1.Columns(10).Width = 120
-        expCheckReg = New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+        memoEdit = New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         ' The memo editor lets the long supplier name in column 7 wrap inside its 200-pixel width.
         GridView1.Columns(7).ColumnEdit = RepositoryItemMemoEdit1
         ' indext keeps the focused row across reloads. If the new list is shorter, focus falls
@@ -267,7 +267,7 @@ Partial Public Class frmHoaDonNhap
     ''' </summary>
     Private Sub LoadCTP(ByVal id As Integer)
         Dim strSQL As String
-        Dim expCheckReg As RepositoryItemMemoEdit
+        Dim memoEdit As RepositoryItemMemoEdit
         strSQL = "select mh.mamh AS [Mã MH], mh.tenmh AS [Tên mặt hàng], ct.dvt AS [ĐVT]," & _
             " ct.sl AS [SL], ct.dg AS [Đơn giá], ct.tt AS [Thành tiền], ct.km as [KM] FROM dbo.tbl_cthdNhap AS ct " & _
             "INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE ct.id = " & id & " ORDER BY ct.stt"
@@ -297,7 +297,7 @@ Partial Public Class frmHoaDonNhap
         GridView2.Columns(4).Width = 100
         GridView2.Columns(5).Width = 120
         GridView2.Columns(6).Width = 50
-        expCheckReg = New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+        memoEdit = New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         GridView2.Columns(1).ColumnEdit = RepositoryItemMemoEdit2
     End Sub
 #End Region

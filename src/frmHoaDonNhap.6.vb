@@ -7,16 +7,14 @@ Partial Public Class frmHoaDonNhap
         Dim mhang As String
         Dim dvt As String
         Dim dongia As Double, tdg As Double
-        Dim no As Integer, kho As Integer
+        Dim no As Integer, km As Integer
         Dim ngayhd As String
         Dim sl As Double
         Dim ngaynhap As String
         Dim sql As String
         Dim dt As Double, tdt As Double
         Dim rd As SqlDataReader, rd1 As SqlDataReader, rd44 As SqlDataReader
-        Dim ngayps As String, ngay As String, thang As String
-        Dim noiso As DateTime
-        Dim ngayhd1 As DateTime, nhaphang1 As DateTime
+        Dim ngay As String, thang As String
         If TextRongP() = True Then
 
 
@@ -32,40 +30,28 @@ Partial Public Class frmHoaDonNhap
                 no = 0
             End If
 
-            noiso = dNgayHD.DateTime
-            If noiso.Day < 10 Then
-                ngayhd1 = dNgayHD.DateTime
-                ngay = "0" & ngayhd1.Day
+            If dNgayHD.DateTime.Day < 10 Then
+                ngay = "0" & dNgayHD.DateTime.Day
             Else
-                nhaphang1 = dNgayHD.DateTime
-                ngay = nhaphang1.Day
+                ngay = dNgayHD.DateTime.Day
             End If
-            nhaphang1 = dNgayHD.DateTime
-            If nhaphang1.Month < 10 Then
-                ngayhd1 = dNgayHD.DateTime
-                thang = "0" & ngayhd1.Month
+            If dNgayHD.DateTime.Month < 10 Then
+                thang = "0" & dNgayHD.DateTime.Month
             Else
-                nhaphang1 = dNgayHD.DateTime
-                thang = nhaphang1.Month
+                thang = dNgayHD.DateTime.Month
             End If
-            ngayhd = thang & "/" & ngay & "/" & nhaphang1.Year
-            nhaphang1 = dNgayNhap.DateTime
-            If nhaphang1.Day < 10 Then
-                ngayhd1 = dNgayNhap.DateTime
-                ngay = "0" & ngayhd1.Day
+            ngayhd = thang & "/" & ngay & "/" & dNgayHD.DateTime.Year
+            If dNgayNhap.DateTime.Day < 10 Then
+                ngay = "0" & dNgayNhap.DateTime.Day
             Else
-                nhaphang1 = dNgayNhap.DateTime
-                ngay = nhaphang1.Day
+                ngay = dNgayNhap.DateTime.Day
             End If
-            nhaphang1 = dNgayNhap.DateTime
-            If nhaphang1.Month < 10 Then
-                ngayhd1 = dNgayNhap.DateTime
-                thang = "0" & ngayhd1.Month
+            If dNgayNhap.DateTime.Month < 10 Then
+                thang = "0" & dNgayNhap.DateTime.Month
             Else
-                nhaphang1 = dNgayNhap.DateTime
-                thang = nhaphang1.Month
+                thang = dNgayNhap.DateTime.Month
             End If
-            ngaynhap = thang & "/" & ngay & "/" & nhaphang1.Year
+            ngaynhap = thang & "/" & ngay & "/" & dNgayNhap.DateTime.Year
             If moi = True Then
                 sql = "select id from tbl_hoadonnhap where id=" & Val(txtID.Text)
                 rd = cn.ExeCuteReader(sql)
@@ -100,10 +86,10 @@ Partial Public Class frmHoaDonNhap
                     dongia = GridView2.GetRowCellValue(i, "Đơn giá")
                     sl = GridView2.GetRowCellValue(i, "SL")
                     tdg = GridView2.GetRowCellValue(i, "Thành tiền")
-                    kho = Val(GridView2.GetRowCellValue(i, "KM"))
-                    sql = "insert into tbl_cthdNhap values(" & Val(txtID.Text) & ",N'" & mhang & "',N'" & dvt & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(tdg, ",", ".") & ", " & kho & "," & i + 1 & ")"
+                    km = Val(GridView2.GetRowCellValue(i, "KM"))
+                    sql = "insert into tbl_cthdNhap values(" & Val(txtID.Text) & ",N'" & mhang & "',N'" & dvt & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(tdg, ",", ".") & ", " & km & "," & i + 1 & ")"
                     cn.ExeCuteNonquery(sql)
-                    strcapnhatmoi = strcapnhatmoi & " -Mã MH: " & mhang & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & tdg & "; KM: " & kho
+                    strcapnhatmoi = strcapnhatmoi & " -Mã MH: " & mhang & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & tdg & "; KM: " & km
                     If ts_trukhohd = 1 Then
 
                         dongia += dongia * Val(txtVat.EditValue) / 100
@@ -184,35 +170,27 @@ Partial Public Class frmHoaDonNhap
             If sua = True Then
                 Dim nyhd As String, nyn As String
                 If ngays.Date.Day < 10 Then
-                    ngayhd1 = ngays.Date
-                    ngayps = "0" & ngayhd1.Day
+                    ngay = "0" & ngays.Date.Day
                 Else
-                    nhaphang1 = ngays.Date
-                    ngayps = nhaphang1.Day
+                    ngay = ngays.Date.Day
                 End If
                 If ngays.Date.Month < 10 Then
-                    ngayhd1 = ngays.Date
-                    thang = "0" & ngayhd1.Month
+                    thang = "0" & ngays.Date.Month
                 Else
-                    nhaphang1 = ngays.Date
-                    thang = nhaphang1.Month
+                    thang = ngays.Date.Month
                 End If
-                nyhd = thang & "/" & ngayps & "/" & ngays.Date.Year
+                nyhd = thang & "/" & ngay & "/" & ngays.Date.Year
                 If ngaynhaps.Date.Day < 10 Then
-                    ngayhd1 = ngaynhaps.Date
-                    ngayps = "0" & ngayhd1.Day
+                    ngay = "0" & ngaynhaps.Date.Day
                 Else
-                    nhaphang1 = ngaynhaps.Date
-                    ngayps = nhaphang1.Day
+                    ngay = ngaynhaps.Date.Day
                 End If
                 If ngaynhaps.Date.Month < 10 Then
-                    ngayhd1 = ngaynhaps.Date
-                    thang = "0" & ngayhd1.Month
+                    thang = "0" & ngaynhaps.Date.Month
                 Else
-                    nhaphang1 = ngaynhaps.Date
-                    thang = nhaphang1.Month
+                    thang = ngaynhaps.Date.Month
                 End If
-                nyn = thang & "/" & ngayps & "/" & ngaynhaps.Date.Year
+                nyn = thang & "/" & ngay & "/" & ngaynhaps.Date.Year
                 If ts <> dNgayNhap.DateTime.Month Then
                     MsgBox("Tháng hóa đơn không được đổi sang tháng khác khi mặt hàng trong hóa đơn đang tồn tại")
                     dNgayNhap.Undo()
@@ -242,11 +220,11 @@ Partial Public Class frmHoaDonNhap
                     dongia = GridView2.GetRowCellValue(i, "Đơn giá")
                     sl = GridView2.GetRowCellValue(i, "SL")
                     tdg = GridView2.GetRowCellValue(i, "Thành tiền")
-                    kho = Val(GridView2.GetRowCellValue(i, "KM"))
+                    km = Val(GridView2.GetRowCellValue(i, "KM"))
 
-                    sql = "insert into tbl_cthdNhap values(" & Val(txtID.Text) & ",N'" & mhang & "',N'" & dvt & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(tdg, ",", ".") & "," & kho & "," & i + 1 & ")"
+                    sql = "insert into tbl_cthdNhap values(" & Val(txtID.Text) & ",N'" & mhang & "',N'" & dvt & "'," & Replace(sl, ",", ".") & "," & Replace(dongia, ",", ".") & "," & Replace(tdg, ",", ".") & "," & km & "," & i + 1 & ")"
                     cn.ExeCuteNonquery(sql)
-                    strcapnhatmoi = strcapnhatmoi & " -Mã MH: " & mhang & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & tdg & "; KM: " & kho
+                    strcapnhatmoi = strcapnhatmoi & " -Mã MH: " & mhang & "; Số lượng: " & sl & "; Đơn giá: " & dongia & "; Thành tiền: " & tdg & "; KM: " & km
                     If ts_trukhohd = 1 Then
 
                         dongia += dongia * Val(txtVat.EditValue) / 100

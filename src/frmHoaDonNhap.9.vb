@@ -53,7 +53,7 @@ Partial Public Class frmHoaDonNhap
         End If
     End Sub
 
-    Private Sub txtKyHieuCT_KeyDown(sender As Object, e As KeyEventArgs) Handles txtKyHieuHD.KeyDown
+    Private Sub txtKyHieuHD_KeyDown(sender As Object, e As KeyEventArgs) Handles txtKyHieuHD.KeyDown
         If e.KeyCode = Keys.Enter Then
             dNgayHD.Focus()
         ElseIf e.KeyCode = Keys.Left And txtKyHieuHD.SelectionStart <= 0 Then
@@ -194,13 +194,13 @@ Partial Public Class frmHoaDonNhap
                     dNgayNhap.Focus()
                 End If
             Else
-                ' Key codes 48 to 57 are the top-row digits and 96 to 105 are the keypad digits.
-                ' Any other key sets number to True. Enter, Back, Delete and Left leave it False.
-                If e.KeyCode < 48 Then
+                ' Keys other than the top-row and keypad digits set number to True. Enter, Back,
+                ' Delete and Left leave it False.
+                If e.KeyCode < Keys.D0 Then
                     number = True
-                ElseIf e.KeyCode > 57 And e.KeyCode < 96 Then
+                ElseIf e.KeyCode > Keys.D9 And e.KeyCode < Keys.NumPad0 Then
                     number = True
-                ElseIf e.KeyCode > 105 Then
+                ElseIf e.KeyCode > Keys.NumPad9 Then
                     number = True
                 End If
             End If
