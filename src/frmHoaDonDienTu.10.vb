@@ -167,7 +167,7 @@ Partial Public Class frmHoaDonDienTu
         End If
     End Sub
 
-    Private Sub dNgayLap_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dNgayHD.Enter
+    Private Sub dNgayHD_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dNgayHD.Enter
         ' This records the month and year on entry so that dNgayHD_LostFocus can detect a change.
         ts = dNgayHD.DateTime.Month
         ns = dNgayHD.DateTime.Year
@@ -222,7 +222,7 @@ Partial Public Class frmHoaDonDienTu
             txtVat.Focus()
         End If
     End Sub
-    Private Sub txtNguoiBan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNguoiMua.KeyDown
+    Private Sub txtNguoiMua_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNguoiMua.KeyDown
         If e.KeyCode = Keys.Enter Then
             txtMaKH.Focus()
         ElseIf e.KeyCode = Keys.Left And txtNguoiMua.SelectionStart <= 0 Then

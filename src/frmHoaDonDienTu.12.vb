@@ -5,7 +5,7 @@ Partial Public Class frmHoaDonDienTu
         ' A row is loaded only when a real data row is focused, no edit is in progress (the Delete
         ' button still reads "Xóa"), and saving is allowed.
         If GridView2.FocusedRowHandle >= 0 And Me.cmdDelete.Text = "Xóa" And cmdLuu.Enabled Then
-            Dim vat As Double, ns As Double
+            Dim vat As Double, dongia As Double
             indextct = GridView2.FocusedRowHandle
             txtMaMH.Text = GridView2.GetRowCellValue(indextct, "Mã MH")
             mamhs = GridView2.GetRowCellValue(indextct, "Mã MH")
@@ -14,12 +14,11 @@ Partial Public Class frmHoaDonDienTu
             txtSL.EditValue = GridView2.GetRowCellValue(indextct, "SL")
             sls = GridView2.GetRowCellValue(indextct, "SL")
             vat = Val(txtVat.EditValue) / 100
-            ns = GridView2.GetRowCellValue(indextct, "Đơn giá")
+            dongia = GridView2.GetRowCellValue(indextct, "Đơn giá")
             ' When the mode is 1, the stored price is net and is shown VAT-inclusive. For example,
             ' 100 at 10% is shown as 110.
-            If ts_tinhgiaxuat = 1 Then ns = ns + ns * vat
-            ' The value 1 is MidpointRounding.AwayFromZero.
-            txtDonGia.EditValue = Math.Round(ns, ts_sole, MidpointRounding.AwayFromZero)
+            If ts_tinhgiaxuat = 1 Then dongia = dongia + dongia * vat
+            txtDonGia.EditValue = Math.Round(dongia, ts_sole, MidpointRounding.AwayFromZero)
             txtTT.Text = txtSL.EditValue * Val(Replace(txtDonGia.EditValue, ",", "."))
             txtTT.EditValue = txtSL.EditValue * Val(Replace(txtDonGia.EditValue, ",", "."))
             loaidvsua = GridView2.GetRowCellValue(indextct, "DV")
@@ -64,7 +63,7 @@ Partial Public Class frmHoaDonDienTu
     Private Sub cmdDong_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDong.Click
         Me.Close()
     End Sub
-    Private Sub txtNguoiBan_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNguoiMua.KeyUp
+    Private Sub txtNguoiMua_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNguoiMua.KeyUp
         Dim viTriCrsor As Integer
         viTriCrsor = txtNguoiMua.SelectionStart
 
@@ -135,23 +134,23 @@ Partial Public Class frmHoaDonDienTu
                 Else
                     If GridView2.RowCount > 0 Then
                         For i As Integer = 0 To GridView2.RowCount - 1
-                            Dim sl As Integer, ns As Double, tt As Double
+                            Dim sl As Integer, dongia As Double, tt As Double
                             sl = GridView2.GetRowCellValue(i, "SL")
                             ' Prices here are VAT-inclusive, so the stored net price is first
                             ' grossed up at the previous rate in vats, then divided by the new
                             ' rate. For example, net 100 at 10% becomes 110, and at a new rate of
                             ' 8% that gives 110 / 1.08 = 101.85.
-                            ns = GridView2.GetRowCellValue(i, "Đơn giá") + GridView2.GetRowCellValue(i, "Đơn giá") * (vats / 100)
+                            dongia = GridView2.GetRowCellValue(i, "Đơn giá") + GridView2.GetRowCellValue(i, "Đơn giá") * (vats / 100)
                             ' Unit prices are rounded to ts_sole decimals only when
                             ' ts_tinhsolamtron is nonzero; otherwise the full precision is kept in
                             ' the grid.
                             If ts_tinhsolamtron = 0 Then
-                                ns = ns / (1 + Val(txtVat.EditValue) / 100)
+                                dongia = dongia / (1 + Val(txtVat.EditValue) / 100)
                             Else
-                                ns = Math.Round(ns / (1 + Val(txtVat.EditValue) / 100), ts_sole)
+                                dongia = Math.Round(dongia / (1 + Val(txtVat.EditValue) / 100), ts_sole)
                             End If
-                            tt = sl * ns
-                            GridView2.SetRowCellValue(i, GridView2.Columns(4), ns) 'trả lại giá trị ns//Đơn giá
+                            tt = sl * dongia
+                            GridView2.SetRowCellValue(i, GridView2.Columns(4), dongia) 'trả lại giá trị dongia//Đơn giá
                             GridView2.SetRowCellValue(i, GridView2.Columns(5), tt) 'trả lại gái trị tt//Thành tiền
                         Next
                     End If

@@ -281,7 +281,7 @@ Partial Public Class frmHoaDonDienTu
 
     End Sub
 
-    Private Sub frmHoadonXuat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmHoaDonDienTu_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' A pending new or edited invoice is cancelled through the Bỏ qua handler before the
             ' form closes.
@@ -293,7 +293,7 @@ Partial Public Class frmHoaDonDienTu
 
     End Sub
 
-    Private Sub frmHoadonXuat_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmHoaDonDienTu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Checked before the first load so the form opens showing only today's invoices.
         chkThang.Checked = True
 

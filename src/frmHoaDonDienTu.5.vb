@@ -32,7 +32,7 @@ Partial Public Class frmHoaDonDienTu
         Dim strsql As String
         Dim i As Integer
         Dim ttcongno As Integer
-        Dim thanhtoan_C As String
+        Dim thang_c As String
         ' Only the exact payment-method text "Công nợ" marks the invoice as on credit, which
         ' drives the debt updates further down.
         If cobHTTT.Text = "Công nợ" Then
@@ -58,15 +58,15 @@ Partial Public Class frmHoaDonDienTu
             ngaypss_c = dNgayHD.DateTime.Day
         End If
         If dNgayHD.DateTime.Month < 10 Then
-            thanhtoan_C = "0" & dNgayHD.DateTime.Month
+            thang_c = "0" & dNgayHD.DateTime.Month
         Else
-            thanhtoan_C = dNgayHD.DateTime.Month
+            thang_c = dNgayHD.DateTime.Month
         End If
-        ngayps_c = thanhtoan_C & "/" & ngaypss_c & "/" & dNgayHD.DateTime.Year
+        ngayps_c = thang_c & "/" & ngaypss_c & "/" & dNgayHD.DateTime.Year
 
         Dim homNay As Date = Now
         ' ngays_c is today's date in the same MM/dd/yyyy form: day 5, month 3 gives "03/05/"
-        ' plus the year. The thanhtoan_C and ngaypss_c temporaries are reused from the block
+        ' plus the year. The thang_c and ngaypss_c temporaries are reused from the block
         ' above.
         If homNay.Day < 10 Then
             ngaypss_c = "0" & homNay.Day
@@ -74,11 +74,11 @@ Partial Public Class frmHoaDonDienTu
             ngaypss_c = homNay.Day
         End If
         If homNay.Month < 10 Then
-            thanhtoan_C = "0" & homNay.Month
+            thang_c = "0" & homNay.Month
         Else
-            thanhtoan_C = homNay.Month
+            thang_c = homNay.Month
         End If
-        ngays_c = thanhtoan_C & "/" & ngaypss_c & "/" & homNay.Year
+        ngays_c = thang_c & "/" & ngaypss_c & "/" & homNay.Year
 
         If moi = True Then
             ' The save stops if the typed ID already exists. The next free ID is put in the box,
@@ -235,7 +235,7 @@ Partial Public Class frmHoaDonDienTu
             cmdMoi.Focus()
         End If
         If sua = True Then
-            Dim ngays_s, thanhtoan_s As String
+            Dim ngays_s, thang_s As String
             Dim ngayps_s As String   'cu
             ' ngayps_s is the previously saved date as MM/dd/yyyy. This matches SQL Server's
             ' CONVERT style 101 used to find the old debt detail row.
@@ -245,11 +245,11 @@ Partial Public Class frmHoaDonDienTu
                 ngays_s = ngays.Date.Day
             End If
             If ngays.Date.Month < 10 Then
-                thanhtoan_s = "0" & ngays.Date.Month
+                thang_s = "0" & ngays.Date.Month
             Else
-                thanhtoan_s = ngays.Date.Month
+                thang_s = ngays.Date.Month
             End If
-            ngayps_s = thanhtoan_s & "/" & ngays_s & "/" & ngays.Date.Year
+            ngayps_s = thang_s & "/" & ngays_s & "/" & ngays.Date.Year
             ' An issued invoice cannot be edited directly. It is cancelled at the provider and
             ' then reissued as a new invoice.
             If phathanh = 1 Then
@@ -273,8 +273,8 @@ Partial Public Class frmHoaDonDienTu
                     End If
 
                     ' The series goes inside CDATA, so its characters are not parsed as XML.
-                    Dim serial As String = "<Invoices><Inv><Serial><![CDATA[" & ts_khhd & "]]></Serial><InvNo>" & txtSoHD.Text & "</InvNo></Inv></Invoices>"
-                    If "OK" <> SignTokenCore.VNPTEInvoiceSignToken.CancelInvoiceWithToken(ts_taikhoanhd, cm.Decrypt(ts_matkhauhd), serial, ts_taikhoanph, cm.Decrypt(ts_matkhauph), ts_mauhd, ts_servicepublish) Then
+                    Dim xmlHuy As String = "<Invoices><Inv><Serial><![CDATA[" & ts_khhd & "]]></Serial><InvNo>" & txtSoHD.Text & "</InvNo></Inv></Invoices>"
+                    If "OK" <> SignTokenCore.VNPTEInvoiceSignToken.CancelInvoiceWithToken(ts_taikhoanhd, cm.Decrypt(ts_matkhauhd), xmlHuy, ts_taikhoanph, cm.Decrypt(ts_matkhauph), ts_mauhd, ts_servicepublish) Then
                         MsgBox("Huỷ phát hành không thành công, vui lòng kiểm tra lại đường truyền, chữ ký số và thông tin tài khoản")
                         DanhDauChuaThanhToan()
                         frmFlash.Close()

@@ -10,29 +10,29 @@ Partial Public Class frmHoaDonDienTu
     ''' </summary>
     Public Function Ghepsohoadon(ByVal sohd As Integer) As String
 
-        Dim sKyHieu As String = sohd
+        Dim sSoHD As String = sohd
         Dim iLengM As Integer
         Dim sDien As String
         Dim sZero As String
         Dim iM As Integer
         Dim ihieu As Integer = 10
         iLengM = 1
-        If Val(sKyHieu) < ihieu Then
+        If Val(sSoHD) < ihieu Then
             sDien = ""
             ' Below ten the loop runs 0 to 5, which adds one extra zero to make up for the single
             ' digit.
             For iM = 0 To 7 - Len(ihieu.ToString)
                 sDien = sDien & "0"
             Next
-            sKyHieu = sDien & sKyHieu
+            sSoHD = sDien & sSoHD
         Else
             sDien = ""
-            For iM = 1 To 7 - Len(sKyHieu)
+            For iM = 1 To 7 - Len(sSoHD)
                 sDien = sDien & "0"
             Next
-            sKyHieu = sDien & sKyHieu
+            sSoHD = sDien & sSoHD
         End If
-        Ghepsohoadon = sKyHieu
+        Ghepsohoadon = sSoHD
     End Function
     Public Function phathanhhoadon() As String
         Dim db As New ClsDuLieu
@@ -42,7 +42,7 @@ Partial Public Class frmHoaDonDienTu
         Dim strsql As String = "select mst, diachi,dienthoai,stk, nganhang from tbl_khachhang where makh=N'" & txtMaKH.Text.Replace("'", "''") & "'"
         Dim dr As SqlDataReader = db.ExeCuteReader(strsql)
         Dim stk, nganhang, hinhthuctt As String
-        Dim tennganhangchuyen As String = ""
+        Dim httt As String = ""
         Dim masothue As String
         ' A NULL customer field is taken as an empty string. If no customer matches, every field is
         ' an empty string.
@@ -64,13 +64,13 @@ Partial Public Class frmHoaDonDienTu
         hinhthuctt = cobHTTT.Text
         ' Any other payment text leaves PaymentMethod empty.
         If hinhthuctt = "Tiền mặt" Then
-            tennganhangchuyen = "TM"
+            httt = "TM"
         ElseIf hinhthuctt = "Chuyển khoản" Then
-            tennganhangchuyen = "CK"
+            httt = "CK"
         ElseIf hinhthuctt = "TM/CK" Then
-            tennganhangchuyen = "TM, CK"
+            httt = "TM, CK"
         ElseIf hinhthuctt = "Công nợ" Then
-            tennganhangchuyen = "CTCN"
+            httt = "CTCN"
         End If
         Dim Amount As Double
         Dim xml As String
@@ -87,8 +87,8 @@ Partial Public Class frmHoaDonDienTu
                     "<CusAddress>" & diachi & "</CusAddress>" & _
                     "<CusPhone>" & dienthoai & "</CusPhone>" & _
                     "<CusTaxCode>" & masothue & "</CusTaxCode>" & _
-                    "<PaymentMethod>" & tennganhangchuyen & "</PaymentMethod>" & _
-                    "<KindOfService>" & CDate(dNgayHD.DateTime).Month & "</KindOfService>" & _
+                    "<PaymentMethod>" & httt & "</PaymentMethod>" & _
+                    "<KindOfService>" & dNgayHD.DateTime.Month & "</KindOfService>" & _
                     "<CusBankNo>" & stk & "</CusBankNo>" & _
                     "<Products>"
         Dim vc As Integer
@@ -184,9 +184,8 @@ Partial Public Class frmHoaDonDienTu
             "</Invoices>"
         ' Both passwords are stored encrypted and are decrypted only for this call. The service
         ' reply is returned as it is.
-        Dim KySoField As String = VNPTEInvoiceSignToken.PublishInvWithToken(ts_taikhoanhd, db.Decrypt(ts_matkhauhd), xml, ts_taikhoanph, db.Decrypt(ts_matkhauph), ts_chukyso, ts_mauhd, ts_khhd, _
+        Return VNPTEInvoiceSignToken.PublishInvWithToken(ts_taikhoanhd, db.Decrypt(ts_matkhauhd), xml, ts_taikhoanph, db.Decrypt(ts_matkhauph), ts_chukyso, ts_mauhd, ts_khhd, _
                                                                         ts_servicepublish)
-        Return KySoField
 
     End Function
 End Class

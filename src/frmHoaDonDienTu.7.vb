@@ -13,7 +13,7 @@ Partial Public Class frmHoaDonDienTu
         ' Doubled quotes keep a customer code containing an apostrophe inside the SQL literal.
         Dim sql As String = "select mst, diachi,dienthoai,stk,nganhang from tbl_khachhang where makh=N'" & Replace(txtMaKH.Text, "'", "''") & "'"
         Dim dr As SqlDataReader = d.ExeCuteReader(sql)
-        Dim stkh, stkn As String
+        Dim hinhthuctt, stkn As String
         ' Only the first matching customer row is used. A NULL column is taken as an empty string.
         If dr.Read Then
             mst = dr(0).ToString()
@@ -29,15 +29,15 @@ Partial Public Class frmHoaDonDienTu
             nh = ""
         End If
         dr.Close()
-        stkh = cobHTTT.Text
+        hinhthuctt = cobHTTT.Text
         ' These labels must match the combo text exactly. Any other text leaves HTTToan empty.
-        If stkh = "Tiền mặt" Then
+        If hinhthuctt = "Tiền mặt" Then
             httt = "TM"
-        ElseIf stkh = "Chuyển khoản" Then
+        ElseIf hinhthuctt = "Chuyển khoản" Then
             httt = "CK"
-        ElseIf stkh = "TM/CK" Then
+        ElseIf hinhthuctt = "TM/CK" Then
             httt = "TM, CK"
-        ElseIf stkh = "Công nợ" Then
+        ElseIf hinhthuctt = "Công nợ" Then
             httt = "CTCN"
         End If
         Dim tong As String
@@ -82,13 +82,13 @@ Partial Public Class frmHoaDonDienTu
         xml(33) = "</TNHang><HVTNNHang></HVTNNHang></NMua><DSHHDVu>"
         tong = String.Concat(xml)
         Dim mathue As Integer
-        Dim tienvat As Double
+        Dim tiensauthue As Double
         For i = 0 To GridView2.RowCount - 1
             ' An empty VAT box is written as rate -1. One rate from the box applies to every line.
             If txtVat.Text = "" Then mathue = -1 Else mathue = Val(txtVat.Text)
             ' The line amount is rounded to whole units before tax, but the tax itself is not
             ' rounded. For example, 12345.6 at 10% gives 12346 + 1234.6 = 13580.6.
-            tienvat = Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) + Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) * (Math.Max(mathue, 0) / 100)
+            tiensauthue = Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) + Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) * (Math.Max(mathue, 0) / 100)
             tong = tong & "<HHDVu><TChat>1</TChat>" _
                 & "<STT>" & i + 1 & "</STT>" _
                 & "<MHHDVu>" & GridView2.GetRowCellValue(i, "Mã MH") & "</MHHDVu>" _
@@ -101,7 +101,7 @@ Partial Public Class frmHoaDonDienTu
                 & "<ThTien>" & GridView2.GetRowCellValue(i, "Thành tiền") & "</ThTien>" _
                 & "<TSuat>" & mathue & "</TSuat>" _
                 & "<TThue>" & Math.Round(GridView2.GetRowCellValue(i, "Thành tiền"), 0) * (Math.Max(mathue, 0) / 100) & "</TThue>" _
-                & "<TSThue>" & tienvat & "</TSThue>" _
+                & "<TSThue>" & tiensauthue & "</TSThue>" _
                 & "<TTKhac>" _
                 & "<TTin>" _
                 & "<TTruong></TTruong>" _
@@ -132,8 +132,7 @@ Partial Public Class frmHoaDonDienTu
             & "</TToan></NDHDon></DLHDon></HDon></DSHDon>"
         ' Both stored passwords are decrypted only for this call. The service's reply is returned
         ' as-is.
-        Dim putv1_pub As String = sv1.ImportAndPublishInv(ts_taikhoanhd, d.Decrypt(ts_matkhauhd), tong, ts_taikhoanph, d.Decrypt(ts_matkhauph), ts_mauhd, ts_khhd, 0)
-        phathanhhoadonTT78 = putv1_pub
+        phathanhhoadonTT78 = sv1.ImportAndPublishInv(ts_taikhoanhd, d.Decrypt(ts_matkhauhd), tong, ts_taikhoanph, d.Decrypt(ts_matkhauph), ts_mauhd, ts_khhd, 0)
     End Function
 
     Private Sub XoaXuatTam(ByVal idp As Integer)
@@ -144,13 +143,13 @@ Partial Public Class frmHoaDonDienTu
         sql = "select idtk,sl,dv from tbl_cthddientu where id=" & idp
         dr = c.ExeCuteReader(sql)
         While dr.Read
-            Dim dv As Integer
+            Dim idtk As Integer
             Dim xt As Double
             ' Only details with dv = 0 change stock figures.
             If dr.GetValue(2) = 0 Then
-                dv = dr.GetValue(0)
+                idtk = dr.GetValue(0)
                 xt = dr.GetValue(1)
-                sql = "update tbl_tonkhohd set xuattam=xuattam-" & Replace(xt, ",", ".") & " where id=" & dv
+                sql = "update tbl_tonkhohd set xuattam=xuattam-" & Replace(xt, ",", ".") & " where id=" & idtk
                 c.ExeCuteNonquery(sql)
             End If
         End While
@@ -176,14 +175,14 @@ Partial Public Class frmHoaDonDienTu
         sql = "select idtk,sl, dv from tbl_cthddientu where id=" & idp
         dr = c.ExeCuteReader(sql)
         While dr.Read
-            Dim dv As Integer
+            Dim idtk As Integer
             Dim xt As Double
             If dr.GetValue(2) = 0 Then
-                dv = dr.GetValue(0)
+                idtk = dr.GetValue(0)
                 xt = dr.GetValue(1)
                 ' This adds back exactly what XoaXuatTam and XoaSLChoXuat subtract, for the same
                 ' idtk rows.
-                sql = "update tbl_tonkhohd set xuattam=xuattam+" & Replace(xt, ",", ".") & ",choxuat=choxuat+" & Replace(xt, ",", ".") & " where id=" & dv
+                sql = "update tbl_tonkhohd set xuattam=xuattam+" & Replace(xt, ",", ".") & ",choxuat=choxuat+" & Replace(xt, ",", ".") & " where id=" & idtk
                 c.ExeCuteNonquery(sql)
             End If
         End While
@@ -201,17 +200,17 @@ Partial Public Class frmHoaDonDienTu
         While dr.Read
             idsp = dr.GetValue(0)
             slxuat = dr.GetValue(1)
-            Dim dg As Double = dr.GetValue(3)
+            Dim tt As Double = dr.GetValue(3)
             ' Stock is adjusted only when ts_trukhohd is 1.
             If ts_trukhohd = 1 Then
                 If dr.GetValue(4) = 0 Then
-                    ' dg is the line total (tt) plus VAT. For example, tt 200000 with vat 10 gives
+                    ' tt becomes the line total plus VAT. For example, tt 200000 with vat 10 gives
                     ' 220000, and that is removed from tienxuat.
-                    dg = dg + (dg * dr.GetValue(5)) / 100
+                    tt = tt + (tt * dr.GetValue(5)) / 100
                     ' The comma is swapped for a period because the value is built with the
                     ' current culture and SQL needs a period. Closing value is restored at
                     ' giatoncuoi per unit.
-                    sql = "update tbl_tonkhohd set xuat=xuat-" & Replace(slxuat, ",", ".") & ", tienxuat=tienxuat-" & Replace(dg, ",", ".") & ",toncuoi=toncuoi+" & Replace(slxuat, ",", ".") & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & Replace(slxuat, ",", ".") & ") where id=" & idsp
+                    sql = "update tbl_tonkhohd set xuat=xuat-" & Replace(slxuat, ",", ".") & ", tienxuat=tienxuat-" & Replace(tt, ",", ".") & ",toncuoi=toncuoi+" & Replace(slxuat, ",", ".") & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & Replace(slxuat, ",", ".") & ") where id=" & idsp
                     d.ExeCuteNonquery(sql)
                 End If
             End If

@@ -129,7 +129,7 @@ Partial Public Class frmHoaDonDienTu
             ' Stock is returned here, before the form enters edit mode. Every exit above this line
             ' leaves stock untouched.
             If ts_trukhohd = 1 Then Call TraSLChoXuat(CInt(Val(txtID.Text)))
-            Dim tam33 As String
+            Dim dvt As String
             Dim i, vi, j, k As Integer
             Dim mas As String
             Dim sl, dongia, thanhtien As Double
@@ -141,7 +141,7 @@ Partial Public Class frmHoaDonDienTu
             ' ...; ID: 7". If GridView2 has no rows, the text ends in " []".
             For i = 0 To GridView2.RowCount - 1
                 mas = GridView2.GetRowCellValue(i, "Mã MH")
-                tam33 = GridView2.GetRowCellValue(i, "ĐVT")
+                dvt = GridView2.GetRowCellValue(i, "ĐVT")
                 dongia = GridView2.GetRowCellValue(i, "Đơn giá")
                 sl = GridView2.GetRowCellValue(i, "SL")
                 thanhtien = GridView2.GetRowCellValue(i, "Thành tiền")

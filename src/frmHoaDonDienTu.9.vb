@@ -15,8 +15,8 @@ Partial Public Class frmHoaDonDienTu
     Inherits System.Windows.Forms.Form
 
     Private Sub cmdXoa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdXoa.Click
-        Dim idct, dienvu, gioithieu As Integer
-        Dim Dvt, mahdhm, strngay, strthang, tp As String
+        Dim idct, dienvu, km As Integer
+        Dim Dvt, mamh, strngay, strthang, tp As String
         Dim thanhtien, dongia, soluong As Double
         If txtSoHD.Text = "" Then
             MsgBox("Chưa chọn hoá đơn cần xóa")
@@ -139,15 +139,15 @@ Partial Public Class frmHoaDonDienTu
                         clsdl.ExeCuteNonquery(strsql)
                         strcapnhatcu = "Số HĐ: " & txtSoHD.Text & "; Ngày HĐ: " & dNgayHD.Text & "; Ngày PH: " & txtNgayPH.Text & "; Người mua: " & Me.txtNguoiMua.Text & "; Khách hàng: " & txtTenKH.Text & "; HTTT: " & cobHTTT.Text & "; Vat: " & Val(txtVat.EditValue) & "; Tiền chưa Vat: " & Replace(Val(txtTongTien.EditValue) - Val(txtTienVat.EditValue), ",", ".") & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có Vat: " & Replace(txtTongTien.EditValue, ",", ".") & "; Thanh toán: " & thanhtoan & "; Phát hành: 1; Xoá: 0; Tháng: " & dNgayHD.DateTime.Month & "; Năm: " & dNgayHD.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & " ["
                         For j As Integer = 0 To GridView2.RowCount - 1
-                            mahdhm = GridView2.GetRowCellValue(j, "Mã MH")
+                            mamh = GridView2.GetRowCellValue(j, "Mã MH")
                             Dvt = GridView2.GetRowCellValue(j, "ĐVT")
                             dongia = GridView2.GetRowCellValue(j, "Đơn giá")
                             soluong = GridView2.GetRowCellValue(j, "SL")
                             thanhtien = GridView2.GetRowCellValue(j, "Thành tiền")
                             dienvu = CInt(Val(GridView2.GetRowCellValue(j, "DV")))
-                            gioithieu = CInt(Val(GridView2.GetRowCellValue(j, "KM")))
+                            km = CInt(Val(GridView2.GetRowCellValue(j, "KM")))
                             idct = CInt(Val(GridView2.GetRowCellValue(j, "ID")))
-                            strcapnhatcu += " -Mã MH: " & mahdhm & "; Số lượng: " & soluong & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien & "; DV: " & dienvu & "; MK: " & gioithieu & "; ID: " & idct
+                            strcapnhatcu += " -Mã MH: " & mamh & "; Số lượng: " & soluong & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien & "; DV: " & dienvu & "; MK: " & km & "; ID: " & idct
                         Next
                         strcapnhatcu &= "]"
                         If ngays.Date.Day < 10 Then
@@ -188,15 +188,15 @@ Partial Public Class frmHoaDonDienTu
                         clsdl.ExeCuteNonquery(strsql)
                         strcapnhatcu = "Số HĐ: " & txtSoHD.Text & "; Ngày HĐ: " & dNgayHD.Text & "; Ngày PH: " & txtNgayPH.Text & "; Người mua: " & Me.txtNguoiMua.Text & "; Khách hàng: " & txtTenKH.Text & "; HTTT: " & cobHTTT.Text & "; Vat: " & Val(txtVat.EditValue) & "; Tiền chưa Vat: " & Replace(Val(txtTongTien.EditValue) - Val(txtTienVat.EditValue), ",", ".") & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có Vat: " & Replace(txtTongTien.EditValue, ",", ".") & "; Thanh toán: " & thanhtoan & "; Phát hành: " & phathanh & "; Xoá: 0; Tháng: " & dNgayHD.DateTime.Month & "; Năm: " & dNgayHD.DateTime.Year & "; Ghi chú: " & txtGhichu.Text & " ["
                         For j As Integer = 0 To GridView2.RowCount - 1
-                            mahdhm = GridView2.GetRowCellValue(j, "Mã MH")
+                            mamh = GridView2.GetRowCellValue(j, "Mã MH")
                             Dvt = GridView2.GetRowCellValue(j, "ĐVT")
                             dongia = GridView2.GetRowCellValue(j, "Đơn giá")
                             soluong = GridView2.GetRowCellValue(j, "SL")
                             thanhtien = GridView2.GetRowCellValue(j, "Thành tiền")
                             dienvu = CInt(Val(GridView2.GetRowCellValue(j, "DV")))
-                            gioithieu = CInt(Val(GridView2.GetRowCellValue(j, "KM")))
+                            km = CInt(Val(GridView2.GetRowCellValue(j, "KM")))
                             idct = CInt(Val(GridView2.GetRowCellValue(j, "ID")))
-                            strcapnhatcu += " -Mã MH: " & mahdhm & "; Số lượng: " & soluong & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien & "; DV: " & dienvu & "; MK: " & gioithieu & "; ID: " & idct
+                            strcapnhatcu += " -Mã MH: " & mamh & "; Số lượng: " & soluong & "; Đơn giá: " & dongia & "; Thành tiền: " & thanhtien & "; DV: " & dienvu & "; MK: " & km & "; ID: " & idct
                         Next
                         strcapnhatcu &= "]"
                         If ngays.Date.Day < 10 Then
