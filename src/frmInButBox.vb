@@ -17,7 +17,7 @@ Public Class frmInButBox
         ' Today's date as MM/dd/yyyy with zero padding. For example, month 3 and day 5 give
         ' "03/05/" followed by the year. It is built before the Select because each case reuses
         ' ngayhientai and thanghientai for the voucher date.
-        ngaygiohientai = CStr(thanghientai & "/" & ngayhientai & "/" & homNay.Year)
+        ngaygiohientai = thanghientai & "/" & ngayhientai & "/" & homNay.Year
         ' A value of ts_guiyeucau not listed here writes nothing, and the form still closes.
         Select Case ts_guiyeucau
             Case "guixoaphieunhap"
@@ -39,7 +39,7 @@ Public Class frmInButBox
                 Else
                     thanghientai = frmPhieuNhap.dNgayLap.DateTime.Month
                 End If
-                ngaylap = CStr(thanghientai & "/" & ngayhientai & "/" & frmPhieuNhap.dNgayLap.DateTime.Year)
+                ngaylap = thanghientai & "/" & ngayhientai & "/" & frmPhieuNhap.dNgayLap.DateTime.Year
                 ' Values are positional, so they must follow the column order of
                 ' tbl_duyetphieunhap. The next-to-last value is 0 in the delete cases and 1 in the
                 ' edit cases, and the last is 0 in both. Quotes are doubled and N'' keeps
@@ -67,7 +67,7 @@ Public Class frmInButBox
                 Else
                     thanghientai = frmPhieuNhap.dNgayLap.DateTime.Month
                 End If
-                ngaylap = CStr(thanghientai & "/" & ngayhientai & "/" & frmPhieuNhap.dNgayLap.DateTime.Year)
+                ngaylap = thanghientai & "/" & ngayhientai & "/" & frmPhieuNhap.dNgayLap.DateTime.Year
                 truyvan = "insert into tbl_duyetphieunhap values(" & GiaTriSo(frmPhieuNhap.txtID.Text) & ",N'" & frmPhieuNhap.txtSoPhieu.Text.Replace("'", "''") & "','" & ngaylap & "'," & GiaTriSo(frmPhieuNhap.GridView2.Columns(7).SummaryItem.SummaryValue) & ",'" & ngaygiohientai & "',N'" & Me.txtNoiDung.Text.Replace("'", "''") & "',1,0)"
                 dl.ExeCuteNonquery(truyvan)
                 ' Same as the delete case, but it sets duyetsua instead of duyetxoa.
@@ -89,7 +89,7 @@ Public Class frmInButBox
                 Else
                     thanghientai = frmPhieuXuat.dNgayLap.DateTime.Month
                 End If
-                ngaylap = CStr(thanghientai & "/" & ngayhientai & "/" & frmPhieuXuat.dNgayLap.DateTime.Year)
+                ngaylap = thanghientai & "/" & ngayhientai & "/" & frmPhieuXuat.dNgayLap.DateTime.Year
                 truyvan = "insert into tbl_duyetphieuxuat values(" & GiaTriSo(frmPhieuXuat.txtID.Text) & ",N'" & frmPhieuXuat.txtSoPhieu.Text.Replace("'", "''") & "','" & ngaylap & "'," & GiaTriSo(frmPhieuXuat.GridView2.Columns(7).SummaryItem.SummaryValue) & ",'" & ngaygiohientai & "',N'" & Me.txtNoiDung.Text.Replace("'", "''") & "',0,0)"
                 dl.ExeCuteNonquery(truyvan)
                 truyvan = "update tbl_phieuxuat set duyetxoa=2 where id=" & GiaTriSo(frmPhieuXuat.txtID.Text)
@@ -110,7 +110,7 @@ Public Class frmInButBox
                 Else
                     thanghientai = frmPhieuXuat.dNgayLap.DateTime.Month
                 End If
-                ngaylap = CStr(thanghientai & "/" & ngayhientai & "/" & frmPhieuXuat.dNgayLap.DateTime.Year)
+                ngaylap = thanghientai & "/" & ngayhientai & "/" & frmPhieuXuat.dNgayLap.DateTime.Year
                 truyvan = "insert into tbl_duyetphieuxuat values(" & GiaTriSo(frmPhieuXuat.txtID.Text) & ",N'" & frmPhieuXuat.txtSoPhieu.Text.Replace("'", "''") & "','" & ngaylap & "'," & GiaTriSo(frmPhieuXuat.GridView2.Columns(7).SummaryItem.SummaryValue) & ",'" & ngaygiohientai & "',N'" & Me.txtNoiDung.Text.Replace("'", "''") & "',1,0)"
                 dl.ExeCuteNonquery(truyvan)
                 truyvan = "update tbl_phieuxuat set duyetsua=2 where id=" & GiaTriSo(frmPhieuXuat.txtID.Text)
@@ -131,7 +131,7 @@ Public Class frmInButBox
                 Else
                     thanghientai = frmPhieuThu.dNgayLap.DateTime.Month
                 End If
-                ngaylap = CStr(thanghientai & "/" & ngayhientai & "/" & frmPhieuThu.dNgayLap.DateTime.Year)
+                ngaylap = thanghientai & "/" & ngayhientai & "/" & frmPhieuThu.dNgayLap.DateTime.Year
                 ' Cash vouchers carry no id in the request. The row starts with the voucher
                 ' number, and the amount comes from txtSoTien rather than a grid summary.
                 truyvan = "insert into tbl_duyetphieuthu values(N'" & frmPhieuThu.txtSoPhieu.Text.Replace("'", "''") & "','" & ngaylap & "'," & GiaTriSo(frmPhieuThu.txtSoTien.EditValue) & ",'" & ngaygiohientai & "',N'" & Me.txtNoiDung.Text.Replace("'", "''") & "',0,0)"
@@ -156,7 +156,7 @@ Public Class frmInButBox
                 Else
                     thanghientai = frmPhieuThu.dNgayLap.DateTime.Month
                 End If
-                ngaylap = CStr(thanghientai & "/" & ngayhientai & "/" & frmPhieuThu.dNgayLap.DateTime.Year)
+                ngaylap = thanghientai & "/" & ngayhientai & "/" & frmPhieuThu.dNgayLap.DateTime.Year
                 truyvan = "insert into tbl_duyetphieuthu values(N'" & frmPhieuThu.txtSoPhieu.Text.Replace("'", "''") & "','" & ngaylap & "'," & GiaTriSo(frmPhieuThu.txtSoTien.EditValue) & ",'" & ngaygiohientai & "',N'" & Me.txtNoiDung.Text.Replace("'", "''") & "',1,0)"
                 dl.ExeCuteNonquery(truyvan)
                 truyvan = "update tbl_phieuthu set duyetsua=2 where sophieu=N'" & frmPhieuThu.txtSoPhieu.Text.Replace("'", "''") & "'"
@@ -177,7 +177,7 @@ Public Class frmInButBox
                 Else
                     thanghientai = frmPhieuChi.dNgayLap.DateTime.Month
                 End If
-                ngaylap = CStr(thanghientai & "/" & ngayhientai & "/" & frmPhieuChi.dNgayLap.DateTime.Year)
+                ngaylap = thanghientai & "/" & ngayhientai & "/" & frmPhieuChi.dNgayLap.DateTime.Year
                 truyvan = "insert into tbl_duyetphieuchi values(N'" & frmPhieuChi.txtSoPhieu.Text.Replace("'", "''") & "','" & ngaylap & "'," & GiaTriSo(frmPhieuChi.txtSoTien.EditValue) & ",'" & ngaygiohientai & "',N'" & Me.txtNoiDung.Text.Replace("'", "''") & "',0,0)"
                 dl.ExeCuteNonquery(truyvan)
                 truyvan = "update tbl_phieuchi set duyetxoa=2 where sophieu=N'" & frmPhieuChi.txtSoPhieu.Text.Replace("'", "''") & "'"
@@ -198,7 +198,7 @@ Public Class frmInButBox
                 Else
                     thanghientai = frmPhieuChi.dNgayLap.DateTime.Month
                 End If
-                ngaylap = CStr(thanghientai & "/" & ngayhientai & "/" & frmPhieuChi.dNgayLap.DateTime.Year)
+                ngaylap = thanghientai & "/" & ngayhientai & "/" & frmPhieuChi.dNgayLap.DateTime.Year
                 truyvan = "insert into tbl_duyetphieuchi values(N'" & frmPhieuChi.txtSoPhieu.Text.Replace("'", "''") & "','" & ngaylap & "'," & GiaTriSo(frmPhieuChi.txtSoTien.EditValue) & ",'" & ngaygiohientai & "',N'" & Me.txtNoiDung.Text.Replace("'", "''") & "',1,0)"
                 dl.ExeCuteNonquery(truyvan)
                 truyvan = "update tbl_phieuchi set duyetsua=2 where sophieu=N'" & frmPhieuChi.txtSoPhieu.Text.Replace("'", "''") & "'"
