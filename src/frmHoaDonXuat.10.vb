@@ -19,7 +19,7 @@ Partial Public Class frmHoaDonXuat
     ''' enabled.
     ''' </summary>
     Private Sub GridView2_RowClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) Handles GridView2.RowClick
-        Dim vat As Double, thanhtien As Double
+        Dim vat As Double, dongia As Double
         If GridView2.FocusedRowHandle >= 0 And cmdDelete.Text = "Xóa" And cmdLuu.Enabled = True Then
             indextct = GridView2.FocusedRowHandle
             txtMaMH.Text = GridView2.GetRowCellValue(indextct, "Mã MH")
@@ -29,13 +29,13 @@ Partial Public Class frmHoaDonXuat
             txtSL.EditValue = GridView2.GetRowCellValue(indextct, "SL")
             sls = GridView2.GetRowCellValue(indextct, "SL")
             vat = Val(txtVat.EditValue) / 100
-            thanhtien = GridView2.GetRowCellValue(indextct, "Đơn giá")
+            dongia = GridView2.GetRowCellValue(indextct, "Đơn giá")
             ' With ts_tinhgiaxuat = 1 the grid holds the pre-VAT price but the box shows it with
             ' VAT, e.g. 100000 at 10 gives 110000.
             If ts_tinhgiaxuat = 1 Then
-                thanhtien = thanhtien + (thanhtien * vat)
+                dongia = dongia + (dongia * vat)
             End If
-            txtDonGia.EditValue = Math.Round(thanhtien, ts_sole, MidpointRounding.AwayFromZero)
+            txtDonGia.EditValue = Math.Round(dongia, ts_sole, MidpointRounding.AwayFromZero)
             ' Val reads only "." as a decimal point, so a comma would cut "1,5" to 1.
             txtTT.Text = txtSL.EditValue * Val(Replace(txtDonGia.EditValue, ",", "."))
             txtTT.EditValue = txtSL.EditValue * Val(Replace(txtDonGia.EditValue, ",", "."))
@@ -82,18 +82,17 @@ Partial Public Class frmHoaDonXuat
         Close()
     End Sub
 
-    Private Sub txtNguoiBan_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNguoiMua.KeyUp
+    Private Sub txtNguoiMua_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNguoiMua.KeyUp
         Dim k As Integer
         k = txtNguoiMua.SelectionStart
-        ' Key codes 65-90 are A-Z, 32 is space and 8 is backspace. And binds tighter than Or, so
-        ' space and backspace always qualify.
+        ' And binds tighter than Or, so space and backspace always qualify.
         Select Case ts_dinhdangvb
             Case "Hoa đầu từ"
-                If e.KeyCode >= 65 And e.KeyCode <= 90 Or e.KeyCode = 32 Or e.KeyCode = 8 Then txtNguoiMua.Text = StrConv(txtNguoiMua.Text, VbStrConv.ProperCase)
+                If e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then txtNguoiMua.Text = StrConv(txtNguoiMua.Text, VbStrConv.ProperCase)
             Case "Chữ thường"
-                If e.KeyCode >= 65 And e.KeyCode <= 90 Or e.KeyCode = 32 Or e.KeyCode = 8 Then txtNguoiMua.Text = StrConv(txtNguoiMua.Text, VbStrConv.Lowercase)
+                If e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then txtNguoiMua.Text = StrConv(txtNguoiMua.Text, VbStrConv.Lowercase)
             Case "Chữ hoa"
-                If e.KeyCode >= 65 And e.KeyCode <= 90 Or e.KeyCode = 32 Or e.KeyCode = 8 Then txtNguoiMua.Text = StrConv(txtNguoiMua.Text, VbStrConv.Uppercase)
+                If e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z Or e.KeyCode = Keys.Space Or e.KeyCode = Keys.Back Then txtNguoiMua.Text = StrConv(txtNguoiMua.Text, VbStrConv.Uppercase)
         End Select
         ' Assigning Text moves the caret, so it is put back where the user was typing.
         txtNguoiMua.SelectionStart = k

@@ -19,27 +19,27 @@ Partial Public Class frmHoaDonXuat
         Dim s, mahang, donvitinh As String
         Dim dongia, soluong, thanhtien As Double
         Dim dv, km, ma As Integer
-        Dim tams, tamk As String
+        Dim ngay, thang As String
         Dim tienchuav As Double
-        Dim namhd As String
+        Dim ngayhd As String
         Dim ngaysuangay As String
-        Dim ngaysuaphat As String
-        Dim trathangs As Integer
-        If cobHTTT.Text = "Công nợ" Then trathangs = 1 Else trathangs = 0
+        Dim thangsua As String
+        Dim congno As Integer
+        If cobHTTT.Text = "Công nợ" Then congno = 1 Else congno = 0
 
         If DateAndTime.Day(dNgayHD.DateTime) < 10 Then
-            tams = "0" & DateAndTime.Day(dNgayHD.DateTime)
+            ngay = "0" & DateAndTime.Day(dNgayHD.DateTime)
         Else
-            tams = DateAndTime.Day(dNgayHD.DateTime)
+            ngay = DateAndTime.Day(dNgayHD.DateTime)
         End If
 
         If Month(dNgayHD.DateTime) < 10 Then
-            tamk = "0" & Month(dNgayHD.DateTime)
+            thang = "0" & Month(dNgayHD.DateTime)
         Else
-            tamk = Month(dNgayHD.DateTime)
+            thang = Month(dNgayHD.DateTime)
         End If
 
-        namhd = tamk & "/" & tams & "/" & Year(dNgayHD.DateTime)
+        ngayhd = thang & "/" & ngay & "/" & Year(dNgayHD.DateTime)
         If moi = True Then
             Dim str As String = "select id from tbl_hoadonxuat where id=" & Val(txtID.Text)
             Dim dt As SqlDataReader = duLieu.ExeCuteReader(str)
@@ -64,7 +64,7 @@ Partial Public Class frmHoaDonXuat
             frmFlash.Show()
             Application.DoEvents()
             tienchuav = GridView2.Columns(5).SummaryItem.SummaryValue
-            s = "insert into tbl_hoadonxuat values(" & Val(txtID.Text) & ",N'" & Replace(txtSoHD.Text, "'", "''") & "',N'" & Replace(txtKHHD.Text, "'", "''") & "','" & namhd & "',N'" & Replace(txtNguoiMua.Text, "'", "''") & "',N'" & Replace(txtMaKH.Text, "'", "''") & "',N'" & Replace(cobHTTT.Text, "'", "''") & "'," & Val(txtVat.EditValue) & "," & Replace(tienchuav, ",", ".") & "," & Replace(txtTienVat.EditValue, ",", ".") & "," & Replace(txtTongTien.EditValue, ",", ".") & "," & Month(dNgayHD.DateTime) & "," & Year(dNgayHD.DateTime) & ",N'" & manvdn & "',0,N'" & Replace(txtGhichu.Text, "'", "''") & "')"
+            s = "insert into tbl_hoadonxuat values(" & Val(txtID.Text) & ",N'" & Replace(txtSoHD.Text, "'", "''") & "',N'" & Replace(txtKHHD.Text, "'", "''") & "','" & ngayhd & "',N'" & Replace(txtNguoiMua.Text, "'", "''") & "',N'" & Replace(txtMaKH.Text, "'", "''") & "',N'" & Replace(cobHTTT.Text, "'", "''") & "'," & Val(txtVat.EditValue) & "," & Replace(tienchuav, ",", ".") & "," & Replace(txtTienVat.EditValue, ",", ".") & "," & Replace(txtTongTien.EditValue, ",", ".") & "," & Month(dNgayHD.DateTime) & "," & Year(dNgayHD.DateTime) & ",N'" & manvdn & "',0,N'" & Replace(txtGhichu.Text, "'", "''") & "')"
             duLieu.ExeCuteNonquery(s)
             strcapnhatmoi = "Số HĐ: " & Replace(txtSoHD.Text, "'", "''") & "; Ngày HĐ: " & Replace(dNgayHD.Text, "'", "''") & "; Người mua: " & Replace(txtNguoiMua.Text, "'", "''") & "; Khách hàng: " & Replace(txtTenKH.Text, "'", "''") & "; HTTT: " & Replace(cobHTTT.Text, "'", "''") & "; Vat: " & Val(txtVat.EditValue) & "; Tiền chưa Vat: " & Replace(tienchuav, ",", ".") & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có Vat: " & Replace(txtTongTien.EditValue, ",", ".") & "; Tháng: " & Month(dNgayHD.DateTime) & "; Năm: " & Year(dNgayHD.DateTime) & "; Ghi chú: " & Replace(txtGhichu.Text, "'", "''") & " ["
             For i As Integer = 0 To GridView2.RowCount - 1
@@ -91,12 +91,12 @@ Partial Public Class frmHoaDonXuat
             strcapnhatcu = ""
             s = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & taikhoan & "',N'Lập mới hoá đơn xuất',N'" & strcapnhatcu & "',N'" & strcapnhatmoi & "')"
             duLieu.ExeCuteNonquery(s)
-            If trathangs = 1 Then CapNhatCongNo(txtMaKH.Text, dNgayHD.DateTime.Month, dNgayHD.DateTime.Year)
+            If congno = 1 Then CapNhatCongNo(txtMaKH.Text, dNgayHD.DateTime.Month, dNgayHD.DateTime.Year)
             frmFlash.Close()
             Application.DoEvents()
             ts = dNgayHD.DateTime.Month
             ns = dNgayHD.DateTime.Year
-            nos = trathangs
+            nos = congno
             tiennos = Math.Round(GridView2.Columns(5).SummaryItem.SummaryValue, 0)
             makhs = txtMaKH.Text
             ngays = dNgayHD.EditValue
@@ -123,12 +123,12 @@ Partial Public Class frmHoaDonXuat
             End If
 
             If ngays.Date.Month < 10 Then
-                ngaysuaphat = "0" & ngays.Date.Month
+                thangsua = "0" & ngays.Date.Month
             Else
-                ngaysuaphat = ngays.Date.Month
+                thangsua = ngays.Date.Month
             End If
 
-            Dim ngaysualai As String = ngaysuaphat & "/" & ngaysuangay & "/" & ngays.Date.Year
+            Dim ngaysualai As String = thangsua & "/" & ngaysuangay & "/" & ngays.Date.Year
             nhanflash = "Đang thực hiện..."
             frmFlash.Show()
             Application.DoEvents()
@@ -145,7 +145,7 @@ Partial Public Class frmHoaDonXuat
             If ts_trukhohd = 1 Then XoaXuatTam(Val(txtID.Text))
             XoaChiTiet(Val(txtID.Text))
             tienchuav = Math.Round(GridView2.Columns(5).SummaryItem.SummaryValue, 0)
-            s = "update tbl_hoadonxuat set sohd=N'" & Replace(txtSoHD.Text, "'", "''") & "', khhd=N'" & Replace(txtKHHD.Text, "'", "''") & "', ngayhd='" & namhd & "',tennguoimua=N'" & Replace(txtNguoiMua.Text, "'", "''") & "',makh=N'" & Replace(txtMaKH.Text, "'", "''") & "',httt=N'" & Replace(cobHTTT.Text, "'", "''") & "',vat=" & Val(txtVat.EditValue) & ",tienchuav=" & Replace(tienchuav, ",", ".") & ",tienv=" & Replace(txtTienVat.EditValue, ",", ".") & ",tiencov=" & Replace(txtTongTien.EditValue, ",", ".") & ", thang=" & Month(dNgayHD.DateTime) & ",nam=" & Year(dNgayHD.DateTime) & ", ghichu=N'" & Replace(txtGhichu.Text, "'", "''") & "' where id=" & Val(idsua)
+            s = "update tbl_hoadonxuat set sohd=N'" & Replace(txtSoHD.Text, "'", "''") & "', khhd=N'" & Replace(txtKHHD.Text, "'", "''") & "', ngayhd='" & ngayhd & "',tennguoimua=N'" & Replace(txtNguoiMua.Text, "'", "''") & "',makh=N'" & Replace(txtMaKH.Text, "'", "''") & "',httt=N'" & Replace(cobHTTT.Text, "'", "''") & "',vat=" & Val(txtVat.EditValue) & ",tienchuav=" & Replace(tienchuav, ",", ".") & ",tienv=" & Replace(txtTienVat.EditValue, ",", ".") & ",tiencov=" & Replace(txtTongTien.EditValue, ",", ".") & ", thang=" & Month(dNgayHD.DateTime) & ",nam=" & Year(dNgayHD.DateTime) & ", ghichu=N'" & Replace(txtGhichu.Text, "'", "''") & "' where id=" & Val(idsua)
             duLieu.ExeCuteNonquery(s)
             strcapnhatmoi = "Số HĐ: " & Replace(txtSoHD.Text, "'", "''") & "; Ngày HĐ: " & Replace(dNgayHD.Text, "'", "''") & "; Người mua: " & Replace(txtNguoiMua.Text, "'", "''") & "; Khách hàng: " & Replace(txtTenKH.Text, "'", "''") & "; HTTT: " & Replace(cobHTTT.Text, "'", "''") & "; Vat: " & Val(txtVat.EditValue) & "; Tiền chưa Vat: " & Replace(tienchuav, ",", ".") & "; Tiền vat: " & Replace(txtTienVat.EditValue, ",", ".") & "; Tiền có Vat: " & Replace(txtTongTien.EditValue, ",", ".") & "; Tháng: " & Month(dNgayHD.DateTime) & "; Năm: " & Year(dNgayHD.DateTime) & "; Ghi chú: " & Replace(txtGhichu.Text, "'", "''") & " ["
             For i As Integer = 0 To GridView2.RowCount - 1
@@ -183,12 +183,12 @@ Partial Public Class frmHoaDonXuat
                 s = "delete tbl_congnoban where psno=0 and psco=0 and dauky=0 and cuoiky=0"
                 duLieu.ExeCuteNonquery(s)
             End If
-            If trathangs = 1 Then CapNhatCongNo(txtMaKH.Text, dNgayHD.DateTime.Month, dNgayHD.DateTime.Year)
+            If congno = 1 Then CapNhatCongNo(txtMaKH.Text, dNgayHD.DateTime.Month, dNgayHD.DateTime.Year)
             frmFlash.Close()
             Application.DoEvents()
             ts = dNgayHD.DateTime.Month
             ns = dNgayHD.DateTime.Year
-            nos = trathangs
+            nos = congno
             tiennos = Math.Round(GridView2.Columns(5).SummaryItem.SummaryValue, 0)
             makhs = txtMaKH.Text
             ngays = dNgayHD.EditValue

@@ -18,7 +18,7 @@ Partial Public Class frmHoaDonXuat
             If (r.GetValue(2) = 0) Then 'Hang binh thuong
                 idtk = r.GetValue(0)
                 sl = r.GetValue(1)
-                sql = "update tbl_tonkhohd set xuattam=xuattam-" & Replace(sl, ",", ".") & " where id=" & CStr(idtk)
+                sql = "update tbl_tonkhohd set xuattam=xuattam-" & Replace(sl, ",", ".") & " where id=" & idtk
                 cls.ExeCuteNonquery(sql)
             End If
         End While
@@ -42,7 +42,7 @@ Partial Public Class frmHoaDonXuat
 
             id = Val(GridView2.GetRowCellValue(i, "ID"))
             Dim sl As Double = GridView2.GetRowCellValue(i, "SL")
-            sql = "update tbl_tonkhohd set choxuat=choxuat-" & Replace(sl, ",", ".") & " where id=" & CStr(id)
+            sql = "update tbl_tonkhohd set choxuat=choxuat-" & Replace(sl, ",", ".") & " where id=" & id
             cls.ExeCuteNonquery(sql)
 
 
@@ -64,7 +64,7 @@ Partial Public Class frmHoaDonXuat
             If (r.GetValue(2) = 0) Then 'Hang binh thuong
                 idtk = r.GetValue(0)
                 sl = r.GetValue(1)
-                sql = "update tbl_tonkhohd set xuattam=xuattam+" & Replace(sl, ",", ".") & ",choxuat=choxuat+" & Replace(sl, ",", ".") & " where id=" & CStr(idtk)
+                sql = "update tbl_tonkhohd set xuattam=xuattam+" & Replace(sl, ",", ".") & ",choxuat=choxuat+" & Replace(sl, ",", ".") & " where id=" & idtk
                 cls.ExeCuteNonquery(sql)
             End If
         End While
@@ -93,14 +93,14 @@ Partial Public Class frmHoaDonXuat
                     ' Replace turns a comma decimal separator into a dot so the amount reads as
                     ' one number in the SQL text. The returned quantity is valued at the row's
                     ' current giatoncuoi, not at the sale price.
-                    sql = "update tbl_tonkhohd set xuat=xuat-" & Replace(sl, ",", ".") & ", tienxuat=tienxuat-" & Replace(tt, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & Replace(sl, ",", ".") & ") where id=" & CStr(idt)
+                    sql = "update tbl_tonkhohd set xuat=xuat-" & Replace(sl, ",", ".") & ", tienxuat=tienxuat-" & Replace(tt, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & Replace(sl, ",", ".") & ") where id=" & idt
                     cls.ExeCuteNonquery(sql)
                 End If
             End If
         End While
         r.Close()
 
-        sql = "delete tbl_cthdxuat where id=" & CStr(id)
+        sql = "delete tbl_cthdxuat where id=" & id
         cls.ExeCuteNonquery(sql)
 
         If ts_trukhohd = 1 Then
@@ -120,7 +120,7 @@ Partial Public Class frmHoaDonXuat
         Dim cls As New ClsDuLieu
         ' Xet bo hay khong
         If xoabo = 1 Then
-            Dim swl As String = "delete tbl_hoadonxuat where id=" & CStr(id)
+            Dim swl As String = "delete tbl_hoadonxuat where id=" & id
             cls.ExeCuteNonquery(swl)
         Else
             Dim id1 As Integer
@@ -135,7 +135,7 @@ Partial Public Class frmHoaDonXuat
                 If ts_trukhohd = 1 Then
                     If (r.GetValue(4) = 0) Then 'Hang binh thuong
                         tt = tt + ((tt * r.GetValue(5)) / 100)
-                        sql = "update tbl_tonkhohd set xuat=xuat-" & Replace(sl, ",", ".") & ", tienxuat=tienxuat-" & Replace(tt, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & Replace(sl, ",", ".") & ") where id=" & CStr(id1)
+                        sql = "update tbl_tonkhohd set xuat=xuat-" & Replace(sl, ",", ".") & ", tienxuat=tienxuat-" & Replace(tt, ",", ".") & ",toncuoi=toncuoi+" & Replace(sl, ",", ".") & ", tientoncuoi=tientoncuoi+(giatoncuoi*" & Replace(sl, ",", ".") & ") where id=" & id1
                         cls.ExeCuteNonquery(sql)
                     End If
                 End If
@@ -261,7 +261,7 @@ Partial Public Class frmHoaDonXuat
                 TraSLChoXuat(Val(txtID.Text))
             End If
             Dim maspstr, dvts As String
-            Dim ids, idruts, kms As Integer
+            Dim ids, dvs, kms As Integer
             Dim dgs, sls, tts As Double
             ' The old values are captured here, before edit mode opens, so they describe the
             ' invoice as it was loaded. Apostrophes in the buyer name are doubled for use inside
@@ -274,9 +274,9 @@ Partial Public Class frmHoaDonXuat
                 sls = GridView2.GetRowCellValue(i, "SL")
                 tts = GridView2.GetRowCellValue(i, "Thành tiền")
                 ids = Val(GridView2.GetRowCellValue(i, "ID"))
-                idruts = Val(GridView2.GetRowCellValue(i, "DV"))
+                dvs = Val(GridView2.GetRowCellValue(i, "DV"))
                 kms = Val(GridView2.GetRowCellValue(i, "KM"))
-                strcapnhatcu += " -Mã MH: " & maspstr & "; SL: " & sls & "; ĐƠn giá: " & dgs & "; Thành tiền: " & tts & "; DV: " & idruts & "; KM: " & kms & "; ID: " & ids
+                strcapnhatcu += " -Mã MH: " & maspstr & "; SL: " & sls & "; ĐƠn giá: " & dgs & "; Thành tiền: " & tts & "; DV: " & dvs & "; KM: " & kms & "; ID: " & ids
 
             Next
             strcapnhatcu += "]"

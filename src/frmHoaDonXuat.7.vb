@@ -50,35 +50,35 @@ Partial Public Class frmHoaDonXuat
                 ' year. The item code has its quotes doubled so the literal stays intact.
                 Dim query As String = "select id,toncuoi+xuattam-choxuat,mamh,dongia,choxuat from tbl_tonkhohd where mamh=N'" + txtMaMH.Text.Replace("'", "''") + "' and thang=" + dNgayHD.DateTime.Month.ToString + " and nam=" + dNgayHD.DateTime.Year.ToString + " and id=" + idchon.ToString
                 Dim sq As String
-                Dim showform As SqlDataReader = da.ExeCuteReader(query)
-                If showform.Read = True Then
+                Dim dr As SqlDataReader = da.ExeCuteReader(query)
+                If dr.Read = True Then
                     ' idchon is reloaded from the matched row, and that id is the one reserved and
                     ' stored in column 8.
-                    idchon = showform.GetValue(0)
+                    idchon = dr.GetValue(0)
                     ' Example: toncuoi 10, xuattam 2, choxuat 5 gives 7 available, so a quantity
                     ' of 8 is short.
-                    If showform.GetValue(1) < sl Then
+                    If dr.GetValue(1) < sl Then
 
                         amtrukho = True
                         ' Only ts_amkho = 1 lets the user accept negative stock. Otherwise a
                         ' shortage stops the line.
                         If ts_amkho = 1 Then
-                            If MsgBox("Số lượng mặt hàng: " + txtTenMH.Text + "[" + txtMaMH.Text + "]" + " trong kho tháng " + dNgayHD.DateTime.Month.ToString + "/" + dNgayHD.DateTime.Year.ToString + " chỉ còn " & showform.GetValue(1) & vbCr & "Không đủ xuất với số lượng: " & sl & vbCr & "Bạn muốn xuất âm kho không?", vbYesNo) = vbYes Then
-                                showform.Close()
+                            If MsgBox("Số lượng mặt hàng: " + txtTenMH.Text + "[" + txtMaMH.Text + "]" + " trong kho tháng " + dNgayHD.DateTime.Month.ToString + "/" + dNgayHD.DateTime.Year.ToString + " chỉ còn " & dr.GetValue(1) & vbCr & "Không đủ xuất với số lượng: " & sl & vbCr & "Bạn muốn xuất âm kho không?", vbYesNo) = vbYes Then
+                                dr.Close()
                             Else
-                                showform.Close()
+                                dr.Close()
                                 Exit Sub
                             End If
 
                         Else
-                            MsgBox("Số lượng mặt hàng: " + txtTenMH.Text + "[" + txtMaMH.Text + "]" + " trong kho tháng " + dNgayHD.DateTime.Month.ToString + "/" + dNgayHD.DateTime.Year.ToString + " chỉ còn " & showform.GetValue(1) & vbCr & "Không đủ xuất với số lượng: " & sl & vbCr)
-                            showform.Close()
+                            MsgBox("Số lượng mặt hàng: " + txtTenMH.Text + "[" + txtMaMH.Text + "]" + " trong kho tháng " + dNgayHD.DateTime.Month.ToString + "/" + dNgayHD.DateTime.Year.ToString + " chỉ còn " & dr.GetValue(1) & vbCr & "Không đủ xuất với số lượng: " & sl & vbCr)
+                            dr.Close()
                             txtSL.Focus()
                             Exit Sub
                         End If
 
                     End If
-                    showform.Close()
+                    dr.Close()
                     ' With ts_tinhgiaxuat = 0 the entered price is taken as is, rounded to ts_sole
                     ' decimals. Otherwise the entered price is treated as VAT-inclusive: 110000 at
                     ' 10% VAT gives 100000.
@@ -127,18 +127,18 @@ Partial Public Class frmHoaDonXuat
                 Else
                     If ts_amkho = 1 Then
                         If MsgBox("Mặt hàng " + txtTenMH.Text + "[" + txtMaMH.Text + "]" + " không có tồn kho tại thời điểm tháng " + dNgayHD.DateTime.Month.ToString + "/" + dNgayHD.DateTime.Year.ToString + vbCr + "Bạn muốn xuất âm kho không?", vbYesNo) = vbYes Then
-                            showform.Close()
+                            dr.Close()
                             ' There is no stock row for this month. idchon takes Layid's result
                             ' for the item, month and year, and the reservation below updates that
                             ' id.
                             idchon = Layid(txtMaMH.Text, dNgayHD.DateTime.Month, dNgayHD.DateTime.Year)
                         Else
-                            showform.Close()
+                            dr.Close()
                             Exit Sub
                         End If
                     Else
                         MsgBox("Số lượng mặt hàng: " + txtTenMH.Text + "[" + txtMaMH.Text + "]" + " trong kho tháng " + dNgayHD.DateTime.Month.ToString + "/" + dNgayHD.DateTime.Year.ToString + " chỉ còn 0" & vbCr & "Không đủ xuất với số lượng: " & sl & vbCr)
-                        showform.Close()
+                        dr.Close()
                         Exit Sub
                     End If
 

@@ -61,11 +61,10 @@ Partial Public Class frmHoaDonXuat
                         ' new 9, 3+5=8 < 9, so stock is short.
                         If dr.GetValue(1) + sls < sln Then
                             capnhat = True
-                            ' Only when ts_amkho = 1 may the user choose to go below zero. Style 4
-                            ' shows Yes/No buttons, and 6 is the Yes result.
+                            ' Only when ts_amkho = 1 may the user choose to go below zero.
                             If ts_amkho = 1 Then
                                 If MsgBox("Số lượng mặt hàng: " & txtTenMH.Text & "[" & txtMaMH.Text & "]" & " trong kho tháng " & dNgayHD.DateTime.Month & "/" & dNgayHD.DateTime.Year & " chỉ còn " & dr.GetValue(1) + sls & Chr(13) &
-                                    "Không đủ xuất với số lượng: " & sln & Chr(13) & "Bạn muốn xuất âm kho không?", 4) = 6 Then
+                                    "Không đủ xuất với số lượng: " & sln & Chr(13) & "Bạn muốn xuất âm kho không?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                                     ' Every branch closes the reader before it returns or runs
                                     ' further commands.
                                     dr.Close()
@@ -186,7 +185,7 @@ Partial Public Class frmHoaDonXuat
                 Exit Sub
             End If
             Dim st As ClsDuLieu = New ClsDuLieu
-            If MsgBoxResult.Yes = MsgBox("Bạn muốn xóa mặt hàng này không", 4) Then
+            If MsgBoxResult.Yes = MsgBox("Bạn muốn xóa mặt hàng này không", MsgBoxStyle.YesNo) Then
                 If ts_trukhohd = 1 Then
                     If loaidvsua = loai.dvgoc Then
                         ' Mirroring the save path, only dvgoc lines with ts_trukhohd = 1 release

@@ -168,83 +168,82 @@ Partial Public Class frmHoaDonXuat
         nhanflash = "Đang nạp dữ liệu..."
         frmFlash.Show()
         Application.DoEvents()
-        Dim stht As String = ""
-        Dim sqlmode As String
-        Dim sqlngayd As String
-        Dim Dngayd As String
-        Dim idsp As Integer
-        Dim sqlngays As String
-        Dim sqlngayc As String
-        Dim thangs As String
-        Dim thangc As String
+        Dim dkxoa As String = ""
+        Dim ngayhomnay As String
+        Dim tungay As String
+        Dim denngay As String
+        Dim i As Integer
+        Dim ngay As String
+        Dim sql As String
+        Dim thang As String
         dim arr_str as String()
         Dim homNay As Date = Now
         ' Style 101 in the today query yields a two-digit month and day, so both are zero-padded
         ' here; without padding the string comparison never matches.
         If homNay.Day < 10 Then
-            sqlngayd = "0" & homNay.Day
+            ngay = "0" & homNay.Day
         Else
-            sqlngayd = homNay.Day
+            ngay = homNay.Day
         End If
         If homNay.Month < 10 Then
-            thangs = "0" & homNay.Month
+            thang = "0" & homNay.Month
         Else
-            thangs = homNay.Month
+            thang = homNay.Month
         End If
         ' Builds today as MM/dd/yyyy to equal CONVERT style 101, e.g. month 3 and day 5 give
         ' "03/05/" followed by the year.
-        arr_str = New String(4) {thangs, "/", sqlngayd, "/", homNay.Year}
-        sqlmode = String.Concat(arr_str)
+        arr_str = New String(4) {thang, "/", ngay, "/", homNay.Year}
+        ngayhomnay = String.Concat(arr_str)
 
         If dTuthang.DateTime.Day < 10 Then
-            sqlngays = "0" & dTuthang.DateTime.Day
+            ngay = "0" & dTuthang.DateTime.Day
         Else
-            sqlngays = dTuthang.DateTime.Day
+            ngay = dTuthang.DateTime.Day
         End If
         If dTuthang.DateTime.Month < 10 Then
-            thangs = "0" & dTuthang.DateTime.Month
+            thang = "0" & dTuthang.DateTime.Month
         Else
-            thangs = dTuthang.DateTime.Month
+            thang = dTuthang.DateTime.Month
         End If
-        arr_str = New String(4) {thangs, "/", sqlngays, "/", dTuthang.DateTime.Year}
-        sqlngayd = String.Concat(arr_str)
+        arr_str = New String(4) {thang, "/", ngay, "/", dTuthang.DateTime.Year}
+        tungay = String.Concat(arr_str)
         If dDenthang.DateTime.Day < 10 Then
-            sqlngayc = "0" & dDenthang.DateTime.Day
+            ngay = "0" & dDenthang.DateTime.Day
         Else
-            sqlngayc = dDenthang.DateTime.Day
+            ngay = dDenthang.DateTime.Day
         End If
         If dDenthang.DateTime.Month < 10 Then
-            thangc = "0" & dDenthang.DateTime.Month
+            thang = "0" & dDenthang.DateTime.Month
         Else
-            thangc = dDenthang.DateTime.Month
+            thang = dDenthang.DateTime.Month
         End If
-        arr_str = New String(4) {thangc, "/", sqlngayc, "/", dDenthang.DateTime.Year}
-        Dngayd = String.Concat(arr_str)
+        arr_str = New String(4) {thang, "/", ngay, "/", dDenthang.DateTime.Year}
+        denngay = String.Concat(arr_str)
         ' The cancelled box picks cancelled invoices (xoa=1); otherwise only active ones (xoa=0)
         ' are listed.
         If chkHuy.Checked = True Then
-            stht = " and hd.xoa=1"
+            dkxoa = " and hd.xoa=1"
         Else
-            stht = " and hd.xoa=0"
+            dkxoa = " and hd.xoa=0"
         End If
         ' The today filter takes precedence and ignores the two date boxes.
         If chkThang.Checked = True Then
             ' Comparing the converted text matches every invoice of the day whatever its time
             ' part.
-            arr_str = New String(4) {"SELECT hd.sohd AS [Số HĐ], hd.khhd AS KHHĐ, hd.ngayhd AS [Ngày HĐ], hd.vat as [Vat], hd.httt AS [Hình thức TT], hd.tennguoimua AS [Người mua], kh.tenkh AS [Đơn vị mua], hd.tienchuav AS [Tiền chưa vat], hd.tienv AS [Tiền vat],  hd.tiencov AS [Tổng tiền], hd.thang AS Tháng, hd.nam AS Năm, hd.makh as [Mã KH], hd.manv AS [Mã NV], hd.id AS [ID], hd.xoa as [Xoá], hd.ghichu as [Ghi chú] FROM dbo.tbl_hoadonxuat AS hd INNER JOIN dbo.tbl_khachhang AS kh ON hd.makh = kh.makh and CONVERT (VARCHAR(10), hd.ngayhd, 101)=N'", sqlmode, "' ", stht, " order by hd.id desc"}
-            sqlngayc = String.Concat(arr_str)
+            arr_str = New String(4) {"SELECT hd.sohd AS [Số HĐ], hd.khhd AS KHHĐ, hd.ngayhd AS [Ngày HĐ], hd.vat as [Vat], hd.httt AS [Hình thức TT], hd.tennguoimua AS [Người mua], kh.tenkh AS [Đơn vị mua], hd.tienchuav AS [Tiền chưa vat], hd.tienv AS [Tiền vat],  hd.tiencov AS [Tổng tiền], hd.thang AS Tháng, hd.nam AS Năm, hd.makh as [Mã KH], hd.manv AS [Mã NV], hd.id AS [ID], hd.xoa as [Xoá], hd.ghichu as [Ghi chú] FROM dbo.tbl_hoadonxuat AS hd INNER JOIN dbo.tbl_khachhang AS kh ON hd.makh = kh.makh and CONVERT (VARCHAR(10), hd.ngayhd, 101)=N'", ngayhomnay, "' ", dkxoa, " order by hd.id desc"}
+            sql = String.Concat(arr_str)
         ElseIf dTuthang.Text = "" Or dDenthang.Text = "" Then
-            sqlngayc = "SELECT hd.sohd AS [Số HĐ], hd.khhd AS KHHĐ, hd.ngayhd AS [Ngày HĐ], hd.vat as [Vat], hd.httt AS [Hình thức TT], hd.tennguoimua AS [Người mua], kh.tenkh AS [Đơn vị mua], hd.tienchuav AS [Tiền chưa vat], hd.tienv AS [Tiền vat],  hd.tiencov AS [Tổng tiền], hd.thang AS Tháng, hd.nam AS Năm, hd.makh as [Mã KH], hd.manv AS [Mã NV], hd.id AS [ID], hd.xoa as [Xoá], hd.ghichu as [Ghi chú] FROM dbo.tbl_hoadonxuat AS hd INNER JOIN dbo.tbl_khachhang AS kh ON hd.makh = kh.makh " & _
-                stht & " order by hd.id desc"
+            sql = "SELECT hd.sohd AS [Số HĐ], hd.khhd AS KHHĐ, hd.ngayhd AS [Ngày HĐ], hd.vat as [Vat], hd.httt AS [Hình thức TT], hd.tennguoimua AS [Người mua], kh.tenkh AS [Đơn vị mua], hd.tienchuav AS [Tiền chưa vat], hd.tienv AS [Tiền vat],  hd.tiencov AS [Tổng tiền], hd.thang AS Tháng, hd.nam AS Năm, hd.makh as [Mã KH], hd.manv AS [Mã NV], hd.id AS [ID], hd.xoa as [Xoá], hd.ghichu as [Ghi chú] FROM dbo.tbl_hoadonxuat AS hd INNER JOIN dbo.tbl_khachhang AS kh ON hd.makh = kh.makh " & _
+                dkxoa & " order by hd.id desc"
         Else
             ' The range runs from midnight of the start day to the last second of the end day,
             ' with both dates written month first.
-            arr_str = New String(6) {"SELECT hd.sohd AS [Số HĐ], hd.khhd AS KHHĐ, hd.ngayhd AS [Ngày HĐ], hd.vat as [Vat], hd.httt AS [Hình thức TT], hd.tennguoimua AS [Người mua], kh.tenkh AS [Đơn vị mua], hd.tienchuav AS [Tiền chưa vat], hd.tienv AS [Tiền vat],  hd.tiencov AS [Tổng tiền], hd.thang AS Tháng, hd.nam AS Năm, hd.makh as [Mã KH], hd.manv AS [Mã NV], hd.id AS [ID], hd.xoa as [Xoá], hd.ghichu as [Ghi chú] FROM dbo.tbl_hoadonxuat AS hd INNER JOIN dbo.tbl_khachhang AS kh ON hd.makh = kh.makh and hd.ngayhd BETWEEN '", sqlngayd, " 00:00:00 AM' and '", Dngayd, " 23:59:59 PM' ", stht, " order by hd.id desc"}
-            sqlngayc = String.Concat(arr_str)
+            arr_str = New String(6) {"SELECT hd.sohd AS [Số HĐ], hd.khhd AS KHHĐ, hd.ngayhd AS [Ngày HĐ], hd.vat as [Vat], hd.httt AS [Hình thức TT], hd.tennguoimua AS [Người mua], kh.tenkh AS [Đơn vị mua], hd.tienchuav AS [Tiền chưa vat], hd.tienv AS [Tiền vat],  hd.tiencov AS [Tổng tiền], hd.thang AS Tháng, hd.nam AS Năm, hd.makh as [Mã KH], hd.manv AS [Mã NV], hd.id AS [ID], hd.xoa as [Xoá], hd.ghichu as [Ghi chú] FROM dbo.tbl_hoadonxuat AS hd INNER JOIN dbo.tbl_khachhang AS kh ON hd.makh = kh.makh and hd.ngayhd BETWEEN '", tungay, " 00:00:00 AM' and '", denngay, " 23:59:59 PM' ", dkxoa, " order by hd.id desc"}
+            sql = String.Concat(arr_str)
         End If
         ' LoadCTP later refills dt_adapter, dt_table and dt_view, so after this method they hold
         ' the line items, not the invoice list.
-        dt_adapter = New SqlDataAdapter(sqlngayc, connectstring)
+        dt_adapter = New SqlDataAdapter(sql, connectstring)
         dt_table = New DataTable("tbl_hoadonxuat")
         dt_adapter.Fill(dt_table)
         dt_view = New DataView(dt_table)
@@ -263,8 +262,8 @@ Partial Public Class frmHoaDonXuat
         GridView1.Columns(16).Visible = False
         ' Only columns 0 to 14 get the Contains filter; Xoá and Ghi chú keep the default
         ' condition.
-        For idsp = 0 To 14
-            GridView1.Columns(idsp).OptionsFilter.AutoFilterCondition = AutoFilterCondition.Contains
+        For i = 0 To 14
+            GridView1.Columns(i).OptionsFilter.AutoFilterCondition = AutoFilterCondition.Contains
         Next
         'định dạng ngày,số
         GridView1.Columns(2).DisplayFormat.FormatString = "dd/MM/yyyy"
@@ -386,7 +385,7 @@ Partial Public Class frmHoaDonXuat
         GridView2.Columns(7).Width = 50
         GridView2.Columns(8).Width = 50
         'Xuống dòng trong lưới
-        Dim RepositoryItemMemoEdit1 As New RepositoryItemMemoEdit
+        Dim memoEdit As New RepositoryItemMemoEdit
         GridView2.Columns(1).ColumnEdit = RepositoryItemMemoEdit2
     End Sub
     ''' <summary>
@@ -398,8 +397,8 @@ Partial Public Class frmHoaDonXuat
         End If
     End Sub
     Private Sub frmHoadonXuat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' Key code 27 is Escape; a pending edit is cancelled before the form closes.
-        If e.KeyCode = 27 Then
+        ' A pending edit is cancelled before the form closes.
+        If e.KeyCode = Keys.Escape Then
             If cmdBoQua.Enabled = True Then
                 cmdBoQua_Click(sender, e)
             End If
