@@ -111,7 +111,7 @@ Public Class frmNoNhaCungCapDauKy
         End If
     End Sub
 
-    Private Sub frmNhapCongNoMuaDauKy_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmNoNhaCungCapDauKy_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -149,7 +149,7 @@ Public Class frmNoNhaCungCapDauKy
         dThang.Text = thangnay
     End Sub
 
-    Private Sub frmInHoaDon_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNoNhaCungCapDauKy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont()
         LoadThang()
         LoadTonDauKy(CShort(Val(Strings.Left(dThang.Text, 2))), CInt(Val(Strings.Right(dThang.Text, 4))))
@@ -260,11 +260,11 @@ Public Class frmNoNhaCungCapDauKy
     ''' 0. mancc is read with GetString, so that column must be a string.
     ''' </summary>
     Public Function LayCNCu(ByVal thang As Integer, ByVal nam As Integer) As String
-        Dim ngay As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         Dim strcn As String = "Tháng: " & thang & "/" & nam & " ["
         Dim sql3 As String
         sql3 = "select mancc, dauky from tbl_congnomua where thang=" & thang & " and nam=" & nam
-        Dim reader3 As SqlDataReader = ngay.ExeCuteReader(sql3)
+        Dim reader3 As SqlDataReader = dl.ExeCuteReader(sql3)
         While reader3.Read
             strcn = strcn & "Mã NCC: " & reader3.GetString(0) & "; Đầu kỳ: " & reader3.GetValue(1)
         End While
@@ -324,7 +324,7 @@ Public Class frmNoNhaCungCapDauKy
 
         Dim sql As String
         Dim reader As SqlDataReader
-        Dim ngay As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         ' The old state is read before the reset so the log entry can show what was there before
         ' this save.
         strcapnhatcu = LayCNCu(CInt(Val(Strings.Left(dThang.Text, 2))), CInt(Val(Strings.Right(dThang.Text, 4))))
@@ -338,13 +338,13 @@ Public Class frmNoNhaCungCapDauKy
         ' can add the grid amounts back without counting them twice.
         sql = "update tbl_congnomua set cuoiky=cuoiky-dauky,dauky=0 where thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
 
-        ngay.ExeCuteNonquery(sql)
+        dl.ExeCuteNonquery(sql)
 
         ' This delete has no month filter. It removes every row in tbl_congnomua where all four
         ' amounts are zero, in any month. It must run after the reset above so that suppliers with
         ' no other activity this month disappear.
         sql = "delete tbl_congnomua where dauky=0 and psno=0 and psco=0 and cuoiky=0"
-        ngay.ExeCuteNonquery(sql)
+        dl.ExeCuteNonquery(sql)
 
         ' Rows are read from the bound view rather than the grid, so rows hidden by the grid's
         ' filter are saved as well.
@@ -354,7 +354,7 @@ Public Class frmNoNhaCungCapDauKy
             strcapnhatmoi = strcapnhatmoi & " Mã KH: " & mancc & "; Đầu kỳ: " & dauky
 
             sql = "select stt from tbl_congnomua where mancc=N'" & Replace(mancc, "'", "''") & "' and thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
-            reader = ngay.ExeCuteReader(sql)
+            reader = dl.ExeCuteReader(sql)
             If reader.Read Then
                 ' Adds to dauky instead of setting it. After the reset the stored value is 0, so
                 ' one grid row simply sets it. If the same supplier appears twice in the grid, the
@@ -362,19 +362,19 @@ Public Class frmNoNhaCungCapDauKy
                 ' 800.
                 sql = "update tbl_congnomua set dauky=dauky+" & Replace(dauky, ",", ".") & ",cuoiky=cuoiky+" & Replace(dauky, ",", ".") & " where stt=" & reader.GetValue(0)
                 reader.Close()
-                ngay.ExeCuteNonquery(sql)
+                dl.ExeCuteNonquery(sql)
             Else
                 reader.Close()
-                stt = ngay.MaxStt("tbl_congnomua")
+                stt = dl.MaxStt("tbl_congnomua")
                 ' The values are positional: month, year, supplier code, opening, 0, 0, closing
                 ' equal to opening, stt. Their order must match the table's column order.
                 sql = "insert into tbl_congnomua values(" & Val(Strings.Left(dThang.Text, 2)) & "," & Val(Strings.Right(dThang.Text, 4)) & ",'" & Replace(mancc, "'", "''") & "'," & Replace(dauky, ",", ".") & ",0,0," & Replace(dauky, ",", ".") & "," & stt & ")"
-                ngay.ExeCuteNonquery(sql)
+                dl.ExeCuteNonquery(sql)
             End If
         Next
         strcapnhatmoi = strcapnhatmoi & "]"
         sql = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật công nợ mua hàng',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
-        ngay.ExeCuteNonquery(sql)
+        dl.ExeCuteNonquery(sql)
         strcapnhatcu = strcapnhatmoi
 
         LoadTonDauKy(CShort(Val(Strings.Left(dThang.Text, 2))), CInt(Val(Strings.Right(dThang.Text, 4))))
@@ -399,7 +399,7 @@ Public Class frmNoNhaCungCapDauKy
 
         Dim sql As String
         Dim reader As SqlDataReader
-        Dim ngay As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         strcapnhatcu = LayCNCu(CInt(Val(Strings.Left(dThang.Text, 2))), CInt(Val(Strings.Right(dThang.Text, 4))))
         strcapnhatmoi = "Tháng: " & dThang.Text & " ["
 
@@ -411,10 +411,10 @@ Public Class frmNoNhaCungCapDauKy
         ' as there.
         sql = "update tbl_congnomua set cuoiky=cuoiky-dauky,dauky=0 where thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
 
-        ngay.ExeCuteNonquery(sql)
+        dl.ExeCuteNonquery(sql)
 
         sql = "delete tbl_congnomua where dauky=0 and psno=0 and psco=0 and cuoiky=0"
-        ngay.ExeCuteNonquery(sql)
+        dl.ExeCuteNonquery(sql)
 
 
         For i = 0 To dt_view.Count - 1
@@ -423,23 +423,23 @@ Public Class frmNoNhaCungCapDauKy
             strcapnhatmoi = strcapnhatmoi & " Mã KH: " & mancc & "; Đầu kỳ: " & dauky
 
             sql = "select stt from tbl_congnomua where mancc=N'" & Replace(mancc, "'", "''") & "' and thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
-            reader = ngay.ExeCuteReader(sql)
+            reader = dl.ExeCuteReader(sql)
             If reader.Read Then
                 ' Double is turned into a string in the current culture. Replacing the comma keeps
                 ' the SQL literal numeric, for example "1234,5" becomes "1234.5".
                 sql = "update tbl_congnomua set dauky=dauky+" & Replace(dauky, ",", ".") & ",cuoiky=cuoiky+" & Replace(dauky, ",", ".") & " where stt=" & reader.GetValue(0)
                 reader.Close()
-                ngay.ExeCuteNonquery(sql)
+                dl.ExeCuteNonquery(sql)
             Else
                 reader.Close()
-                stt = ngay.MaxStt("tbl_congnomua")
+                stt = dl.MaxStt("tbl_congnomua")
                 sql = "insert into tbl_congnomua values(" & Val(Strings.Left(dThang.Text, 2)) & "," & Val(Strings.Right(dThang.Text, 4)) & ",'" & Replace(mancc, "'", "''") & "'," & Replace(dauky, ",", ".") & ",0,0," & Replace(dauky, ",", ".") & "," & stt & ")"
-                ngay.ExeCuteNonquery(sql)
+                dl.ExeCuteNonquery(sql)
             End If
         Next
         strcapnhatmoi = strcapnhatmoi & "]"
         sql = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật công nợ mua hàng',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
-        ngay.ExeCuteNonquery(sql)
+        dl.ExeCuteNonquery(sql)
         strcapnhatcu = strcapnhatmoi
 
         LoadTonDauKy(CShort(Val(Strings.Left(dThang.Text, 2))), CInt(Val(Strings.Right(dThang.Text, 4))))
@@ -470,21 +470,21 @@ Public Class frmNoNhaCungCapDauKy
         End If
         If MsgBoxResult.Yes = MsgBox("Bạn có muốn xóa công nợ mua đầu tháng " & dThang.Text & " không?", MsgBoxStyle.YesNo, Nothing) Then
             Dim sql As String
-            Dim ngay As New ClsDuLieu
+            Dim dl As New ClsDuLieu
             strcapnhatcu = LayCNCu(CInt(Val(Strings.Left(dThang.Text, 2))), CInt(Val(Strings.Right(dThang.Text, 4))))
             strcapnhatmoi = ""
 
             sql = "update tbl_congnomua set cuoiky=cuoiky-dauky,dauky=0 where thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
-            ngay.ExeCuteNonquery(sql)
+            dl.ExeCuteNonquery(sql)
 
             sql = "delete tbl_congnomua where dauky=0 and psno=0 and psco=0 and cuoiky=0"
-            ngay.ExeCuteNonquery(sql)
+            dl.ExeCuteNonquery(sql)
 
             LoadTonDauKy(CShort(Val(Strings.Left(dThang.Text, 2))), CInt(Val(Strings.Right(dThang.Text, 4))))
             ' The log is written with an empty new state, recording that the month's opening
             ' balances were removed.
             sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'Xoá công nợ mua đầu kỳ',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
-            ngay.ExeCuteNonquery(sql)
+            dl.ExeCuteNonquery(sql)
             MsgBox("Xóa thành công")
 
             ' After a delete, entry is locked until the month is viewed again, which re-enables
