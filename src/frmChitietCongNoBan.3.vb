@@ -141,12 +141,11 @@ Partial Public Class frmChitietCongNoBan
         Me.GridView4.Columns(8).Width = 50
         Me.GridView4.Columns(9).Width = 50
 
-        Dim costdesign0 As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         ' The item name column uses a memo editor so long names can run over several lines.
         Me.GridView4.Columns(1).ColumnEdit = RepositoryItemMemoEdit3
     End Sub
 
-    Private Sub frmPhieuXuat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmChitietCongNoBan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
@@ -154,7 +153,7 @@ Partial Public Class frmChitietCongNoBan
     ''' Data loads first because the tab choices below depend on tienpsno and on GridView1 having
     ''' rows.
     ''' </summary>
-    Private Sub frmPhieuXuat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmChitietCongNoBan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont()
         LoadTTKH()
         LoadPhieu()

@@ -66,7 +66,6 @@ Partial Public Class frmChitietCongNoBan
         GridView5.Columns(6).Width = 100
         GridView5.Columns(7).Width = 200
         GridView5.Columns(8).Width = 200
-        Dim dr As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         GridView5.Columns(3).ColumnEdit = RepositoryItemMemoEdit1
         GridView5.Columns(4).ColumnEdit = RepositoryItemMemoEdit1
         GridView5.Columns(6).ColumnEdit = RepositoryItemMemoEdit1
@@ -139,7 +138,6 @@ Partial Public Class frmChitietCongNoBan
     End Sub
 
     Private Sub LoadPhieuXuat()
-        Dim xl As New ClsDuLieu
         'Bật nạp dữ liệu trong khi load form
         nhanflash = "Đang nạp dữ liệu..."
         frmFlash.Show()
@@ -289,7 +287,7 @@ Partial Public Class frmChitietCongNoBan
             Application.DoEvents()
             Dim rpt As New rpPhieuThuThuong
             Dim xl As New ClsDuLieu
-            Dim ngay1 As Date, ngay2 As String, thang1 As Date, thang2 As String
+            Dim ngay1 As Date, ngay2 As String, thang2 As String
             ngay1 = Now()
             ' Day and month are zero-padded to two digits, e.g. day 5 prints as "05".
             If ngay1.Day < 10 Then
@@ -297,11 +295,10 @@ Partial Public Class frmChitietCongNoBan
             Else
                 ngay2 = ngay1.Day
             End If
-            thang1 = ngay1
-            If thang1.Month < 10 Then
-                thang2 = "0" & thang1.Month
+            If ngay1.Month < 10 Then
+                thang2 = "0" & ngay1.Month
             Else
-                thang2 = thang1.Month
+                thang2 = ngay1.Month
             End If
 
             rpt.lblTuaDe.Text = "PHIẾU THU"
