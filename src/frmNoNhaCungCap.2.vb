@@ -10,10 +10,9 @@ Partial Public Class frmNoNhaCungCap
     Private Sub LoadDanhSach()
         Dim cn As New ClsDuLieu
         Dim lsql, sql, tungay, denngay, sqlsdv, giatri As String
-        Dim chiphivc, chie, chic, doanhthutong As Double
-        Dim ddday, mm As String
-        Dim mythe As Integer
-        Dim bien As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+        Dim psno, tratruoc, notruoc, psco As Double
+        Dim thang, ngay As String
+        Dim quy As Integer
         lsql = ""
         sql = ""
         giatri = ""
@@ -25,42 +24,42 @@ Partial Public Class frmNoNhaCungCap
         Dim dem As Integer
         Dim dt As DataTable
         Dim dv As DataView
-        Dim start As String
+        Dim kieusort As String
         Dim count As Integer
         If dTungay.DateTime.Day < 10 Then
-            mm = "0" & dTungay.DateTime.Day
+            ngay = "0" & dTungay.DateTime.Day
         Else
-            mm = dTungay.DateTime.Day
+            ngay = dTungay.DateTime.Day
         End If
         If dTungay.DateTime.Month < 10 Then
-            ddday = "0" & dTungay.DateTime.Month
+            thang = "0" & dTungay.DateTime.Month
         Else
-            ddday = dTungay.DateTime.Month
+            thang = dTungay.DateTime.Month
         End If
-        ' The variable names are crossed: ddday holds the month and mm holds the day. The result
-        ' is month/day/year, so day 5 of month 3 gives "03/05/" followed by the year. The zero
-        ' padding matters because the string comparisons against CONVERT style 101 depend on it.
-        tungay = ddday & "/" & mm & "/" & dTungay.DateTime.Year
+        ' The result is month/day/year, so day 5 of month 3 gives "03/05/" followed by the year.
+        ' The zero padding matters because the string comparisons against CONVERT style 101 depend
+        ' on it.
+        tungay = thang & "/" & ngay & "/" & dTungay.DateTime.Year
         If dDenngay.DateTime.Day < 10 Then
-            mm = "0" & dDenngay.DateTime.Day
+            ngay = "0" & dDenngay.DateTime.Day
         Else
-            mm = dDenngay.DateTime.Day
+            ngay = dDenngay.DateTime.Day
         End If
         If dDenngay.DateTime.Month < 10 Then
-            ddday = "0" & dDenngay.DateTime.Month
+            thang = "0" & dDenngay.DateTime.Month
         Else
-            ddday = dDenngay.DateTime.Month
+            thang = dDenngay.DateTime.Month
         End If
-        denngay = ddday & "/" & mm & "/" & dDenngay.DateTime.Year
-        ' start is appended after ORDER BY. An empty value leaves SQL Server's default ascending
-        ' order.
+        denngay = thang & "/" & ngay & "/" & dDenngay.DateTime.Year
+        ' kieusort is appended after ORDER BY. An empty value leaves SQL Server's default
+        ' ascending order.
         Select Case ts_kieusort
             Case "Tăng dần"
-                start = "ASC"
+                kieusort = "ASC"
             Case "Giảm dần"
-                start = "DESC"
+                kieusort = "DESC"
             Case Else
-                start = ""
+                kieusort = ""
         End Select
         Select Case cobLoai.Text
             Case "Ngày"
@@ -90,11 +89,8 @@ Partial Public Class frmNoNhaCungCap
                             "CAST(0 AS FLOAT) AS [Phát sinh có], CAST(0 AS FLOAT) AS [Cuối kỳ] FROM dbo.tbl_congnomua AS cn INNER JOIN dbo.tbl_nhacungcap AS kh ON cn.mancc = kh.mancc " & _
                             "INNER JOIN dbo.tbl_ctcnmua AS ct ON cn.stt = ct.stt WHERE (ct.ngayps BETWEEN N'" + tungay + " 00:00:00 AM' AND " & _
                             "N'" + denngay + " 23:59:59 PM') GROUP BY kh.mancc, kh.tenncc, kh.diachi, " & _
-                            "kh.dienthoai ORDER BY [Tên nhà cung cấp] " & start
+                            "kh.dienthoai ORDER BY [Tên nhà cung cấp] " & kieusort
                     '
-                    dt = New DataTable
-                    dv = New DataView
-                    ds = New SqlDataAdapter
                     ds = New SqlDataAdapter(lsql, connectstring)
                     dt = New DataTable("tbl_congnoban")
                     ds.Fill(dt)
@@ -149,25 +145,25 @@ Partial Public Class frmNoNhaCungCap
                         reader = cmd.ExecuteReader
                         If reader.Read = True Then
                             If reader.IsDBNull(0) = False Then
-                                chic = reader.GetValue(0)
+                                notruoc = reader.GetValue(0)
                             Else
-                                chic = 0
+                                notruoc = 0
                             End If
                         Else
-                            chic = 0
+                            notruoc = 0
                         End If
                         reader.Close()
                         cmd.Dispose()
                         ' Credit purchases come from two tables that name the amount differently
-                        ' (tiencovat and tiencov). Both are added into chic, and only rows paid as
-                        ' N'Công nợ' count.
+                        ' (tiencovat and tiencov). Both are added into notruoc, and only rows paid
+                        ' as N'Công nợ' count.
                         sql = "SELECT SUM(tiencov) AS Expr1 FROM dbo.tbl_hoadonnhap WHERE (CONVERT(VARCHAR(10), ngayhd, 101) < N'" & tungay & "') AND (thang = " & dTungay.DateTime.Date.Month & ") AND (nam = " & dTungay.DateTime.Date.Year & ") AND (mancc = @mancc) AND (httt = N'Công nợ')"
                         cmd = New SqlCommand(sql, cn2)
                         cmd.Parameters.AddWithValue("@mancc", GridView1.GetRowCellValue(dem, "Mã NCC"))
                         reader = cmd.ExecuteReader
                         If reader.Read = True Then
                             If reader.IsDBNull(0) = False Then
-                                chic = chic + reader.GetValue(0)
+                                notruoc = notruoc + reader.GetValue(0)
                             End If
                         End If
                         reader.Close()
@@ -179,12 +175,12 @@ Partial Public Class frmNoNhaCungCap
                         reader = cmd.ExecuteReader
                         If reader.Read = True Then
                             If reader.IsDBNull(0) = False Then
-                                chie = reader.GetValue(0)
+                                tratruoc = reader.GetValue(0)
                             Else
-                                chie = 0
+                                tratruoc = 0
                             End If
                         Else
-                            chie = 0
+                            tratruoc = 0
                         End If
                         reader.Close()
                         cmd.Dispose()
@@ -195,12 +191,12 @@ Partial Public Class frmNoNhaCungCap
                         reader = cmd.ExecuteReader
                         If reader.Read = True Then
                             If reader.IsDBNull(0) = False Then
-                                chiphivc = reader.GetValue(0)
+                                psno = reader.GetValue(0)
                             Else
-                                chiphivc = 0
+                                psno = 0
                             End If
                         Else
-                            chiphivc = 0
+                            psno = 0
                         End If
                         reader.Close()
                         cmd.Dispose()
@@ -210,7 +206,7 @@ Partial Public Class frmNoNhaCungCap
                         reader = cmd.ExecuteReader
                         If reader.Read = True Then
                             If reader.IsDBNull(0) = False Then
-                                chiphivc = chiphivc + reader.GetValue(0)
+                                psno = psno + reader.GetValue(0)
                             End If
                         End If
                         reader.Close()
@@ -222,12 +218,12 @@ Partial Public Class frmNoNhaCungCap
                         reader = cmd.ExecuteReader
                         If reader.Read = True Then
                             If reader.IsDBNull(0) = False Then
-                                doanhthutong = reader.GetValue(0)
+                                psco = reader.GetValue(0)
                             Else
-                                doanhthutong = 0
+                                psco = 0
                             End If
                         Else
-                            doanhthutong = 0
+                            psco = 0
                         End If
                         reader.Close()
                         cmd.Dispose()
@@ -236,13 +232,13 @@ Partial Public Class frmNoNhaCungCap
                         ' payments in that month before it. For example, 1,000,000 + 300,000 -
                         ' 200,000 = 1,100,000. With 500,000 of new credit and 400,000 paid in the
                         ' range, the closing balance is 1,100,000 + 500,000 - 400,000 = 1,200,000.
-                        dauky = dauky + chic - chie
+                        dauky = dauky + notruoc - tratruoc
                         ' Column 4 is the opening, 5 is new credit purchases, 6 is payments and 7
                         ' is the closing balance.
                         GridView1.SetRowCellValue(dem, GridView1.Columns(4), dauky)
-                        GridView1.SetRowCellValue(dem, GridView1.Columns(5), chiphivc)
-                        GridView1.SetRowCellValue(dem, GridView1.Columns(6), doanhthutong)
-                        GridView1.SetRowCellValue(dem, GridView1.Columns(7), dauky + chiphivc - doanhthutong)
+                        GridView1.SetRowCellValue(dem, GridView1.Columns(5), psno)
+                        GridView1.SetRowCellValue(dem, GridView1.Columns(6), psco)
+                        GridView1.SetRowCellValue(dem, GridView1.Columns(7), dauky + psno - psco)
 
                         ' This commits the cell edits made through SetRowCellValue for this row.
                         GridView1.UpdateCurrentRow()
@@ -266,7 +262,7 @@ Partial Public Class frmNoNhaCungCap
                        "kh.dienthoai AS [Điện thoại], SUM(cn.dauky) AS [Đầu kỳ], SUM(cn.psno) AS [Phát sinh nợ], " & _
                        "SUM(cn.psco) AS [Phát sinh có], SUM(cn.cuoiky) AS [Cuối kỳ] FROM dbo.tbl_CongNoMua AS cn INNER JOIN dbo.tbl_nhacungcap AS kh ON cn.mancc = kh.mancc " & _
                        "WHERE cn.thang = " & Val(cobThang.Text) & " And cn.nam = " & Val(cobNam.Text) & " GROUP BY kh.mancc, kh.tenncc, kh.diachi, " & _
-                       "kh.dienthoai ORDER BY [Tên nhà cung cấp] " & start
+                       "kh.dienthoai ORDER BY [Tên nhà cung cấp] " & kieusort
                     sql = "select dauky from tbl_congnomua where thang= " & Val(Strings.Left(dTungay.Text, 2)) & " And nam = " & Val(Microsoft.VisualBasic.Right(dTungay.Text, 4)) & " and mancc="
                     sqlsdv = ""
                     chuoigiaidoan = "Tháng " + cobThang.Text + "/" + cobNam.Text
@@ -283,14 +279,14 @@ Partial Public Class frmNoNhaCungCap
                 Else
                     ' Only quarter values 1 to 4 set lsql. The opening is read from the first
                     ' month of the quarter: 1, 4, 7 or 10.
-                    mythe = Val(cobQuy.Text)
-                    Select Case mythe
+                    quy = Val(cobQuy.Text)
+                    Select Case quy
                         Case 1
                             lsql = "SELECT kh.mancc AS [Mã NCC], kh.tenncc AS [Tên nhà cung cấp], kh.diachi AS [Địa chỉ], " & _
                                     "kh.dienthoai AS [Điện thoại], SUM(cn.dauky) AS [Đầu kỳ], SUM(cn.psno) AS [Phát sinh nợ], " & _
                                     "SUM(cn.psco) AS [Phát sinh có], SUM(cn.cuoiky) AS [Cuối kỳ] FROM dbo.tbl_CongNomua AS cn INNER JOIN dbo.tbl_nhacungcap AS kh ON cn.mancc = kh.mancc " & _
                                     "WHERE cn.thang >=1 and cn.thang<=3 And cn.nam = " & Val(cobNam.Text) & " GROUP BY kh.mancc, kh.tenncc, kh.diachi, " & _
-                                    "kh.dienthoai order by CONVERT(int, kh.mancc) " + start
+                                    "kh.dienthoai order by CONVERT(int, kh.mancc) " + kieusort
                             sql = "select dauky from tbl_congnomua where thang= 1 And nam = " & Val(cobNam.Text) & " and mancc="
                             sqlsdv = ""
                             chuoigiaidoan = "Quí 1 năm " + cobNam.Text
@@ -299,7 +295,7 @@ Partial Public Class frmNoNhaCungCap
                                    "kh.dienthoai AS [Điện thoại], SUM(cn.dauky) AS [Đầu kỳ], SUM(cn.psno) AS [Phát sinh nợ], " & _
                                    "SUM(cn.psco) AS [Phát sinh có], SUM(cn.cuoiky) AS [Cuối kỳ] FROM dbo.tbl_CongNomua AS cn INNER JOIN dbo.tbl_nhacungcap AS kh ON cn.mancc = kh.mancc " & _
                                    "WHERE cn.thang >=4 and cn.thang<=6 And cn.nam = " & Val(cobNam.Text) & " GROUP BY kh.mancc, kh.tenncc, kh.diachi, " & _
-                                   "kh.dienthoai order by CONVERT(int, kh.mancc) " + start
+                                   "kh.dienthoai order by CONVERT(int, kh.mancc) " + kieusort
                             sql = "select dauky from tbl_congnomua where thang= 4" & " And nam = " & Val(cobNam.Text) & " and mancc="
                             sqlsdv = ""
                             chuoigiaidoan = "Quí 2 năm " + cobNam.Text
@@ -308,7 +304,7 @@ Partial Public Class frmNoNhaCungCap
                                     "kh.dienthoai AS [Điện thoại], SUM(cn.dauky) AS [Đầu kỳ], SUM(cn.psno) AS [Phát sinh nợ], " & _
                                     "SUM(cn.psco) AS [Phát sinh có], SUM(cn.cuoiky) AS [Cuối kỳ] FROM dbo.tbl_CongNomua AS cn INNER JOIN dbo.tbl_nhacungcap AS kh ON cn.mancc = kh.mancc " & _
                                     "WHERE cn.thang >=7 and cn.thang<=9 And cn.nam = " & Val(cobNam.Text) & " GROUP BY kh.mancc, kh.tenncc, kh.diachi, " & _
-                                    "kh.dienthoai order by CONVERT(int, kh.mancc) " + start
+                                    "kh.dienthoai order by CONVERT(int, kh.mancc) " + kieusort
                             sql = "select dauky from tbl_congnomua where thang= 7" & " And nam = " & Val(cobNam.Text) & " and mancc="
                             sqlsdv = ""
                             chuoigiaidoan = "Quí 3 năm " + cobNam.Text
@@ -317,7 +313,7 @@ Partial Public Class frmNoNhaCungCap
                                     "kh.dienthoai AS [Điện thoại], SUM(cn.dauky) AS [Đầu kỳ], SUM(cn.psno) AS [Phát sinh nợ], " & _
                                     "SUM(cn.psco) AS [Phát sinh có], SUM(cn.cuoiky) AS [Cuối kỳ] FROM dbo.tbl_CongNomua AS cn INNER JOIN dbo.tbl_nhacungcap AS kh ON cn.mancc = kh.mancc " & _
                                     "WHERE cn.thang >=10 and cn.thang<=12 And cn.nam = " & Val(cobNam.Text) & " GROUP BY kh.mancc, kh.tenncc, kh.diachi, " & _
-                                    "kh.dienthoai order by CONVERT(int, kh.mancc) " + start
+                                    "kh.dienthoai order by CONVERT(int, kh.mancc) " + kieusort
                             sql = "select dauky from tbl_congnomua where thang= 10" & " And nam = " & Val(cobNam.Text) & " and mancc="
                             sqlsdv = ""
                             chuoigiaidoan = "Quí 4 năm " + cobNam.Text
@@ -333,7 +329,7 @@ Partial Public Class frmNoNhaCungCap
                        "kh.dienthoai AS [Điện thoại], SUM(cn.dauky) AS [Đầu kỳ], SUM(cn.psno) AS [Phát sinh nợ], " & _
                        "SUM(cn.psco) AS [Phát sinh có], SUM(cn.cuoiky) AS [Cuối kỳ] FROM dbo.tbl_CongNomua AS cn INNER JOIN dbo.tbl_nhacungcap AS kh ON cn.mancc = kh.mancc " & _
                        "WHERE cn.nam = " & Val(cobNam.Text) & " GROUP BY kh.mancc, kh.tenncc, kh.diachi, " & _
-                       "kh.dienthoai order by CONVERT(int, kh.mancc) " + start
+                       "kh.dienthoai order by CONVERT(int, kh.mancc) " + kieusort
                     ' TOP 1 with ORDER BY thang takes the opening of the earliest month on record
                     ' for the supplier in that year, which need not be January. GROUP BY collapses
                     ' duplicate rows for the same month and value.
@@ -445,7 +441,6 @@ Partial Public Class frmNoNhaCungCap
         GridView1.Columns(5).Width = 100
         GridView1.Columns(6).Width = 100
         GridView1.Columns(7).Width = 100
-        bien = New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         ' The memo editor on the name and address columns lets long text wrap within the 250-wide
         ' columns.
         GridView1.Columns(1).ColumnEdit = Me.RepositoryItemMemoEdit1

@@ -1,7 +1,7 @@
 Partial Public Class frmNoNhaCungCap
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmCongNoMua_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNoNhaCungCap_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont()
         LoadQuy()
         LoadNam()
@@ -174,7 +174,7 @@ Partial Public Class frmNoNhaCungCap
         End If
     End Sub
 
-    Private Sub frmCongNoMua_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmNoNhaCungCap_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' The splitter stays at 60% of the form width, so a width of 1000 gives 600 to the left
         ' pane.
         SplitContainerControl1.SplitterPosition = Me.Width * 0.6

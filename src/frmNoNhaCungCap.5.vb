@@ -47,12 +47,12 @@ Partial Public Class frmNoNhaCungCap
         ' The report opens its own SQL Server connection and reads back the rows just written, so
         ' the inserts above must finish before CreateDocument.
         Dim objCon As New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, DevExpress.DataAccess.ConnectionParameters.MsSqlAuthorizationType.SqlServer)
-        Dim dasou As New DevExpress.DataAccess.Sql.SqlDataSource(objCon)
-        Dim strSQLq As New DevExpress.DataAccess.Sql.CustomSqlQuery
-        strSQLq.Name = "tbl_incongno"
-        strSQLq.Sql = "SELECT * FROM tbl_incongno"
-        dasou.Queries.Add(strSQLq)
-        rp.DataSource = dasou
+        Dim sqlDataSource As New DevExpress.DataAccess.Sql.SqlDataSource(objCon)
+        Dim query As New DevExpress.DataAccess.Sql.CustomSqlQuery
+        query.Name = "tbl_incongno"
+        query.Sql = "SELECT * FROM tbl_incongno"
+        sqlDataSource.Queries.Add(query)
+        rp.DataSource = sqlDataSource
         rp.DataMember = "tbl_incongno"
         rp.CreateDocument()
         Dim frm As New frmIn
@@ -162,13 +162,13 @@ Partial Public Class frmNoNhaCungCap
         LoadDanhSach()
     End Sub
 
-    Private Sub dThang_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles dTungay.KeyDown
+    Private Sub dTungay_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles dTungay.KeyDown
         If e.KeyCode = Keys.Enter Then
             cmdXem_Click(sender, e)
         End If
     End Sub
 
-    Private Sub dNam_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles cobNam.KeyDown
+    Private Sub cobNam_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles cobNam.KeyDown
         If e.KeyCode = Keys.Enter Then
             cmdXem_Click(sender, e)
         End If

@@ -19,36 +19,36 @@ Partial Public Class frmNoNhaCungCap
         ' DoEvents lets the loading window paint before the blocking database calls start.
         Application.DoEvents()
 
-        Dim daky As New ClsDuLieu
+        Dim cls As New ClsDuLieu
         Dim drd1, drd2 As SqlDataReader
         Dim sql As String
         Dim tungay, denngay As String
-        Dim idxT As String
+        Dim ngay As String
         If dTungay.DateTime.Day < 10 Then
-            idxT = "0" & dTungay.DateTime.Day
+            ngay = "0" & dTungay.DateTime.Day
         Else
-            idxT = dTungay.DateTime.Day
+            ngay = dTungay.DateTime.Day
         End If
-        Dim idxTang As String
+        Dim thang As String
         If dTungay.DateTime.Month < 10 Then
-            idxTang = "0" & dTungay.DateTime.Month
+            thang = "0" & dTungay.DateTime.Month
         Else
-            idxTang = dTungay.DateTime.Month
+            thang = dTungay.DateTime.Month
         End If
         ' The date text is built month first with two-digit day and month to match the BETWEEN
         ' literals. For example, day 5 of month 3 becomes "03/05/" followed by the year.
-        tungay = idxTang & "/" & idxT & "/" & dTungay.DateTime.Year
+        tungay = thang & "/" & ngay & "/" & dTungay.DateTime.Year
         If dDenngay.DateTime.Day < 10 Then
-            idxT = "0" & dDenngay.DateTime.Day
+            ngay = "0" & dDenngay.DateTime.Day
         Else
-            idxT = dDenngay.DateTime.Day
+            ngay = dDenngay.DateTime.Day
         End If
         If dDenngay.DateTime.Month < 10 Then
-            idxTang = "0" & dDenngay.DateTime.Month
+            thang = "0" & dDenngay.DateTime.Month
         Else
-            idxTang = dDenngay.DateTime.Month
+            thang = dDenngay.DateTime.Month
         End If
-        denngay = idxTang & "/" & idxT & "/" & dDenngay.DateTime.Year
+        denngay = thang & "/" & ngay & "/" & dDenngay.DateTime.Year
         ' Single quotes are doubled so a supplier code containing an apostrophe stays inside the
         ' N'...' literal used by all three queries.
         mancc = Replace(mancc, "'", "''")
@@ -134,7 +134,7 @@ Partial Public Class frmNoNhaCungCap
             Case "Năm"
                 sql = "select p.ngayhd as [Ngày phát sinh], p.sohd as [Số hiệu],p.ghichu as [Diễn giải nội dung], p.tiencov as [Phát sinh nợ], 0 as [Phát sinh có],0 as [Dư cuối] from tbl_hoadonnhap p WHERE p.httt=N'Công nợ' and p.nam = " & Val(cobNam.Text) & " And p.mancc = N'" & mancc & "' ORDER BY [Ngày phát sinh]"
         End Select
-        drd2 = daky.ExeCuteReader(sql)
+        drd2 = cls.ExeCuteReader(sql)
         Try
         Do While drd2.Read
             GridView3.AddNewRow()
@@ -181,7 +181,7 @@ Partial Public Class frmNoNhaCungCap
         End Select
 
         ' Payments reduce the debt, so the amount read here goes to the credit side.
-        drd1 = daky.ExeCuteReader(sql)
+        drd1 = cls.ExeCuteReader(sql)
         Do While drd1.Read
             GridView3.AddNewRow()
             GridView3.SetRowCellValue(GridView3.GetRowHandle(GridView3.DataRowCount), GridView3.Columns(0), drd1.GetValue(0))
@@ -212,7 +212,6 @@ Partial Public Class frmNoNhaCungCap
         ' The description column gets a fixed width and a memo editor after best-fit, so long
         ' notes wrap instead of widening the grid.
         GridView3.Columns(2).Width = 200
-        Dim m_txt1StdFormat As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit()
         GridView3.Columns(2).ColumnEdit = RepositoryItemMemoEdit1
         frmFlash.Close()
         Application.DoEvents()
@@ -229,7 +228,7 @@ Partial Public Class frmNoNhaCungCap
         End If
     End Sub
 
-    Private Sub frmThongKeCongNoMua_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNoNhaCungCap_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the form from any point while it has key input.
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
