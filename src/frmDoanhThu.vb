@@ -80,7 +80,6 @@ Public Class frmDoanhThu
             Me.cmdIn.Font = ts_myFont
             Me.cmdThoat.Font = ts_myFont
         End If
-        Dim mau As System.Drawing.Color
         Me.GridView1.Appearance.FocusedRow.BackColor = ts_colorGrid
 
         Me.dNam.Properties.AppearanceFocused.BackColor = ts_colorText
@@ -126,13 +125,13 @@ Public Class frmDoanhThu
         Next
         Me.dNam.Text = y0
     End Sub
-    Private Sub frmNhapXuatTon_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmDoanhThu_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so Escape closes the form even while a child control has focus.
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
-    Private Sub frmNhapXuatTon_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmDoanhThu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         coct = 1
         SetFont()
         LoadQuy()
@@ -197,7 +196,7 @@ Public Class frmDoanhThu
             Me.cmdXem.Focus()
         End If
     End Sub
-    Private Sub txtNam_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dNam.KeyDown
+    Private Sub dNam_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dNam.KeyDown
         If e.KeyCode = Keys.Enter Then
             Me.cmdXem.Focus()
         End If
@@ -240,7 +239,7 @@ Public Class frmDoanhThu
     End Sub
 
     Private Sub LoadXuat()
-        Dim sothangbd, sothangkt, loai, sql As String
+        Dim tungay, denngay, loai, sql As String
         Dim b As Date
         Dim qy As Double
         sql = ""
@@ -250,11 +249,11 @@ Public Class frmDoanhThu
         b = Me.dTungay.DateTime
         ' Builds month/day/year with two-digit day and month. Day 5 of month 3 becomes "03/05/"
         ' followed by the year. The end bound is 23:59:59, so the whole last day is included.
-        sothangbd = IIf(b.Day < 10, "0", "") & b.Day
-        sothangbd = IIf(b.Month < 10, "0", "") & b.Month & "/" & sothangbd & "/" & b.Year
+        tungay = IIf(b.Day < 10, "0", "") & b.Day
+        tungay = IIf(b.Month < 10, "0", "") & b.Month & "/" & tungay & "/" & b.Year
         b = Me.dDenngay.DateTime
-        sothangkt = IIf(b.Day < 10, "0", "") & b.Day
-        sothangkt = IIf(b.Month < 10, "0", "") & b.Month & "/" & sothangkt & "/" & b.Year
+        denngay = IIf(b.Day < 10, "0", "") & b.Day
+        denngay = IIf(b.Month < 10, "0", "") & b.Month & "/" & denngay & "/" & b.Year
 
         ' Sales slips exclude rows with xuathuy not 0. The invoice branches below select on date,
         ' or on thang and nam, only.
@@ -274,7 +273,7 @@ Public Class frmDoanhThu
                     ' entries, or with a different KM value, gives separate rows. Each row can
                     ' then be matched to one stock record. Doanh thu adds the slip's VAT percent
                     ' to each line amount: tt 1,000,000 with vat 10 gives 1,100,000.
-                    sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE p.xuathuy=0 and p.ngaylap BETWEEN '" & sothangbd & " 00:00:00 AM' and '" & sothangkt & " 23:59:59 PM' GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                    sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE p.xuathuy=0 and p.ngaylap BETWEEN '" & tungay & " 00:00:00 AM' and '" & denngay & " 23:59:59 PM' GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                 End If
             ElseIf loai = "Quý" Then
                 ' Val gives 0 for an empty quarter box, so an unselected quarter is caught here.
@@ -325,9 +324,9 @@ Public Class frmDoanhThu
                     ' ts_sdhddt = 1 switches to the tbl_hoadondientu tables, dated by ngayph.
                     ' Otherwise tbl_hoadonxuat is used, dated by ngayhd.
                     If ts_sdhddt = 1 Then
-                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthddientu AS ct INNER JOIN dbo.tbl_hoadondientu AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE p.ngayph BETWEEN '" & sothangbd & " 00:00:00 AM' and '" & sothangkt & " 23:59:59 PM' GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthddientu AS ct INNER JOIN dbo.tbl_hoadondientu AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE p.ngayph BETWEEN '" & tungay & " 00:00:00 AM' and '" & denngay & " 23:59:59 PM' GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                     Else
-                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthdxuat AS ct INNER JOIN dbo.tbl_hoadonxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE p.ngayhd BETWEEN '" & sothangbd & " 00:00:00 AM' and '" & sothangkt & " 23:59:59 PM' GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
+                        sql = "SELECT ct.mamh as [Mã MH], mh.tenmh as [Tên mặt hàng], ct.dvt as [ĐVT], '' AS [Số lô], '' AS [Hạn dùng], 0 AS [Giá vốn], 0 AS [Tiền vốn], SUM(ct.sl) AS [SL xuất], SUM(ct.tt+ct.tt*p.vat/100) AS [Doanh thu], 0 AS [Lãi/lổ], ct.dv as [DV], ct.km as [KM], ct.idtk as [ID kho] FROM dbo.tbl_cthdxuat AS ct INNER JOIN dbo.tbl_hoadonxuat AS p ON ct.id = p.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh WHERE p.ngayhd BETWEEN '" & tungay & " 00:00:00 AM' and '" & denngay & " 23:59:59 PM' GROUP BY ct.mamh, mh.tenmh, ct.dvt, ct.dv, ct.idtk, ct.km ORDER BY mh.tenmh"
                     End If
                 End If
             ElseIf loai = "Quý" Then
@@ -508,7 +507,7 @@ Public Class frmDoanhThu
     End Sub
 
     Private Sub cmdIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIn.Click
-        Dim sql, sothangbd, sothangkt, tenbc As String
+        Dim sql, tungay, denngay, tenbc As String
         sql = ""
         Dim tk As ClsDuLieu
         tk = New ClsDuLieu
@@ -517,11 +516,11 @@ Public Class frmDoanhThu
         Dim qy As Double
 
         b = Me.dTungay.DateTime
-        sothangbd = IIf(b.Day < 10, "0", "") & b.Day
-        sothangbd = IIf(b.Month < 10, "0", "") & b.Month & "/" & sothangbd & "/" & b.Year
+        tungay = IIf(b.Day < 10, "0", "") & b.Day
+        tungay = IIf(b.Month < 10, "0", "") & b.Month & "/" & tungay & "/" & b.Year
         b = Me.dDenngay.DateTime
-        sothangkt = IIf(b.Day < 10, "0", "") & b.Day
-        sothangkt = IIf(b.Month < 10, "0", "") & b.Month & "/" & sothangkt & "/" & b.Year
+        denngay = IIf(b.Day < 10, "0", "") & b.Day
+        denngay = IIf(b.Month < 10, "0", "") & b.Month & "/" & denngay & "/" & b.Year
 
         nhanflash = "Đang nạp dữ liệu..."
         frmFlash.Show()
