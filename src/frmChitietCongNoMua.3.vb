@@ -57,25 +57,23 @@ Partial Public Class frmChitietCongNoMua
         GridView4.Columns(5).Width = 80
         GridView4.Columns(6).Width = 30
 
-        Dim custommemo1 As RepositoryItemMemoEdit
-        custommemo1 = New RepositoryItemMemoEdit()
 
 
         GridView4.Columns(1).ColumnEdit = RepositoryItemMemoEdit3
     End Sub
 
 
-    Private Sub frmPhieuXuat_KeyDown(ByVal sender As System.Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmChitietCongNoMua_KeyDown(ByVal sender As System.Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmPhieuXuat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmChitietCongNoMua_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont()
         LoadTTKH()
 
         LoadPhieu()
         LoadHD()
-        LoadPhieuThu()
+        LoadPhieuChi()
 
         ' If tienpsno is above zero, the first tab page is shown; if it is zero or negative, the
         ' second.
@@ -146,8 +144,8 @@ Partial Public Class frmChitietCongNoMua
             sophieu = GridView1.GetRowCellValue(indext, "Số phiếu")
             ngaylap = GridView1.GetRowCellValue(indext, "Ngày lập")
             httt = GridView1.GetRowCellValue(indext, "Hình thức TT")
-            nguoimua = GridView1.GetRowCellValue(indext, "Người bán")
-            makh = GridView1.GetRowCellValue(indext, "Mã NCC")
+            nguoiban = GridView1.GetRowCellValue(indext, "Người bán")
+            mancc = GridView1.GetRowCellValue(indext, "Mã NCC")
             tennv = GridView1.GetRowCellValue(indext, "Tên nhân viên")
             manv = GridView1.GetRowCellValue(indext, "Mã NV")
             manvsell = GridView1.GetRowCellValue(indext, "Mã NV Sell")
@@ -162,8 +160,8 @@ Partial Public Class frmChitietCongNoMua
             sophieu = GridView1.GetRowCellValue(indext, "Số phiếu")
             ngaylap = GridView1.GetRowCellValue(indext, "Ngày lập")
             httt = GridView1.GetRowCellValue(indext, "Hình thức TT")
-            nguoimua = GridView1.GetRowCellValue(indext, "Người bán")
-            makh = GridView1.GetRowCellValue(indext, "Mã NCC")
+            nguoiban = GridView1.GetRowCellValue(indext, "Người bán")
+            mancc = GridView1.GetRowCellValue(indext, "Mã NCC")
             tennv = GridView1.GetRowCellValue(indext, "Tên nhân viên")
             manv = GridView1.GetRowCellValue(indext, "Mã NV")
             manvsell = GridView1.GetRowCellValue(indext, "Mã NV Sell")
@@ -182,8 +180,8 @@ Partial Public Class frmChitietCongNoMua
             ngaylap = GridView3.GetRowCellValue(indext, "Ngày HĐ")
             ngaynhap = GridView3.GetRowCellValue(indext, "Ngày nhập")
             httt = GridView3.GetRowCellValue(indext, "Hình thức TT")
-            nguoimua = GridView3.GetRowCellValue(indext, "Người bán")
-            makh = GridView3.GetRowCellValue(indext, "Mã NCC")
+            nguoiban = GridView3.GetRowCellValue(indext, "Người bán")
+            mancc = GridView3.GetRowCellValue(indext, "Mã NCC")
             tennv = GridView3.GetRowCellValue(indext, "Tên nhân viên")
             manv = GridView3.GetRowCellValue(indext, "Mã NV")
             vat = GridView3.GetRowCellValue(indext, "VAT")
@@ -202,8 +200,8 @@ Partial Public Class frmChitietCongNoMua
             ngaylap = GridView3.GetRowCellValue(indext, "Ngày HĐ")
             ngaynhap = GridView3.GetRowCellValue(indext, "Ngày nhập")
             httt = GridView3.GetRowCellValue(indext, "Hình thức TT")
-            nguoimua = GridView3.GetRowCellValue(indext, "Người bán")
-            makh = GridView3.GetRowCellValue(indext, "Mã NCC")
+            nguoiban = GridView3.GetRowCellValue(indext, "Người bán")
+            mancc = GridView3.GetRowCellValue(indext, "Mã NCC")
             tennv = GridView3.GetRowCellValue(indext, "Tên nhân viên")
             manv = GridView3.GetRowCellValue(indext, "Mã NV")
             vat = GridView3.GetRowCellValue(indext, "VAT")
@@ -242,7 +240,7 @@ Partial Public Class frmChitietCongNoMua
             Reportpn.lblTaikhoanTao.Text = "Nhân viên lập: " & tennv
             ' Quotes are doubled so a supplier code containing an apostrophe stays inside the
             ' N'...' literal. The N prefix keeps the code as Unicode.
-            scauhoi = "select tenncc, diachi, dienthoai from tbl_nhacungcap where mancc=N'" & Replace(makh, "'", "''") & "'"
+            scauhoi = "select tenncc, diachi, dienthoai from tbl_nhacungcap where mancc=N'" & Replace(mancc, "'", "''") & "'"
             reader = clsdulieu.ExeCuteReader(scauhoi)
             If reader.Read Then
                 Reportpn.lblDonViBan.Text = "Đơn vị bán hàng: " & reader.GetString(0)
@@ -321,7 +319,7 @@ Partial Public Class frmChitietCongNoMua
             Reportpn.lblSoHD.Text = "Số phiếu: " & sophieu
             Reportpn.lblTuaDe.Text = "PHIẾU NHẬP KHO"
             Reportpn.lblTaikhoanTao.Text = "Nhân viên lập: " & tennv
-            scauhoi = "select tenncc, diachi, dienthoai from tbl_nhacungcap where mancc=N'" & Replace(makh, "'", "''") & "'"
+            scauhoi = "select tenncc, diachi, dienthoai from tbl_nhacungcap where mancc=N'" & Replace(mancc, "'", "''") & "'"
             reader = clsdulieu.ExeCuteReader(scauhoi)
             If reader.Read Then
                 Reportpn.lblDonViBan.Text = "Đơn vị bán hàng: " & reader.GetString(0)

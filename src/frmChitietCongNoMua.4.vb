@@ -28,9 +28,9 @@ Partial Public Class frmChitietCongNoMua
         MyReport.lblTuaDe.Text = "HOÁ ĐƠN MUA HÀNG"
         MyReport.lblTaikhoanTao.Text = "Tài khoản tạo: " & mydata.Laytendangnhap(manv)
         ' Quotes in the supplier code are doubled so the code stays inside the literal.
-        Dim sql As String = "select tenncc, diachi, dienthoai from tbl_nhacungcap where mancc=N'" & Replace(makh, "'", "''") & "'"
+        Dim sql As String = "select tenncc, diachi, dienthoai from tbl_nhacungcap where mancc=N'" & Replace(mancc, "'", "''") & "'"
         Dim dr As SqlDataReader = mydata.ExeCuteReader(sql)
-        MyReport.lblHoTenMua.Text = "Họ tên người bán hàng: " & nguoimua
+        MyReport.lblHoTenMua.Text = "Họ tên người bán hàng: " & nguoiban
         ' When the supplier is not found, the labels keep their captions with no values.
         If dr.Read Then
             MyReport.lblDonViBan.Text = "Đơn vị bán hàng: " & dr.GetString(0)
@@ -58,7 +58,7 @@ Partial Public Class frmChitietCongNoMua
         ' decimals, so 2 gives "{0:n2}" and shows 1234.5 as 1,234.50.
         MyReport.txtSL.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "CustomSqlQuery.Đơn giá", "{0:n" & ts_sole & "}")})
         MyReport.txtTongTien.Text = GridView3.Columns(4).SummaryItem.SummaryValue
-        Dim str_tienchu As String = Math.Round(Math.Round(GridView3.Columns(4).SummaryItem.SummaryValue, 0), 0)
+        Dim str_tienchu As String = Math.Round(GridView3.Columns(4).SummaryItem.SummaryValue, 0)
         MyReport.lblBangChu.Text = "Số tiền bằng chữ: " & DoiDonVi.vndABC(str_tienchu)
         Dim ngayIn As Date = Now
         MyReport.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year
@@ -86,20 +86,20 @@ Partial Public Class frmChitietCongNoMua
         frm.ShowDialog()
     End Sub
 
-    Private Sub LoadPhieuThu()
+    Private Sub LoadPhieuChi()
         nhanflash = "Đang nạp dữ liệu..."
         frmFlash.Show()
         Application.DoEvents()
-        Dim ststt As String
+        Dim kieusort As String
         ' Only these two settings add a direction. Any other value leaves the default ascending
         ' order. Only these fixed strings are ever appended to the SQL.
         Select Case ts_kieusort
             Case "Tăng dần"
-                ststt = "ASC"
+                kieusort = "ASC"
             Case "Giảm dần"
-                ststt = "DESC"
+                kieusort = "DESC"
             Case Else
-                ststt = ""
+                kieusort = ""
         End Select
         Dim sql As String = "SELECT p.sophieu AS [Số phiếu], p.ngaylap AS [Ngày lập], p.sotien AS [Tổng tiền], kh.tenncc AS [Người nhận], kh.diachi AS [Địa chỉ], p.noidung AS [Nội dung], p.soctgoc AS [Số CT Gốc], " & _
                 "p.idphieunhap AS [Số phiếu trừ nợ], strtien as [Tiền từng phiếu], p.mancc, p.thang AS Tháng, p.nam AS Năm, " & _
@@ -108,7 +108,7 @@ Partial Public Class frmChitietCongNoMua
                 "CASE WHEN p.tiengui = 1 THEN N'Tiền gửi' ELSE N'Tiền mặt' END AS [Loại tiền], p.manv AS [Mã NV] " & _
                 "FROM dbo.tbl_phieuchi AS p CROSS JOIN " & _
                 "dbo.tbl_nhacungcap AS kh where kh.mancc=p.mancc " & _
-                "and  CONVERT(nvarchar(10), p.ngaylap, 101)= @ngaycongno and p.mancc=@mancc order by p.stt " & ststt
+                "and  CONVERT(nvarchar(10), p.ngaylap, 101)= @ngaycongno and p.mancc=@mancc order by p.stt " & kieusort
         dt_adapter = New SqlDataAdapter(sql, connectstring)
         ' The date is compared as text against CONVERT style 101, which is month/day/year with a
         ' four-digit year. ngaycongno must use that exact format. A Nothing value would leave the
@@ -166,7 +166,7 @@ Partial Public Class frmChitietCongNoMua
                 indext = 0
             End If
 
-            makhs = GridView5.GetRowCellValue(indext, "mancc")
+            manccs = GridView5.GetRowCellValue(indext, "mancc")
             strphieutruno = GridView5.GetRowCellValue(indext, "Số phiếu trừ nợ")
             strtientruno = GridView5.GetRowCellValue(indext, "Tiền từng phiếu")
             sophieu = GridView5.GetRowCellValue(indext, "Số phiếu")
@@ -177,7 +177,7 @@ Partial Public Class frmChitietCongNoMua
             tiengui = GridView5.GetRowCellValue(indext, "Loại tiền") 'Tiền mặt hay tiền gửi
 
         End If
-        LoadPhieuXuat()
+        LoadPhieuNhap()
         frmFlash.Close()
         Application.DoEvents()
     End Sub
@@ -186,7 +186,7 @@ Partial Public Class frmChitietCongNoMua
         If GridView5.FocusedRowHandle >= 0 Then
             indext = GridView5.FocusedRowHandle
 
-            makhs = GridView5.GetRowCellValue(indext, "mancc")
+            manccs = GridView5.GetRowCellValue(indext, "mancc")
             strphieutruno = GridView5.GetRowCellValue(indext, "Số phiếu trừ nợ")
             strtientruno = GridView5.GetRowCellValue(indext, "Tiền từng phiếu")
             sophieu = GridView5.GetRowCellValue(indext, "Số phiếu")
@@ -195,7 +195,7 @@ Partial Public Class frmChitietCongNoMua
             noidung = GridView5.GetRowCellValue(indext, "Nội dung")
             soctgoc = GridView5.GetRowCellValue(indext, "Số CT Gốc")
             tiengui = GridView5.GetRowCellValue(indext, "Loại tiền") 'Tiền mặt hay tiền gửi
-            LoadPhieuXuat()
+            LoadPhieuNhap()
         End If
     End Sub
     ''' <summary>
@@ -205,7 +205,7 @@ Partial Public Class frmChitietCongNoMua
         If GridView5.FocusedRowHandle >= 0 Then
             indext = GridView5.FocusedRowHandle
 
-            makhs = GridView5.GetRowCellValue(indext, "mancc")
+            manccs = GridView5.GetRowCellValue(indext, "mancc")
             strphieutruno = GridView5.GetRowCellValue(indext, "Số phiếu trừ nợ")
             strtientruno = GridView5.GetRowCellValue(indext, "Tiền từng phiếu")
             sophieu = GridView5.GetRowCellValue(indext, "Số phiếu")
@@ -215,30 +215,29 @@ Partial Public Class frmChitietCongNoMua
             soctgoc = GridView5.GetRowCellValue(indext, "Số CT Gốc")
             tiengui = GridView5.GetRowCellValue(indext, "Loại tiền") 'Tiền mặt hay tiền gửi
 
-            LoadPhieuXuat()
+            LoadPhieuNhap()
         End If
     End Sub
-    Private Sub LoadPhieuXuat()
-        Dim clsd As New ClsDuLieu
+    Private Sub LoadPhieuNhap()
         nhanflash = "Đang nạp dữ liệu..."
         frmFlash.Show()
         Application.DoEvents()
         Dim i As Integer
-        Dim stt As String
+        Dim kieusort As String
         Select Case ts_kieusort
             Case "Tăng dần"
-                stt = "ASC"
+                kieusort = "ASC"
             Case "Giảm dần"
-                stt = "DESC"
+                kieusort = "DESC"
             Case Else
-                stt = ""
+                kieusort = ""
         End Select
         ' The invoice list is filled only when settlement by voucher is enabled. Otherwise the
         ' empty query runs.
         If ts_trunotheophieu = 1 Then
             Dim sql As String
             Dim cacphieu As New System.Collections.Generic.List(Of String)
-            If (makhs <> "") = True Then 'NGƯỜI THU ĐƯỢC CHỌN 
+            If (manccs <> "") = True Then 'NGƯỜI THU ĐƯỢC CHỌN 
                 If (strphieutruno <> "") = True Then
                     cacphieu = TachDanhSachPhieu(strphieutruno)
                     ' An empty list would produce "IN ()", which SQL Server rejects. A single
@@ -251,18 +250,18 @@ Partial Public Class frmChitietCongNoMua
                     Next
                     ' The IN list holds parameter names @sophieu0 to @sophieuN, never the values
                     ' themselves. The names must match the ones added in the loop below.
-                    sql = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from  dbo.tbl_phieunhap AS px INNER JOIN dbo.tbl_nhacungcap AS kh ON px.mancc = kh.mancc where kh.mancc= @mancc and px.sophieu in (" & String.Join(",", tenthamso) & ") order by px.id  " & stt
+                    sql = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from  dbo.tbl_phieunhap AS px INNER JOIN dbo.tbl_nhacungcap AS kh ON px.mancc = kh.mancc where kh.mancc= @mancc and px.sophieu in (" & String.Join(",", tenthamso) & ") order by px.id  " & kieusort
                 Else
                     ' Filtering on an empty supplier code returns no rows but keeps the same seven
                     ' columns. GridView6 therefore still has columns 0 to 6 for the formatting
                     ' that follows.
-                    sql = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from  dbo.tbl_phieunhap AS px INNER JOIN dbo.tbl_nhacungcap AS kh ON px.mancc = kh.mancc where kh.mancc= N'' order by px.id  " & stt
+                    sql = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from  dbo.tbl_phieunhap AS px INNER JOIN dbo.tbl_nhacungcap AS kh ON px.mancc = kh.mancc where kh.mancc= N'' order by px.id  " & kieusort
                 End If
             Else
-                sql = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from  dbo.tbl_phieunhap AS px INNER JOIN dbo.tbl_nhacungcap AS kh ON px.mancc = kh.mancc where kh.mancc= N'' order by px.id  " & stt
+                sql = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from  dbo.tbl_phieunhap AS px INNER JOIN dbo.tbl_nhacungcap AS kh ON px.mancc = kh.mancc where kh.mancc= N'' order by px.id  " & kieusort
             End If
             dt_adapter = New SqlDataAdapter(sql, connectstring)
-            dt_adapter.SelectCommand.Parameters.AddWithValue("@mancc", If(makhs, ""))
+            dt_adapter.SelectCommand.Parameters.AddWithValue("@mancc", If(manccs, ""))
             For j As Integer = 0 To cacphieu.Count - 1
                 dt_adapter.SelectCommand.Parameters.AddWithValue("@sophieu" & j, cacphieu(j))
             Next
@@ -290,7 +289,7 @@ Partial Public Class frmChitietCongNoMua
             GridView6.Columns(5).SummaryItem.DisplayFormat = "{0:n0}"
             GridView6.BestFitColumns()
         Else
-            Dim sql As String = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from  dbo.tbl_phieunhap AS px INNER JOIN dbo.tbl_nhacungcap AS kh ON px.mancc = kh.mancc where kh.mancc= N'' order by px.id  " & stt
+            Dim sql As String = "select px.sophieu as [Số phiếu], px.ngaylap as [Ngày lập], px.httt as [Hình thức TT], px.tongtien as [Tổng tiền], datra as [Đã trả], conno as [Còn nợ], id as [ID] from  dbo.tbl_phieunhap AS px INNER JOIN dbo.tbl_nhacungcap AS kh ON px.mancc = kh.mancc where kh.mancc= N'' order by px.id  " & kieusort
             dt_adapter = New SqlDataAdapter(sql, connectstring)
             dt_table = New DataTable("tbl_phieuxuat")
             dt_adapter.Fill(dt_table)
@@ -350,7 +349,7 @@ Partial Public Class frmChitietCongNoMua
         Return ketqua
     End Function
 
-    Private Sub frmChitietCongNoBan_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmChitietCongNoMua_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Keeps both panes at half the form width, for example 1000 pixels gives 500. Odd widths
         ' such as 1001 give 500.5, which rounds to even, so 500.
         SplitContainerControl3.SplitterPosition = Me.Width * 0.5

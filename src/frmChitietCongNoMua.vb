@@ -38,8 +38,8 @@ Partial Public Class frmChitietCongNoMua
     Private sophieu As String
     Private ngaylap As String
     Private httt As String
-    Private nguoimua As String
-    Private makh As String
+    Private nguoiban As String
+    Private mancc As String
     Private tennv As String
     Private manv As String
     Private manvsell As String
@@ -54,7 +54,7 @@ Partial Public Class frmChitietCongNoMua
     Private tiencov As Double
     Private strphieutruno As String
     Private strtientruno As String
-    Private makhs As String
+    Private manccs As String
     Private noidung As String
     Private sotien As Double
     Private soctgoc As Integer
