@@ -61,28 +61,28 @@ Public Class frmSoQuyTienMat
         Dim loaithang As Integer
         str_sql = ""
         str_dauky = ""
-        Dim danso As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         Dim tungay, denngay, ngay, thang As String
         ' Dates go into SQL as zero-padded month/day/year text; day 5 of month 3 becomes
         ' "03/05/yyyy", so the server must read these literals month first.
-        If CInt(dTungay.DateTime.Day) < 10 Then
+        If dTungay.DateTime.Day < 10 Then
             ngay = "0" & CStr(dTungay.DateTime.Day)
         Else
             ngay = CStr(dTungay.DateTime.Day)
         End If
-        If CInt(dTungay.DateTime.Month) < 10 Then
+        If dTungay.DateTime.Month < 10 Then
             thang = "0" & CStr(dTungay.DateTime.Month)
         Else
             thang = CStr(dTungay.DateTime.Month)
         End If
         tungay = thang & "/" & ngay & "/" & dTungay.DateTime.Year
 
-        If CInt(dDenngay.DateTime.Day) < 10 Then
+        If dDenngay.DateTime.Day < 10 Then
             ngay = "0" & CStr(dDenngay.DateTime.Day)
         Else
             ngay = CStr(dDenngay.DateTime.Day)
         End If
-        If CInt(dDenngay.DateTime.Month) < 10 Then
+        If dDenngay.DateTime.Month < 10 Then
             thang = "0" & CStr(dDenngay.DateTime.Month)
         Else
             thang = CStr(dDenngay.DateTime.Month)
@@ -130,7 +130,7 @@ Public Class frmSoQuyTienMat
                 ' These four sums cover vouchers of the same month dated before tungay; pscot
                 ' holds cash payments, psco bank payments, dknot cash receipts, dkno bank
                 ' receipts.
-                reader5 = danso.ExeCuteReader(str_sql)
+                reader5 = dl.ExeCuteReader(str_sql)
                 ' SUM over no rows still returns one NULL row, so the IsDBNull branch is the usual
                 ' zero case; the outer Else covers no row at all.
                 If reader5.Read Then
@@ -144,7 +144,7 @@ Public Class frmSoQuyTienMat
                 End If
                 reader5.Close()
                 str_sql = "SELECT SUM(sotien) AS [Tiền chi] FROM dbo.tbl_phieuchi WHERE (tiengui = 1) AND (ngaylap < '" & tungay & " 00:00:00 AM') and (thang = " & dTungay.DateTime.Date.Month & ") AND (nam = " & dTungay.DateTime.Date.Year & ")"
-                reader4 = danso.ExeCuteReader(str_sql)
+                reader4 = dl.ExeCuteReader(str_sql)
                 If reader4.Read Then
                     If Not reader4.IsDBNull(0) Then
                         psco = CDbl(reader4.GetValue(0))
@@ -156,7 +156,7 @@ Public Class frmSoQuyTienMat
                 End If
                 reader4.Close()
                 str_sql = "SELECT SUM(sotien) AS [Tiền thu] FROM dbo.tbl_phieuthu WHERE (tiengui = 0) AND (ngaylap < '" & tungay & " 00:00:00 AM') and (thang = " & dTungay.DateTime.Date.Month & ") AND (nam = " & dTungay.DateTime.Date.Year & ")"
-                reader7 = danso.ExeCuteReader(str_sql)
+                reader7 = dl.ExeCuteReader(str_sql)
                 If reader7.Read Then
                     If Not reader7.IsDBNull(0) Then
                         dknot = CDbl(reader7.GetValue(0))
@@ -168,7 +168,7 @@ Public Class frmSoQuyTienMat
                 End If
                 reader7.Close()
                 str_sql = "SELECT SUM(sotien) AS [Tiền thu] FROM dbo.tbl_phieuthu WHERE (tiengui = 1) AND (ngaylap < '" & tungay & " 00:00:00 AM') and (thang = " & dTungay.DateTime.Date.Month & ") AND (nam = " & dTungay.DateTime.Date.Year & ")"
-                reader6 = danso.ExeCuteReader(str_sql)
+                reader6 = dl.ExeCuteReader(str_sql)
                 If reader6.Read Then
                     If Not reader6.IsDBNull(0) Then
                         dkno = CDbl(reader6.GetValue(0))
@@ -184,7 +184,7 @@ Public Class frmSoQuyTienMat
                 ' The range runs from the start of tungay to the last whole second of denngay; psk
                 ' holds cash payments, psko bank payments, psnot cash receipts, psno bank
                 ' receipts.
-                reader1 = danso.ExeCuteReader(str_sql)
+                reader1 = dl.ExeCuteReader(str_sql)
 
                 If reader1.Read Then
                     If Not reader1.IsDBNull(0) Then
@@ -197,7 +197,7 @@ Public Class frmSoQuyTienMat
                 End If
                 reader1.Close()
                 str_sql = "SELECT SUM(sotien) AS [Tiền chi] FROM dbo.tbl_phieuchi WHERE (tiengui = 1) AND (ngaylap BETWEEN '" & tungay & " 00:00:00 AM' and '" & denngay & " 23:59:59 PM')"
-                reader2 = danso.ExeCuteReader(str_sql)
+                reader2 = dl.ExeCuteReader(str_sql)
 
                 If reader2.Read Then
                     If Not reader2.IsDBNull(0) Then
@@ -210,7 +210,7 @@ Public Class frmSoQuyTienMat
                 End If
                 reader2.Close()
                 str_sql = "SELECT SUM(sotien) AS [Tiền thu] FROM dbo.tbl_phieuthu WHERE (tiengui = 0) AND (ngaylap BETWEEN '" & tungay & " 00:00:00 AM' and '" & denngay & " 23:59:59 PM')"
-                reader3 = danso.ExeCuteReader(str_sql)
+                reader3 = dl.ExeCuteReader(str_sql)
 
                 If reader3.Read Then
                     If Not reader3.IsDBNull(0) Then
@@ -223,7 +223,7 @@ Public Class frmSoQuyTienMat
                 End If
                 reader3.Close()
                 str_sql = "SELECT SUM(sotien) AS [Tiền thu] FROM dbo.tbl_phieuthu WHERE (tiengui = 1) AND (ngaylap BETWEEN '" & tungay & " 00:00:00 AM' and '" & denngay & " 23:59:59 PM')"
-                reader8 = danso.ExeCuteReader(str_sql)
+                reader8 = dl.ExeCuteReader(str_sql)
 
                 If reader8.Read Then
                     If Not reader8.IsDBNull(0) Then
@@ -392,31 +392,30 @@ Public Class frmSoQuyTienMat
         nhanflash = "Đang nạp dữ liệu..."
         frmFlash.Show()
         Application.DoEvents()
-        Dim danso As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         Dim banghi As Integer
         Dim ngay As String
-        Dim trip As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         Dim reader As SqlClient.SqlDataReader
         Dim str_sql, thang1 As String
         Dim tondk As Double
         Dim denngay, tungay As String
-        If CInt(dTungay.DateTime.Day) < 10 Then
+        If dTungay.DateTime.Day < 10 Then
             ngay = "0" & CStr(dTungay.DateTime.Day)
         Else
             ngay = CStr(dTungay.DateTime.Day)
         End If
-        If CInt(dTungay.DateTime.Month) < 10 Then
+        If dTungay.DateTime.Month < 10 Then
             thang1 = "0" & CStr(dTungay.DateTime.Month)
         Else
             thang1 = CStr(dTungay.DateTime.Month)
         End If
         tungay = thang1 & "/" & ngay & "/" & dTungay.DateTime.Year
-        If CInt(dDenngay.DateTime.Day) < 10 Then
+        If dDenngay.DateTime.Day < 10 Then
             ngay = "0" & CStr(dDenngay.DateTime.Day)
         Else
             ngay = CStr(dDenngay.DateTime.Day)
         End If
-        If CInt(dDenngay.DateTime.Month) < 10 Then
+        If dDenngay.DateTime.Month < 10 Then
             thang1 = "0" & CStr(dDenngay.DateTime.Month)
         Else
             thang1 = CStr(dDenngay.DateTime.Month)
@@ -481,7 +480,7 @@ Public Class frmSoQuyTienMat
         End If
         ' Payments get Tiền thu 0 and Tồn cuối 0 until the balance loop runs. GetString throws if
         ' sophieu or noidung is NULL.
-        reader = danso.ExeCuteReader(str_sql)
+        reader = dl.ExeCuteReader(str_sql)
         While reader.Read
             GridView2.AddNewRow()
             GridView2.SetRowCellValue(GridView2.GetRowHandle(GridView2.DataRowCount), GridView2.Columns(0), reader.GetValue(0))
@@ -508,7 +507,6 @@ Public Class frmSoQuyTienMat
         ' A fixed width with the memo editor and RowAutoHeight lets long descriptions wrap instead
         ' of stretching the column.
         GridView2.Columns(2).Width = 400
-        trip = New RepositoryItemMemoEdit
         GridView2.Columns(2).ColumnEdit = RepositoryItemMemoEdit1
 
         frmFlash.Close()
@@ -524,7 +522,7 @@ Public Class frmSoQuyTienMat
     ''' <summary>
     ''' Works from any child control because the designer sets KeyPreview to True.
     ''' </summary>
-    Private Sub frmThongKeSoTienMat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmSoQuyTienMat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -533,7 +531,7 @@ Public Class frmSoQuyTienMat
     ''' LoadLoaiTK sets cobLoai to "Ngày", which fires TextChanged and enables the date editors.
     ''' dThang index is month minus 1, so month 3 selects "03".
     ''' </summary>
-    Private Sub frmCongNoMua_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmSoQuyTienMat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         SetFont()
         LoadQuy()
         LoadNam()
@@ -646,23 +644,23 @@ Public Class frmSoQuyTienMat
     Private Sub cmdInDS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdInDS.Click
         Dim ngay, thang, tungay, denngay, tieudeinds As String
         Dim thu, chi, thug, chig As Double
-        If CInt(dTungay.DateTime.Day) < 10 Then
+        If dTungay.DateTime.Day < 10 Then
             ngay = "0" & CStr(dTungay.DateTime.Day)
         Else
             ngay = CStr(dTungay.DateTime.Day)
         End If
-        If CInt(dTungay.DateTime.Month) < 10 Then
+        If dTungay.DateTime.Month < 10 Then
             thang = "0" & CStr(dTungay.DateTime.Month)
         Else
             thang = CStr(dTungay.DateTime.Month)
         End If
         tungay = thang & "/" & ngay & "/" & dTungay.DateTime.Year
-        If CInt(dDenngay.DateTime.Day) < 10 Then
+        If dDenngay.DateTime.Day < 10 Then
             ngay = "0" & CStr(dDenngay.DateTime.Day)
         Else
             ngay = CStr(dDenngay.DateTime.Day)
         End If
-        If CInt(dDenngay.DateTime.Month) < 10 Then
+        If dDenngay.DateTime.Month < 10 Then
             thang = "0" & CStr(dDenngay.DateTime.Month)
         Else
             thang = CStr(dDenngay.DateTime.Month)
@@ -676,7 +674,7 @@ Public Class frmSoQuyTienMat
         'kiem tra ellement hop le
         Dim str_sql As String
         str_sql = ""
-        Dim danso As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         tieudeinds = ""
         Select Case cobLoai.Text
             Case "Ngày"
@@ -715,7 +713,7 @@ Public Class frmSoQuyTienMat
                 ' With GROUP BY, no matching vouchers means no row, so Read is False and the sum
                 ' is 0. The naming differs from LoadDanhSach: pscot and psco are cash and bank
                 ' payments before the range, psnot and psno are cash and bank receipts before it.
-                reader3 = danso.ExeCuteReader(str_sql)
+                reader3 = dl.ExeCuteReader(str_sql)
 
                 If reader3.Read Then
                     pscot = CDbl(reader3.GetValue(0))
@@ -724,7 +722,7 @@ Public Class frmSoQuyTienMat
                 End If
                 reader3.Close()
                 str_sql = "SELECT SUM(sotien) AS [Tiền chi] FROM dbo.tbl_phieuchi WHERE (tiengui = 1) AND (CONVERT(VARCHAR(10), ngaylap, 101) < '" & tungay & "') GROUP BY thang, nam HAVING (thang = " & dTungay.DateTime.Date.Month & ") AND (nam = " & dTungay.DateTime.Date.Year & ")"
-                reader2 = danso.ExeCuteReader(str_sql)
+                reader2 = dl.ExeCuteReader(str_sql)
 
                 If reader2.Read Then
                     psco = CDbl(reader2.GetValue(0))
@@ -733,7 +731,7 @@ Public Class frmSoQuyTienMat
                 End If
                 reader2.Close()
                 str_sql = "SELECT SUM(sotien) AS [Tiền thu] FROM dbo.tbl_phieuthu WHERE (tiengui = 0) AND (CONVERT(VARCHAR(10), ngaylap, 101) < '" & tungay & "') GROUP BY thang, nam HAVING (thang = " & dTungay.DateTime.Date.Month & ") AND (nam = " & dTungay.DateTime.Date.Year & ")"
-                reader5 = danso.ExeCuteReader(str_sql)
+                reader5 = dl.ExeCuteReader(str_sql)
 
                 If reader5.Read Then
                     psnot = CDbl(reader5.GetValue(0))
@@ -742,7 +740,7 @@ Public Class frmSoQuyTienMat
                 End If
                 reader5.Close()
                 str_sql = "SELECT SUM(sotien) AS [Tiền thu] FROM dbo.tbl_phieuthu WHERE (tiengui = 1) AND (CONVERT(VARCHAR(10), ngaylap, 101) < '" & tungay & "') GROUP BY thang, nam HAVING (thang = " & dTungay.DateTime.Date.Month & ") AND (nam = " & dTungay.DateTime.Date.Year & ")"
-                reader4 = danso.ExeCuteReader(str_sql)
+                reader4 = dl.ExeCuteReader(str_sql)
 
                 If reader4.Read Then
                     psno = CDbl(reader4.GetValue(0))
@@ -755,7 +753,7 @@ Public Class frmSoQuyTienMat
                 str_sql = "SELECT SUM(sotien) AS [Tiền chi] FROM dbo.tbl_phieuchi WHERE (tiengui = 0) AND (CONVERT(VARCHAR(10), ngaylap, 101) BETWEEN '" & tungay & "' and '" & denngay & "') GROUP BY thang, nam HAVING (thang = " & dTungay.DateTime.Date.Month & ") AND (nam = " & dTungay.DateTime.Date.Year & ")"
                 ' chi and chig are cash and bank payments in the range; thu and thug are cash and
                 ' bank receipts in it.
-                reader1 = danso.ExeCuteReader(str_sql)
+                reader1 = dl.ExeCuteReader(str_sql)
 
                 If reader1.Read Then
                     chi = CDbl(reader1.GetValue(0))
@@ -765,7 +763,7 @@ Public Class frmSoQuyTienMat
                 reader1.Close()
 
                 str_sql = "SELECT SUM(sotien) AS [Tiền chi] FROM dbo.tbl_phieuchi WHERE (tiengui = 1) AND (CONVERT(VARCHAR(10), ngaylap, 101) BETWEEN '" & tungay & "' and '" & denngay & "') GROUP BY thang, nam HAVING (thang = " & dTungay.DateTime.Date.Month & ") AND (nam = " & dTungay.DateTime.Date.Year & ")"
-                reader6 = danso.ExeCuteReader(str_sql)
+                reader6 = dl.ExeCuteReader(str_sql)
 
                 If reader6.Read Then
                     chig = CDbl(reader6.GetValue(0))
@@ -775,7 +773,7 @@ Public Class frmSoQuyTienMat
                 reader6.Close()
 
                 str_sql = "SELECT SUM(sotien) AS [Tiền thu] FROM dbo.tbl_phieuthu WHERE (tiengui = 0) AND (CONVERT(VARCHAR(10), ngaylap, 101) BETWEEN '" & tungay & "' and '" & denngay & "') GROUP BY thang, nam HAVING (thang = " & dTungay.DateTime.Date.Month & ") AND (nam = " & dTungay.DateTime.Date.Year & ")"
-                reader7 = danso.ExeCuteReader(str_sql)
+                reader7 = dl.ExeCuteReader(str_sql)
 
                 If reader7.Read Then
                     thu = CDbl(reader7.GetValue(0))
@@ -785,7 +783,7 @@ Public Class frmSoQuyTienMat
                 reader7.Close()
 
                 str_sql = "SELECT SUM(sotien) AS [Tiền thu] FROM dbo.tbl_phieuthu WHERE (tiengui = 1) AND (CONVERT(VARCHAR(10), ngaylap, 101) BETWEEN '" & tungay & "' and '" & denngay & "') GROUP BY thang, nam HAVING (thang = " & dTungay.DateTime.Date.Month & ") AND (nam = " & dTungay.DateTime.Date.Year & ")"
-                reader8 = danso.ExeCuteReader(str_sql)
+                reader8 = dl.ExeCuteReader(str_sql)
 
                 If reader8.Read Then
                     thug = CDbl(reader8.GetValue(0))
@@ -1001,16 +999,16 @@ Public Class frmSoQuyTienMat
 
         Dim i As Integer
         Dim str_sql As String
-        Dim danso As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         str_sql = "delete tbl_insoquy"
-        danso.ExeCuteNonquery(str_sql)
+        dl.ExeCuteNonquery(str_sql)
         For i = 0 To GridView2.RowCount - 1
             ' Turns the display "dd/MM/yyyy HH:mm:ss" into month-first text: "05/03/yyyy 09:15:30"
             ' becomes "03/05/yyyy 09:15:30", and Right(...,9) keeps " 09:15:30". Single quotes in
             ' text are doubled. With no column list, the values must follow the table order: ngay,
             ' sohieu, diengiai, thu, chi, ton.
             str_sql = "insert into tbl_insoquy values('" & Mid(GridView2.GetRowCellDisplayText(i, "Ngày phát sinh"), 4, 2) & "/" & Strings.Left(GridView2.GetRowCellDisplayText(i, "Ngày phát sinh"), 2) & "/" & Mid(GridView2.GetRowCellDisplayText(i, "Ngày phát sinh"), 7, 4) & Strings.Right(GridView2.GetRowCellDisplayText(i, "Ngày phát sinh"), 9) & "',N'" & Replace(GridView2.GetRowCellValue(i, "Số hiệu") & "", "'", "''") & "',N'" & Replace(GridView2.GetRowCellValue(i, "Diễn giải nội dung") & "", "'", "''") & "'," & GridView2.GetRowCellValue(i, "Tiền thu") & "," & GridView2.GetRowCellValue(i, "Tiền chi") & "," & GridView2.GetRowCellValue(i, "Tồn cuối") & ")"
-            danso.ExeCuteNonquery(str_sql)
+            dl.ExeCuteNonquery(str_sql)
         Next
         Dim rpList As New rpChiTietSoQuy
         If loaitien = "Tiền gửi" Then
