@@ -103,7 +103,7 @@ Public Class frmNoKhachHangDauKy
             End If
         End If
     End Sub
-    Private Sub frmNhapCongNoMuaDauKy_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNoKhachHangDauKy_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -150,7 +150,7 @@ Public Class frmNoKhachHangDauKy
     ''' SetFont runs first so the layout is set before data loads. LoadThang must run before
     ''' LoadTonDauKy because it sets dThang.Text.
     ''' </summary>
-    Private Sub frmInHoaDon_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmNoKhachHangDauKy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         SetFont()
         LoadThang()
         LoadTonDauKy(Val(Strings.Left(dThang.Text, 2)), Val(Strings.Right(dThang.Text, 4)))
@@ -256,15 +256,15 @@ Public Class frmNoKhachHangDauKy
     ''' </summary>
     Function LayCNCu(ByVal thang As Integer, ByVal nam As Integer) As String
         Dim dt As ClsDuLieu = New ClsDuLieu
-        Dim tenbang As String = "Tháng: " & thang & "/" & nam & " ["
+        Dim ketqua As String = "Tháng: " & thang & "/" & nam & " ["
         Dim strs As String = "select makh, dauky from tbl_congnoban where thang=" & thang & " and nam=" & nam
         Dim dataread As SqlDataReader = dt.ExeCuteReader(strs)
         Do While dataread.Read
-            tenbang = tenbang & "Mã KH: " & dataread.GetString(0) & "; Đầu kỳ: " & dataread.GetValue(1)
+            ketqua = ketqua & "Mã KH: " & dataread.GetString(0) & "; Đầu kỳ: " & dataread.GetValue(1)
         Loop
-        tenbang = tenbang & "]"
+        ketqua = ketqua & "]"
         dataread.Close()
-        Return tenbang
+        Return ketqua
     End Function
     ''' <summary>
     ''' Returns the current time as "MM/dd/yyyy HH:mm:ss", with every part except the year padded to
