@@ -88,48 +88,48 @@ Partial Public Class frmPhieuThu
         If cmdLuu.Enabled = True Then
             Dim objDuLieu As New ClsDuLieu
             Dim i As Integer
-            Dim sdutk, strStk, strstkno, stk, sdutk_no As String
+            Dim tienno, dsphieu, dstien, sophieu, tienphieu As String
             txtSoTien.Text = 0
             txtSoPhieuTN.Text = ""
             txtTienTungPhieu.Text = ""
             For i = 0 To GridView2.RowCount - 1
                 If GridView2.IsRowSelected(i) = True Then
-                    sdutk = ""
+                    tienno = ""
                     If cmdLuu.Enabled = True Then
-                        strStk = strphieutruno
-                        strstkno = strtientruno
-                        Do While strStk <> ""
-                            If InStr(strStk, ",") > 0 Then
-                                stk = Microsoft.VisualBasic.Left(strStk, InStr(strStk, ",") - 1)
-                                strStk = Mid(strStk, InStr(strStk, ",") + 1)
+                        dsphieu = strphieutruno
+                        dstien = strtientruno
+                        Do While dsphieu <> ""
+                            If InStr(dsphieu, ",") > 0 Then
+                                sophieu = Microsoft.VisualBasic.Left(dsphieu, InStr(dsphieu, ",") - 1)
+                                dsphieu = Mid(dsphieu, InStr(dsphieu, ",") + 1)
                             Else
-                                stk = strStk
-                                strStk = ""
+                                sophieu = dsphieu
+                                dsphieu = ""
                             End If
-                            If InStr(strstkno, ",") > 0 Then
-                                sdutk_no = Microsoft.VisualBasic.Left(strstkno, InStr(strstkno, ",") - 1)
-                                strstkno = Mid(strstkno, InStr(strstkno, ",") + 1)
+                            If InStr(dstien, ",") > 0 Then
+                                tienphieu = Microsoft.VisualBasic.Left(dstien, InStr(dstien, ",") - 1)
+                                dstien = Mid(dstien, InStr(dstien, ",") + 1)
                             Else
-                                sdutk_no = strstkno
-                                strstkno = ""
+                                tienphieu = dstien
+                                dstien = ""
                             End If
                             ' The two lists are read in step, so the n-th amount belongs to the
                             ' n-th receipt number. The first match ends the scan, and a duplicate
                             ' number later in the list is never reached.
-                            If stk = GridView2.GetRowCellValue(i, "Số phiếu") Then
-                                sdutk = sdutk_no
-                                strStk = ""
+                            If sophieu = GridView2.GetRowCellValue(i, "Số phiếu") Then
+                                tienno = tienphieu
+                                dsphieu = ""
                             End If
                         Loop
                         ' If strphieutruno is empty or does not hold this receipt, only the grid's
                         ' "Còn nợ" counts.
-                        If sdutk = "" Then
-                            sdutk = GridView2.GetRowCellValue(i, "Còn nợ").ToString
+                        If tienno = "" Then
+                            tienno = GridView2.GetRowCellValue(i, "Còn nợ").ToString
                         Else
                             ' A receipt found in the lists owes its stored amount plus its grid
                             ' debt. For example, lists "PT1,PT2" and "100,200" with PT2 owing 50
                             ' give 250. Str puts a leading space before a non-negative result.
-                            sdutk = Str(Val(sdutk) + Val(GridView2.GetRowCellValue(i, "Còn nợ")))
+                            tienno = Str(Val(tienno) + Val(GridView2.GetRowCellValue(i, "Còn nợ")))
                         End If
                     End If
                     If txtSoPhieuTN.Text = "" Then
@@ -140,11 +140,11 @@ Partial Public Class frmPhieuThu
                         txtSoPhieuTN.Text = txtSoPhieuTN.Text & "," & GridView2.GetRowCellValue(i, "Số phiếu")
                     End If
                     If txtTienTungPhieu.Text = "" Then
-                        txtTienTungPhieu.Text = sdutk
+                        txtTienTungPhieu.Text = tienno
                     Else
-                        txtTienTungPhieu.Text = txtTienTungPhieu.Text & "," & sdutk
+                        txtTienTungPhieu.Text = txtTienTungPhieu.Text & "," & tienno
                     End If
-                    txtSoTien.Text = Val(txtSoTien.EditValue) + Val(sdutk)
+                    txtSoTien.Text = Val(txtSoTien.EditValue) + Val(tienno)
                 End If
             Next
             ' With several rows the total is the sum of their debts, so manual entry is blocked.

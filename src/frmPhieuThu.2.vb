@@ -137,7 +137,6 @@ Partial Public Class frmPhieuThu
         GridView1.Columns(6).Width = 100
         GridView1.Columns(7).Width = 200
         GridView1.Columns(8).Width = 200
-        Dim rtxts As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         GridView1.Columns(2).ColumnEdit = RepositoryItemMemoEdit1
         GridView1.Columns(3).ColumnEdit = RepositoryItemMemoEdit1
         GridView1.Columns(4).ColumnEdit = RepositoryItemMemoEdit1

@@ -200,7 +200,7 @@ Partial Public Class frmPhieuThu
         End If
     End Sub
 
-    Private Sub frmPhieuNhap_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPhieuThu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont()
         moi = False
         sua = False

@@ -15,8 +15,8 @@ Partial Public Class frmPhieuThu
     ''' month 3, day 5, hour 9, minute 5, second 7 give "03/05/yyyy 09:05:07".
     ''' </summary>
     Public Function ngaythaotac() As String
-        Dim namhienhanh, thanghienhanh, dudoana, ngayhienhanh As String
-        Dim dodoiketquarasangchuoi As String
+        Dim namhienhanh, thanghienhanh, ngaythang, ngayhienhanh As String
+        Dim ketqua As String
         Dim thoidiemhienhanh As DateTime = DateTime.Now
         If thoidiemhienhanh.Day < 10 Then
             ngayhienhanh = "0" & CStr(thoidiemhienhanh.Day)
@@ -32,24 +32,24 @@ Partial Public Class frmPhieuThu
         namhienhanh = CStr(thoidiemhienhanh.Year)
         ' Month comes before day, so anything reading this text back must parse it as
         ' month/day/year.
-        dudoana = thanghienhanh & "/" & ngayhienhanh & "/" & namhienhanh
+        ngaythang = thanghienhanh & "/" & ngayhienhanh & "/" & namhienhanh
         ' Hour runs 0–23 with no AM/PM marker.
         If thoidiemhienhanh.Hour < 10 Then
-            dodoiketquarasangchuoi = dudoana + " 0" + CStr(thoidiemhienhanh.Hour)
+            ketqua = ngaythang + " 0" + CStr(thoidiemhienhanh.Hour)
         Else
-            dodoiketquarasangchuoi = dudoana + " " + CStr(thoidiemhienhanh.Hour)
+            ketqua = ngaythang + " " + CStr(thoidiemhienhanh.Hour)
         End If
         If thoidiemhienhanh.Minute < 10 Then
-            dodoiketquarasangchuoi = dodoiketquarasangchuoi + ":0" + CStr(thoidiemhienhanh.Minute)
+            ketqua = ketqua + ":0" + CStr(thoidiemhienhanh.Minute)
         Else
-            dodoiketquarasangchuoi = dodoiketquarasangchuoi + ":" + CStr(thoidiemhienhanh.Minute)
+            ketqua = ketqua + ":" + CStr(thoidiemhienhanh.Minute)
         End If
         If thoidiemhienhanh.Second < 10 Then
-            dodoiketquarasangchuoi = dodoiketquarasangchuoi + ":0" + CStr(thoidiemhienhanh.Second)
+            ketqua = ketqua + ":0" + CStr(thoidiemhienhanh.Second)
         Else
-            dodoiketquarasangchuoi = dodoiketquarasangchuoi + ":" + CStr(thoidiemhienhanh.Second)
+            ketqua = ketqua + ":" + CStr(thoidiemhienhanh.Second)
         End If
-        Return dodoiketquarasangchuoi
+        Return ketqua
     End Function
 
 End Class

@@ -14,11 +14,11 @@ Partial Public Class frmPhieuThu
         If (TextRongP()) Then Exit Sub
         Dim cnn As New ClsDuLieu
         Dim b As Integer
-        Dim ngayls, ngayl, strday, strmonth, strsearch As String
+        Dim ngayls, strsql, strday, strmonth, strsearch As String
         Dim flag As Integer
         Dim thukhac As Integer
         Dim dr, dr2 As SqlDataReader
-        Dim strtienso, strphieuso, strphieuchu, strphieuhet, recID, recSoPhieu, strtiencon, strtiennho, strphieutenho, strsophieunho As String
+        Dim strtienso, strphieuso, strphieuchu, strphieuhet, recTien, recSoPhieu, strtiencon, strtiennho, strphieutenho, strsophieunho As String
         If dNgayLap.DateTime.Day < 10 Then
             strday = "0" & CStr(dNgayLap.DateTime.Day)
         Else
@@ -68,8 +68,8 @@ Partial Public Class frmPhieuThu
             ' Rows are ordered by stt descending, so the first row read is the latest closing debt
             ' for that customer and month. No row means no balance was carried forward, and the
             ' save stops.
-            ngayl = "select cuoiky from tbl_congnoban where thang=" & dNgayLap.DateTime.Date.Month & " and nam=" & dNgayLap.DateTime.Date.Year & " and makh=N'" & Replace(txtMaKH.Text, "'", "''") & "' group by cuoiky, stt order by stt desc"
-            dr = cnn.ExeCuteReader(ngayl)
+            strsql = "select cuoiky from tbl_congnoban where thang=" & dNgayLap.DateTime.Date.Month & " and nam=" & dNgayLap.DateTime.Date.Year & " and makh=N'" & Replace(txtMaKH.Text, "'", "''") & "' group by cuoiky, stt order by stt desc"
+            dr = cnn.ExeCuteReader(strsql)
             If dr.Read = False Then
                 MsgBox("Khách hàng không có nợ cuối kỳ để trừ, vui lòng kết chuyển số dư nợ kỳ trước sang")
                 chkTruNo.Focus()
@@ -107,8 +107,8 @@ Partial Public Class frmPhieuThu
         ' Built from the edit fields, i.e. the values being saved.
         strcapnhatmoi = "Số phiếu: " & txtSoPhieu.Text & "; Ngày: " & Format(dNgayLap.DateTime, "dd/MM/yyyy") & "; Người trả: " & txtTenKH.Text & "; Số tiền: " & FormatNumber(Val(txtSoTien.EditValue), 0) & "; Trừ nợ: " & flag & "; Số phiếu trừ nợ: " & txtSoPhieuTN.Text
         If moi = True Then
-            ngayl = "select sophieu from tbl_phieuthu where sophieu=N'" & Replace(txtSoPhieu.Text, "'", "''") & "'"
-            dr2 = cnn.ExeCuteReader(ngayl)
+            strsql = "select sophieu from tbl_phieuthu where sophieu=N'" & Replace(txtSoPhieu.Text, "'", "''") & "'"
+            dr2 = cnn.ExeCuteReader(strsql)
             If dr2.Read = True Then
                 MsgBox("Số phiếu bị trùng")
                 ' On a duplicate number, a fresh number is put in the field and nothing is saved.
@@ -124,14 +124,14 @@ Partial Public Class frmPhieuThu
                 Application.DoEvents()
                 ' The values have no column list, so their order must match the column order of
                 ' tbl_phieuthu.
-                ngayl = "insert into tbl_phieuthu values(N'" & Replace(txtSoPhieu.Text, "'", "''") & "','" & ngayls & "',N'" & Replace(txtMaKH.Text, "'", "''") & "',N'" & Replace(txtNoiDung.Text, "'", "''") & "'," & SoTienSql() & "," & Val(txtSoCTGoc.Text) & "," & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & "," & flag & ",N'" & manvdn & "',N'" & Replace(txtSoPhieuTN.Text, "'", "''") & "'," & b & ",0,0," & thukhac & ",N'" & Replace(txtTienTungPhieu.Text, "'", "''") & "')"
-                cnn.ExeCuteNonquery(ngayl)
+                strsql = "insert into tbl_phieuthu values(N'" & Replace(txtSoPhieu.Text, "'", "''") & "','" & ngayls & "',N'" & Replace(txtMaKH.Text, "'", "''") & "',N'" & Replace(txtNoiDung.Text, "'", "''") & "'," & SoTienSql() & "," & Val(txtSoCTGoc.Text) & "," & dNgayLap.DateTime.Month & "," & dNgayLap.DateTime.Year & "," & flag & ",N'" & manvdn & "',N'" & Replace(txtSoPhieuTN.Text, "'", "''") & "'," & b & ",0,0," & thukhac & ",N'" & Replace(txtTienTungPhieu.Text, "'", "''") & "')"
+                cnn.ExeCuteNonquery(strsql)
                 If txtSoPhieuTN.Text <> "" Then
-                    ngayl = "update tbl_phieuxuat set truno=1 where sophieu in (" & DanhSachSoPhieu(txtSoPhieuTN.Text) & ")"
-                    cnn.ExeCuteNonquery(ngayl)
+                    strsql = "update tbl_phieuxuat set truno=1 where sophieu in (" & DanhSachSoPhieu(txtSoPhieuTN.Text) & ")"
+                    cnn.ExeCuteNonquery(strsql)
                 End If
-                ngayl = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & taikhoan & "',N'Lập mới phiếu thu',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
-                cnn.ExeCuteNonquery(ngayl)
+                strsql = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & taikhoan & "',N'Lập mới phiếu thu',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
+                cnn.ExeCuteNonquery(strsql)
                 Me.CapNhatSoquy(dNgayLap.DateTime.Date.Month, dNgayLap.DateTime.Date.Year, b)
                 If flag = 1 Then
                     Me.CapNhatCongNo(txtMaKH.Text, dNgayLap.DateTime.Date.Month, dNgayLap.DateTime.Date.Year)
@@ -154,14 +154,14 @@ Partial Public Class frmPhieuThu
                                     strphieuso = ""
                                 End If
                                 If InStr(strtienso, ",") > 0 Then
-                                    recID = Strings.Left(strtienso, InStr(strtienso, ",") - 1)
+                                    recTien = Strings.Left(strtienso, InStr(strtienso, ",") - 1)
                                     strtienso = Mid(strtienso, InStr(strtienso, ",") + 1)
                                 Else
-                                    recID = strtienso
+                                    recTien = strtienso
                                     strtienso = ""
                                 End If
-                                ngayl = "update tbl_phieuxuat set datra=datra+" & Val(recID) & ", conno=conno-" & Val(recID) & " where sophieu=N'" & Replace(recSoPhieu, "'", "''") & "'"
-                                cnn.ExeCuteNonquery(ngayl)
+                                strsql = "update tbl_phieuxuat set datra=datra+" & Val(recTien) & ", conno=conno-" & Val(recTien) & " where sophieu=N'" & Replace(recSoPhieu, "'", "''") & "'"
+                                cnn.ExeCuteNonquery(strsql)
                             Loop
                         End If
                     End If
@@ -207,44 +207,44 @@ Partial Public Class frmPhieuThu
             frmFlash.Show()
             Application.DoEvents()
             ' Saving an edit sets duyetsua back to 0.
-            ngayl = "update tbl_phieuthu set duyetsua=0, ngaylap='" & ngayls & "',makh=N'" & Replace(txtMaKH.Text, "'", "''") & "',noidung=N'" & Replace(txtNoiDung.Text, "'", "''") & "',sotien=" & SoTienSql() & ",soctgoc=" & Val(txtSoCTGoc.EditValue) & ",idphieuxuat=N'" & Replace(txtSoPhieuTN.Text, "'", "''") & "',strtien=N'" & Replace(txtTienTungPhieu.Text, "'", "''") & "',thang=" & dNgayLap.DateTime.Month & ",nam=" & dNgayLap.DateTime.Year & ",truno=" & flag & ",tiengui=" & b & ",thukhac=" & thukhac & " where sophieu=N'" & Replace(txtSoPhieu.Text, "'", "''") & "'"
-            cnn.ExeCuteNonquery(ngayl)
+            strsql = "update tbl_phieuthu set duyetsua=0, ngaylap='" & ngayls & "',makh=N'" & Replace(txtMaKH.Text, "'", "''") & "',noidung=N'" & Replace(txtNoiDung.Text, "'", "''") & "',sotien=" & SoTienSql() & ",soctgoc=" & Val(txtSoCTGoc.EditValue) & ",idphieuxuat=N'" & Replace(txtSoPhieuTN.Text, "'", "''") & "',strtien=N'" & Replace(txtTienTungPhieu.Text, "'", "''") & "',thang=" & dNgayLap.DateTime.Month & ",nam=" & dNgayLap.DateTime.Year & ",truno=" & flag & ",tiengui=" & b & ",thukhac=" & thukhac & " where sophieu=N'" & Replace(txtSoPhieu.Text, "'", "''") & "'"
+            cnn.ExeCuteNonquery(strsql)
             ' The flag on the old invoices is cleared before it is set on the new ones. An invoice
             ' in both lists therefore ends with truno=1; reversing the order would leave it at 0.
             If strphieutruno <> "" Then
-                ngayl = "update tbl_phieuxuat set truno=0 where sophieu in (" & DanhSachSoPhieu(strphieutruno) & ")"
-                cnn.ExeCuteNonquery(ngayl)
+                strsql = "update tbl_phieuxuat set truno=0 where sophieu in (" & DanhSachSoPhieu(strphieutruno) & ")"
+                cnn.ExeCuteNonquery(strsql)
             End If
             If txtSoPhieuTN.Text <> "" Then
-                ngayl = "update tbl_phieuxuat set truno=1 where sophieu in (" & DanhSachSoPhieu(txtSoPhieuTN.Text) & ")"
-                cnn.ExeCuteNonquery(ngayl)
+                strsql = "update tbl_phieuxuat set truno=1 where sophieu in (" & DanhSachSoPhieu(txtSoPhieuTN.Text) & ")"
+                cnn.ExeCuteNonquery(strsql)
             End If
             ' Removes the old amount using the old date, month, year and tiengui, before the new
             ' values are applied. The comma is replaced because tiennos is turned into text in the
             ' current culture.
-            ngayl = "update tbl_ctSoQuy set thu=thu-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & strsearch & "'" _
+            strsql = "update tbl_ctSoQuy set thu=thu-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & strsearch & "'" _
                 & " and stt in (select stt from tbl_soquytienmat where tiengui=" & tienguis & " and thang=" & ts & " and nam=" & ns & ")"
-            cnn.ExeCuteNonquery(ngayl)
-            ngayl = "update tbl_soquytienmat set thu=thu-" & Replace(tiennos, ",", ".") & ",cuoiky=cuoiky-" & Replace(tiennos, ",", ".") & " where tiengui=" & tienguis & " and thang=" & ts & " and nam=" & ns
-            cnn.ExeCuteNonquery(ngayl)
+            cnn.ExeCuteNonquery(strsql)
+            strsql = "update tbl_soquytienmat set thu=thu-" & Replace(tiennos, ",", ".") & ",cuoiky=cuoiky-" & Replace(tiennos, ",", ".") & " where tiengui=" & tienguis & " and thang=" & ts & " and nam=" & ns
+            cnn.ExeCuteNonquery(strsql)
             ' Deletes every row in the table whose thu and chi are both 0, not only rows touched
             ' by this voucher.
-            ngayl = "delete tbl_ctsoquy where thu=0 and chi=0"
-            cnn.ExeCuteNonquery(ngayl)
-            ngayl = "delete tbl_soquytienmat where thu=0 and chi=0 and dauky=0 and cuoiky=0"
-            cnn.ExeCuteNonquery(ngayl)
-            ngayl = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & taikhoan & "',N'Cập nhật phiếu thu',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
-            cnn.ExeCuteNonquery(ngayl)
+            strsql = "delete tbl_ctsoquy where thu=0 and chi=0"
+            cnn.ExeCuteNonquery(strsql)
+            strsql = "delete tbl_soquytienmat where thu=0 and chi=0 and dauky=0 and cuoiky=0"
+            cnn.ExeCuteNonquery(strsql)
+            strsql = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & taikhoan & "',N'Cập nhật phiếu thu',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & Replace(strcapnhatmoi, "'", "''") & "')"
+            cnn.ExeCuteNonquery(strsql)
             If nos = 1 Then
-                ngayl = "update tbl_ctcnban set psco=psco-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & strsearch & "' and makh=N'" & Replace(makhs, "'", "''") & "'"
-                cnn.ExeCuteNonquery(ngayl)
+                strsql = "update tbl_ctcnban set psco=psco-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & strsearch & "' and makh=N'" & Replace(makhs, "'", "''") & "'"
+                cnn.ExeCuteNonquery(strsql)
                 ' Undoing a receipt lowers psco and raises the closing debt by the same amount.
-                ngayl = "update tbl_congnoban set psco=psco-" & Replace(tiennos, ",", ".") & ",cuoiky=cuoiky+" & Replace(tiennos, ",", ".") & " where makh=N'" & Replace(makhs, "'", "''") & "' and thang=" & ts & " and nam=" & ns
-                cnn.ExeCuteNonquery(ngayl)
-                ngayl = "delete tbl_ctcnban where psno=0 and psco=0"
-                cnn.ExeCuteNonquery(ngayl)
-                ngayl = "delete tbl_congnoban where psno=0 and psco=0 and dauky=0 and cuoiky=0"
-                cnn.ExeCuteNonquery(ngayl)
+                strsql = "update tbl_congnoban set psco=psco-" & Replace(tiennos, ",", ".") & ",cuoiky=cuoiky+" & Replace(tiennos, ",", ".") & " where makh=N'" & Replace(makhs, "'", "''") & "' and thang=" & ts & " and nam=" & ns
+                cnn.ExeCuteNonquery(strsql)
+                strsql = "delete tbl_ctcnban where psno=0 and psco=0"
+                cnn.ExeCuteNonquery(strsql)
+                strsql = "delete tbl_congnoban where psno=0 and psco=0 and dauky=0 and cuoiky=0"
+                cnn.ExeCuteNonquery(strsql)
                 ' Reverses the old per-invoice allocation, so datra and conno return to their
                 ' values before this voucher.
                 If ts_trunotheophieu = 1 Then
@@ -266,8 +266,8 @@ Partial Public Class frmPhieuThu
                                 strtiennho = strtiencon
                                 strtiencon = ""
                             End If
-                            ngayl = "update tbl_phieuxuat set datra=datra-" & Val(strtiennho) & ", conno=conno+" & Val(strtiennho) & " where sophieu=N'" & Replace(strphieuhet, "'", "''") & "'"
-                            cnn.ExeCuteNonquery(ngayl)
+                            strsql = "update tbl_phieuxuat set datra=datra-" & Val(strtiennho) & ", conno=conno+" & Val(strtiennho) & " where sophieu=N'" & Replace(strphieuhet, "'", "''") & "'"
+                            cnn.ExeCuteNonquery(strsql)
                         Loop
                     End If
                 End If
@@ -290,14 +290,14 @@ Partial Public Class frmPhieuThu
                                 strsophieunho = ""
                             End If
                             If InStr(strphieutenho, ",") > 0 Then
-                                recID = Strings.Left(strphieutenho, InStr(strphieutenho, ",") - 1)
+                                recTien = Strings.Left(strphieutenho, InStr(strphieutenho, ",") - 1)
                                 strphieutenho = Mid(strphieutenho, InStr(strphieutenho, ",") + 1)
                             Else
-                                recID = strphieutenho
+                                recTien = strphieutenho
                                 strphieutenho = ""
                             End If
-                            ngayl = "update tbl_phieuxuat set datra=datra+" & Val(recID) & ", conno=conno-" & Val(recID) & " where sophieu=N'" & Replace(recSoPhieu, "'", "''") & "'"
-                            cnn.ExeCuteNonquery(ngayl)
+                            strsql = "update tbl_phieuxuat set datra=datra+" & Val(recTien) & ", conno=conno-" & Val(recTien) & " where sophieu=N'" & Replace(recSoPhieu, "'", "''") & "'"
+                            cnn.ExeCuteNonquery(strsql)
                         Loop
                     End If
                 End If

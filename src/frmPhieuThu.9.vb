@@ -291,13 +291,13 @@ Partial Public Class frmPhieuThu
     ''' <summary>
     ''' Pressing Enter on Trừ nợ or Tiền gửi saves straight away.
     ''' </summary>
-    Private Sub chkNo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkTruNo.KeyDown
+    Private Sub chkTruNo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkTruNo.KeyDown
         If e.KeyCode = Keys.Enter Then
             cmdLuu_Click(sender, e)
         End If
     End Sub
 
-    Private Sub chkTienGgui_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkTienGui.KeyDown
+    Private Sub chkTienGui_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkTienGui.KeyDown
         If e.KeyCode = Keys.Enter Then
             cmdLuu_Click(sender, e)
         End If
