@@ -63,7 +63,7 @@ Public Class frmDuyetPhieuChi
     ''' <summary>
     ''' The date is set to today before LoadPhieu, which refuses to query while dNgay is empty.
     ''' </summary>
-    Private Sub frmDuyetPhieuNhap_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDuyetPhieuChi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont() ' Goi ham set Font
         dNgay.EditValue = Now.Date ' Mac dinh ngay hien hanh
         LoadPhieu()
@@ -246,9 +246,9 @@ Public Class frmDuyetPhieuChi
     ''' </summary>
     Private Sub cmdDuyet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDuyet.Click
         Dim cls As New ClsDuLieu
-        Dim ts_id As Integer
-        Dim ts_sophieu As String 'sophieu
-        Dim str, tamsql, nhatnhat As String
+        Dim id As Integer
+        Dim sophieu As String
+        Dim str, tamsql, noidung As String
 
         'kiem tra da chon row chua
         If GridView1.SelectedRowsCount <= 0 Then
@@ -261,10 +261,10 @@ Public Class frmDuyetPhieuChi
         For i As Integer = 0 To GridView1.RowCount - 1
             If GridView1.IsRowSelected(i) = True Then
 
-                ts_id = GridView1.GetRowCellValue(i, "ID")
-                ts_sophieu = GridView1.GetRowCellValue(i, "Số phiếu")
+                id = GridView1.GetRowCellValue(i, "ID")
+                sophieu = GridView1.GetRowCellValue(i, "Số phiếu")
                 ' cap nhat gv duyet
-                str = "update tbl_duyetphieuchi set duyet=1 where id=" & ts_id
+                str = "update tbl_duyetphieuchi set duyet=1 where id=" & id
                 cls.ExeCuteNonquery(str)
                 ' danh dau lich su
                 strcapnhatcu = "Số phiếu: " & GridView1.GetRowCellValue(i, "Số phiếu") & "; Ngày lập: " & GridView1.GetRowCellDisplayText(i, "Ngày lập") & "; Ngày gửi: " & GridView1.GetRowCellDisplayText(i, "Ngày gửi") & "; số tiền: " & GridView1.GetRowCellDisplayText(i, "Số tiền")
@@ -273,15 +273,15 @@ Public Class frmDuyetPhieuChi
                 If rdoYCXoa.Checked = True Then ' Yeu cau xoa    
                     ' Single quotes are doubled to keep the voucher number inside the N'...'
                     ' literal.
-                    str = "update tbl_phieuchi set duyetxoa=1 where sophieu=N'" & Replace(ts_sophieu, "'", "''") & "'"
-                    nhatnhat = "Duyệt xóa phiếu chi"
+                    str = "update tbl_phieuchi set duyetxoa=1 where sophieu=N'" & Replace(sophieu, "'", "''") & "'"
+                    noidung = "Duyệt xóa phiếu chi"
                 Else    ' Yeu cau sua                    
-                    str = "update tbl_phieuchi set duyetsua=1 where sophieu=N'" & Replace(ts_sophieu, "'", "''") & "'"
-                    nhatnhat = "Duyệt sửa phiếu chi"
+                    str = "update tbl_phieuchi set duyetsua=1 where sophieu=N'" & Replace(sophieu, "'", "''") & "'"
+                    noidung = "Duyệt sửa phiếu chi"
                 End If
                 cls.ExeCuteNonquery(str)
                 ' Ghi ky tu
-                tamsql = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & Replace(taikhoan, "'", "''") & "',N'" & nhatnhat & "',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & strcapnhatmoi & "')"
+                tamsql = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & Replace(taikhoan, "'", "''") & "',N'" & noidung & "',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & strcapnhatmoi & "')"
                 cls.ExeCuteNonquery(tamsql)
             End If
         Next
@@ -297,8 +297,8 @@ Public Class frmDuyetPhieuChi
     ''' </summary>
     Private Sub cmdBoDuyet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBoDuyet.Click
         Dim cls As New ClsDuLieu
-        Dim ts_id As Integer
-        Dim str, ts_sophieu, nhatnhat As String
+        Dim id As Integer
+        Dim str, sophieu, noidung As String
         Dim tieptuc As SqlDataReader
 
         'kiem tra da chon row chua
@@ -310,30 +310,30 @@ Public Class frmDuyetPhieuChi
         For i As Integer = 0 To GridView1.RowCount - 1
             If GridView1.IsRowSelected(i) = True Then
 
-                ts_id = GridView1.GetRowCellValue(i, "ID")
-                ts_sophieu = GridView1.GetRowCellValue(i, "Số phiếu")
+                id = GridView1.GetRowCellValue(i, "ID")
+                sophieu = GridView1.GetRowCellValue(i, "Số phiếu")
 
                 strcapnhatcu = "Số phiếu: " & GridView1.GetRowCellValue(i, "Số phiếu") & "; Ngày lập: " & GridView1.GetRowCellDisplayText(i, "Ngày lập") & "; Ngày gửi: " & GridView1.GetRowCellDisplayText(i, "Ngày gửi") & "; số tiền: " & GridView1.GetRowCellDisplayText(i, "Số tiền")
                 strcapnhatmoi = "Bỏ duyệt thành công"
 
                 If rdoYCXoa.Checked = True Then ' Yeu cau xoa    
-                    str = "select duyetxoa from tbl_phieuchi where sophieu=N'" & Replace(ts_sophieu, "'", "''") & "'"
+                    str = "select duyetxoa from tbl_phieuchi where sophieu=N'" & Replace(sophieu, "'", "''") & "'"
                     tieptuc = cls.ExeCuteReader(str)
                     ' For a delete request, finding the voucher row is enough. The duyetxoa value
                     ' itself is not checked.
                     If tieptuc.Read = True Then
                         tieptuc.Close()
                         ' bo duyet yeu cau
-                        str = "update tbl_phieuchi set duyetxoa=0 where sophieu=N'" & Replace(ts_sophieu, "'", "''") & "'"
+                        str = "update tbl_phieuchi set duyetxoa=0 where sophieu=N'" & Replace(sophieu, "'", "''") & "'"
                         cls.ExeCuteNonquery(str)
                     Else
                         tieptuc.Close()
                         MsgBox("Phiếu chi đã xóa sau khi được duyệt, không thể bỏ duyệt phiếu chi này")
                         Exit Sub
                     End If
-                    nhatnhat = "Bỏ duyệt xóa phiếu chi"
+                    noidung = "Bỏ duyệt xóa phiếu chi"
                 Else    ' Yeu cau sua   
-                    str = "select duyetsua from tbl_phieuchi where sophieu=N'" & Replace(ts_sophieu, "'", "''") & "'"
+                    str = "select duyetsua from tbl_phieuchi where sophieu=N'" & Replace(sophieu, "'", "''") & "'"
                     tieptuc = cls.ExeCuteReader(str)
                     If tieptuc.Read = True Then
                         ' A duyetsua of 0 on an approved request means the edit has already been
@@ -346,7 +346,7 @@ Public Class frmDuyetPhieuChi
                         Else
                             tieptuc.Close()
                             ' bo duyet yeu cau
-                            str = "update tbl_phieuchi set duyetsua=0 where sophieu=N'" & Replace(ts_sophieu, "'", "''") & "'"
+                            str = "update tbl_phieuchi set duyetsua=0 where sophieu=N'" & Replace(sophieu, "'", "''") & "'"
                             cls.ExeCuteNonquery(str)
                         End If
                     Else
@@ -354,15 +354,15 @@ Public Class frmDuyetPhieuChi
                         MsgBox("Phiếu chi đã xóa sau khi được duyệt, không thể bỏ duyệt phiếu chi này")
                         Exit Sub
                     End If
-                    nhatnhat = "Bỏ duyệt sửa phiếu chi"
+                    noidung = "Bỏ duyệt sửa phiếu chi"
                 End If
                 ' cap nhat gv duyet
-                str = "update tbl_duyetphieuchi set duyet=0 where id=" & ts_id
+                str = "update tbl_duyetphieuchi set duyet=0 where id=" & id
                 cls.ExeCuteNonquery(str)
 
                 'Ghi ky tu
                 Dim tamsql As String
-                tamsql = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & Replace(taikhoan, "'", "''") & "',N'" & nhatnhat & "',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & strcapnhatmoi & "')"
+                tamsql = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & Replace(taikhoan, "'", "''") & "',N'" & noidung & "',N'" & Replace(strcapnhatcu, "'", "''") & "',N'" & strcapnhatmoi & "')"
                 cls.ExeCuteNonquery(tamsql)
             End If
         Next
