@@ -468,7 +468,6 @@ Partial Public Class frmNoKhachHang
         GridView1.Columns(6).Width = 100
         GridView1.Columns(7).Width = 100
 
-        Dim t_diachi As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         ' Name and address use the memo editor so long text wraps within the 250-wide columns.
         GridView1.Columns(1).ColumnEdit = RepositoryItemMemoEdit1
         GridView1.Columns(2).ColumnEdit = RepositoryItemMemoEdit1

@@ -8,7 +8,7 @@ Partial Public Class frmNoKhachHang
         Dim str_sele As String = ""
         Dim quy As Integer = 0
         Dim d, dd, m, mm As String
-        Select Case CType(cobLoai, DevExpress.XtraEditors.TextEdit).Text
+        Select Case cobLoai.Text
             Case "Ngày"
                 ' Dates go into the SQL text as MM/dd/yyyy with two-digit day and month. For day 5
                 ' of month 3 this gives "03/05/" plus the year. SQL Server reads this month-first
@@ -42,11 +42,11 @@ Partial Public Class frmNoKhachHang
             Case "Tháng"
                 ' Val reads only the leading numeric part of the combo text, and empty or
                 ' non-numeric text becomes 0. That number is compared with cn.thang and cn.nam.
-                str_sele = "SELECT ct.ngayps AS [Ngày phát sinh], ct.psno AS [Phát sinh nợ], ct.psco AS [Phát sinh có],ct.stt as [ID] FROM dbo.tbl_ctcnban AS ct INNER JOIN dbo.tbl_CongNoBan AS cn ON ct.stt = cn.stt WHERE cn.thang = " & Val(CType(cobThang, DevExpress.XtraEditors.TextEdit).Text) & " And cn.nam = " & Val(CType(cobNam, DevExpress.XtraEditors.TextEdit).Text) & " And cn.makh = @makh ORDER BY [Ngày phát sinh]"
+                str_sele = "SELECT ct.ngayps AS [Ngày phát sinh], ct.psno AS [Phát sinh nợ], ct.psco AS [Phát sinh có],ct.stt as [ID] FROM dbo.tbl_ctcnban AS ct INNER JOIN dbo.tbl_CongNoBan AS cn ON ct.stt = cn.stt WHERE cn.thang = " & Val(cobThang.Text) & " And cn.nam = " & Val(cobNam.Text) & " And cn.makh = @makh ORDER BY [Ngày phát sinh]"
             Case "Quý"
                 ' The quarter is taken from cobQuy. Empty text gives 0, which falls to the last
                 ' case below and returns no rows.
-                quy = CType(Val(CType(cobQuy, DevExpress.XtraEditors.TextEdit).Text()), Integer)
+                quy = CType(Val(cobQuy.Text()), Integer)
                 Select Case quy
                     Case 1
                         ' Each quarter covers three months of cn.thang: quarter 2 covers months 4
@@ -71,7 +71,7 @@ Partial Public Class frmNoKhachHang
         ' Nothing customer code is sent as an empty string.
         dt_adapter.SelectCommand.Parameters.AddWithValue("@makh", If(makh, ""))
         ' @nam is sent as text, and SQL Server converts it when comparing it with cn.nam.
-        dt_adapter.SelectCommand.Parameters.AddWithValue("@nam", If(CType(cobNam, DevExpress.XtraEditors.TextEdit).Text, ""))
+        dt_adapter.SelectCommand.Parameters.AddWithValue("@nam", If(cobNam.Text, ""))
         dt_table = New DataTable("tbl_ctcnban")
 
         dt_adapter.Fill(dt_table)

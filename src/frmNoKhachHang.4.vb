@@ -26,7 +26,6 @@ Partial Public Class frmNoKhachHang
         Dim i As Integer
         Dim sqlstr As String
         Dim ds, dscn As SqlClient.SqlDataReader
-        Dim st_memo As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         Dim p As Double
         Dim m1, m2 As String
         Dim ngay, thang As String
@@ -257,7 +256,6 @@ Partial Public Class frmNoKhachHang
         ' This width is set after BestFitColumns so that it overrides the fitted width of the
         ' description column.
         GridView3.Columns(2).Width = 200
-        st_memo = New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         ' A memo editor lets long descriptions wrap inside the fixed width.
         GridView3.Columns(2).ColumnEdit = RepositoryItemMemoEdit1
 

@@ -10,7 +10,7 @@ Imports DevExpress.DataAccess.Sql
 Partial Public Class frmNoKhachHang
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmThongKeCongNoMua_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNoKhachHang_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -32,7 +32,7 @@ Partial Public Class frmNoKhachHang
         ' The current year is always in that range, so it can be preselected.
         cobNam.Text = n
     End Sub
-    Private Sub frmCongNoMua_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNoKhachHang_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont()
         LoadQuy()
         LoadNam()
@@ -221,7 +221,7 @@ Partial Public Class frmNoKhachHang
         LoadCTTP(GridView1.GetRowCellValue(indext, "Mã KH"))
     End Sub
 
-    Private Sub frmCongNoMua_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub frmNoKhachHang_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ' The left pane takes 60% of the form width; for example, a width of 1000 puts the
         ' splitter at 600.
         SplitContainerControl1.SplitterPosition = Me.Width * 0.6
@@ -269,7 +269,6 @@ Partial Public Class frmNoKhachHang
             rp.lblDienThoaiKH.Text = "Điện thoại: " & dienthoai
             rp.lblNoDK.Text = "Đầu kỳ: " & FormatNumber(dauky, 0)
             rp.lblNoCK.Text = "Cuối kỳ: " & FormatNumber(cuoiky, 0)
-            Dim chu As String = Str(Math.Round(cuoiky, 0))
             ' A negative closing balance is spelled out as "Âm" plus the words for its absolute
             ' value, so vndABC only ever gets a value of zero or more.
             If cuoiky < 0 Then

@@ -16,7 +16,7 @@ Partial Public Class frmNoKhachHang
         Dim mdlDuLieu As New ClsDuLieu
         Dim sql As String
         Dim i As Integer
-        Dim Doanhthuthuchi As String = ""
+        Dim giaidoan As String = ""
         ' Each mode checks its inputs and builds the period label shown on the report.
         Select Case cobLoai.Text
             Case "Ngày"
@@ -30,7 +30,7 @@ Partial Public Class frmNoKhachHang
                     dDenngay.Focus()
                     Exit Sub
                 End If
-                Doanhthuthuchi = "Từ ngày " & dTungay.Text & " đến ngày " & dDenngay.Text
+                giaidoan = "Từ ngày " & dTungay.Text & " đến ngày " & dDenngay.Text
             Case "Tháng"
                 If cobThang.Text = "" Then
                     MsgBox("Chưa chọn tháng thống kê")
@@ -38,7 +38,7 @@ Partial Public Class frmNoKhachHang
                     Exit Sub
                 End If
                 ' Val drops the leading zero of the first two characters, so "03" gives "Tháng 3".
-                Doanhthuthuchi = "Tháng " & Val(Strings.Left(cobThang.Text, 2)) & " năm " & Val(Strings.Right(cobNam.Text, 4))
+                giaidoan = "Tháng " & Val(Strings.Left(cobThang.Text, 2)) & " năm " & Val(Strings.Right(cobNam.Text, 4))
             Case "Quý"
                 If Trim(cobQuy.Text) = "" Then
                     MsgBox("Chưa chọn quý thống kê")
@@ -50,14 +50,14 @@ Partial Public Class frmNoKhachHang
                     cobNam.Focus()
                     Exit Sub
                 End If
-                Doanhthuthuchi = "Quý " & Val(cobQuy.Text) & " năm " & cobNam.Text
+                giaidoan = "Quý " & Val(cobQuy.Text) & " năm " & cobNam.Text
             Case "Năm"
                 If cobNam.Text = "" Then
                     MsgBox("Chưa chọn năm thống kê")
                     cobNam.Focus()
                     Exit Sub
                 End If
-                Doanhthuthuchi = "Năm " & cobNam.Text
+                giaidoan = "Năm " & cobNam.Text
         End Select
         'Tạo bảng gồm những chứng từ rút gọn để in
         nhanflash = "Đang nạp dữ liệu..."
@@ -77,7 +77,7 @@ Partial Public Class frmNoKhachHang
         Next
         Dim rpt As New rpDSNoKhachHang
         rpt.lblTuaDe.Text = "DANH SÁCH NỢ KHÁCH HÀNG"
-        rpt.lblGiaiDoan.Text = Doanhthuthuchi
+        rpt.lblGiaiDoan.Text = giaidoan
         ' Column 7's footer total is the closing debt. A negative total is written as "Âm" plus
         ' the spelled magnitude, e.g. -1500 is spelled as 1500 with "Âm" in front.
         If GridView1.Columns(7).SummaryItem.SummaryValue < 0 Then
@@ -198,13 +198,13 @@ Partial Public Class frmNoKhachHang
     ''' <summary>
     ''' Enter in the start date runs the same refresh as the view button.
     ''' </summary>
-    Private Sub dThang_KeyDown(sender As Object, e As KeyEventArgs) Handles dTungay.KeyDown
+    Private Sub dTungay_KeyDown(sender As Object, e As KeyEventArgs) Handles dTungay.KeyDown
         If e.KeyCode = Keys.Enter Then
             cmdXem_Click(sender, e)
         End If
     End Sub
 
-    Private Sub dNam_KeyDown(sender As Object, e As KeyEventArgs) Handles cobNam.KeyDown
+    Private Sub cobNam_KeyDown(sender As Object, e As KeyEventArgs) Handles cobNam.KeyDown
         If e.KeyCode = Keys.Enter Then
             cmdXem_Click(sender, e)
         End If
