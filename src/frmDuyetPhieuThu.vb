@@ -62,7 +62,7 @@ Public Class frmDuyetPhieuThu
         cmdThoat.Left = cmdInDS.Left + cmdInDS.Width
     End Sub
     
-    Private Sub frmDuyetPhieuNhap_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDuyetPhieuThu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont()
         ' The date is set to today before the first load so that the empty-date check in LoadPhieu
         ' passes on open.
