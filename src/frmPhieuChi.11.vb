@@ -5,7 +5,7 @@ Imports DevExpress.DataAccess.ConnectionParameters
 Partial Public Class frmPhieuChi
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmDanhSach_Click(sender As Object, e As EventArgs) Handles cmdDanhSach.Click
+    Private Sub cmdDanhSach_Click(sender As Object, e As EventArgs) Handles cmdDanhSach.Click
         ' An empty grid exits before the splash form or report is created.
         If GridView1.RowCount <= 0 Then
             MsgBox("Không có dữ liệu cần in")
@@ -15,7 +15,7 @@ Partial Public Class frmPhieuChi
         frmFlash.Show()
         ' DoEvents lets the splash form paint before report building blocks the UI thread.
         System.Windows.Forms.Application.DoEvents()
-        Dim rpDMSPham As New rpDanhSachThuChi
+        Dim rp As New rpDanhSachThuChi
         Dim clsDuLieu As New ClsDuLieu
         Dim ngay As String
         Dim ngayIn As Date = Now
@@ -31,31 +31,31 @@ Partial Public Class frmPhieuChi
         Else
             thang = ngayIn.Month
         End If
-        rpDMSPham.lblDonVi.Text = ts_tendonvi
-        rpDMSPham.lblDiaChi.Text = ts_diachidonvi
-        rpDMSPham.lblDienThoai.Text = "ĐT: " & ts_dienthoaidv
-        rpDMSPham.lblMST.Text = "MST: " & ts_mstdv
-        rpDMSPham.lblTaikhoanDV.Text = "Tài khoản: " & ts_stkdv
-        rpDMSPham.lblEmail.Text = "Email: " & diachimail
-        rpDMSPham.lblWebsite.Text = "Website: " & website
-        rpDMSPham.lblTuaDe.Text = "DANH SÁCH PHIẾU CHI"
-        rpDMSPham.lblDaidien.Text = "Đại diện " & tenviettat
-        rpDMSPham.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
-        rpDMSPham.lblTaikhoan.Text = "Người lập: " & clsDuLieu.Laytendangnhap(manv)
+        rp.lblDonVi.Text = ts_tendonvi
+        rp.lblDiaChi.Text = ts_diachidonvi
+        rp.lblDienThoai.Text = "ĐT: " & ts_dienthoaidv
+        rp.lblMST.Text = "MST: " & ts_mstdv
+        rp.lblTaikhoanDV.Text = "Tài khoản: " & ts_stkdv
+        rp.lblEmail.Text = "Email: " & diachimail
+        rp.lblWebsite.Text = "Website: " & website
+        rp.lblTuaDe.Text = "DANH SÁCH PHIẾU CHI"
+        rp.lblDaidien.Text = "Đại diện " & tenviettat
+        rp.lblNgayIn.Text = ts_diadanh & ", ngày " & ngay & " tháng " & thang & " năm " & ngayIn.Year
+        rp.lblTaikhoan.Text = "Người lập: " & clsDuLieu.Laytendangnhap(manv)
         Dim userParameters As New MsSqlConnectionParameters(servername, databasename, _
             taikhoankn, matkhaukn, MsSqlAuthorizationType.SqlServer)
         Dim sqlDataSource As New SqlDataSource(userParameters)
         Dim query As New CustomSqlQuery With {.Name = "CustomSqlQuery", .Sql = sqlIn}
         sqlDataSource.Queries.Add(query)
-        rpDMSPham.DataSource = sqlDataSource
+        rp.DataSource = sqlDataSource
         ' DataMember must equal the query Name set above, "CustomSqlQuery", or the report binds to
         ' no rows.
-        rpDMSPham.DataMember = "CustomSqlQuery"
-        rpDMSPham.CreateDocument()
+        rp.DataMember = "CustomSqlQuery"
+        rp.CreateDocument()
 
         Dim frm As New frmIn
         frm.Text = "Danh sách phiếu chi"
-        frm.DocumentViewer1.DocumentSource = rpDMSPham
+        frm.DocumentViewer1.DocumentSource = rp
         frm.cmdCauHinh.Enabled = False
         frm.MdiParent = frmMain
         frm.Show()

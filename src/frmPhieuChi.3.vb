@@ -21,34 +21,32 @@ Partial Public Class frmPhieuChi
         ' DoEvents lets the splash form paint before the blocking Fill below.
         Application.DoEvents()
         Try
-        Dim sql, oderby, Thang, nam, Den_thang, Den_Nam As String
-        Dim crUni As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+        Dim sql, oderby, ngay, thang, Den_thang As String
         Dim a, b As Integer
         Dim tungay, denngay As String
         If dTuThang.DateTime.Day < 10 Then
-            Thang = "0" + dTuThang.DateTime.Day.ToString
+            ngay = "0" + dTuThang.DateTime.Day.ToString
         Else
-            Thang = dTuThang.DateTime.Day.ToString
+            ngay = dTuThang.DateTime.Day.ToString
         End If
         If dTuThang.DateTime.Month < 10 Then
-            nam = "0" + dTuThang.DateTime.Month.ToString
+            thang = "0" + dTuThang.DateTime.Month.ToString
         Else
-            nam = dTuThang.DateTime.Month.ToString
+            thang = dTuThang.DateTime.Month.ToString
         End If
-        ' Despite the names, Thang holds the zero-padded day and nam the month, so tungay is month
-        ' first: day 5 of month 3 gives "03/05/" followed by the year.
-        tungay = nam + "/" + Thang + "/" + dTuThang.DateTime.Year.ToString
+        ' tungay is month first: day 5 of month 3 gives "03/05/" followed by the year.
+        tungay = thang + "/" + ngay + "/" + dTuThang.DateTime.Year.ToString
         If dDenThang.DateTime.Day < 10 Then
-            Thang = "0" + dDenThang.DateTime.Day.ToString
+            ngay = "0" + dDenThang.DateTime.Day.ToString
         Else
-            Thang = dDenThang.DateTime.Day.ToString
+            ngay = dDenThang.DateTime.Day.ToString
         End If
         If dDenThang.DateTime.Month < 10 Then
-            Den_Nam = "0" + dDenThang.DateTime.Month.ToString
+            Den_thang = "0" + dDenThang.DateTime.Month.ToString
         Else
-            Den_Nam = dDenThang.DateTime.Month.ToString
+            Den_thang = dDenThang.DateTime.Month.ToString
         End If
-        denngay = Den_Nam + "/" + Thang + "/" + dDenThang.DateTime.Year.ToString
+        denngay = Den_thang + "/" + ngay + "/" + dDenThang.DateTime.Year.ToString
         'sxu ly chi tiet
 
         Select Case ts_kieusort
@@ -118,7 +116,6 @@ Partial Public Class frmPhieuChi
             .Columns(7).Width = 200
             .Columns(8).Width = 200
 
-            crUni = New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
             .Columns(2).ColumnEdit = RepositoryItemMemoEdit1
             .Columns(3).ColumnEdit = RepositoryItemMemoEdit1
             .Columns(4).ColumnEdit = RepositoryItemMemoEdit1

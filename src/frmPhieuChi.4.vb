@@ -224,7 +224,7 @@ Partial Public Class frmPhieuChi
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    Private Sub frmPhieuNhap_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPhieuChi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont()
         moi = False : sua = False
         MoTextP(False)

@@ -128,7 +128,7 @@ Partial Public Class frmPhieuChi
     End Sub
 
     Public Function ngaythaotac() As String
-        Dim ngay, thangg, namht As String
+        Dim ngay, thangg, ketqua As String
         Dim ht As DateTime = DateTime.Now
         If ht.Day < 10 Then
             ngay = "0" & ht.Day
@@ -140,24 +140,24 @@ Partial Public Class frmPhieuChi
         Else
             thangg = ht.Month
         End If
-        namht = thangg & "/" & ngay & "/" & ht.Year
+        ketqua = thangg & "/" & ngay & "/" & ht.Year
 
         If ht.Hour < 10 Then
-            namht = namht & " " & "0" & ht.Hour
+            ketqua = ketqua & " " & "0" & ht.Hour
         Else
-            namht = namht & " " & ht.Hour
+            ketqua = ketqua & " " & ht.Hour
         End If
         If ht.Minute < 10 Then
-            namht = namht & ":" & "0" & ht.Minute
+            ketqua = ketqua & ":" & "0" & ht.Minute
         Else
-            namht = namht & ":" & ht.Minute
+            ketqua = ketqua & ":" & ht.Minute
         End If
         If ht.Second < 10 Then
-            namht = namht & ":" & "0" & ht.Second
+            ketqua = ketqua & ":" & "0" & ht.Second
         Else
-            namht = namht & ":" & ht.Second
+            ketqua = ketqua & ":" & ht.Second
         End If
-        Return namht
+        Return ketqua
     End Function
 
 End Class

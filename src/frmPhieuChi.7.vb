@@ -334,8 +334,8 @@ Partial Public Class frmPhieuChi
                 If ts_trunotheophieu = 1 Then
                     If strphieutruno <> "" Then
                         ' Uses the receipt and amount lists from before the edit and gives those
-                        ' payments back. This must run before the loop at 324, because the same
-                        ' receipt can appear in both lists.
+                        ' payments back. This must run before the loop further down that applies the
+                        ' new lists, because the same receipt can appear in both lists.
                         Dim chuoi As String = strphieutruno
                         Dim schuoitien As String = strtientruno
                         Dim str1 As String

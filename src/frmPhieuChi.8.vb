@@ -69,13 +69,13 @@ Partial Public Class frmPhieuChi
             If ts_dangnhap = 1 Then
                 If StrConv(taikhoan, vbUpperCase) <> "ADMIN" Then
                     If ts_duyetphieu = 1 Then
-                        Dim strrrr As String
+                        Dim strsql As String
                         Dim kqthu As SqlDataReader
 
                         ' duyetsua 0 means no edit request and 2 means a request is waiting. Any
                         ' other value lets the edit through.
-                        strrrr = "select duyetsua from tbl_phieuchi where sophieu=N'" & Replace(txtSoPhieu.Text, "'", "''") & "'"
-                        kqthu = cn.ExeCuteReader(strrrr)
+                        strsql = "select duyetsua from tbl_phieuchi where sophieu=N'" & Replace(txtSoPhieu.Text, "'", "''") & "'"
+                        kqthu = cn.ExeCuteReader(strsql)
                         If kqthu.Read Then
                             If kqthu.GetValue(0) = 0 Then
                                 kqthu.Close()
@@ -190,18 +190,18 @@ Partial Public Class frmPhieuChi
                 MoButtonP(True, False, False, True, True, True)
             End If
         Else
-            Dim ngay, ngay1, ngay2, str As String
+            Dim ngay, thang, ngay2, str As String
             Dim cn As New ClsDuLieu
             If ts_dangnhap = 1 Then
                 If StrConv(taikhoan, vbUpperCase) <> "ADMIN" Then
                     If ts_duyetphieu = 1 Then
-                        Dim strrrr As String
+                        Dim strsql As String
                         Dim kq As SqlDataReader
 
                         ' duyetxoa uses the same codes as duyetsua: 0 means no request, 2 means
                         ' waiting, and any other value allows the delete.
-                        strrrr = "select duyetxoa from tbl_phieuchi where sophieu=N'" & Replace(txtSoPhieu.Text, "'", "''") & "'"
-                        kq = cn.ExeCuteReader(strrrr)
+                        strsql = "select duyetxoa from tbl_phieuchi where sophieu=N'" & Replace(txtSoPhieu.Text, "'", "''") & "'"
+                        kq = cn.ExeCuteReader(strsql)
                         If kq.Read Then
                             If kq.GetValue(0) = 0 Then
                                 kq.Close()
@@ -240,11 +240,11 @@ Partial Public Class frmPhieuChi
                 End If
 
                 If ngays.Date.Month < 10 Then
-                    ngay1 = "0" & ngays.Date.Month
+                    thang = "0" & ngays.Date.Month
                 Else
-                    ngay1 = ngays.Date.Month
+                    thang = ngays.Date.Month
                 End If
-                ngay2 = ngay1 & "/" & ngay & "/" & ngays.Date.Year
+                ngay2 = thang & "/" & ngay & "/" & ngays.Date.Year
 
                 ' The amount is turned into text using the current culture, so a comma decimal
                 ' separator is swapped for a dot before it goes into the SQL literal. For example,

@@ -311,7 +311,7 @@ Partial Public Class frmPhieuChi
 
     End Sub
 
-    Private Sub chkNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkTruNo.KeyDown
+    Private Sub chkTruNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkTruNo.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter on the check box saves directly, like pressing the save button.
             cmdLuu_Click(sender, e)
