@@ -59,7 +59,7 @@ Public Class frmDuyetPhieuXuat
         cmdThoat.Left = cmdInDS.Left + cmdInDS.Width
     End Sub
 #End Region
-    Private Sub frmDuyetPhieuNhap_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDuyetPhieuXuat_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SetFont()
         ' Today's date is set before the first load so that the empty-date check in LoadPhieu
         ' passes on opening.
