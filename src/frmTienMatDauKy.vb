@@ -152,7 +152,7 @@ Public Class frmTienMatDauKy
     ''' <summary>
     ''' Works from any control because the form has KeyPreview set.
     ''' </summary>
-    Private Sub frmNhapTienMatDauKy_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmTienMatDauKy_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
     ''' <summary>
