@@ -4,7 +4,7 @@ Public Class rpPhieuxuat
     ''' Runs on BeforePrint, so the configured fonts, version text and logo replace the designer
     ''' values each time the report prints.
     ''' </summary>
-    Private Sub xtraRpInHoaDonNhap_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpPhieuxuat_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' With no configured font name, every label keeps its designer font.
         If ts_fontNamerp <> "" Then
             ' Headings use the configured size plus 2 in bold; with a 10pt setting they print at
