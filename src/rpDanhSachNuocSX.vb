@@ -2,7 +2,7 @@ Imports DevExpress.DataAccess.Sql
 
 Public Class rpDanhSachNuocSX
 
-    Private Sub xtrDanhSachPhieuDuyet_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
+    Private Sub rpDanhSachNuocSX_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
         ' An empty name keeps the designer fonts; titles print two points above the configured
         ' size.
         If Not (ts_fontNamerp = "") Then
