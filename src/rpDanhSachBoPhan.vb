@@ -1,7 +1,7 @@
 Imports DevExpress.XtraReports.UI
 Public Class rpDanhSachBoPhan
 
-    Private Sub xtrDanhSachPhieuDuyet_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpDanhSachBoPhan_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' With no configured font name, the Tahoma fonts set in the designer stay.
         If ts_fontNamerp <> "" Then
 
