@@ -2,7 +2,7 @@ Imports DevExpress.XtraReports.UI
 Imports System.Drawing.Printing
 
 Public Class rpNoNhaCungCapDK
-    Private Sub xtraRpNhapXuatTon_BeforePrint(sender As System.Object, e As PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpNoNhaCungCapDK_BeforePrint(sender As System.Object, e As PrintEventArgs) Handles Me.BeforePrint
         ' With no chosen font name, every control keeps its designer font.
         If ts_fontNamerp <> "" Then
             ' The company name and title print two points larger than the chosen size.
