@@ -1,6 +1,6 @@
 Public Class rpDanhSachLoaiHang
 
-    Private Sub xtrDanhSachPhieuDuyet_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpDanhSachLoaiHang_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' With no font name set, the designer's Tahoma fonts stay in use.
         If ts_fontNamerp <> "" Then
             ' Headings print two points larger than the chosen size, e.g. 10 becomes 12.
