@@ -1,7 +1,7 @@
 Imports System.Drawing.Printing
 Public Class rpDanhSachSoQuy
 
-    Private Sub xtrDanhSachNoMua_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
+    Private Sub rpDanhSachSoQuy_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
         Dim ngayInchuso, thangInchuso As String
         Dim ngayIn As Date = Now
         ' Pads day and month to two digits, e.g. 5 becomes "05".
