@@ -7,7 +7,7 @@ Public Class rpPhieuChiThuong
     ''' Fills the letterhead and footer from the shared settings each time the report is generated,
     ''' so changes to those settings show on the next print.
     ''' </summary>
-    Private Sub xtraPhieuThu_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpPhieuChiThuong_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles Me.BeforePrint
 
         Me.lblDonVi.Text = ModuleBien.ts_tendonvi
         Me.lblDiaChi.Text = "Địa chỉ: " & ModuleBien.ts_diachidonvi
@@ -48,9 +48,9 @@ Public Class rpPhieuChiThuong
 
         End If
 
-        Dim AppVei As String = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
+        Dim AppVersion As String = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
 
-        Me.lblVersion.Text = "Phần mềm " & ModuleBien.tenphanmem & " version: " & AppVei
+        Me.lblVersion.Text = "Phần mềm " & ModuleBien.tenphanmem & " version: " & AppVersion
         Me.lblTaikhoan.Text = "Tài khoản in: " & ModuleBien.tennvdn
 
         If ModuleBien.ts_pathlogo <> "" Then
