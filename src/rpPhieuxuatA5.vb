@@ -1,6 +1,6 @@
 Public Class rpPhieuxuatA5
 
-    Private Sub xtraRpInHoaDonNhap_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpPhieuxuatA5_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' Fonts are replaced only when a font name is configured; otherwise the fonts set in the
         ' designer stay.
         If ts_fontNamerp <> "" Then
