@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 Imports DevExpress.XtraReports.UI
 
 Public Class rpDanhSachNhaCungCap
-    Private Sub xtrDanhSachPhieuDuyet_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpDanhSachNhaCungCap_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles Me.BeforePrint
         ' Without a report font name the designer's Tahoma fonts stay; otherwise the company name
         ' and title print two points above the base size.
         If ts_fontNamerp <> "" Then
