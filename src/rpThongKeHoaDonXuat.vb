@@ -4,7 +4,7 @@ Public Class rpThongKeHoaDonXuat
     ''' <summary>
     ''' Fonts from settings replace the designer fonts each time the report prints.
     ''' </summary>
-    Private Sub xtraRpThongKeHoaDonNhap_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpThongKeHoaDonXuat_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles Me.BeforePrint
         lblTuaDe.Font = New System.Drawing.Font(ts_fontNamerp, 16, FontStyle.Bold)
         lblGiaiDoan.Font = ts_myFontrp
         lblBoloc.Font = New System.Drawing.Font(ts_fontNamerp, 16, FontStyle.Bold)
