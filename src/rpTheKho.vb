@@ -1,5 +1,5 @@
 Public Class rpTheKho
-    Private Sub xtrChiTietNoMua_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpTheKho_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         Dim Ngay As String
         Dim Thang As String
 
