@@ -2,7 +2,7 @@ Imports DevExpress.XtraReports.UI
 Imports System.Drawing.Printing
 
 Public Class rpPhieuNhap
-    Private Sub xtraRpInHoaDonNhap_BeforePrint(sender As Object, e As PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpPhieuNhap_BeforePrint(sender As Object, e As PrintEventArgs) Handles Me.BeforePrint
         ' Fonts are replaced only when a report font name is configured; otherwise the Tahoma
         ' fonts set in the designer are kept.
         If ts_fontNamerp <> "" Then
