@@ -4,11 +4,8 @@ Public Class rpThongKeXuatCT
     ''' Runs before printing, so the shared report font settings replace the fonts set in the
     ''' designer.
     ''' </summary>
-    Private Sub xtraRpThongKeHoaDonNhapCT_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
-        Dim _f1 As System.Drawing.Font
-
-        _f1 = New Drawing.Font(ts_fontNamerp, 16, Drawing.FontStyle.Bold)
-        lblTuaDe.Font = _f1
+    Private Sub rpThongKeXuatCT_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        lblTuaDe.Font = New Drawing.Font(ts_fontNamerp, 16, Drawing.FontStyle.Bold)
 
         lblGiaiDoan.Font = ts_myFontrp
         table1.Font = New Drawing.Font(ts_fontNamerp, ts_fontsizerp, Drawing.FontStyle.Bold)
