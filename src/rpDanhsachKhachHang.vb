@@ -2,7 +2,7 @@ Imports DevExpress.XtraReports.UI
 
 Public Class rpDanhsachKhachHang
 
-    Private Sub xtrDanhSachPhieuDuyet_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpDanhsachKhachHang_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' Designer fonts stay when no report font name is set; the two titles use the report size
         ' plus 2, bold.
         If ts_fontNamerp <> "" Then
