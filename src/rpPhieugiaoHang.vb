@@ -1,7 +1,7 @@
 Imports DevExpress.DataAccess.Sql
 Public Class rpPhieugiaoHang
     
-    Private Sub xtraRpInHoaDonNhap_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpPhieugiaoHang_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' With no font name set, every label keeps the Tahoma fonts set in the designer.
         If Not ts_fontNamerp = "" Then
             ' Headings use the chosen size plus two, bold; a size of 10 prints them at 12.
