@@ -5,7 +5,7 @@ Imports System.IO
 Public Class rpTonDauKyHD
 
 
-    Private Sub xtraRpNhapXuatTon_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
+    Private Sub rpTonDauKyHD_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
         ' With no report font name set, every label and table keeps its designer font.
         If ts_fontNamerp <> "" Then
             Me.lblDonVi.Font = New Font(ModuleBien.ts_fontNamerp, ModuleBien.ts_fontsizerp + 2, FontStyle.Bold)
