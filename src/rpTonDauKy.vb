@@ -2,7 +2,7 @@ Public Class rpTonDauKy
     ''' <summary>
     ''' Applies user fonts, footer texts and logo before the report prints.
     ''' </summary>
-    Private Sub xtraRpNhapXuatTon_BeforePrint(sender As Object, e As Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
+    Private Sub rpTonDauKy_BeforePrint(sender As Object, e As Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
         ' With no user font name set, the designer fonts stay.
         If ts_fontNamerp <> "" Then
             ' Company name and title use the user font two points larger, so size 10 gives 12.
