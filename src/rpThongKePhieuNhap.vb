@@ -3,7 +3,7 @@ Public Class rpThongKePhieuNhap
     ''' <summary>
     ''' Runs before printing, so these fonts replace the ones set in the designer.
     ''' </summary>
-    Private Sub xtraRpThongKeHoaDonNhap_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpThongKePhieuNhap_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         lblTuaDe.Font = New Font(ts_fontNamerp, 16, FontStyle.Bold)
         lblGiaiDoan.Font = ts_myFontrp
         lblNhanVienLap.Font = ts_myFontrp
