@@ -5,7 +5,7 @@ Public Class rpPhieuChi
     ''' Runs before printing, so the header, fonts, footer and logo follow the current settings
     ''' instead of the designer defaults.
     ''' </summary>
-    Private Sub xtraPhieuThu_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpPhieuChi_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
 
         lblDonVi.Text = ts_tendonvi
 
