@@ -1,6 +1,6 @@
 Public Class rpBaoGia
 
-    Private Sub xtraRpInHoaDonNhap_BeforePrint(sender As System.Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpBaoGia_BeforePrint(sender As System.Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' With no font name set, the Tahoma fonts from the designer stay in use.
         If ts_fontNamerp <> "" Then
             ' Two points over the base size, bold, for the company name; a base of 10 gives 12,
