@@ -1,7 +1,7 @@
 Imports System.IO
 
 Public Class rpDanhSachPhieuChi
-    Private Sub xtrDanhSachNoMua_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpDanhSachPhieuChi_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
 
         Dim td1 As String
         Dim ngayIn As Date = Now
