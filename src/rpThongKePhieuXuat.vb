@@ -1,7 +1,7 @@
 Imports DevExpress.XtraReports.UI
 
 Public Class rpThongKePhieuXuat
-    Private Sub xtraRpThongKeHoaDonNhap_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpThongKePhieuXuat_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' Configured fonts override designer fonts at print time; title and filter stay at fixed
         ' size 16.
         lblTuaDe.Font = New Font(ts_fontNamerp, 16, FontStyle.Bold)
