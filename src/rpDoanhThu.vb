@@ -1,7 +1,7 @@
 Imports DevExpress.XtraReports.UI
 
 Public Class rpDoanhThu
-    Private Sub xtraRpNhapXuatTon_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpDoanhThu_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' Without a configured font name, the designer fonts are kept.
         If ts_fontNamerp <> "" Then
             lblDonVi.Font = New Font(ts_fontNamerp, ts_fontsizerp + 2, FontStyle.Bold)
