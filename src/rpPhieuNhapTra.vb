@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Drawing.Printing
 Public Class rpPhieuNhapTra
 #Region "Events"
-    Private Sub xtraRpInHoaDonNhap_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpPhieuNhapTra_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles Me.BeforePrint
 
         ' With no configured font name the designer fonts stay. Titles use the base size plus 2
         ' and column headings plus 1, so a base of 10 gives 12 and 11.
