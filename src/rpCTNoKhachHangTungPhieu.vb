@@ -5,7 +5,7 @@ Public Class rpCTNoKhachHangTungPhieu
     ''' Runs once before the document is built, so header and footer text set here appears on every
     ''' printed page.
     ''' </summary>
-    Private Sub xtrChiTietNoMua_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles MyBase.BeforePrint
+    Private Sub rpCTNoKhachHangTungPhieu_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles MyBase.BeforePrint
         Dim strngay, strthang As String
         Dim ngayIn As Date = Now
         ' Pads single digits, so day 7 prints as "07".
