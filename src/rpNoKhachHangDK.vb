@@ -3,7 +3,7 @@ Imports DevExpress.XtraPrinting
 
 Public Class rpNoKhachHangDK
 
-    Private Sub xtraRpNhapXuatTon_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpNoKhachHangDK_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' An empty font name keeps the designer's Tahoma fonts.
         If ts_fontNamerp <> "" Then
 
