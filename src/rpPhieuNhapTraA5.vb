@@ -4,7 +4,7 @@ Imports System.Drawing.Printing
 Imports System.IO
 
 Public Class rpPhieuNhapTraA5
-    Private Sub xtraRpInHoaDonNhap_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpPhieuNhapTraA5_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' With no font name configured, every control keeps its designer font.
         If ModuleBien.ts_fontNamerp <> "" Then
             lblDonVi.Font = New Font(ModuleBien.ts_fontNamerp, ModuleBien.ts_fontsizerp + 2, FontStyle.Bold)
