@@ -8,7 +8,7 @@ Public Class rpPhieuGiaoHangA5
     ''' <summary>
     ''' Runs before each print, so settings changed between prints take effect.
     ''' </summary>
-    Private Sub xtraRpInHoaDonNhap_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpPhieuGiaoHangA5_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' With no font name set, every control keeps its designer font.
         If ts_fontNamerp <> "" Then
             ' Headings use the base size plus 2, so a base size of 10 gives 12 bold, the
