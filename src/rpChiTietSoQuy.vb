@@ -1,5 +1,5 @@
 Public Class rpChiTietSoQuy
-    Private Sub xtrChiTietNoMua_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpChiTietSoQuy_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         Dim day, month As String
         Dim ngayIn As Date = Now
         ' Pads to two digits, so the 5th prints as "05".
