@@ -4,7 +4,7 @@ Public Class rpThongKeHoaDonXuatCT
     ''' Fonts set in the designer are replaced here on every print, so font changes belong in the
     ''' ts_ settings.
     ''' </summary>
-    Private Sub xtraRpThongKeHoaDonNhapCT_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpThongKeHoaDonXuatCT_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         lblTuaDe.Font = New Font(ts_fontNamerp, 16, FontStyle.Bold)
         lblGiaiDoan.Font = ts_myFontrp
         lblBoloc.Font = New Font(ts_fontNamerp, 16, FontStyle.Bold)
