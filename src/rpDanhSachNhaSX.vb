@@ -2,7 +2,7 @@ Imports DevExpress.XtraReports.UI
 
 Public Class rpDanhSachNhaSX
 
-    Private Sub xtrDanhSachPhieuDuyet_BeforePrint(sender As System.Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpDanhSachNhaSX_BeforePrint(sender As System.Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' With no report font name set, the designer's Tahoma fonts stay; headings use the base
         ' size plus 2.
         If ts_fontNamerp <> "" Then
