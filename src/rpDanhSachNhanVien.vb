@@ -1,6 +1,6 @@
 Partial Public Class rpDanhSachNhanVien
 
-    Private Sub xtrDanhSachPhieuDuyet_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpDanhSachNhanVien_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         ' An empty font name keeps the designer's Tahoma fonts.
         If ts_fontNamerp <> "" Then
             ' Headings take the configured size plus 2, e.g. 10 gives 12 bold.
