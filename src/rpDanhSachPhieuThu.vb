@@ -2,10 +2,9 @@ Imports DevExpress.XtraReports.UI
 Public Class rpDanhSachPhieuThu
 
     ''' <summary>
-    ''' Runs before every print to fill the header and footer from the shared ts_ settings. It is
-    ''' wired through Handles, so the handler name need not match the class.
+    ''' Runs before every print to fill the header and footer from the shared ts_ settings.
     ''' </summary>
-    Private Sub xtrDanhSachNoMua_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
+    Private Sub rpDanhSachPhieuThu_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
         Dim dateNgay As String
         Dim ngayIn As Date = Now
         ' Day and month are zero-padded to two digits, so 5 March prints as "05" and "03".
