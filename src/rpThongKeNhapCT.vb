@@ -1,7 +1,7 @@
 Imports DevExpress.XtraReports
 Imports DevExpress.XtraReports.UI
 Public Class rpThongKeNhapCT
-    Private Sub xtraRpThongKeHoaDonNhapCT_BeforePrint(sender As Object, e As Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
+    Private Sub rpThongKeNhapCT_BeforePrint(sender As Object, e As Drawing.Printing.PrintEventArgs) Handles MyBase.BeforePrint
         ' The title keeps a fixed 16 pt size; only the font name follows the configured setting.
         lblTuaDe.Font = New Drawing.Font(ts_fontNamerp, 16, FontStyle.Bold)
         lblGiaiDoan.Font = ts_myFontrp
