@@ -1,7 +1,7 @@
 Imports DevExpress.XtraReports.UI
 
 Public Class rpCTNoKhachHang
-    Private Sub xtrChiTietNoMua_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpCTNoKhachHang_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
       
         Dim tsngayhientai As DateTime
         Dim tsngay As String, tsthang As String
