@@ -5,7 +5,7 @@ Public Class rpThongKePhieuXuatGroup
     ''' Runs on each print and replaces the designer fonts with the user's report font settings, so
     ''' font changes made in the designer are overwritten here.
     ''' </summary>
-    Private Sub xtraRpThongKeHoaDonNhapGroup_BeforePrint(sender As Object, e As Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpThongKePhieuXuatGroup_BeforePrint(sender As Object, e As Printing.PrintEventArgs) Handles Me.BeforePrint
         lblTuaDe.Font = New Font(ModuleBien.ts_fontNamerp, 16, FontStyle.Bold)
         lblGiaiDoan.Font = ModuleBien.ts_myFontrp
         table1.Font = New Font(ModuleBien.ts_fontNamerp, ModuleBien.ts_fontsizerp, FontStyle.Bold)
