@@ -4,7 +4,7 @@ Public Class rpDSNoKhachHang
     ''' Header and footer texts are set here at print time, so the designer texts are only
     ''' placeholders.
     ''' </summary>
-    Private Sub xtrDanhSachNoMua_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpDSNoKhachHang_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
 
         ''xử lý ngày tháng
         Dim djn As String
