@@ -3,7 +3,7 @@ Imports DevExpress.XtraReports.UI
 
 Public Class rpPhieuNhapA5
 
-    Private Sub xtraRpInHoaDonNhap_BeforePrint(sender As Object, e As PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpPhieuNhapA5_BeforePrint(sender As Object, e As PrintEventArgs) Handles Me.BeforePrint
         ' Custom fonts apply only when a font name is set; otherwise the designer fonts stay.
         ' Headings use the base size plus 2 and the column header plus 1, so a base of 10 gives 12
         ' and 11.
