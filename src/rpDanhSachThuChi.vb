@@ -2,7 +2,7 @@ Imports DevExpress.XtraReports.UI
 
 Public Class rpDanhSachThuChi
 
-    Private Sub xtraRpInHoaDonNhap_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub rpDanhSachThuChi_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
 
         ' An empty font name keeps the designer's Tahoma fonts. Otherwise sizes follow the
         ' setting: 10 gives 12 bold headings and a 9 italic date line.
