@@ -127,7 +127,7 @@ Public Class CashRevenueTests
         Assert.Equal({"QPT03"}, Col(f.GridView2, "Số hiệu").Select(Function(x) CStr(x)).ToArray())
     End Sub
 
-    ' Issue 27: the detail print keeps an afternoon voucher's time (07/2023, cash row 9603).
+    ' The detail print keeps an afternoon voucher's time (07/2023, cash row 9603).
     <Fact> Public Sub CashBookDetailPrintKeepsAnAfternoonVouchersTime()
         Exec("insert into tbl_soquytienmat values(7,2023,0,40000,0,40000,0,9603)")
         Exec("insert into tbl_ctsoquy values(7,2023,'07/06/2023',40000,0,9603)")

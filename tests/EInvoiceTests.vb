@@ -347,7 +347,7 @@ Public Class EInvoiceTests
         End Using
     End Sub
 
-    ' Issue 25: an add with the quantity box empty (as it is after each line) shows the message instead of throwing.
+    ' An add with the quantity box empty (as it is after each line) shows the message instead of throwing.
     <Fact> Public Sub AddWithAnEmptyQuantityShowsTheInvalidQuantityMessage()
         Dim f = OpenForm()
         f.cmdMoi.PerformClick()
@@ -365,7 +365,7 @@ Public Class EInvoiceTests
         f.cmdBoQua.PerformClick()
     End Sub
 
-    ' Issue 25: a customer name with an ampersand is escaped in the published XML, so the invoice is issued.
+    ' A customer name with an ampersand is escaped in the published XML, so the invoice is issued.
     <Fact> Public Sub CustomerNameWithAnAmpersandIsPublished()
         Exec("delete from tbl_khachhang where makh=N'EKH2'")
         Exec("insert into tbl_khachhang (makh, tenkh, diachi, dienthoai, mst, stk, nganhang) values (N'EKH2', N'Công ty A & B', N'Số 2 phố E', N'0911000002', N'0100000002', N'1200002', N'Ngân hàng E')")
@@ -385,7 +385,7 @@ Public Class EInvoiceTests
         Assert.Contains("Công ty A &amp; B", PortalPage(f.txtSoHD.Text))
     End Sub
 
-    ' Issue 25: when deleting a paid invoice, the payment is undone at the service but the cancel fails; the stored
+    ' When deleting a paid invoice, the payment is undone at the service but the cancel fails; the stored
     ' invoice then says unpaid as the service does, and a later delete goes through.
     <Fact> Public Sub DeleteWhoseCancelFailsLeavesTheInvoiceUnpaidAsTheServiceHasIt()
         Dim f = OpenForm()

@@ -1,4 +1,4 @@
-' Opening balances (issue 9 part B): stock per month (frmTonDauKy), invoice stock (frmTonHĐauky), cash
+' Opening balances: stock per month (frmTonDauKy), invoice stock (frmTonHĐauky), cash
 ' (frmTienMatDauKy), customer and supplier debt (frmNoKhachHangDauKy, frmNoNhaCungCapDauKy): enter, save,
 ' list, print; and the Excel import of opening stock from a copy of the Import.xlsx template.
 Imports DevExpress.XtraReports.UI
@@ -7,7 +7,7 @@ Public Class OpeningTests
     ' A month of next year, so the rows of this file meet no other test's month.
     Private Shared ReadOnly Thang As Integer = 10
     Private Shared ReadOnly Nam As Integer = Now.Year + 1
-    Private Shared ReadOnly ThangText As String = "10/" & (Now.Year + 1)
+    Private Shared ReadOnly ThangText As String = Thang & "/" & Nam
 
     Public Sub New()
         Support.Init()
@@ -219,7 +219,7 @@ Public Class OpeningTests
         End Try
     End Sub
 
-    ' Issue 25: an entry made in one month and saved on viewing another month goes into the month it was
+    ' An entry made in one month and saved on viewing another month goes into the month it was
     ' entered in; the month picked is loaded afterwards and keeps nothing of it.
     <Fact> Public Sub CustomerDebtEnteredBeforePickingAnotherMonthIsSavedInItsOwnMonth()
         Dim f = Support.Open(New frmNoKhachHangDauKy)
@@ -242,7 +242,7 @@ Public Class OpeningTests
         End Try
     End Sub
 
-    ' Issue 25: saving while the grid is filtered keeps the opening debt of the suppliers the filter hides.
+    ' Saving while the grid is filtered keeps the opening debt of the suppliers the filter hides.
     <Fact> Public Sub SavingAFilteredSupplierDebtGridKeepsTheHiddenSuppliers()
         Exec("delete from tbl_nhacungcap where mancc = @p0", "ONCCB")
         Exec("insert into tbl_nhacungcap (mancc, tenncc, diachi, dienthoai) values (@p0, @p1, @p2, @p3)", "ONCCB", "Nhà cung cấp O hai", "Số 3 phố O", "0903")

@@ -322,7 +322,7 @@ Public Class PurchaseTests
         Assert.Contains("|600|Tiền thuế GTGT:|", invoice)
     End Sub
 
-    ' Issue 25: a supplier debt above the integer range (3 billion) is listed for a day range, and the
+    ' A supplier debt above the integer range (3 billion) is listed for a day range, and the
     ' supplier's ledger carries it on, instead of the list or the ledger failing on the amount.
     <Fact> Public Sub SupplierDebtOfADayRangeListsAndDetailsADebtAboveTwoBillion()
         Exec("insert into tbl_nhacungcap (mancc, tenncc) values (N'PNCC6', N'Nhà cung cấp P6')")
@@ -412,7 +412,7 @@ Public Class PurchaseTests
         End Try
     End Sub
 
-    ' Makes a cash goods receipt of one line through the form, and returns its id.
+    ' Makes a goods receipt of one line through the form, paid as httt says, and returns its id.
     Private Shared Function NewReceipt(f As frmPhieuNhap, mancc As String, httt As String, mamh As String, sl As Double, dg As Double) As Integer
         Click(f.cmdMoi)
         f.txtMaNCC.Text = mancc

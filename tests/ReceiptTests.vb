@@ -101,7 +101,7 @@ Public Class ReceiptTests
         f.txtNoiDung.Text = noidung
     End Sub
 
-    ' ---------- 5. cash receipt ----------
+    ' ---------- cash receipt ----------
 
     <Fact> Public Sub ReceiptSettlingAChosenSlipLowersItsDebtFillsTheCashBookAndPrints()
         ts_trunotheophieu = 1
@@ -235,7 +235,7 @@ Public Class ReceiptTests
         Next
     End Sub
 
-    ' ---------- 4. edit/delete requests and their approval ----------
+    ' ---------- edit/delete requests and their approval ----------
 
     <Fact> Public Sub ReceiptEditWaitsForARequestThatTheApprovalScreenApproves()
         ts_dangnhap = 1 : ts_duyetphieu = 1
@@ -294,7 +294,7 @@ Public Class ReceiptTests
         Assert.Equal(0.0, Num("select duyet from tbl_duyetphieuxuat where sophieu='RPX71'"))
     End Sub
 
-    ' ---------- 6. customer debt ----------
+    ' ---------- customer debt ----------
 
     <Fact> Public Sub CustomerDebtListsBalancesDetailAndReprintsTheSlip()
         ts_trunotheophieu = 1
@@ -355,7 +355,7 @@ Public Class ReceiptTests
         Assert.Contains("Tháng " & Now.Month & " năm " & Now.Year, Printed())
     End Sub
 
-    ' Issue 25: with e-invoices off, a day range's new debt counts the customer's credit invoices of that range.
+    ' With e-invoices off, a day range's new debt counts the customer's credit invoices of that range.
     <Fact> Public Sub CustomerDebtOfADayRangeCountsTheRangesCreditInvoices()
         Dim sdhddt = ts_sdhddt
         Try
@@ -404,7 +404,7 @@ Public Class ReceiptTests
         Assert.Equal(tienmat, SoQuy(0))
     End Sub
 
-    ' Issue 27: a receipt that did not deduct debt, edited into a debt deduction, is capped by the debt alone.
+    ' A receipt that did not deduct debt, edited into a debt deduction, is capped by the debt alone.
     <Fact> Public Sub ReceiptEditedIntoADebtDeductionIsCappedByTheDebtAlone()
         Khach("RK13")
         Slip("RPX131", "RK13", 100000)
@@ -420,7 +420,7 @@ Public Class ReceiptTests
         Assert.Equal(100000.0, Num("select cuoiky from tbl_congnoban where makh='RK13'"))
     End Sub
 
-    ' Issue 27: the log's new-values entry holds the number and amount being saved.
+    ' The log's new-values entry holds the number and amount being saved.
     <Fact> Public Sub ReceiptLogRecordsTheSavedValues()
         Khach("RK14")
         Dim f = Support.Open(My.Forms.frmPhieuThu)

@@ -80,7 +80,7 @@ Public Class SalesTests
         Return rp
     End Function
 
-    ' ---------- 1. sales slip ----------
+    ' ---------- sales slip ----------
 
     Private Shared Sub AddLine(f As frmPhieuXuat, ma As String, sl As Integer, Optional km As Boolean = False)
         f.txtMaMH.Text = ma
@@ -152,7 +152,7 @@ Public Class SalesTests
         f.Close()
     End Sub
 
-    ' ---------- 2. quotation ----------
+    ' ---------- quotation ----------
 
     <Fact> Public Sub QuotationAddEditPrintDelete()
         Hang("XB1", 1000, 0) : Hang("XB2", 250, 0) : Khach("XK2")
@@ -193,7 +193,7 @@ Public Class SalesTests
         f.Close()
     End Sub
 
-    ' Issue 27: a quotation of 40 lines runs onto a second page; its lines are numbered 1 to 40 without
+    ' A quotation of 40 lines runs onto a second page; its lines are numbered 1 to 40 without
     ' restarting and the report-footer total is that of all 40 lines, not of the last page.
     <Fact> Public Sub QuotationOverTwoPagesNumbersAndTotalsEveryLine()
         Hang("XB4", 100, 0) : Khach("XK7")
@@ -233,7 +233,7 @@ Public Class SalesTests
         f.Close()
     End Sub
 
-    ' ---------- 3. paper VAT invoice ----------
+    ' ---------- paper VAT invoice ----------
 
     <Fact> Public Sub PaperInvoiceFromSalesSlipListPrintAndDelete()
         ts_trukhohd = 1
@@ -332,7 +332,7 @@ Public Class SalesTests
         f.Close()
     End Sub
 
-    ' ---------- 7. delivery dispatch ----------
+    ' ---------- delivery dispatch ----------
 
     <Fact> Public Sub DeliveryNoteFromTwoSlipsWithANewTruckSavedPrintedAndDeleted()
         Hang("XD1", 100, 50) : Khach("XK4")
@@ -389,7 +389,7 @@ Public Class SalesTests
         f.Close()
     End Sub
 
-    ' Issue 27: deleting a truck after saving another logs no new values.
+    ' Deleting a truck after saving another logs no new values.
     <Fact> Public Sub TruckDeleteLogsNoNewValues()
         Dim d = Support.Open(New frmXeTai)
         d.cmdMoi.PerformClick()
@@ -401,7 +401,7 @@ Public Class SalesTests
         Assert.Equal(1.0, Num("select count(*) from tbl_nhatky where thaotac=N'Xoá xe tải' and noidungcu like N'%tên xe: Xe X9;%' and noidungmoi=N''"))
     End Sub
 
-    ' Issue 25: a range from December to January of the next year lists the notes in it.
+    ' A range from December to January of the next year lists the notes in it.
     <Fact> Public Sub DeliveryNoteListTakesARangeAcrossTheNewYear()
         Dim nam = Now.Year - 1
         Exec("delete from tbl_phieugiaohang where sophieu=N'XPGH-NAM'")

@@ -126,7 +126,7 @@ Public Class StatisticsTests
         Return Path.Combine(Path.GetTempPath(), "tk_" & Guid.NewGuid().ToString("N") & ".xls")
     End Function
 
-    ' Reads cell A1/A2 of a saved workbook through the Excel stand-in.
+    ' Reads one cell (A1, A2 …) of a saved workbook through the Excel stand-in.
     Private Shared Function Cell(file As String, addr As String) As String
         Dim app = CreateObject("Excel.Application")
         Dim wb = app.Workbooks.Open(file)
@@ -265,7 +265,7 @@ Public Class StatisticsTests
         For k = 0 To 2
             f.XtraTabControl1.SelectedTabPageIndex = k
             f.cmdIn.PerformClick()
-            Assert.Contains(If(k = 1, "TMH1", If(k = 0, "TPX00001", "TMH1")), ReportText(TakeReport()))
+            Assert.Contains(If(k = 0, "TPX00001", "TMH1"), ReportText(TakeReport()))
         Next
     End Sub
 

@@ -123,7 +123,7 @@ Public Class SystemTests
              manv, "S nhân viên " & manv, user, New ClsDuLieu().Encrypt(pass))
     End Sub
 
-    ' ---------- 1. start: connection ----------
+    ' ---------- start: connection ----------
 
     <Fact> Public Sub StartWithoutConnectionOffersTheDialogWhichRefusesAWrongPasswordAndSavesAndLogsGoodDetails()
         Dim s = My.Settings
@@ -181,7 +181,7 @@ Public Class SystemTests
         End Try
     End Sub
 
-    ' ---------- 2. licence ----------
+    ' ---------- licence ----------
 
     <Fact> Public Sub LicenceCheckAtStartStaysInForceAndActivationWithAnEnteredKeyIsRefused()
         Dim regPath = "System\CurrentControlSet\Control\Nettransfer\Session" + tenphanmem
@@ -222,7 +222,7 @@ Public Class SystemTests
         End Try
     End Sub
 
-    ' ---------- 3. settings ----------
+    ' ---------- settings ----------
 
     <Fact> Public Sub SettingsOpenFilledSaveAndTheProgramUsesTheNewFontAndLoginOff()
         Dim row = ConfigRow()
@@ -346,7 +346,7 @@ Public Class SystemTests
         End Try
     End Sub
 
-    ' ---------- 4. login and rights ----------
+    ' ---------- login and rights ----------
 
     <Fact> Public Sub LoginRefusesAWrongPasswordAndSignsInWithTheRightOne()
         Dim f = Support.Open(New frmLogin)
@@ -475,7 +475,7 @@ Public Class SystemTests
         End Try
     End Sub
 
-    ' ---------- 5. audit log ----------
+    ' ---------- audit log ----------
 
     <Fact> Public Sub AuditLogListsADateRangeAndDeletesIt()
         Exec("delete from tbl_nhatky where taikhoan=N's-log'")
@@ -522,7 +522,7 @@ Public Class SystemTests
         End Try
     End Sub
 
-    ' ---------- 6. backup and restore ----------
+    ' ---------- backup and restore ----------
 
     <Fact> Public Sub BackupThenRestoreFromTheConnectionDialogIntoItsOwnDatabase()
         Dim copy = TestDb & "_s"
@@ -603,7 +603,7 @@ Public Class SystemTests
         End Using
     End Sub
 
-    ' ---------- 7. about, and the update checks without network ----------
+    ' ---------- about, and the update checks without network ----------
 
     <Fact> Public Sub AboutShowsTheVersionAndUpdateChecksFailHarmlesslyWithoutNetwork()
         Dim f = Support.Open(New frmGioiThieu)
