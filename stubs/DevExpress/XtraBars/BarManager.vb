@@ -104,7 +104,7 @@ Namespace DevExpress.XtraBars
 
     End Module
 
-    Public Class OptionsBar
+    Public Class BarOptions
         Public Property AllowQuickCustomization As Boolean = True
         Public Property DisableClose As Boolean
         Public Property DisableCustomization As Boolean
@@ -125,7 +125,7 @@ Namespace DevExpress.XtraBars
         Public Property CanDockStyle As BarCanDockStyle = BarCanDockStyle.All
         Public Property FloatLocation As Point
         Public ReadOnly Property LinksPersistInfo As New LinksInfo
-        Public ReadOnly Property OptionsBar As New OptionsBar
+        Public ReadOnly Property OptionsBar As New BarOptions
         Public ReadOnly Property BarAppearance As New StateAppearances
 
         Friend Function MakeStrip(kind As StripKind) As ToolStrip

@@ -96,7 +96,7 @@ Namespace DevExpress.XtraLayout
         Public Property MaxSize As Size
     End Class
 
-    Public Class LayoutItemCollection
+    Public Class LayoutGroupItemCollection
         Inherits System.Collections.ObjectModel.Collection(Of BaseLayoutItem)
 
         Public Sub AddRange(items As BaseLayoutItem())
@@ -109,18 +109,18 @@ Namespace DevExpress.XtraLayout
     Public Class LayoutControlGroup
         Inherits BaseLayoutItem
 
-        Public ReadOnly Property Items As New LayoutItemCollection
+        Public ReadOnly Property Items As New LayoutGroupItemCollection
         Public Property GroupBordersVisible As Boolean = True
         Public Property EnableIndentsWithoutBorders As DefaultBoolean = DefaultBoolean.Default
         Public ReadOnly Property AppearanceGroup As New AppearanceObject
     End Class
 
-    Public Class LayoutPrintOptions
+    Public Class OptionsPrintControl
         Public ReadOnly Property AppearanceGroupCaption As New AppearanceObject
         Public ReadOnly Property AppearanceItemCaption As New AppearanceObject
     End Class
 
-    Public Class LayoutCustomizationFormOptions
+    Public Class OptionsCustomizationForm
         Public Property DesignTimeCustomizationFormPositionAndSize As Rectangle?
     End Class
 
@@ -129,8 +129,8 @@ Namespace DevExpress.XtraLayout
         Implements System.ComponentModel.ISupportInitialize
 
         Private _root As LayoutControlGroup
-        Public ReadOnly Property OptionsPrint As New LayoutPrintOptions
-        Public ReadOnly Property OptionsCustomizationForm As New LayoutCustomizationFormOptions
+        Public ReadOnly Property OptionsPrint As New OptionsPrintControl
+        Public ReadOnly Property OptionsCustomizationForm As New OptionsCustomizationForm
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
 
         Public Sub New()

@@ -407,4 +407,8 @@ Namespace DevExpress.XtraEditors.Repository
         End Function
     End Class
 
+    Public Class RepositoryItemCollection
+        Inherits List(Of RepositoryItem)
+    End Class
+
 End Namespace

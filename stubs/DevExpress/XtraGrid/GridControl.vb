@@ -17,8 +17,8 @@ Namespace DevExpress.XtraGrid
         Private _mainView As DevExpress.XtraGrid.Views.Base.BaseView
         Private _dataSource As Object
 
-        Public ReadOnly Property ViewCollection As New ViewCollection
-        Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
+        Public ReadOnly Property ViewCollection As New DevExpress.XtraGrid.Repository.ViewRepositoryCollection
+        Public ReadOnly Property RepositoryItems As New DevExpress.XtraEditors.Repository.RepositoryItemCollection
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property EmbeddedNavigator As New GridEmbeddedNavigator
 
@@ -149,14 +149,6 @@ Namespace DevExpress.XtraGrid
         End Sub
     End Class
 
-    Public Class ViewCollection
-        Inherits List(Of DevExpress.XtraGrid.Views.Base.BaseView)
-    End Class
-
-    Public Class RepositoryItemCollection
-        Inherits List(Of DevExpress.XtraEditors.Repository.RepositoryItem)
-    End Class
-
     Public Class GridEmbeddedNavigator
         Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
         Public Property Margin As Padding
@@ -275,6 +267,14 @@ Namespace DevExpress.XtraGrid
 
     Public Class GridFormatRuleCollection
         Inherits List(Of GridFormatRule)
+    End Class
+
+End Namespace
+
+Namespace DevExpress.XtraGrid.Repository
+
+    Public Class ViewRepositoryCollection
+        Inherits List(Of DevExpress.XtraGrid.Views.Base.BaseView)
     End Class
 
 End Namespace

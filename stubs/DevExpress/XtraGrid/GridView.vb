@@ -47,6 +47,13 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
     End Class
 
+    Public MustInherit Class ViewBaseOptions
+        Friend Owner As DevExpress.XtraGrid.Views.Grid.GridView
+        Protected Sub Changed()
+            Owner?.OptionsChanged()
+        End Sub
+    End Class
+
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Grid
@@ -57,15 +64,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         CheckBoxRowSelect = 2
     End Enum
 
-    Public MustInherit Class ViewOptionsBase
-        Friend Owner As GridView
-        Protected Sub Changed()
-            Owner?.OptionsChanged()
-        End Sub
-    End Class
-
     Public Class GridOptionsView
-        Inherits ViewOptionsBase
+        Inherits DevExpress.XtraGrid.Views.Base.ViewBaseOptions
         Private _filterRow, _footer, _autoWidth, _rowAuto, _headerAuto As Boolean
         Private _groupPanel As Boolean = True
         Private _indicator As Boolean = True
@@ -127,7 +127,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
     End Class
 
     Public Class GridOptionsBehavior
-        Inherits ViewOptionsBase
+        Inherits DevExpress.XtraGrid.Views.Base.ViewBaseOptions
         Private _editable As Boolean = True
         Public Property Editable As Boolean
             Get
@@ -143,7 +143,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
     End Class
 
     Public Class GridOptionsSelection
-        Inherits ViewOptionsBase
+        Inherits DevExpress.XtraGrid.Views.Base.ViewBaseOptions
         Private _multi As Boolean
         Private _mode As GridMultiSelectMode = GridMultiSelectMode.RowSelect
         Public Property MultiSelect As Boolean

@@ -92,7 +92,7 @@ Namespace DevExpress.XtraReports.UI
         Public Property FormatString As String = ""
     End Class
 
-    Public Class ScriptsInfo
+    Public Class XRControlScripts
         Public Property OnBeforePrint As String = ""
         Public Property OnAfterPrint As String = ""
     End Class
@@ -144,7 +144,7 @@ Namespace DevExpress.XtraReports.UI
         Public ReadOnly Property StylePriority As New StylePriority
         Public ReadOnly Property DataBindings As New XRBindingCollection
         Public Property Summary As New XRSummary
-        Public ReadOnly Property Scripts As New ScriptsInfo
+        Public ReadOnly Property Scripts As New XRControlScripts
         Public Property Parent As XRControl
 
         Public ReadOnly Property Controls As XRControlCollection
