@@ -374,7 +374,7 @@ Public Class Executor
                     If cot(i).Kieu = KieuCot.ThapPhan AndAlso cot(i).DoChinhXac = 0 Then
                         Dim sl = 0
                         For Each d In dong
-                            If d(i) IsNot Nothing Then sl = Math.Max(sl, CInt((Decimal.GetBits(CDec(d(i)))(3) >> 16) And &HFF))
+                            If d(i) IsNot Nothing Then sl = Math.Max(sl, (Decimal.GetBits(CDec(d(i)))(3) >> 16) And &HFF)
                         Next
                         cot(i).DoChinhXac = 38 : cot(i).SoLe = CByte(Math.Min(sl, 20))
                     End If
