@@ -248,28 +248,28 @@ Public Class frmTonDauKy
 
     Function ngaythaotac() As String
         Dim hientai As Date = Now
-        Dim t, n, nam As String
+        Dim t, n, ngaygio As String
         If hientai.Day < 10 Then n = "0" & hientai.Day Else n = hientai.Day
         If hientai.Month < 10 Then t = "0" & hientai.Month Else t = hientai.Month
-        nam = t & "/" & n & "/" & hientai.Year
+        ngaygio = t & "/" & n & "/" & hientai.Year
         If hientai.Hour < 10 Then
-            nam = nam & " 0" & hientai.Hour
+            ngaygio = ngaygio & " 0" & hientai.Hour
         Else
-            nam = nam & " " & hientai.Hour
+            ngaygio = ngaygio & " " & hientai.Hour
         End If
 
         If hientai.Minute < 10 Then
-            nam = nam & ":0" & hientai.Minute
+            ngaygio = ngaygio & ":0" & hientai.Minute
         Else
-            nam = nam & ":" & hientai.Minute
+            ngaygio = ngaygio & ":" & hientai.Minute
         End If
 
         If hientai.Second < 10 Then
-            nam = nam & ":0" & hientai.Second
+            ngaygio = ngaygio & ":0" & hientai.Second
         Else
-            nam = nam & ":" & hientai.Second
+            ngaygio = ngaygio & ":" & hientai.Second
         End If
-        Return nam
+        Return ngaygio
     End Function
 
     Private Sub LuuTonDK()
@@ -283,7 +283,7 @@ Public Class frmTonDauKy
         Dim dtv As New ClsDuLieu
         strcapnhatcu = LayTonCu(Val(Strings.Left(dThang.Text, 2)), Val(Strings.Right(dThang.Text, 4)))
         strcapnhatmoi = "Tháng: " & dThang.Text & " ["
-        Dim nam, dongia, mamh As String, i As Integer, solo, handung As String, sl As Double, ps As Double, tt As Double
+        Dim dvt, dongia, mamh As String, i As Integer, solo, handung As String, sl As Double, ps As Double, tt As Double
         Dim rows, rowcount As Integer
         Dim s As String = "update tbl_tonkho set toncuoi=toncuoi-tondau,tientoncuoi=tientoncuoi-(tondau*giatondau),tondau=0,tientondau=0 where thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
         dtv.ExeCuteNonquery(s)
@@ -293,14 +293,14 @@ Public Class frmTonDauKy
         Dim reader As SqlDataReader
         For rows = 0 To GridView2.RowCount - 1
             mamh = GridView2.GetRowCellValue(rows, "Mã MH")
-            nam = GridView2.GetRowCellValue(rows, "ĐVT")
+            dvt = GridView2.GetRowCellValue(rows, "ĐVT")
             solo = GridView2.GetRowCellValue(rows, "Số lô")
             handung = GridView2.GetRowCellValue(rows, "Hạn dùng")
             sl = GridView2.GetRowCellValue(rows, "Tồn đầu")
             dongia = GridView2.GetRowCellValue(rows, "Giá tồn đầu")
             ps = GridView2.GetRowCellValue(rows, "Thành tiền")
 
-            strcapnhatmoi = strcapnhatmoi & " Mã MH: " & mamh & "; ĐVT: " & nam & "; Số lô: " & solo & "; Hạn dùng: " & handung & "; SL: " & sl & "; Giá tồn đầu: " & dongia & "; Tiền tồn đầu: " & ps
+            strcapnhatmoi = strcapnhatmoi & " Mã MH: " & mamh & "; ĐVT: " & dvt & "; Số lô: " & solo & "; Hạn dùng: " & handung & "; SL: " & sl & "; Giá tồn đầu: " & dongia & "; Tiền tồn đầu: " & ps
 
             s = "select id from tbl_tonkho where mamh=N'" & Replace(mamh, "'", "''") & "' and dongia=" & Replace(dongia, ",", ".") & " and solo=N'" & Replace(solo, "'", "''") & "' and handung=N'" & Replace(handung, "'", "''") & "' and thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
             reader = dtv.ExeCuteReader(s)
@@ -331,17 +331,17 @@ Public Class frmTonDauKy
     End Sub
     Function LayTonCu(ByVal thang As Integer, ByVal nam As Integer) As String
         Dim dtv As New ClsDuLieu
-        Dim mahang As String
-        mahang = "Tháng: " & thang & "/" & nam & " ["
+        Dim strtoncu As String
+        strtoncu = "Tháng: " & thang & "/" & nam & " ["
         Dim s As String = "select mamh, dongia, solo, handung,tondau,giatondau,tientondau from tbl_tonkho where thang=" & thang & " and nam=" & nam
         Dim reader As SqlDataReader
         reader = dtv.ExeCuteReader(s)
         While reader.Read
-            mahang = mahang & "Mã MH: " & reader.GetString(0) & "; Đơn giá: " & reader.GetValue(1) & "; Số lô: " & reader.GetString(2) & "; Hạn dùng: " & reader.GetString(3) & "; Tồn đầu: " & reader.GetValue(4) & "; Giá tồn đầu: " & reader.GetValue(5) & "; Tiên tồn đầu: " & reader.GetValue(6)
+            strtoncu = strtoncu & "Mã MH: " & reader.GetString(0) & "; Đơn giá: " & reader.GetValue(1) & "; Số lô: " & reader.GetString(2) & "; Hạn dùng: " & reader.GetString(3) & "; Tồn đầu: " & reader.GetValue(4) & "; Giá tồn đầu: " & reader.GetValue(5) & "; Tiên tồn đầu: " & reader.GetValue(6)
         End While
-        mahang = mahang & "]"
+        strtoncu = strtoncu & "]"
         reader.Close()
-        Return mahang
+        Return strtoncu
     End Function
 
 
@@ -358,7 +358,7 @@ Public Class frmTonDauKy
         Dim dtv As New ClsDuLieu
         strcapnhatcu = LayTonCu(Val(Strings.Left(dThang.Text, 2)), Val(Strings.Right(dThang.Text, 4)))
         strcapnhatmoi = "Tháng: " & dThang.Text & " ["
-        Dim nam, dongia, mamh, solo, handung, s As String, i As Integer, sl As Double, ps As Double, tt As Double
+        Dim dvt, dongia, mamh, solo, handung, s As String, i As Integer, sl As Double, ps As Double, tt As Double
         Dim rows, rowcount As Integer
 
         s = "update tbl_tonkho set toncuoi=toncuoi-tondau,tientoncuoi=tientoncuoi-(tondau*giatondau),tondau=0,tientondau=0 where thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
@@ -371,14 +371,14 @@ Public Class frmTonDauKy
         Dim reader As SqlDataReader
         For rows = 0 To GridView2.RowCount - 1
             mamh = GridView2.GetRowCellValue(rows, "Mã MH")
-            nam = GridView2.GetRowCellValue(rows, "ĐVT")
+            dvt = GridView2.GetRowCellValue(rows, "ĐVT")
             solo = GridView2.GetRowCellValue(rows, "Số lô")
             handung = GridView2.GetRowCellValue(rows, "Hạn dùng")
             sl = GridView2.GetRowCellValue(rows, "Tồn đầu")
             dongia = GridView2.GetRowCellValue(rows, "Giá tồn đầu")
             ps = GridView2.GetRowCellValue(rows, "Thành tiền")
 
-            strcapnhatmoi = strcapnhatmoi & " Mã MH: " & mamh & "; ĐVT: " & nam & "; Số lô: " & solo & "; Hạn dùng: " & handung & "; SL: " & sl & "; Giá tồn đầu: " & dongia & "; Tiền tồn đầu: " & ps
+            strcapnhatmoi = strcapnhatmoi & " Mã MH: " & mamh & "; ĐVT: " & dvt & "; Số lô: " & solo & "; Hạn dùng: " & handung & "; SL: " & sl & "; Giá tồn đầu: " & dongia & "; Tiền tồn đầu: " & ps
 
             s = "select id from tbl_tonkho where mamh=N'" & Replace(mamh, "'", "''") & "' and dongia=" & Replace(dongia, ",", ".") & " and solo=N'" & Replace(solo, "'", "''") & "' and handung=N'" & Replace(handung, "'", "''") & "' and thang=" & Val(Strings.Left(dThang.Text, 2)) & " and nam=" & Val(Strings.Right(dThang.Text, 4))
             reader = dtv.ExeCuteReader(s)
@@ -893,7 +893,7 @@ Public Class frmTonDauKy
         Dim mSheet As Excel.Worksheet = Nothing
         Dim mSheets As Excel.Sheets = Nothing
         Dim txtWorkSheet As Excel.Range = Nothing
-        Dim myWorkSheet As Excel.Range = Nothing
+        Dim myRange As Excel.Range = Nothing
         Dim myRow As Excel.Range = Nothing
         Dim myCell As Excel.Range = Nothing
         Dim i As Integer = 2
@@ -908,15 +908,15 @@ Public Class frmTonDauKy
             mApp.Visible = False
             mSheets = mWorkbook.Sheets
             mSheet = mSheets("Ton_dau")
-            myWorkSheet = mSheet.UsedRange.CurrentRegion
-            For i = 2 To myWorkSheet.Rows.Count()
-                myRow = myWorkSheet.Rows(i, System.Reflection.Missing.Value)
+            myRange = mSheet.UsedRange.CurrentRegion
+            For i = 2 To myRange.Rows.Count()
+                myRow = myRange.Rows(i, System.Reflection.Missing.Value)
                 Dim lstCells As New List(Of Object)
 
                 GridView2.AddNewRow()
                 them = True
                 For j = 1 To myRow.Cells.Count()
-                    myCell = myWorkSheet.Cells(i, j)
+                    myCell = myRange.Cells(i, j)
                     Dim rowhandle As Integer = GridView2.GetRowHandle(GridView2.DataRowCount)
                     If j <> 6 And j <> 7 And j <> 8 Then
                         If myCell.Value(System.Reflection.Missing.Value) = Nothing Then
@@ -943,7 +943,7 @@ Public Class frmTonDauKy
 
             releaseObject(myRow)
 
-            releaseObject(myWorkSheet)
+            releaseObject(myRange)
 
             mWorkbook.Close()
             mApp.Quit()
@@ -963,7 +963,7 @@ Public Class frmTonDauKy
             Application.DoEvents()
             releaseObject(myCell)
             releaseObject(myRow)
-            releaseObject(myWorkSheet)
+            releaseObject(myRange)
             If mWorkbook IsNot Nothing Then mWorkbook.Close()
             If mApp IsNot Nothing Then mApp.Quit()
             releaseObject(mSheets)
