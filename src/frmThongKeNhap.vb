@@ -182,7 +182,7 @@ Public Class frmThongKeNhap
     ''' <summary>
     ''' KeyPreview is on, so Escape closes the form even while a child control has focus.
     ''' </summary>
-    Private Sub frmThongKeHDMua_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmThongKeNhap_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -220,7 +220,7 @@ Public Class frmThongKeNhap
 
         dThang.Text = giatrithangmacdinh
     End Sub
-    Private Sub frmNhapXuatTon_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmThongKeNhap_Load(sender As Object, e As EventArgs) Handles Me.Load
         SetFont()
         LoadQuy()
         LoadLoai()
@@ -384,7 +384,6 @@ Public Class frmThongKeNhap
         GridView1.Columns(8).Width = 150
         GridView1.Columns(9).Width = 150
 
-        Dim memoEditer3 As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         ' The memo editor lets long supplier names and addresses wrap, and RowAutoHeight lets the
         ' row grow to fit them.
         GridView1.Columns(3).ColumnEdit = RepositoryItemMemoEdit1
@@ -471,7 +470,6 @@ Public Class frmThongKeNhap
         GridView2.Columns(6).Width = 100
         GridView2.Columns(7).Width = 100
         GridView2.Columns(8).Width = 150
-        Dim memoEditer As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         GridView2.Columns(2).ColumnEdit = RepositoryItemMemoEdit1
     End Sub
     Private Sub ThongKeChiTiet()
@@ -533,7 +531,6 @@ Public Class frmThongKeNhap
         GridView3.Columns(5).Width = 100
         GridView3.Columns(6).Width = 100
         GridView3.Columns(7).Width = 150
-        Dim memoEditer As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         GridView3.Columns(1).ColumnEdit = RepositoryItemMemoEdit1
     End Sub
     ''' <summary>
@@ -966,8 +963,8 @@ Public Class frmThongKeNhap
     ''' </summary>
     Public Sub Set_Range_Value(ByVal tSheet As Object, ByVal Column_Label As String, ByVal Row_Num As Integer,
     ByVal tValue As Object)
-        Dim cmd As String = Column_Label & Row_Num
-        tSheet.Range(cmd).Value = tValue
+        Dim tRange As String = Column_Label & Row_Num
+        tSheet.Range(tRange).Value = tValue
     End Sub
 
     ''' <summary>
