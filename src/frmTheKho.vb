@@ -252,13 +252,13 @@ Public Class frmTheKho
     End Sub
 
 
-    Private Sub frmNhapXuatTon_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmTheKho_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmNhapXuatTon_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmTheKho_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         SetFont()
         dThang.EditValue = Now.Date
     End Sub
