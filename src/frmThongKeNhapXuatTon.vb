@@ -171,14 +171,14 @@ Public Class frmThongKeNhapXuatTon
     '-----------
     ' khai báo sự kiện
     '-----------
-    Private Sub frmNhapXuatTon_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmThongKeNhapXuatTon_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the form from any control because KeyPreview is on.
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub frmNhapXuatTon_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmThongKeNhapXuatTon_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         coct = 1
         '---------------
         SetFont()
@@ -258,7 +258,7 @@ Public Class frmThongKeNhapXuatTon
     End Sub
 
 
-    Private Sub txtNam_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dNam.KeyDown
+    Private Sub dNam_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dNam.KeyDown
         If e.KeyCode = Keys.Enter Then
             cmdXem.Focus()
         End If
@@ -420,7 +420,7 @@ Public Class frmThongKeNhapXuatTon
     End Sub
     Private Sub cmdXem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdXem.Click
         Dim sql As String = ""
-        Dim thang As Double
+        Dim quy As Double
         Dim luachon As String
         ' Tab 0 queries the goods view vNhapXuatTon. Any other tab queries the invoice view
         ' vNhapXuatTonhd with the same filters.
@@ -446,10 +446,10 @@ Public Class frmThongKeNhapXuatTon
                     dNam.Focus()
                     Exit Sub
                 Else
-                    thang = Val(cobQuy.Text)
+                    quy = Val(cobQuy.Text)
                     ' Only quarters 1 to 4 build a query. cobQuy offers only those items, and
                     ' typing into it is hidden.
-                    Select Case thang
+                    Select Case quy
                         Case 1
                             sql = "select * from vNhapXuatTon where [Tháng]>=1 and [Tháng]<= 3 and [Năm]=" & Val(dNam.Text) & " order by [Tên hàng],id"
                         Case 2
@@ -490,8 +490,8 @@ Public Class frmThongKeNhapXuatTon
                     dNam.Focus()
                     Exit Sub
                 Else
-                    thang = Val(cobQuy.Text)
-                    Select Case thang
+                    quy = Val(cobQuy.Text)
+                    Select Case quy
                         Case 1
                             sql = "select * from vNhapXuatTonhd where [Tháng]>=1 and [Tháng]<= 3 and [Năm]=" & Val(dNam.Text) & " order by [Tên hàng],id"
                         Case 2
@@ -517,7 +517,7 @@ Public Class frmThongKeNhapXuatTon
 
     Private Sub cmdIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIn.Click
         Dim sql, luachon As String
-        Dim thang As Double
+        Dim quy As Double
         Dim connectionParameters As MsSqlConnectionParameters
         Dim dataSource As SqlDataSource
         Dim viewer As frmIn
@@ -554,8 +554,8 @@ Public Class frmThongKeNhapXuatTon
                     dNam.Focus()
                     Exit Sub
                 Else
-                    thang = Val(cobQuy.Text)
-                    Select Case thang
+                    quy = Val(cobQuy.Text)
+                    Select Case quy
                         Case 1
                             sql = "select * from vNhapXuatTon where [Tháng]>=1 and [Tháng]<= 3 and [Năm]=" & Val(dNam.Text) & " order by [Tên hàng],id"
                             gd = "Quý 1 năm " & dNam.Text
@@ -647,8 +647,8 @@ Public Class frmThongKeNhapXuatTon
                     dNam.Focus()
                     Exit Sub
                 Else
-                    thang = Val(cobQuy.Text)
-                    Select Case thang
+                    quy = Val(cobQuy.Text)
+                    Select Case quy
                         Case 1
                             sql = "select * from vNhapXuatTonhd where [Tháng]>=1 and [Tháng]<= 3 and [Năm]=" & Val(dNam.Text) & " order by [Tên hàng],id"
                             gd = "Quý 1 năm " & dNam.Text
