@@ -128,7 +128,6 @@ Public Class frmChinhAmKho
         GridView1.Columns(7).Width = 50
         GridView1.Columns(8).Width = 50
 
-        Dim mm As RepositoryItemMemoEdit = New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         GridView1.Columns(2).ColumnEdit = RepositoryItemMemoEdit1
 
         frmFlash.Close()
@@ -185,7 +184,6 @@ Public Class frmChinhAmKho
         GridView2.Columns(5).Width = 120
         GridView2.Columns(6).Width = 50
 
-        Dim mm As RepositoryItemMemoEdit = New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         GridView2.Columns(1).ColumnEdit = RepositoryItemMemoEdit2
 
         frmFlash.Close()
