@@ -269,12 +269,12 @@ Public Class frmTonHĐauky
         End If
     End Sub
 
-    Private Sub frmTonDauKy_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmTonHĐauky_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
 
-    Private Sub frmTonDauKy_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmTonHĐauky_Load(sender As Object, e As EventArgs) Handles Me.Load
         SetFont()
         LoadThang()
 
