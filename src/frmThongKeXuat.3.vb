@@ -138,7 +138,6 @@ Partial Public Class frmThongKeXuat
         GridView1.Columns(10).Width = 100
         GridView1.Columns(11).Width = 100
 
-        Dim MENo1 As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         ' Name and address use the memo editor so long text can span several lines in the cell.
         GridView1.Columns(2).ColumnEdit = RepositoryItemMemoEdit1
         GridView1.Columns(3).ColumnEdit = RepositoryItemMemoEdit1
@@ -332,7 +331,6 @@ Partial Public Class frmThongKeXuat
         GridView2.Columns(12).Width = 100
 
 
-        Dim MENo1 As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         GridView2.Columns(2).ColumnEdit = RepositoryItemMemoEdit2
     End Sub
 End Class

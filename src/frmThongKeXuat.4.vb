@@ -9,7 +9,6 @@ Partial Public Class frmThongKeXuat
     Private Sub ThongKeChiTiet()
         Dim strSQL As String
         Dim i As Integer
-        Dim ppp As RepositoryItemMemoEdit
         ' Promotion lines are valued at the stock unit price k.dongia times quantity instead of
         ' the sale amount, and their VAT is fixed at 0, so the with-VAT total equals the
         ' without-VAT total.
@@ -84,7 +83,6 @@ Partial Public Class frmThongKeXuat
         GridView3.Columns(6).Width = 100
         GridView3.Columns(7).Width = 100
         GridView3.Columns(8).Width = 100
-        ppp = New RepositoryItemMemoEdit
         GridView3.Columns(1).ColumnEdit = RepositoryItemMemoEdit3
     End Sub
 
