@@ -100,7 +100,7 @@ Public Class frmKetChuyen
         Dim hientai As Date = Now
         Dim ngay As String
         Dim thang As String
-        Dim nam As String
+        Dim ngaygio As String
         If hientai.Day < 10 Then
             ngay = "0" & hientai.Day
         Else
@@ -111,23 +111,23 @@ Public Class frmKetChuyen
         Else
             thang = hientai.Month
         End If
-        nam = thang & "/" & ngay & "/" & hientai.Year
+        ngaygio = thang & "/" & ngay & "/" & hientai.Year
         If hientai.Hour < 10 Then
-            nam = nam + " 0" & hientai.Hour
+            ngaygio = ngaygio + " 0" & hientai.Hour
         Else
-            nam = nam + " " & hientai.Hour
+            ngaygio = ngaygio + " " & hientai.Hour
         End If
         If hientai.Minute < 10 Then
-            nam = nam + ":0" & hientai.Minute
+            ngaygio = ngaygio + ":0" & hientai.Minute
         Else
-            nam = nam + ":" & hientai.Minute
+            ngaygio = ngaygio + ":" & hientai.Minute
         End If
         If hientai.Second < 10 Then
-            nam = nam + ":0" & hientai.Second
+            ngaygio = ngaygio + ":0" & hientai.Second
         Else
-            nam = nam + ":" & hientai.Second
+            ngaygio = ngaygio + ":" & hientai.Second
         End If
-        Return nam
+        Return ngaygio
     End Function
     Private Sub cmdKC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKC.Click
         Ketchuyen1()
