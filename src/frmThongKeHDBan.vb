@@ -143,14 +143,14 @@ Public Class frmThongKeHDBan
         dNam.Text = d
     End Sub
     ''' <summary>
-    ''' thangA holds the year read from dNam. The list runs from the year before to the year after,
+    ''' namA holds the year read from dNam. The list runs from the year before to the year after,
     ''' 36 entries, so 2024 gives 01/2023 through 12/2025. The current month is preselected in
     ''' dNam's year.
     ''' </summary>
     Private Sub LoadThang()
         dThang.Properties.Items.Clear()
-        Dim i, d, e, thangA As Integer
-        Dim t, namA As String
+        Dim i, d, e, namA As Integer
+        Dim t As String
         Dim homNay As Date = Now
         If homNay.Month < 10 Then
             t = "0" & homNay.Month & "/" & dNam.Text
@@ -158,10 +158,10 @@ Public Class frmThongKeHDBan
             t = homNay.Month & "/" & dNam.Text
         End If
 
-        thangA = dNam.Text
+        namA = dNam.Text
 
-        d = thangA - 1
-        e = thangA + 1
+        d = namA - 1
+        e = namA + 1
 
         For i = d To e
             For j = 1 To 12
@@ -368,7 +368,6 @@ Public Class frmThongKeHDBan
         GridView1.Columns(9).Width = 100
         GridView1.Columns(10).Width = 100
 
-        Dim ri As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         'Gan Repository item cho cot
         Me.GridView1.Columns(3).ColumnEdit = Me.RepositoryItemMemoEdit1
         Me.GridView1.Columns(4).ColumnEdit = Me.RepositoryItemMemoEdit1
@@ -467,7 +466,6 @@ Public Class frmThongKeHDBan
         GridView2.Columns(8).Width = 100
         GridView2.Columns(9).Width = 120
 
-        Dim ri As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         'Gan Repository item cho cot
         Me.GridView2.Columns(2).ColumnEdit = Me.RepositoryItemMemoEdit2
     End Sub
@@ -535,7 +533,6 @@ Public Class frmThongKeHDBan
         GridView3.Columns(8).Width = 120
 
 
-        Dim ri As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         'Gan Repository item cho cot
         Me.GridView3.Columns(1).ColumnEdit = Me.RepositoryItemMemoEdit3
     End Sub
@@ -744,7 +741,7 @@ Public Class frmThongKeHDBan
                 rp.lblBoloc.Text = strboloc
                 'Kết nối dữ liệu
                 Dim connectionParameters1 As New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, DevExpress.DataAccess.ConnectionParameters.MsSqlAuthorizationType.SqlServer)
-                Dim sqlDataSource1 As New DevExpress.DataAccess.Sql.SqlDataSource(CType(connectionParameters1, DevExpress.DataAccess.ConnectionParameters.DataConnectionParametersBase))
+                Dim sqlDataSource1 As New DevExpress.DataAccess.Sql.SqlDataSource(connectionParameters1)
                 Dim customSqlQuery1 As New DevExpress.DataAccess.Sql.CustomSqlQuery
                 ' The report binds through DataMember by this name, so the two must match.
                 customSqlQuery1.Name = "vThongKeBanRaPhieu"
@@ -800,7 +797,7 @@ Public Class frmThongKeHDBan
                 rp.lblBoloc.Text = strboloc
                 'Kết nối dữ liệu
                 Dim connectionParameters1 As New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, DevExpress.DataAccess.ConnectionParameters.MsSqlAuthorizationType.SqlServer)
-                Dim sqlDataSource1 As New DevExpress.DataAccess.Sql.SqlDataSource(CType(connectionParameters1, DevExpress.DataAccess.ConnectionParameters.DataConnectionParametersBase))
+                Dim sqlDataSource1 As New DevExpress.DataAccess.Sql.SqlDataSource(connectionParameters1)
                 Dim customSqlQuery1 As New DevExpress.DataAccess.Sql.CustomSqlQuery
                 customSqlQuery1.Name = "vThongKeBanRaGroupPhieu"
                 If rdoKhuyenMai.Checked = True Then
@@ -853,7 +850,7 @@ Public Class frmThongKeHDBan
                 rp.lblBoloc.Text = strboloc
                 'Kết nối dữ liệu
                 Dim connectionParameters1 As New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, DevExpress.DataAccess.ConnectionParameters.MsSqlAuthorizationType.SqlServer)
-                Dim sqlDataSource1 As New DevExpress.DataAccess.Sql.SqlDataSource(CType(connectionParameters1, DevExpress.DataAccess.ConnectionParameters.DataConnectionParametersBase))
+                Dim sqlDataSource1 As New DevExpress.DataAccess.Sql.SqlDataSource(connectionParameters1)
                 Dim customSqlQuery1 As New DevExpress.DataAccess.Sql.CustomSqlQuery
                 customSqlQuery1.Name = "vThongKeBanRaChiTiet"
                 If rdoKhuyenMai.Checked = True Then
