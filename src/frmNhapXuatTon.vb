@@ -115,10 +115,10 @@ Public Class frmNhapXuatTon
         Dim num As Integer
         Dim nam As Integer
         nam = Now.Date.Year
-        Dim num3 As Integer = (nam - 10)
-        Dim num2 As Integer = (nam + 10)
-        num = num3
-        Do While (num <= num2)
+        Dim namDau As Integer = (nam - 10)
+        Dim namCuoi As Integer = (nam + 10)
+        num = namDau
+        Do While (num <= namCuoi)
             dNam.Properties.Items.Add(num)
             num += 1
         Loop
@@ -142,12 +142,12 @@ Public Class frmNhapXuatTon
         Else
             text = homNay.Month & "/" & dNam.Text
         End If
-        Dim dam As Integer
-        dam = dNam.Text
-        Dim num2 As Integer = (dam - 1)
-        Dim num3 As Integer = (dam + 1)
-        year = num2
-        Do While (year <= num3)
+        Dim nam As Integer
+        nam = dNam.Text
+        Dim namDau As Integer = (nam - 1)
+        Dim namCuoi As Integer = (nam + 1)
+        year = namDau
+        Do While (year <= namCuoi)
             month = 1
             Do
                 If (month < 10) Then
@@ -232,7 +232,7 @@ Public Class frmNhapXuatTon
             cmdXem.Focus()
         End If
     End Sub
-    Private Sub txtNam_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dNam.KeyDown
+    Private Sub dNam_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dNam.KeyDown
         If e.KeyCode = Keys.Enter Then
             cmdXem.Focus()
         End If
@@ -358,9 +358,8 @@ Public Class frmNhapXuatTon
             End If
         End If
         If e.Column.FieldName = "Hạn dùng" And e.RowHandle >= 0 And GridView1.GetRowCellValue(e.RowHandle, "CBHD") > 0 Then
-            Dim th As Integer = 4
             Dim sl As Double = GridView1.GetRowCellValue(e.RowHandle, "CBHD")
-            Dim d As DateTime = DateAdd(CType(th, DateInterval), sl, Now.Date)
+            Dim d As DateTime = DateAdd(DateInterval.Day, sl, Now.Date)
             If d.Year > Val(Microsoft.VisualBasic.Right(GridView1.GetRowCellValue(e.RowHandle, "Hạn dùng"), 4)) Then
                 e.Appearance.BackColor = System.Drawing.Color.Red
             Else
