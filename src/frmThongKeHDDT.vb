@@ -172,7 +172,7 @@ Public Class frmThongKeHDDT
     ''' <summary>
     ''' The form has KeyPreview set, so Escape closes it even when a child control has focus.
     ''' </summary>
-    Private Sub frmThongKeHDBan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmThongKeHDDT_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -182,7 +182,7 @@ Public Class frmThongKeHDDT
     ''' The designer leaves dThang disabled. It is enabled by the "Tháng" branch of
     ''' cobLoai_SelectedIndexChanged.
     ''' </summary>
-    Private Sub frmThongKeHDBan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmThongKeHDDT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont()
         LoadQuy()
         LoadLoai()
@@ -197,8 +197,7 @@ Public Class frmThongKeHDDT
 
     Private Sub cobLoai_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cobLoai.KeyDown
         If e.KeyCode = Keys.Enter Then
-            Dim _id As String = cobLoai.Text
-            Select Case _id
+            Select Case cobLoai.Text
                 Case "Tháng"
                     dThang.Focus()
                 Case "Giai đoạn"
@@ -216,8 +215,7 @@ Public Class frmThongKeHDDT
     ''' current period.
     ''' </summary>
     Private Sub cobLoai_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cobLoai.SelectedIndexChanged
-        Dim _id As String = cobLoai.Text
-        Select Case _id
+        Select Case cobLoai.Text
             Case "Tháng"
                 dThang.Enabled = True
                 cobQuy.Enabled = False
@@ -347,7 +345,6 @@ Public Class frmThongKeHDDT
         GridView1.Columns(10).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
         GridView1.Columns(10).SummaryItem.DisplayFormat = "{0:n0}"
 
-        Dim mRepositoryItemMemoEdit1 As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         GridView1.Columns(3).ColumnEdit = RepositoryItemMemoEdit1
         GridView1.Columns(4).ColumnEdit = RepositoryItemMemoEdit1
 
@@ -502,7 +499,7 @@ Public Class frmThongKeHDDT
     ''' example, tt 1,000,000 with vat 10 gives 100,000 VAT and 1,100,000 in total.
     ''' </summary>
     Private Sub XemTK()
-        Dim sngay, sngayphieu As String
+        Dim sngay, sthang As String
         dk = ""
 
         ' The range bounds are written month first with two-digit day and month. For example, day
@@ -514,11 +511,11 @@ Public Class frmThongKeHDDT
             sngay = dTuThang.DateTime.Day
         End If
         If dTuThang.DateTime.Month < 10 Then
-            sngayphieu = "0" & dTuThang.DateTime.Month
+            sthang = "0" & dTuThang.DateTime.Month
         Else
-            sngayphieu = dTuThang.DateTime.Month
+            sthang = dTuThang.DateTime.Month
         End If
-        Dim _tu As String = sngayphieu & "/" & sngay & "/" & dTuThang.DateTime.Year
+        Dim _tu As String = sthang & "/" & sngay & "/" & dTuThang.DateTime.Year
 
         If dDenThang.DateTime.Day < 10 Then
             sngay = "0" & dDenThang.DateTime.Day
@@ -526,11 +523,11 @@ Public Class frmThongKeHDDT
             sngay = dDenThang.DateTime.Day
         End If
         If dDenThang.DateTime.Month < 10 Then
-            sngayphieu = "0" & dDenThang.DateTime.Month
+            sthang = "0" & dDenThang.DateTime.Month
         Else
-            sngayphieu = dDenThang.DateTime.Month
+            sthang = dDenThang.DateTime.Month
         End If
-        Dim _den As String = sngayphieu & "/" & sngay & "/" & dDenThang.DateTime.Year
+        Dim _den As String = sthang & "/" & sngay & "/" & dDenThang.DateTime.Year
 
         ' Deleted and kept invoices are always separated; the two are never listed together.
         If chkXoa.Checked = True Then
