@@ -616,13 +616,13 @@ Public Class frmThongKeHDMua
         ' filter.
         XemTK()
         If dk = "" Then Exit Sub
-        Dim sqlQuery, strgfrm As String
+        Dim sqlQuery, khuyenmai As String
         ' Only promotional goods add a suffix to the title. "Tất cả" and "Hàng nhập" print the
         ' same heading.
         If rdoHangKM.Checked = True Then
-            strgfrm = " KHUYẾN MÃI"
+            khuyenmai = " KHUYẾN MÃI"
         Else
-            strgfrm = ""
+            khuyenmai = ""
         End If
         ' Tab indexes follow the order in TabPages.AddRange: 0 is Theo hóa đơn (gv1), 1 is Nhóm
         ' theo hóa đơn (gv2), 2 is Theo mặt hàng (gv3).
@@ -637,7 +637,7 @@ Public Class frmThongKeHDMua
                     frmFlash.Show()
                     Application.DoEvents()
                     Dim rpThongKeHoaDonNhap As New rpThongKeHoaDonNhap
-                    rpThongKeHoaDonNhap.lblTuaDe.Text = "THỐNG KÊ HOÁ ĐƠN MUA VÀO" & strgfrm
+                    rpThongKeHoaDonNhap.lblTuaDe.Text = "THỐNG KÊ HOÁ ĐƠN MUA VÀO" & khuyenmai
 
                     ' The report uses its own SQL Server connection built from the stored server,
                     ' database and login, not connectstring.
@@ -680,7 +680,7 @@ Public Class frmThongKeHDMua
                     frmFlash.Show()
                     Application.DoEvents()
                     Dim rpThongKeHoaDonNhapGroup As New rpThongKeHoaDonNhapGroup
-                    rpThongKeHoaDonNhapGroup.lblTuaDe.Text = "THỐNG KÊ HOÁ ĐƠN MUA VÀO" & strgfrm
+                    rpThongKeHoaDonNhapGroup.lblTuaDe.Text = "THỐNG KÊ HOÁ ĐƠN MUA VÀO" & khuyenmai
 
                     Dim conn1 As New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, DevExpress.DataAccess.ConnectionParameters.MsSqlAuthorizationType.SqlServer)
                     Dim sqlDs1 As New DevExpress.DataAccess.Sql.SqlDataSource(conn1)
@@ -724,7 +724,7 @@ Public Class frmThongKeHDMua
                     frmFlash.Show()
                     Application.DoEvents()
                     Dim rpThongKeHoaDonNhapCT As New rpThongKeHoaDonNhapCT
-                    rpThongKeHoaDonNhapCT.lblTuaDe.Text = "THỐNG KÊ HÀNG HÓA MUA VÀO CÓ HÓA ĐƠN" & strgfrm
+                    rpThongKeHoaDonNhapCT.lblTuaDe.Text = "THỐNG KÊ HÀNG HÓA MUA VÀO CÓ HÓA ĐƠN" & khuyenmai
 
                     Dim conn2 As New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, DevExpress.DataAccess.ConnectionParameters.MsSqlAuthorizationType.SqlServer)
                     Dim sqlDs2 As New DevExpress.DataAccess.Sql.SqlDataSource(conn2)
