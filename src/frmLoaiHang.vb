@@ -645,10 +645,10 @@ Public Class frmLoaiHang
     '------------------------------------------------------------------------------------------------------ 
     Dim sqlConPar As New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters(servername, databasename, taikhoankn, matkhaukn, DevExpress.DataAccess.ConnectionParameters.MsSqlAuthorizationType.SqlServer)
     Dim sqlDS As New DevExpress.DataAccess.Sql.SqlDataSource(sqlConPar)
-    Dim con As New DevExpress.DataAccess.Sql.CustomSqlQuery
-    con.Name = "CustomSqlQuery"
-    con.Sql = str
-    sqlDS.Queries.Add(con)
+    Dim query As New DevExpress.DataAccess.Sql.CustomSqlQuery
+    query.Name = "CustomSqlQuery"
+    query.Sql = str
+    sqlDS.Queries.Add(query)
     '-----------------------------------------------------------------------------------------------------
     rpt.FilterString = GridView1.ActiveFilterString
     rpt.DataSource = sqlDS
