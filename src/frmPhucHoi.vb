@@ -29,7 +29,7 @@ Public Class frmPhucHoi
             Me.Close()
         End If
     End Sub
-    Private Sub frmSaoLuu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPhucHoi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         nhanflash = "Đang nạp..."
         frmFlash.Show()
         Application.DoEvents()
