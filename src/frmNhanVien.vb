@@ -277,7 +277,7 @@ Public Class frmNhanVien
         ' starting in pick mode.
         bienchon = ""
     End Sub
-    Private Sub frmMatHang_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNhanVien_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so Escape reaches the form first. In add/edit mode it moves focus to
         ' Save instead of closing and losing the entry.
         If e.KeyCode = Keys.Escape Then
@@ -288,7 +288,7 @@ Public Class frmNhanVien
             End If
         End If
     End Sub
-    Private Sub frmKhachHang_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNhanVien_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont()
         moi = False
         sua = False
@@ -864,11 +864,11 @@ Public Class frmNhanVien
             ' Key codes 48–57 are the top-row digits and 96–105 are the keypad digits. Anything
             ' outside those ranges is blocked, except Backspace and Delete, plus Enter and Left,
             ' which are handled above.
-            If e.KeyCode < 48 Then
+            If e.KeyCode < Keys.D0 Then
                 number = True
-            ElseIf e.KeyCode > 57 And e.KeyCode < 96 Then
+            ElseIf e.KeyCode > Keys.D9 And e.KeyCode < Keys.NumPad0 Then
                 number = True
-            ElseIf e.KeyCode > 105 Then
+            ElseIf e.KeyCode > Keys.NumPad9 Then
                 number = True
             End If
         End If
