@@ -228,10 +228,10 @@ Public Class frmNuocSanXuat
         XoaText()
         MoButton(False, True, True, False, False, False)
         cmdImport.Enabled = False
-        Dim id As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         ' The length 5 passed here matches the code box's MaxLength of 5. The code box stays
         ' disabled, so this generated value is the only code a new entry gets.
-        txtMaNuocSX.Text = id.NextId("tbl_nuocsanxuat", "manuocsx", 5)
+        txtMaNuocSX.Text = dl.NextId("tbl_nuocsanxuat", "manuocsx", 5)
         txtTenNuocSX.Focus()
         moi = True
         sua = False
@@ -243,7 +243,7 @@ Public Class frmNuocSanXuat
     ''' same layout through Now.ToString.
     ''' </summary>
     Function ngaythaotac() As String
-        Dim tinhthanh As String
+        Dim ngaygio As String
         Dim bayGio As Date = Date.Now
         Dim ngay As String
         If bayGio.Day < 10 Then
@@ -257,28 +257,28 @@ Public Class frmNuocSanXuat
         Else
             thang = bayGio.Month
         End If
-        tinhthanh = thang & "/" & ngay & "/" & bayGio.Year
+        ngaygio = thang & "/" & ngay & "/" & bayGio.Year
         If bayGio.Hour < 10 Then
-            tinhthanh = tinhthanh & " 0" & bayGio.Hour
+            ngaygio = ngaygio & " 0" & bayGio.Hour
         Else
-            tinhthanh = tinhthanh & " " & bayGio.Hour
+            ngaygio = ngaygio & " " & bayGio.Hour
         End If
         If bayGio.Minute < 10 Then
-            tinhthanh = tinhthanh & ":0" & bayGio.Minute
+            ngaygio = ngaygio & ":0" & bayGio.Minute
         Else
-            tinhthanh = tinhthanh & ":" & bayGio.Minute
+            ngaygio = ngaygio & ":" & bayGio.Minute
         End If
         If bayGio.Second < 10 Then
-            tinhthanh = tinhthanh & ":0" & bayGio.Second
+            ngaygio = ngaygio & ":0" & bayGio.Second
         Else
-            tinhthanh = tinhthanh & ":" & bayGio.Second
+            ngaygio = ngaygio & ":" & bayGio.Second
         End If
-        Return tinhthanh
+        Return ngaygio
     End Function
 
     Private Sub cmdLuu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLuu.Click
         If TextRong() = True Then Exit Sub
-        Dim dieukien As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         Dim macdinh As Integer
         Dim cmdText As String
         If chkMacDinh.Checked = True Then
@@ -290,39 +290,39 @@ Public Class frmNuocSanXuat
         ' strcapnhatcu holds the state recorded at Edit, after the previous save, or after a
         ' delete.
         strcapnhatmoi = "Mã nước SX: " & txtMaNuocSX.Text & "; tên nước sản xuất: " & txtTenNuocSX.Text & "; " & chkMacDinh.CheckState
-        Dim dathem As SqlDataReader
+        Dim dr As SqlDataReader
         If moi = True Then
             cmdText = "select manuocsx from tbl_nuocsanxuat where manuocsx=N'" + ChuanSQL(txtMaNuocSX.Text) + "'"
-            dathem = dieukien.ExeCuteReader(cmdText)
+            dr = dl.ExeCuteReader(cmdText)
             ' When the code already exists, a new code is proposed and the user must press Save
             ' again.
-            If dathem.Read Then
+            If dr.Read Then
                 MsgBox("Nước sản xuất trùng mã số")
-                txtMaNuocSX.Text = dieukien.NextId("tbl_nuocsanxuat", "manuocsx", 5)
-                dathem.Close()
+                txtMaNuocSX.Text = dl.NextId("tbl_nuocsanxuat", "manuocsx", 5)
+                dr.Close()
                 Exit Sub
             Else
-                dathem.Close()
+                dr.Close()
             End If
             ' Only one entry may be the default, so a new default is refused while any row already
             ' has macdinh = 1.
             If macdinh = 1 Then
                 cmdText = "select manuocsx from tbl_nuocsanxuat where macdinh=1"
-                Dim macdinh1 As SqlDataReader
-                macdinh1 = dieukien.ExeCuteReader(cmdText)
-                If macdinh1.Read Then
-                    macdinh1.Close()
+                Dim dr1 As SqlDataReader
+                dr1 = dl.ExeCuteReader(cmdText)
+                If dr1.Read Then
+                    dr1.Close()
                     MsgBox("Trong danh mục nước sản xuất đã có mặc định rồi, không thể mặc định cùng lúc 2 nước sản xuất")
                     chkMacDinh.Focus()
                     Exit Sub
                 Else
-                    macdinh1.Close()
+                    dr1.Close()
                 End If
             End If
-            dathem.Close()
+            dr.Close()
             ' Without a column list, the three values must match the table's columns in order.
             cmdText = "insert into tbl_nuocsanxuat values(N'" & ChuanSQL(txtMaNuocSX.Text) & "',N'" + ChuanSQL(txtTenNuocSX.Text) + "'," & macdinh & ")"
-            dieukien.ExeCuteNonquery(cmdText)
+            dl.ExeCuteNonquery(cmdText)
             ' Sets where the new row will be after the reload. With descending order it is first;
             ' otherwise it is expected last, so with 12 rows before saving the new one gets index
             ' 12. This assumes a new row gets the highest stt.
@@ -332,7 +332,7 @@ Public Class frmNuocSanXuat
                 indext = GridView1.RowCount
             End If
             cmdText = "insert into tbl_nhatky values('" + ngaythaotac() + "','" + ChuanSQL(taikhoan) + "',N'Thêm mới nước sản xuất',N'" + ChuanSQL(strcapnhatcu) + "',N'" + ChuanSQL(strcapnhatmoi) + "')"
-            dieukien.ExeCuteNonquery(cmdText)
+            dl.ExeCuteNonquery(cmdText)
             Loadnuocsanxuat()
             MsgBox("Lưu thành công")
             MoText(False)
@@ -346,21 +346,21 @@ Public Class frmNuocSanXuat
                 ' When editing, the row's own code is excluded, so re-saving the current default
                 ' passes.
                 cmdText = "select manuocsx from tbl_nuocsanxuat where manuocsx<>N'" & ChuanSQL(txtMaNuocSX.Text) & "' and macdinh=1"
-                Dim macdinh1 As SqlDataReader
-                macdinh1 = dieukien.ExeCuteReader(cmdText)
-                If macdinh1.Read Then
-                    macdinh1.Close()
+                Dim dr1 As SqlDataReader
+                dr1 = dl.ExeCuteReader(cmdText)
+                If dr1.Read Then
+                    dr1.Close()
                     MsgBox("Trong danh mục nước sản xuất đã có mặc định rồi, không thể mặc định cùng lúc 2 nước sản xuất")
                     chkMacDinh.Focus()
                     Exit Sub
                 Else
-                    macdinh1.Close()
+                    dr1.Close()
                 End If
             End If
             cmdText = "update tbl_nuocsanxuat set tennuocsx=N'" + ChuanSQL(txtTenNuocSX.Text) + "', macdinh=" & macdinh & " where manuocsx=N'" & ChuanSQL(txtMaNuocSX.Text) & "'"
-            dieukien.ExeCuteNonquery(cmdText)
+            dl.ExeCuteNonquery(cmdText)
             cmdText = "insert into tbl_nhatky values('" + ngaythaotac() + "','" + ChuanSQL(taikhoan) + "',N'Cập nhật nước sản xuất',N'" + ChuanSQL(strcapnhatcu) + "',N'" + ChuanSQL(strcapnhatmoi) + "')"
-            dieukien.ExeCuteNonquery(cmdText)
+            dl.ExeCuteNonquery(cmdText)
             Loadnuocsanxuat()
             MsgBox("Sửa thành công")
             MoText(False)
@@ -423,18 +423,18 @@ Public Class frmNuocSanXuat
             End If
         Else
             Dim cmdText As String
-            Dim dathemmh As New ClsDuLieu
+            Dim dl As New ClsDuLieu
             ' An entry used by any product in tbl_mathang cannot be deleted. The message names the
             ' first such product.
             cmdText = "select mamh,tenmh from tbl_mathang where manuocsx=N'" + ChuanSQL(txtMaNuocSX.Text) + "'"
-            Dim dathem As SqlDataReader
-            dathem = dathemmh.ExeCuteReader(cmdText)
-            If dathem.Read Then
-                MsgBox("Nước sản xuất này đã sử dụng trong danh mục mặt hàng rồi, không xóa được" + Chr(13) + "Mặt hàng sở hữu nước sản xuất này là: " + dathem.GetString(0) + ": " + dathem.GetString(1))
-                dathem.Close()
+            Dim dr As SqlDataReader
+            dr = dl.ExeCuteReader(cmdText)
+            If dr.Read Then
+                MsgBox("Nước sản xuất này đã sử dụng trong danh mục mặt hàng rồi, không xóa được" + Chr(13) + "Mặt hàng sở hữu nước sản xuất này là: " + dr.GetString(0) + ": " + dr.GetString(1))
+                dr.Close()
                 Exit Sub
             End If
-            dathem.Close()
+            dr.Close()
             Dim traloi As MsgBoxResult
             traloi = MsgBox("Bạn có chắc xóa nước sản xuất này không?", MsgBoxStyle.YesNo)
             If traloi = MsgBoxResult.Yes Then
@@ -631,7 +631,7 @@ Public Class frmNuocSanXuat
         frmFlash.Show()
         Application.DoEvents()
         Dim rp As New rpDanhSachNuocSX
-        Dim id As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         Dim ngay As String
         Dim ngayIn As Date = Now
         If ngayIn.Day < 10 Then
@@ -704,7 +704,7 @@ Public Class frmNuocSanXuat
         nhanflash = "Đang nạp dữ liệu..."
         frmFlash.Show()
         Application.DoEvents()
-        Dim dieukien As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         Dim cmdText As String
         Dim xlApp As Excel.Application = Nothing
         Dim xlRange2, xlRange1, xlRange, xlRange3 As Excel.Range
@@ -761,18 +761,18 @@ Public Class frmNuocSanXuat
                 End If
                 If traloi = MsgBoxResult.Yes Then
                     cmdText = "delete from tbl_nuocsanxuat"
-                    dieukien.ExeCuteNonquery(cmdText)
+                    dl.ExeCuteNonquery(cmdText)
                     traloi = MsgBoxResult.No
                 End If
                 ' Val turns an empty or non-numeric third cell into 0, so only a numeric cell such
                 ' as 1 marks the default. Unlike Save, these rows get no duplicate-code check, no
                 ' single-default check and no log entry.
                 cmdText = "insert into tbl_nuocsanxuat values(N'" & ChuanSQL(Trim(xlRange.Cells(so_dong, 1).value)) & "',N'" & ChuanSQL(Trim(xlRange.Cells(so_dong, 2).value)) & "'," & Val(xlRange.Cells(so_dong, 3).value) & ")"
-                dieukien.ExeCuteNonquery(cmdText)
+                dl.ExeCuteNonquery(cmdText)
             Next
             If traloi = MsgBoxResult.Yes Then
                 cmdText = "delete from tbl_nuocsanxuat"
-                dieukien.ExeCuteNonquery(cmdText)
+                dl.ExeCuteNonquery(cmdText)
             End If
             releaseObject(xlRange2)
             releaseObject(xlRange3)
