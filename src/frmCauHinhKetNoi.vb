@@ -153,7 +153,7 @@ Public Class frmCauHinhKetNoi
     End Function
 
 
-    Private Sub cmdCapNhat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKetNoi.Click
+    Private Sub cmdKetNoi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKetNoi.Click
         If txtMaychu.Text = "" Then
             MessageBox.Show("Chưa nhập tên máy chủ", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         ElseIf txtTCSDL.Text = "" Then
@@ -270,7 +270,7 @@ Public Class frmCauHinhKetNoi
         If e.KeyCode = Keys.Enter Then
             ' Enter in the password field submits the form, exactly like clicking the connect
             ' button.
-            cmdCapNhat_Click(sender, e)
+            cmdKetNoi_Click(sender, e)
         ElseIf e.KeyCode = Keys.Left And txtMatKhau.SelectionStart <= 0 Then
             txtTaiKhoan.Focus()
         End If
