@@ -91,7 +91,7 @@ Public Class frmBophan
         End If
         Return False
     End Function
-    Private Sub LoadCM()
+    Private Sub LoadBoPhan()
 
         nhanflash = "Đang nạp dữ liệu..."
         frmFlash.Show()
@@ -145,13 +145,13 @@ Public Class frmBophan
 
     End Sub
 
-    Private Sub frmChuyenMon_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmBophan_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         bienchonloai = ""
 
     End Sub
 
-    Private Sub frmChuyenMon_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmBophan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If cmdLuu.Enabled = True Then
                 Me.cmdLuu.Focus()
@@ -162,7 +162,7 @@ Public Class frmBophan
         End If
     End Sub
 
-    Private Sub frmChuyenMon_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBophan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         SetFont()
         moi = False
@@ -170,7 +170,7 @@ Public Class frmBophan
         MoText(False)
         MoButton(True, False, False, False, False, False)
 
-        LoadCM()
+        LoadBoPhan()
         If bienchonloai <> "" Then
             If GridView1.RowCount > 0 Then
                 GridView1.FocusedRowHandle = -999997
@@ -237,14 +237,14 @@ Public Class frmBophan
         If TextRong() = True Then
             Exit Sub
         Else
-            Dim strsql As String, match As Integer
+            Dim strsql As String, macdinh As Integer
             Dim dl As New ClsDuLieu
             Dim reader As SqlClient.SqlDataReader
             strcapnhatmoi = "Mã bộ phận: " & txtMaBP.Text & "; Tên bộ phận: " & Replace(txtTenBP.Text, "'", "''") & "; Mặc định: " & chkMacDinh.CheckState
             If chkMacDinh.Checked = True Then
-                match = 1
+                macdinh = 1
             Else
-                match = 0
+                macdinh = 0
             End If
             If moi = True Then ' neu la them moi
                 strsql = "select mabp from tbl_bophan where mabp=N'" & txtMaBP.Text & "'"
@@ -258,7 +258,7 @@ Public Class frmBophan
                 reader.Close()
                 'kiem tra bo phan mac dinh
                 Dim reader1 As SqlClient.SqlDataReader
-                If match = 1 Then
+                If macdinh = 1 Then
                     strsql = "select mabp from tbl_bophan where macdinh=1"
 
                     reader1 = dl.ExeCuteReader(strsql)
@@ -271,7 +271,7 @@ Public Class frmBophan
                     reader1.Close()
                 End If
                 'ket thuc kiem tra bo phan mac dinh
-                strsql = "insert into tbl_bophan values(N'" & txtMaBP.Text & "',N'" & Replace(txtTenBP.Text, "'", "''") & "'," & match & ")"
+                strsql = "insert into tbl_bophan values(N'" & txtMaBP.Text & "',N'" & Replace(txtTenBP.Text, "'", "''") & "'," & macdinh & ")"
                 dl.ExeCuteNonquery(strsql)
                 If ts_kieusort = "Giảm dần" Then
                     indext = 0
@@ -280,7 +280,7 @@ Public Class frmBophan
                 End If
                 strsql = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & Replace(taikhoan, "'", "''") & "',N'Thêm mới danh mục bộ phận',N'" & strcapnhatcu & "',N'" & strcapnhatmoi & "')"
                 dl.ExeCuteNonquery(strsql)
-                LoadCM()
+                LoadBoPhan()
                 MsgBox("Lưu thành công")
                 MoText(False)
                 MoButton(True, False, False, True, True, True)
@@ -290,7 +290,7 @@ Public Class frmBophan
             If sua = True Then 'neu la sua
                 'kiem tra bo phan mac dinh
                 Dim reader1 As SqlClient.SqlDataReader
-                If match = 1 Then
+                If macdinh = 1 Then
                     strsql = "select mabp from tbl_bophan where mabp<>N'" & txtMaBP.Text & "' and macdinh=1"
 
                     reader1 = dl.ExeCuteReader(strsql)
@@ -303,12 +303,12 @@ Public Class frmBophan
                     reader1.Close()
                 End If
                 'ket thuc kiem tra bo phan mac dinh
-                strsql = "update tbl_bophan set tenbp=N'" & Replace(txtTenBP.Text, "'", "''") & "',macdinh=" & match & " where mabp=N'" & txtMaBP.Text & "'"
+                strsql = "update tbl_bophan set tenbp=N'" & Replace(txtTenBP.Text, "'", "''") & "',macdinh=" & macdinh & " where mabp=N'" & txtMaBP.Text & "'"
                 dl.ExeCuteNonquery(strsql)
                 strcapnhatmoi = "Mã bộ phận: " & txtMaBP.Text & "; Tên bộ phận: " & Replace(txtTenBP.Text, "'", "''") & "; Mặc định: " & chkMacDinh.CheckState
                 strsql = "insert into tbl_nhatky values('" & ngaythaotac() & "','" & Replace(taikhoan, "'", "''") & "',N'Cập nhật danh mục bộ phận',N'" & strcapnhatcu & "',N'" & strcapnhatmoi & "')"
                 dl.ExeCuteNonquery(strsql)
-                LoadCM()
+                LoadBoPhan()
                 MsgBox("Sửa thành công")
                 MoText(False)
                 MoButton(True, False, False, True, True, True)
@@ -529,15 +529,15 @@ Public Class frmBophan
         Dim kieuchuyen As String = ts_dinhdangvb
         Select Case kieuchuyen
             Case "Hoa đầu từ"
-                If (e.KeyCode >= 65 And e.KeyCode <= 90) Or e.KeyCode = Keys.Space Or e.KeyCode = Windows.Forms.Keys.Back Then
+                If (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or e.KeyCode = Keys.Space Or e.KeyCode = Windows.Forms.Keys.Back Then
                     txtTenBP.Text = StrConv(txtTenBP.Text, VbStrConv.ProperCase)
                 End If
             Case "Chữ thường"
-                If (e.KeyCode >= 65 And e.KeyCode <= 90) Or e.KeyCode = Keys.Space Or e.KeyCode = Windows.Forms.Keys.Back Then
+                If (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or e.KeyCode = Keys.Space Or e.KeyCode = Windows.Forms.Keys.Back Then
                     txtTenBP.Text = StrConv(txtTenBP.Text, VbStrConv.Lowercase)
                 End If
             Case "Chữ hoa"
-                If (e.KeyCode >= 65 And e.KeyCode <= 90) Or e.KeyCode = Keys.Space Or e.KeyCode = Windows.Forms.Keys.Back Then
+                If (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or e.KeyCode = Keys.Space Or e.KeyCode = Windows.Forms.Keys.Back Then
                     txtTenBP.Text = StrConv(txtTenBP.Text, VbStrConv.Uppercase)
                 End If
 
