@@ -16,12 +16,12 @@ Partial Public Class frmMain
         nhanflash = "Load quyền sử dụng..."
         frmFlash.Show()
         Application.DoEvents()
-        Dim dbplam As New ClsDuLieu
+        Dim dl As New ClsDuLieu
         Dim sqlquyen As SqlDataReader
         ' Single quotes in the employee code are doubled so the value stays inside the quoted
         ' literal, and the N prefix keeps it a Unicode string to match Vietnamese text.
-        Dim sa As String = "select mamenu,q from tbl_quyen where manv=N'" & Replace(mnv, "'", "''") & "'"
-        sqlquyen = dbplam.ExeCuteReader(sa)
+        Dim sql As String = "select mamenu,q from tbl_quyen where manv=N'" & Replace(mnv, "'", "''") & "'"
+        sqlquyen = dl.ExeCuteReader(sql)
 
         ' Only rows whose mamenu matches a name below have any effect, and other names are
         ' skipped. A menu item with no row for this employee keeps whatever Enabled state it had

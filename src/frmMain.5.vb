@@ -59,9 +59,9 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handler is wired to the mnLoai item and opens frmLoaiHang.
+    ''' This handler is wired to the mnLoai item and opens frmLoaiHang.
     ''' </summary>
-    Private Sub mnNhom_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnLoai.ItemClick
+    Private Sub mnLoai_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnLoai.ItemClick
         nhanflash = "Đang nạp dữ liệu..."
         bienchonloai = ""
         frmFlash.Show()
