@@ -16,16 +16,16 @@ Partial Public Class frmMatHang
         frmFlash.Show()
         Application.DoEvents()
         Dim dt As New ClsDuLieu
-        Dim ts_tang As String
-        ' ts_tang is joined into the SQL text, but it can only be ASC, DESC or empty. Empty leaves
+        Dim kieusort As String
+        ' kieusort is joined into the SQL text, but it can only be ASC, DESC or empty. Empty leaves
         ' ORDER BY mh.stt with no direction, which SQL Server sorts ascending.
         Select Case ts_kieusort
             Case "Tăng dần"
-                ts_tang = "ASC"
+                kieusort = "ASC"
             Case "Giảm dần"
-                ts_tang = "DESC"
+                kieusort = "DESC"
             Case Else
-                ts_tang = ""
+                kieusort = ""
         End Select
         Dim i As Integer
         Dim str_lenhsql As String
@@ -33,9 +33,9 @@ Partial Public Class frmMatHang
         If bienchon = "hoadonnhap" Or bienchon = "phieunhap" Then
             ' The joins to tbl_nhasanxuat and tbl_nuocsanxuat select no columns, yet they drop any
             ' product whose manufacturer or country code has no matching row.
-            str_lenhsql = "SELECT mh.mamh AS [Mã MH], mh.tenmh AS [Tên mặt hàng], mh.hoatchat AS [Hoạt chất], mh.dvt AS [ĐVT], mh.giamuavao AS [Giá mua vào], mh.giabanra AS [Giá bán ra], mh.bh as [BH (Tháng)], mh.canhbaosl AS SLCB, mh.canhbaohd AS SNCB, mh.maloai AS [Mã loại], mh.manhasx AS [Mã nhà SX], mh.manuocsx AS [Mã nước SX], l.dichvu as [DV] FROM dbo.tbl_mathang AS mh INNER JOIN dbo.tbl_loaihang AS l ON mh.maloai = l.maloai INNER JOIN dbo.tbl_nhasanxuat AS nsx ON mh.manhasx = nsx.manhasx INNER JOIN dbo.tbl_nuocsanxuat AS ncsx ON mh.manuocsx = ncsx.manuocsx WHERE (l.dichvu = 0) ORDER BY mh.stt " + ts_tang + ""
+            str_lenhsql = "SELECT mh.mamh AS [Mã MH], mh.tenmh AS [Tên mặt hàng], mh.hoatchat AS [Hoạt chất], mh.dvt AS [ĐVT], mh.giamuavao AS [Giá mua vào], mh.giabanra AS [Giá bán ra], mh.bh as [BH (Tháng)], mh.canhbaosl AS SLCB, mh.canhbaohd AS SNCB, mh.maloai AS [Mã loại], mh.manhasx AS [Mã nhà SX], mh.manuocsx AS [Mã nước SX], l.dichvu as [DV] FROM dbo.tbl_mathang AS mh INNER JOIN dbo.tbl_loaihang AS l ON mh.maloai = l.maloai INNER JOIN dbo.tbl_nhasanxuat AS nsx ON mh.manhasx = nsx.manhasx INNER JOIN dbo.tbl_nuocsanxuat AS ncsx ON mh.manuocsx = ncsx.manuocsx WHERE (l.dichvu = 0) ORDER BY mh.stt " + kieusort + ""
         Else
-            str_lenhsql = "SELECT mh.mamh AS [Mã MH], mh.tenmh AS [Tên mặt hàng], mh.hoatchat AS [Hoạt chất], mh.dvt AS [ĐVT], mh.giamuavao AS [Giá mua vào], mh.giabanra AS [Giá bán ra], mh.bh as [BH (Tháng)], mh.canhbaosl AS SLCB, mh.canhbaohd AS SNCB, mh.maloai AS [Mã loại], mh.manhasx AS [Mã nhà SX], mh.manuocsx AS [Mã nước SX], l.dichvu as [DV] FROM dbo.tbl_mathang AS mh INNER JOIN dbo.tbl_loaihang AS l ON mh.maloai = l.maloai INNER JOIN dbo.tbl_nhasanxuat AS nsx ON mh.manhasx = nsx.manhasx INNER JOIN dbo.tbl_nuocsanxuat AS ncsx ON mh.manuocsx = ncsx.manuocsx ORDER BY mh.stt " + ts_tang + ""
+            str_lenhsql = "SELECT mh.mamh AS [Mã MH], mh.tenmh AS [Tên mặt hàng], mh.hoatchat AS [Hoạt chất], mh.dvt AS [ĐVT], mh.giamuavao AS [Giá mua vào], mh.giabanra AS [Giá bán ra], mh.bh as [BH (Tháng)], mh.canhbaosl AS SLCB, mh.canhbaohd AS SNCB, mh.maloai AS [Mã loại], mh.manhasx AS [Mã nhà SX], mh.manuocsx AS [Mã nước SX], l.dichvu as [DV] FROM dbo.tbl_mathang AS mh INNER JOIN dbo.tbl_loaihang AS l ON mh.maloai = l.maloai INNER JOIN dbo.tbl_nhasanxuat AS nsx ON mh.manhasx = nsx.manhasx INNER JOIN dbo.tbl_nuocsanxuat AS ncsx ON mh.manuocsx = ncsx.manuocsx ORDER BY mh.stt " + kieusort + ""
         End If
         dt_adapter = New SqlDataAdapter(str_lenhsql, connectstring)
         dt_table = New DataTable("tbl_mathang")
@@ -105,7 +105,6 @@ Partial Public Class frmMatHang
 
         If bienchon <> "" Then
             GridView1.Columns(1).Width = 420
-            Dim meme As New RepositoryItemMemoEdit
         End If
         ' DoEvents after Close lets the flash form leave the screen before control returns.
         frmFlash.Close()
@@ -211,7 +210,6 @@ Partial Public Class frmMatHang
 
         If bienchon <> "" Then
             GridView1.Columns(1).Width = 420
-            Dim meme As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         End If
         frmFlash.Close()
         Application.DoEvents()
@@ -309,7 +307,6 @@ Partial Public Class frmMatHang
 
         If bienchon <> "" Then
             GridView1.Columns(1).Width = 420
-            Dim meme As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
         End If
         frmFlash.Close()
         Application.DoEvents()

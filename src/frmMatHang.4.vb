@@ -79,7 +79,7 @@ Partial Public Class frmMatHang
         End If
     End Sub
 
-    Private Sub frmKhachHang_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMatHang_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont()
         moi = False
         sua = False

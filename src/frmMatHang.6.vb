@@ -352,16 +352,16 @@ Partial Public Class frmMatHang
     ''' Handles Click, not CheckedChanged, so clicking a button that is already checked still
     ''' reloads.
     ''' </summary>
-    Private Sub rdoTrongkho_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoTrongkho.Click
+    Private Sub rdoTrongkho_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoTrongkho.Click
         ' Columns are cleared so the reload starts from an empty column set.
         GridView1.Columns.Clear()
         LoadMatHang()
     End Sub
-    Private Sub rdoNgoaikho_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoNgoaikho.Click
+    Private Sub rdoNgoaikho_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoNgoaikho.Click
         GridView1.Columns.Clear()
         LoadMatHang()
     End Sub
-    Private Sub rdoDichvu_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoDichvu.Click
+    Private Sub rdoDichvu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoDichvu.Click
         GridView1.Columns.Clear()
         LoadMatHang()
     End Sub
@@ -438,14 +438,14 @@ Partial Public Class frmMatHang
             xr.DataMember = "CustomSqlQuery"
             xr.CreateDocument()
 
-            Dim [In] As New frmIn
-            [In].Text = "Danh sách mặt hàng"
-            [In].DocumentViewer1.DocumentSource = xr
+            Dim frm As New frmIn
+            frm.Text = "Danh sách mặt hàng"
+            frm.DocumentViewer1.DocumentSource = xr
             ' The settings button is turned off for this report.
-            [In].cmdCauHinh.Enabled = False
-            [In].MdiParent = frmMain
-            [In].Show()
-            [In].Focus()
+            frm.cmdCauHinh.Enabled = False
+            frm.MdiParent = frmMain
+            frm.Show()
+            frm.Focus()
             frmFlash.Close()
             Application.DoEvents()
         End If

@@ -11,7 +11,7 @@ Partial Public Class frmMatHang
         Application.DoEvents()
         Dim Dua_Du_Lieu As New ClsDuLieu
         Dim alstmh As List(Of List(Of Object))
-        Dim Fo As String
+        Dim sql As String
         'mở tài liệu excel
         Dim oExcel As Excel.Application = Nothing
         Dim oBooks As Excel.Workbooks = Nothing
@@ -72,23 +72,23 @@ Partial Public Class frmMatHang
 
                 End If
                 If luachonmh = True Then
-                    Fo = "delete from tbl_mathang"
-                    Dua_Du_Lieu.ExeCuteNonquery(Fo)
+                    sql = "delete from tbl_mathang"
+                    Dua_Du_Lieu.ExeCuteNonquery(sql)
                     luachonmh = False
                 End If
                 ' Single quotes are doubled so text ends its SQL literal only where intended. N
                 ' keeps Unicode text. Columns 5-9 go through Val, so "12abc" gives 12 and plain
                 ' text gives 0.
-                Fo = "insert into tbl_mathang values(N'" & Replace(Trim(UsRage4.Cells(i, 1).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 2).value), "'", "''") & "',N'" & _
+                sql = "insert into tbl_mathang values(N'" & Replace(Trim(UsRage4.Cells(i, 1).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 2).value), "'", "''") & "',N'" & _
                         Replace(Trim(UsRage4.Cells(i, 3).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 4).value), "'", "''") & "'," & Val(UsRage4.Cells(i, 5).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
                         Val(UsRage4.Cells(i, 6).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Val(UsRage4.Cells(i, 7).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Val(UsRage4.Cells(i, 8).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
                         Val(UsRage4.Cells(i, 9).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",N'" & Replace(Trim(UsRage4.Cells(i, 10).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 11).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 12).value), "'", "''") & "')"
-                Dua_Du_Lieu.ExeCuteNonquery(Fo)
+                Dua_Du_Lieu.ExeCuteNonquery(sql)
                 'insert du lieu vao bang bang vat hang
             Next
             If luachonmh = True Then
-                Fo = "delete from tbl_mathang"
-                Dua_Du_Lieu.ExeCuteNonquery(Fo)
+                sql = "delete from tbl_mathang"
+                Dua_Du_Lieu.ExeCuteNonquery(sql)
             End If
 
             ' Ranges are released before the workbook closes and Excel quits; the rest are
