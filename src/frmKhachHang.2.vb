@@ -9,7 +9,7 @@ Partial Public Class frmKhachHang
         ' SetFont checks it.
         bienchonloai = ""
     End Sub
-    Private Sub frmNhaCC_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmKhachHang_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the form only when cmdLuu is disabled; while a save is pending it moves
         ' focus to cmdLuu instead.
         If e.KeyCode = Keys.Escape Then

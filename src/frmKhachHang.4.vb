@@ -163,7 +163,7 @@ Partial Public Class frmKhachHang
             If bienchonloai <> "" Then Call cmdChon_Click(sender, e)
         End If
     End Sub
-    Private Sub txtTenNCC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTenKH.KeyUp
+    Private Sub txtTenKH_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTenKH.KeyUp
         Select Case ts_dinhdangvb
             Case "Chữ hoa"
                 Dim start = Me.txtTenKH.SelectionStart
@@ -314,7 +314,7 @@ Partial Public Class frmKhachHang
             Dim rpt As New rpDanhsachKhachHang
             Dim sqldata As New ClsDuLieu
 
-            Dim strngaythangnam As String
+            Dim kieusort As String
             Dim strsort As String
             Dim strngay, strthang As String
             Dim ngayIn As Date = Now
@@ -341,17 +341,17 @@ Partial Public Class frmKhachHang
             ' BY on stt with SQL Server's default, which is ascending.
             Select Case strsort
                 Case "Tăng dần"
-                    strngaythangnam = "ASC"
+                    kieusort = "ASC"
                 Case "Giảm dần"
-                    strngaythangnam = "DESC"
+                    kieusort = "DESC"
                 Case Else
-                    strngaythangnam = ""
+                    kieusort = ""
             End Select
             Dim strsql As String
             ' The aliases are the field names the report binds to. They match the grid column
             ' names read in FocusedRowChanged.
             strsql = "select makh as [Mã số], tenkh as [Tên khách hàng], diachi as [Địa chỉ], dienthoai as [Điện thoại], fax as [Fax], email as [Mail]," & _
-            " mst as [Mã số thuế], stk as [Số tài khoản],chutk as [Chủ tài khoản], nganhang as [Ngân hàng], macdinh as [Mặc định] from tbl_khachhang order by stt " & strngaythangnam
+            " mst as [Mã số thuế], stk as [Số tài khoản],chutk as [Chủ tài khoản], nganhang as [Ngân hàng], macdinh as [Mặc định] from tbl_khachhang order by stt " & kieusort
             Dim connectionParameters As New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters(servername, _
                                                                        databasename, _
                                                                        taikhoankn, _
