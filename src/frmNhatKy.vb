@@ -86,7 +86,6 @@ Public Class frmNhatKy
         GridView1.Columns.Item(3).Width = 420
         GridView1.Columns.Item(4).Width = 420
 
-        Dim memoEdit As New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit()
         ' The memo editor, together with RowAutoHeight, lets long text wrap and the row grow.
         GridView1.Columns.Item(2).ColumnEdit = RepositoryItemMemoEdit1
         GridView1.Columns.Item(3).ColumnEdit = RepositoryItemMemoEdit1
