@@ -75,13 +75,13 @@ Public Class frmSaoLuu
         nhanflash = "Đang sao lưu..."
         frmFlash.Show()
         Application.DoEvents()
-        Dim col As SqlCommand
+        Dim cmd As SqlCommand
         ' The connection names no database; the BACKUP statement names it instead.
         Dim cnn As New SqlConnection("Server=" + txtMaychu.Text + ";Database='';User Id=" + taikhoankn + ";Password=" + matkhaukn)
         Try
             cnn.Open()
-            col = New SqlCommand(que, cnn)
-            col.ExecuteNonQuery()
+            cmd = New SqlCommand(que, cnn)
+            cmd.ExecuteNonQuery()
             Dim clsKetnoi As New ClsDuLieu
             ' The log row is only written after the backup command returns without error.
             clsKetnoi.ExeCuteNonquery("insert into tbl_nhatky values('" + DateAndTime.Now.ToString("MM/dd/yyyy HH:mm:ss") + "','" + If(taikhoan, "").Replace("'", "''") + "',N'Sao lưu dữ liệu',N'',N'')")
