@@ -281,7 +281,7 @@ Public Class frmNhaCungCap
             End If
         End If
     End Sub
-    Private Sub frmKhachHang_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNhaCungCap_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFont()
         moi = False
         sua = False
@@ -721,7 +721,7 @@ Public Class frmNhaCungCap
             txtTenNCC.Focus()
         End If
     End Sub
-    Private Sub txtTenKH_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTenNCC.KeyDown
+    Private Sub txtTenNCC_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTenNCC.KeyDown
         If e.KeyCode = Keys.Enter Then
             txtDiaChi.Focus()
         End If
