@@ -213,7 +213,7 @@ Partial Public Class frmCaiDatThamSo
     ''' </summary>
     Private Sub LoadDulieu()
         ' This instance is used here only to decrypt the two stored passwords.
-        Dim sql As New ClsDuLieu
+        Dim dl As New ClsDuLieu
 
         txtTenDV.Text = ts_tendonvi
         txtTenViettat.Text = tenviettat
@@ -231,7 +231,7 @@ Partial Public Class frmCaiDatThamSo
         ' An empty stored password skips Decrypt and leaves the box empty, so Decrypt is only ever
         ' called with a non-empty value.
         If ts_matkhauhd <> "" Then
-            txtMKHD.Text = sql.Decrypt(ts_matkhauhd)
+            txtMKHD.Text = dl.Decrypt(ts_matkhauhd)
         Else
             txtMKHD.Text = ""
         End If
@@ -239,7 +239,7 @@ Partial Public Class frmCaiDatThamSo
         txtTKPH.Text = ts_taikhoanph
         ' Same rule as the first password: empty stays empty and is never passed to Decrypt.
         If ts_matkhauph <> "" Then
-            txtMKPH.Text = sql.Decrypt(ts_matkhauph)
+            txtMKPH.Text = dl.Decrypt(ts_matkhauph)
         Else
             txtMKPH.Text = ""
         End If

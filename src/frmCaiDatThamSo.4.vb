@@ -246,7 +246,7 @@ Partial Public Class frmCaiDatThamSo
             chkHienMST.KeyDown, chkHienSTK.KeyDown, chkHTBH.KeyDown, chkHTTT.KeyDown, chkTrukhohang.KeyDown, chkTrukhoHD.KeyDown, chkNhapSoLo.KeyDown, chkNhapHanDung.KeyDown, chkChonNgayNX.KeyDown, chkNhapgia.KeyDown, chkDangnhap.KeyDown, _
             chkTinhtruoc.KeyDown, chkTinhsau.KeyDown, chkXuatChuavat.KeyDown, chkXuatCoVat.KeyDown, chkRangBuotTienMat.KeyDown, chkHDDT.KeyDown, txtVatMD.KeyDown, cobHTTTMD.KeyDown, _
             chkTrunoTheophieu.KeyDown, chkAmkho.KeyDown, chkTinhGiaBQ.KeyDown, chkTinhgiaTheoTongTien.KeyDown, chkDuyetPhieu.KeyDown, txtThangDau.KeyDown
-        number = e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < 48 Or (e.KeyCode > 57 And e.KeyCode < 96) Or e.KeyCode > 105)
+        number = e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Delete And (e.KeyCode < Keys.D0 Or (e.KeyCode > Keys.D9 And e.KeyCode < Keys.NumPad0) Or e.KeyCode > Keys.NumPad9)
         If e.KeyCode = Keys.Enter Then Me.SelectNextControl(sender, True, True, False, True)
     End Sub
 
