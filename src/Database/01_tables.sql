@@ -196,7 +196,7 @@ CREATE TABLE tbl_xetai (
 GO
 
 -- Các insert ghi 12 giá trị. chiphi, gianhap, dvtle, trongluong chỉ được đọc
--- (frmPhieuNhapTra.7 đọc gianhap bằng GetString, frmTonDauKy/frmTonH_auky đọc dvtle,
+-- (frmPhieuNhapTra.NhapLieu đọc gianhap bằng GetString, frmTonDauKy/frmTonHĐauky đọc dvtle,
 -- frmChonPhieuXuat cộng trongluong) nên đứng sau, có mặc định; dvtle là đơn vị tính dvt của hàng (cột tính).
 CREATE TABLE tbl_mathang (
     mamh nvarchar(50) NOT NULL DEFAULT '',
@@ -219,7 +219,7 @@ CREATE TABLE tbl_mathang (
 )
 GO
 
--- Kho hàng hoá. 7 insert ghi 19 giá trị, frmPhieuNhapTra.4 ghi thêm giavon (giá trị thứ 20).
+-- Kho hàng hoá. 7 insert ghi 19 giá trị, frmPhieuNhapTra.Luu ghi thêm giavon (giá trị thứ 20).
 CREATE TABLE tbl_tonkho (
     thang int NOT NULL DEFAULT 0,
     nam int NOT NULL DEFAULT 0,
@@ -462,7 +462,7 @@ CREATE TABLE tbl_cthdnhap (
 )
 GO
 
--- Hoá đơn xuất. Insert ghi 16 giá trị; ngayph, sophieu chỉ được đọc (frmNoKhachHang.2/.4).
+-- Hoá đơn xuất. Insert ghi 16 giá trị; ngayph, sophieu chỉ được đọc (frmNoKhachHang.LoadDanhSach/.LoadCTTP).
 CREATE TABLE tbl_hoadonxuat (
     id int NOT NULL DEFAULT 0,
     sohd nvarchar(50) NOT NULL DEFAULT '',
@@ -500,7 +500,7 @@ CREATE TABLE tbl_cthdxuat (
 )
 GO
 
--- Hoá đơn điện tử. Insert ghi 19 giá trị; sophieu chỉ được đọc (frmNoKhachHang.4).
+-- Hoá đơn điện tử. Insert ghi 19 giá trị; sophieu chỉ được đọc (frmNoKhachHang.LoadCTTP).
 CREATE TABLE tbl_hoadondientu (
     id int NOT NULL DEFAULT 0,
     sohd nvarchar(50) NOT NULL DEFAULT '',
