@@ -39,7 +39,7 @@ Public NotInheritable Class frmGioiThieu
         If client.IsConnectionAvailable = False Then
             MsgBox("Không thể kết nối với hệ thống máy chủ Valdetia sales. Vui lòng kiểm tra lại")
         Else
-            Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/ClientCheckUpdate.txt", _
+            Call DownloadFile("https://software.example/Update/Valdetia_sales/Client/ClientCheckUpdate.txt", _
             Application.StartupPath & "\ClientCheckUpdate.txt")
             If Not downloadOk Then Exit Sub
             If Not File.Exists(Application.StartupPath & "\ClientCheckUpdate.txt") OrElse File.ReadAllText(Application.StartupPath & "\ClientCheckUpdate.txt") = "" Then Exit Sub
@@ -48,13 +48,13 @@ Public NotInheritable Class frmGioiThieu
                  My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
             If fileUpdate(0) <> captionversion Then
                 If MsgBoxResult.Yes = MsgBox("Phiên bản mới đã tìm thấy, bạn muốn cập nhật không?", MsgBoxStyle.YesNo) Then
-                    Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/AutoUpdate.exe", _
+                    Call DownloadFile("https://software.example/Update/Valdetia_sales/Client/AutoUpdate.exe", _
                     Application.StartupPath & "\AutoUpdate.exe")
                     If Not downloadOk Then Exit Sub
-                    Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/Import.xlsx", _
+                    Call DownloadFile("https://software.example/Update/Valdetia_sales/Client/Import.xlsx", _
                     Application.StartupPath & "\Import.xlsx")
                     System.IO.Directory.CreateDirectory(Application.StartupPath & "\temp")
-                    Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/" & fileUpdate(0) & "/Valdetia sales.exe", _
+                    Call DownloadFile("https://software.example/Update/Valdetia_sales/Client/" & fileUpdate(0) & "/Valdetia sales.exe", _
                     Application.StartupPath & "\temp\Valdetia sales.exe")
                     If Not downloadOk Then Exit Sub
                     dongformlogin = True
@@ -71,14 +71,14 @@ Public NotInheritable Class frmGioiThieu
         If client.IsConnectionAvailable = False Then
             MsgBox("Không thể kết nối với hệ thống máy chủ Valdetia sales. Vui lòng kiểm tra lại")
         Else
-            Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/ClientCheckUpdate.txt", _
+            Call DownloadFile("https://software.example/Update/Valdetia_sales/Client/ClientCheckUpdate.txt", _
             Application.StartupPath & "\ClientCheckUpdate.txt")
             If Not downloadOk Then Exit Sub
             If Not File.Exists(Application.StartupPath & "\ClientCheckUpdate.txt") OrElse File.ReadAllText(Application.StartupPath & "\ClientCheckUpdate.txt") = "" Then Exit Sub
             Dim fileUpdate As String() = File.ReadAllLines(Application.StartupPath & "\ClientCheckUpdate.txt")
             If fileUpdate(1) = 1 Then
                 If MsgBoxResult.Yes = MsgBox("Bạn muốn cập nhật cấu trúc cơ sở dữ liệu không?", MsgBoxStyle.YesNo) Then
-                    Call DownloadFile("http://software.example/Update/Valdetia_sales/Client/" & fileUpdate(0) & "/Update_Database.exe", _
+                    Call DownloadFile("https://software.example/Update/Valdetia_sales/Client/" & fileUpdate(0) & "/Update_Database.exe", _
                     Application.StartupPath & "\Update_Database.exe")
                     If Not downloadOk Then Exit Sub
                     dongformlogin = True

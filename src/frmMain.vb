@@ -123,7 +123,7 @@ Partial Public Class frmMain
     Private Sub CheckUpdate()
         Dim cls As New ClsDuLieu
         If cls.IsConnectionAvailable() Then
-            DownloadFile("http://updates.example/Update/Valdetia_sales/Client/ClientCheckUpdate.txt", Application.StartupPath & "\ClientCheckUpdate.txt")
+            DownloadFile("https://updates.example/Update/Valdetia_sales/Client/ClientCheckUpdate.txt", Application.StartupPath & "\ClientCheckUpdate.txt")
             If Not downloadOk Then Exit Sub
             If Not File.Exists(Application.StartupPath & "\ClientCheckUpdate.txt") OrElse File.ReadAllText(Application.StartupPath & "\ClientCheckUpdate.txt") = "" Then Exit Sub
             Dim mString() As String = File.ReadAllLines(Application.StartupPath & "\ClientCheckUpdate.txt")
@@ -131,11 +131,11 @@ Partial Public Class frmMain
             If mString(0) <> capnhat Then
                 If vbYes = MsgBox("Phần mềm đã có phiên bản mới, bạn muốn cập nhật không?", vbYesNo) Then
 
-                    DownloadFile("http://updates.example/Update/Valdetia_sales/Client/AutoUpdate.exe", Application.StartupPath & "\AutoUpdate.exe")
+                    DownloadFile("https://updates.example/Update/Valdetia_sales/Client/AutoUpdate.exe", Application.StartupPath & "\AutoUpdate.exe")
                     If Not downloadOk Then Exit Sub
-                    DownloadFile("http://updates.example/Update/Valdetia_sales/Client/Import.xlsx", Application.StartupPath & "\Import.xlsx")
+                    DownloadFile("https://updates.example/Update/Valdetia_sales/Client/Import.xlsx", Application.StartupPath & "\Import.xlsx")
                     IO.Directory.CreateDirectory(Application.StartupPath & "\temp")
-                    DownloadFile("http://updates.example/Update/Valdetia_sales/Client/" & mString(0) & "/Valdetia sales.exe", Application.StartupPath & "\temp\Valdetia sales.exe")
+                    DownloadFile("https://updates.example/Update/Valdetia_sales/Client/" & mString(0) & "/Valdetia sales.exe", Application.StartupPath & "\temp\Valdetia sales.exe")
                     If Not downloadOk Then Exit Sub
                     dongformlogin = True
                     Process.Start(Application.StartupPath & "\AutoUpdate.exe")
