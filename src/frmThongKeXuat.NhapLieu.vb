@@ -159,8 +159,8 @@ Partial Public Class frmThongKeXuat
     End Sub
 
     ''' <summary>
-    ''' This runs on every change, including each keystroke. A code with no exact match clears both
-    ''' boxes.
+    ''' This runs on every change, including each keystroke. A code with no exact match clears only
+    ''' the name, so a code can be typed key by key; Leave reports a code that stays unknown.
     ''' </summary>
     Private Sub cobMaKH_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cobMaKH.TextChanged
         If Me.cobMaKH.Text = "" Then
@@ -175,7 +175,6 @@ Partial Public Class frmThongKeXuat
                 read.Close()
             Else
                 read.Close()
-                Me.cobMaKH.Text = ""
                 Me.cobKhachHang.Text = ""
             End If
         End If

@@ -31,7 +31,7 @@ Partial Public Class frmThongKeXuat
                             "dbo.tbl_tonkho AS k ON ct.idtk = k.id " & _
                     dk & "  " & _
                     "GROUP BY hd.sophieu, hd.ngaylap, ncc.tenkh, " & _
-                            "ncc.diachi, ncc.dienthoai, hd.thang, hd.nam, hd.id, hd.xuathuy, hd.manv, nv.mabp, ct.sl * k.dongia, hd.vat " & _
+                            "ncc.diachi, ncc.dienthoai, hd.thang, hd.nam, hd.id, hd.xuathuy, hd.manv, nv.mabp, hd.vat " & _
                     "ORDER BY hd.id"
 
         Else
@@ -69,16 +69,16 @@ Partial Public Class frmThongKeXuat
         ' Columns are addressed by position, so every index here follows the SELECT order. Adding,
         ' removing or moving a selected column shifts which column each line hides, formats or
         ' sums.
-        GridView1.Columns(12).Visible = False
         GridView1.Columns(13).Visible = False
         GridView1.Columns(14).Visible = False
         GridView1.Columns(15).Visible = False
         GridView1.Columns(16).Visible = False
         GridView1.Columns(17).Visible = False
+        GridView1.Columns(18).Visible = False
 
         ' Contains makes the auto-filter row match text anywhere in a cell instead of only at its
         ' start. The loop bound must stay within the query's column count.
-        For i As Integer = 0 To 17
+        For i As Integer = 0 To 18
             GridView1.Columns(i).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
         Next
 
@@ -105,6 +105,9 @@ Partial Public Class frmThongKeXuat
         GridView1.Columns(11).DisplayFormat.FormatString = "n0"
         GridView1.Columns(11).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
 
+        GridView1.Columns(12).DisplayFormat.FormatString = "n0"
+        GridView1.Columns(12).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+
         ' Tính tổng
         GridView1.Columns(6).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
         ' Sum totals only the rows passing the grid's current filter.
@@ -124,6 +127,9 @@ Partial Public Class frmThongKeXuat
 
         GridView1.Columns(11).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
         GridView1.Columns(11).SummaryItem.DisplayFormat = "{0:n0}"
+
+        GridView1.Columns(12).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
+        GridView1.Columns(12).SummaryItem.DisplayFormat = "{0:n0}"
 
         GridView1.Columns(0).Width = 100
         GridView1.Columns(1).Width = 100

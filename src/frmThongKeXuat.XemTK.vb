@@ -16,7 +16,6 @@ Partial Public Class frmThongKeXuat
             strSQL = "SELECT mh.mamh AS [Mã hàng], mh.tenmh AS [Tên hàng], ct.dvt AS ĐVT, " & _
                         "SUM(ct.sl) AS SL, CASE WHEN ct.km = 1 THEN k.dongia ELSE ct.dg END AS ĐG, " & _
                    "hd.vat as [VAT], SUM(CASE WHEN ct.km = 1 THEN k.dongia * ct.sl ELSE ct.tt END) AS [Tiền chưa vat], 0 as [Tiền vat], SUM(CASE WHEN ct.km = 1 THEN k.dongia * ct.sl ELSE ct.tt END) AS [Tiền có vat], " & _
-                   "SUM(CASE WHEN ct.km = 1 THEN k.dongia * ct.sl ELSE ct.tt END) AS [Tiền có vat], " & _
                         "hd.thang AS Tháng, hd.nam AS Năm, hd.xuathuy, hd.manv, nv.mabp " & _
                     "FROM dbo.tbl_ctpxuat AS ct INNER JOIN dbo.tbl_phieuxuat AS hd ON ct.id = hd.id INNER JOIN dbo.tbl_mathang AS mh ON ct.mamh = mh.mamh " & _
                         "INNER JOIN dbo.tbl_nhanvien AS nv ON hd.manv = nv.manv INNER JOIN dbo.tbl_tonkho AS k ON ct.idtk = k.id " & dk & _

@@ -269,6 +269,39 @@ Public Class StatisticsTests
         Next
     End Sub
 
+    ' The slip tab shows and sums the debt column and hides the department; a promotional slip whose lines
+    ' differ in amount is one row on screen and in print, and the item tab hides the department.
+    <Fact> Public Sub SalesStatisticsDebtColumnAndPromotionalSlipTotals()
+        Dim idkho = Support.Scalar("select max(id) from tbl_tonkho where mamh='TMH1' and thang=3 and nam=2025")
+        Exec("insert into tbl_phieuxuat (id, sophieu, ngaylap, makh, httt, tongtien, thang, nam, manv, xuathuy, vat) values (7509, 'TPX00009', '2024-02-03', 'TKH1', N'Tiền mặt', 0, 2, 2024, 'TNV1', 0, 0)")
+        Exec("insert into tbl_ctpxuat (id, mamh, dvt, sl, dg, tt, dv, km, idtk, stt) values (7509, 'TMH1', N'Cái', 1, 0, 0, 0, 1, " & idkho & ", 1)")
+        Exec("insert into tbl_ctpxuat (id, mamh, dvt, sl, dg, tt, dv, km, idtk, stt) values (7509, 'TMH1', N'Cái', 2, 0, 0, 0, 1, " & idkho & ", 2)")
+        Dim f = Open(New frmThongKeXuat)
+        f.cobLoai.Text = "Tháng" : f.dThang.Text = "03/2025" : f.rdoTatCa.Checked = True
+        f.cmdXem.PerformClick()
+        Assert.True(f.GridView1.Columns("Công nợ").Visible)
+        Assert.Equal(String.Format("{0:n0}", 1500), f.GridView1.Columns("Công nợ").SummaryItem.SummaryText)
+        Assert.False(f.GridView1.Columns("mabp").Visible)
+        f.dThang.Text = "02/2024" : f.rdoKM.Checked = True
+        f.cmdXem.PerformClick()
+        Assert.Equal({"TPX00009"}, Col(f.GridView1, "Số phiếu").ToArray())
+        Assert.Equal(3000.0, CDbl(f.GridView1.GetRowCellValue(0, "Tiền mặt")))
+        Assert.False(f.GridView3.Columns("mabp").Visible)
+        f.XtraTabControl1.SelectedTabPageIndex = 0
+        f.cmdIn.PerformClick()
+        Assert.Single(ReportText(TakeReport()).Split("|"c).Where(Function(s) s = "TPX00009"))
+    End Sub
+
+    ' A customer code typed key by key keeps its keys and shows the customer at the last one.
+    <Fact> Public Sub SalesStatisticsCustomerCodeTypedKeyByKey()
+        Dim f = Open(New frmThongKeXuat)
+        For Each ch In "TKH1"
+            f.cobMaKH.Text &= ch
+        Next
+        Assert.Equal("TKH1", f.cobMaKH.Text)
+        Assert.Equal("Khách hàng T", f.cobKhachHang.Text)
+    End Sub
+
     ' The texts a GridControl's table shows in a column: data rows, group rows and group footers.
     Private Shared Function Shown(grid As Control, caption As String) As List(Of String)
         Dim t = grid.Controls.OfType(Of DataGridView)().First()
