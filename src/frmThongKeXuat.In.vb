@@ -62,7 +62,7 @@ Partial Public Class frmThongKeXuat
                 End If
 
                 If cobMaloai.Text <> "" Then
-                    rpTKPXK.lblLoai.Text = "Loại hàng: " & cobLoai.Text
+                    rpTKPXK.lblLoai.Text = "Loại hàng: " & cobTenLoai.Text
                 Else
                     rpTKPXK.lblLoai.Text = "Loại hàng: Tất cả"
 
@@ -152,7 +152,7 @@ Partial Public Class frmThongKeXuat
                 End If
 
                 If cobMaloai.Text <> "" Then
-                    rpTKPXK.lblLoai.Text = "Loại hàng: " & cobLoai.Text
+                    rpTKPXK.lblLoai.Text = "Loại hàng: " & cobTenLoai.Text
                 Else
                     rpTKPXK.lblLoai.Text = "Loại hàng: Tất cả"
 
@@ -240,7 +240,7 @@ Partial Public Class frmThongKeXuat
                 End If
 
                 If cobMaloai.Text <> "" Then
-                    rpTKPXK.lblLoai.Text = "Loại hàng: " & cobLoai.Text
+                    rpTKPXK.lblLoai.Text = "Loại hàng: " & cobTenLoai.Text
                 Else
                     rpTKPXK.lblLoai.Text = "Loại hàng: Tất cả"
 

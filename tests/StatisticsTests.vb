@@ -260,12 +260,14 @@ Public Class StatisticsTests
         f.cmdXem.PerformClick()
         Assert.Equal({"TPX00001"}, Col(f.GridView1, "Số phiếu").ToArray())
         ' The customer filter holds over a year too.
-        f.cobLoai.Text = "Năm" : f.dNam.Text = "2025" : f.cmdXem.PerformClick()
+        f.cobLoai.Text = "Năm" : f.dNam.Text = "2025" : f.cobTenLoai.SelectedIndex = f.cobTenLoai.Properties.Items.IndexOf("Loại T") : f.cmdXem.PerformClick()
         Assert.Equal({"TPX00001", "TPX00003"}, Col(f.GridView1, "Số phiếu").ToArray())
         For k = 0 To 2
             f.XtraTabControl1.SelectedTabPageIndex = k
             f.cmdIn.PerformClick()
-            Assert.Contains(If(k = 0, "TPX00001", "TMH1"), ReportText(TakeReport()))
+            Dim text = ReportText(TakeReport())
+            Assert.Contains(If(k = 0, "TPX00001", "TMH1"), text)
+            Assert.Contains("Loại hàng: Loại T", text)
         Next
     End Sub
 
