@@ -404,7 +404,7 @@ Public Class frmNhapXuatTon
                         cobQuy.Focus()
                         Exit Sub
                     End If
-                    If dNam.Text = "" Then
+                    If Not Integer.TryParse(dNam.Text, Nothing) Then
                         MsgBox("Năm không hợp lệ")
                         dNam.Focus()
                         Exit Sub
@@ -420,7 +420,7 @@ Public Class frmNhapXuatTon
                             sql = "select * from vNhapXuatTon where [Tháng]>=10 and [Tháng]<= 12 and [Năm]=" & dNam.Text & amkho & " order by [Tên hàng],id"
                     End Select
                 Case "Năm"
-                    If dNam.Text = "" Then
+                    If Not Integer.TryParse(dNam.Text, Nothing) Then
                         MsgBox("Năm không hợp lệ")
                         dNam.Focus()
                         Exit Sub
@@ -445,7 +445,7 @@ Public Class frmNhapXuatTon
                         cobQuy.Focus()
                         Exit Sub
                     End If
-                    If dNam.Text = "" Then
+                    If Not Integer.TryParse(dNam.Text, Nothing) Then
                         MsgBox("Năm không hợp lệ")
                         dNam.Focus()
                         Exit Sub
@@ -461,7 +461,7 @@ Public Class frmNhapXuatTon
                             sql = "select * from vNhapXuatTonhd where [Tháng]>=10 and [Tháng]<= 12 and [Năm]=" & dNam.Text & amkho & " order by [Tên hàng],id"
                     End Select
                 Case "Năm"
-                    If dNam.Text = "" Then
+                    If Not Integer.TryParse(dNam.Text, Nothing) Then
                         MsgBox("Năm không hợp lệ")
                         dNam.Focus()
                         Exit Sub
@@ -497,7 +497,7 @@ Public Class frmNhapXuatTon
                         cobQuy.Focus()
                         Exit Sub
                     End If
-                    If dNam.Text = "" Then
+                    If Not Integer.TryParse(dNam.Text, Nothing) Then
                         MsgBox("Năm không hợp lệ")
                         dNam.Focus()
                         Exit Sub
@@ -517,7 +517,7 @@ Public Class frmNhapXuatTon
                             gd = "Quý 4 năm " & dNam.Text
                     End Select
                 Case "Năm"
-                    If dNam.Text = "" Then
+                    If Not Integer.TryParse(dNam.Text, Nothing) Then
                         MsgBox("Năm không hợp lệ")
                         dNam.Focus()
                         Exit Sub
@@ -581,7 +581,7 @@ Public Class frmNhapXuatTon
                         cobQuy.Focus()
                         Exit Sub
                     End If
-                    If dNam.Text = "" Then
+                    If Not Integer.TryParse(dNam.Text, Nothing) Then
                         MsgBox("Năm không hợp lệ")
                         dNam.Focus()
                         Exit Sub
@@ -601,7 +601,7 @@ Public Class frmNhapXuatTon
                             gd = "Quý 4 năm " & dNam.Text
                     End Select
                 Case "Năm"
-                    If dNam.Text = "" Then
+                    If Not Integer.TryParse(dNam.Text, Nothing) Then
                         MsgBox("Năm không hợp lệ")
                         dNam.Focus()
                         Exit Sub
@@ -659,6 +659,11 @@ Public Class frmNhapXuatTon
                     MsgBox("Bạn phải thực hiện xong việc xuất hóa đơn trước khi thao tác chức năng dọn dẹp số liệu")
                     Exit Sub
                 End If
+            End If
+            If cobLoai.Text <> "Tháng" And Not Integer.TryParse(dNam.Text, Nothing) Then
+                MsgBox("Năm không hợp lệ")
+                dNam.Focus()
+                Exit Sub
             End If
             Dim data As New ClsDuLieu
             Dim sql As String
@@ -861,7 +866,7 @@ Public Class frmNhapXuatTon
                         cobQuy.Focus()
                         Exit Sub
                     End If
-                    If dNam.Text = "" Then
+                    If Not Integer.TryParse(dNam.Text, Nothing) Then
                         MsgBox("Năm không hợp lệ")
                         dNam.Focus()
                         Exit Sub
@@ -877,7 +882,7 @@ Public Class frmNhapXuatTon
                             gd = "Quý 4 năm " & dNam.Text
                     End Select
                 Case "Năm"
-                    If dNam.Text = "" Then
+                    If Not Integer.TryParse(dNam.Text, Nothing) Then
                         MsgBox("Năm không hợp lệ")
                         dNam.Focus()
                         Exit Sub
@@ -917,7 +922,7 @@ Public Class frmNhapXuatTon
                         cobQuy.Focus()
                         Exit Sub
                     End If
-                    If dNam.Text = "" Then
+                    If Not Integer.TryParse(dNam.Text, Nothing) Then
                         MsgBox("Năm không hợp lệ")
                         dNam.Focus()
                         Exit Sub
@@ -933,7 +938,7 @@ Public Class frmNhapXuatTon
                             gd = "Quý 4 năm " & dNam.Text
                     End Select
                 Case "Năm"
-                    If dNam.Text = "" Then
+                    If Not Integer.TryParse(dNam.Text, Nothing) Then
                         MsgBox("Năm không hợp lệ")
                         dNam.Focus()
                         Exit Sub
@@ -1055,6 +1060,6 @@ Public Class frmNhapXuatTon
         End If
     End Sub
     Private Sub dNam_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dNam.SelectedIndexChanged
-        LoadThang()
+        If Integer.TryParse(dNam.Text, Nothing) Then LoadThang()
     End Sub
 End Class

@@ -657,7 +657,7 @@ Public Class frmThongKeHDBan
                     cobQuy.Focus()
                     Exit Sub
                 End If
-                If dNam.Text = "" Then
+                If Not Integer.TryParse(dNam.Text, Nothing) Then
                     MsgBox("Năm không hợp lệ")
                     dNam.Focus()
                     Exit Sub
@@ -678,7 +678,7 @@ Public Class frmThongKeHDBan
                         gd = "Quý 4 năm " & dNam.Text
                 End Select
             Case "Năm"
-                If dNam.Text = "" Then
+                If Not Integer.TryParse(dNam.Text, Nothing) Then
                     MsgBox("Năm không hợp lệ")
                     dNam.Focus()
                     Exit Sub
@@ -1118,7 +1118,7 @@ Public Class frmThongKeHDBan
                     cobQuy.Focus()
                     Exit Sub
                 End If
-                If dNam.Text = "" Then
+                If Not Integer.TryParse(dNam.Text, Nothing) Then
                     MsgBox("Năm không hợp lệ")
                     dNam.Focus()
                     Exit Sub
@@ -1134,7 +1134,7 @@ Public Class frmThongKeHDBan
                         dk = " where thang>=10 and thang<= 12 and nam=" & dNam.Text
                 End Select
             Case "Năm"
-                If dNam.Text = "" Then
+                If Not Integer.TryParse(dNam.Text, Nothing) Then
                     MsgBox("Năm không hợp lệ")
                     dNam.Focus()
                     Exit Sub
@@ -1171,7 +1171,7 @@ Public Class frmThongKeHDBan
 
     Private Sub dNam_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles dNam.SelectedIndexChanged
         ' Rebuilds the month list around the newly chosen year.
-        LoadThang()
+        If Integer.TryParse(dNam.Text, Nothing) Then LoadThang()
     End Sub
 
 

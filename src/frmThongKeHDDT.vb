@@ -606,7 +606,7 @@ Public Class frmThongKeHDDT
                     cobQuy.Focus()
                     Exit Sub
                 End If
-                If dNam.Text = "" Then
+                If Not Integer.TryParse(dNam.Text, Nothing) Then
                     MsgBox("Năm không hợp lệ")
                     dNam.Focus()
                     Exit Sub
@@ -631,7 +631,7 @@ Public Class frmThongKeHDDT
                 End Select
 
             Case "Năm"
-                If dNam.Text = "" Then
+                If Not Integer.TryParse(dNam.Text, Nothing) Then
                     MsgBox("Năm không hợp lệ")
                     dNam.Focus()
                     Exit Sub
@@ -1083,7 +1083,7 @@ Public Class frmThongKeHDDT
                     cobQuy.Focus()
                     Exit Sub
                 End If
-                If dNam.Text = "" Then
+                If Not Integer.TryParse(dNam.Text, Nothing) Then
                     MsgBox("Năm không hợp lệ")
                     dNam.Focus()
                     Exit Sub
@@ -1100,7 +1100,7 @@ Public Class frmThongKeHDDT
                 End Select
 
             Case "Năm"
-                If dNam.Text = "" Then
+                If Not Integer.TryParse(dNam.Text, Nothing) Then
                     MsgBox("Năm không hợp lệ")
                     dNam.Focus()
                     Exit Sub

@@ -637,7 +637,7 @@ Public Class frmThongKeNhap
                     cobQuy.Focus()
                     Return
                 End If
-                If dNam.Text = "" Then
+                If Not Integer.TryParse(dNam.Text, Nothing) Then
                     MsgBox("Năm không hợp lệ")
                     dNam.Focus()
                     Return
@@ -659,7 +659,7 @@ Public Class frmThongKeNhap
                         gd = "Quý 4 năm " + dNam.Text
                 End Select
             Case "Năm"
-                If dNam.Text = "" Then
+                If Not Integer.TryParse(dNam.Text, Nothing) Then
                     MsgBox("Năm không hợp lệ")
                     dNam.Focus()
                     Return
@@ -997,7 +997,7 @@ Public Class frmThongKeNhap
     End Sub
 
     Private Sub dNam_SelectedIndexChanged(sender As Object, e As EventArgs) Handles dNam.SelectedIndexChanged
-        LoadThang()
+        If Integer.TryParse(dNam.Text, Nothing) Then LoadThang()
     End Sub
     Private Sub cobNhanVienLap_KeyDown(sender As Object, e As KeyEventArgs) Handles cobNhanVienLap.KeyDown
         If e.KeyCode = Keys.Enter Then

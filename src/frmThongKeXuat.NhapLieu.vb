@@ -81,7 +81,7 @@ Partial Public Class frmThongKeXuat
     ''' The months offered depend on the chosen year.
     ''' </summary>
     Private Sub dNam_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dNam.SelectedIndexChanged
-        LoadThang()
+        If Integer.TryParse(dNam.Text, Nothing) Then LoadThang()
     End Sub
     Private Sub cobMaKH_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cobMaKH.Enter
         ' The code is saved on Enter so that Leave can tell whether it changed.

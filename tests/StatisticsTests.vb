@@ -346,6 +346,24 @@ Public Class StatisticsTests
         Assert.Contains("Năm không hợp lệ", Support.Messages)
     End Sub
 
+    ' So is it in the stock balance (view and clean-up) and the invoice, e-invoice, receipt and slip statistics.
+    <Fact> Public Sub TypedYearThatIsNotANumberIsRefusedInStockAndSalesInvoiceForms()
+        Dim f = Open(New frmNhapXuatTon)
+        f.cobLoai.Text = "Năm" : f.dNam.Text = "20x5"
+        f.cmdXem.PerformClick()
+        Support.AnswerBoxes(DialogResult.Yes)
+        f.cmdDonSoLieu.PerformClick()
+        Dim b = Open(New frmThongKeHDBan)
+        b.cobLoai.Text = "Năm" : b.dNam.Text = "20x5" : b.cmdXem.PerformClick()
+        Dim d = Open(New frmThongKeHDDT)
+        d.cobLoai.Text = "Năm" : d.dNam.Text = "20x5" : d.cmdXem.PerformClick()
+        Dim n = Open(New frmThongKeNhap)
+        n.cobLoai.Text = "Năm" : n.dNam.Text = "20x5" : n.cmdXem.PerformClick()
+        Dim x = Open(New frmThongKeXuat)
+        x.cobLoai.Text = "Năm" : x.dNam.Text = "20x5" : x.cmdXem.PerformClick()
+        Assert.Equal(6, Support.Messages.Where(Function(m) m = "Năm không hợp lệ").Count())
+    End Sub
+
     Private Shared Function Stock(lot As String, column As String) As Double
         Return CDbl(Support.Scalar("select " & column & " from tbl_tonkho where mamh='TMH2' and solo='" & lot & "'"))
     End Function
