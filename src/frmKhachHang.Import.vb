@@ -19,6 +19,8 @@ Partial Public Class frmKhachHang
         Application.DoEvents()
         Dim clsNs As New clsDuLieu
         Dim sSql As String
+        ' Open only with Yes: the delete and the inserts then run on it in one transaction.
+        Dim cn As SqlConnection = Nothing
         Dim oExcel As New Excel.Application
         Dim oBooks As Excel.Workbooks
         Dim oBook As Excel.Workbook
@@ -47,18 +49,27 @@ Partial Public Class frmKhachHang
             oRange2 = oSheet.UsedRange.CurrentRegion
 
             ' Yes deletes all existing customers once the first row has passed the check; No appends.
+            ' With Yes the delete and the inserts are committed only after the last row, so a row
+            ' that stops the import or fails leaves the old customers as they were.
             Dim thaythe As Boolean = False
             If MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo) Then
                 thaythe = True
+                cn = clsNs.GetConnect()
+                cn.Open()
+                Call New SqlCommand("begin tran", cn).ExecuteNonQuery()
             End If
             Dim i As Integer
             ' Row 1 of the region is the header row, so data starts at row 2.
             For i = 2 To oRange2.Rows.Count
-                ' A row missing any of cells 1 to 3 stops the import; rows inserted before it stay
-                ' in the table.
+                ' A row missing any of cells 1 to 3 stops the import; with No, rows inserted before
+                ' it stay in the table.
                 If oRange2.Cells(i, 1).Value = Nothing Or oRange2.Cells(i, 2).Value = Nothing Or oRange2.Cells(i, 3).Value = Nothing Then
                     frmFlash.Close()
                     Application.DoEvents()
+                    If cn IsNot Nothing Then
+                        Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
+                        cn.Close()
+                    End If
                     MsgBox("Dữ liệu cột 1, 2, 3, 11 trong file dữ liệu không thể rổng")
                     Call releaseObject(oRange1)
                     Call releaseObject(oRange3)
@@ -78,14 +89,14 @@ Partial Public Class frmKhachHang
                 End If
                 If thaythe = True Then
                     sSql = "delete from tbl_khachhang"
-                    clsNs.ExeCuteNonquery(sSql)
+                    Call New SqlCommand(sSql, cn).ExecuteNonQuery()
                     thaythe = False
                 End If
                 ' The insert has no column list, so the 11 values must follow tbl_khachhang's
                 ' column order. Column 11 goes through Val, so "12abc" gives 12 and plain text
                 ' gives 0.
                 sSql = "insert into tbl_khachhang values(N'" + SqlText(oRange2.Cells(i, 1).value) + "',N'" + SqlText(oRange2.Cells(i, 2).value) + "',N'" + SqlText(oRange2.Cells(i, 3).value) + "',N'" + SqlText(oRange2.Cells(i, 4).value) + "',N'" + SqlText(oRange2.Cells(i, 5).value) + "',N'" + SqlText(oRange2.Cells(i, 6).value) + "',N'" + SqlText(oRange2.Cells(i, 7).value) + "',N'" + SqlText(oRange2.Cells(i, 8).value) + "',N'" + SqlText(oRange2.Cells(i, 9).value) + "',N'" + SqlText(oRange2.Cells(i, 10).value) + "'," & Val(oRange2.Cells(i, 11).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
-                clsNs.ExeCuteNonquery(sSql)
+                If cn Is Nothing Then clsNs.ExeCuteNonquery(sSql) Else Call New SqlCommand(sSql, cn).ExecuteNonQuery()
             Next
             If thaythe = True Then
                 sSql = "delete from tbl_khachhang"
@@ -101,9 +112,17 @@ Partial Public Class frmKhachHang
             Call releaseObject(oBook)
             Call releaseObject(oBooks)
             Call releaseObject(oExcel)
+            If cn IsNot Nothing Then
+                Call New SqlCommand("commit tran", cn).ExecuteNonQuery()
+                cn.Close()
+            End If
         Catch
             frmFlash.Close()
             Application.DoEvents()
+            If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open Then
+                Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
+                cn.Close()
+            End If
             Call releaseObject(oRange1)
             Call releaseObject(oRange3)
             Call releaseObject(oRange2)

@@ -689,6 +689,8 @@ Public Class frmLoaiHang
     frmFlash.Show()
     Application.DoEvents()
     Dim cls As New ClsDuLieu
+    ' Open only with Yes: the delete and the inserts then run on it in one transaction.
+    Dim cn As SqlConnection = Nothing
     Dim records As List(Of List(Of Object))
     Dim m_XlApp As Microsoft.Office.Interop.Excel.Application = Nothing
     Dim m_xlBooks As Microsoft.Office.Interop.Excel.Workbooks = Nothing
@@ -711,12 +713,15 @@ Public Class frmLoaiHang
       m_xlSheets = m_xlBook.Sheets
       m_xlSheet = m_xlSheets("Loai_mat_hang")
       m_Colms = m_xlSheet.UsedRange.CurrentRegion
-      ' Choosing Yes deletes every category once the first sheet row has passed the check. Rows are
-      ' inserted one by one with no transaction, so a stop at a later row keeps the deletion and
-      ' any rows already inserted.
+      ' Choosing Yes deletes every category once the first sheet row has passed the check. The
+      ' delete and the inserts are then committed only after the last row, so a stop or a failure
+      ' at a later row leaves the old categories as they were.
       Dim thaythe As Boolean = False
       If Microsoft.VisualBasic.MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo) Then
         thaythe = True
+        cn = cls.GetConnect()
+        cn.Open()
+        Call New SqlCommand("begin tran", cn).ExecuteNonQuery()
       End If
       'Lặp đến hết cột có trị
       Dim i, SCL As Integer
@@ -724,10 +729,14 @@ Public Class frmLoaiHang
       SCL = m_Colms.Rows.Count
       For i = 2 To SCL
         record = New List(Of Object)
-        ' An empty code or name ends the import at that row; earlier rows stay in the table.
+        ' An empty code or name ends the import at that row; with No, earlier rows stay in the table.
         If m_Colms.Cells(i, 1).Value = Nothing Or m_Colms.Cells(i, 2).Value = Nothing Then
           frmFlash.Close()
           Application.DoEvents()
+          If cn IsNot Nothing Then
+            Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
+            cn.Close()
+          End If
           MsgBox("Dữ liệu cột 1, 2 trong file dữ liệu không thể rổng")
           releaseObject(m_Cell)
           releaseObject(m_Rows)
@@ -745,13 +754,13 @@ Public Class frmLoaiHang
         End If
         If thaythe = True Then
           query = "delete from tbl_loaihang"
-          cls.ExeCuteNonquery(query)
+          Call New SqlCommand(query, cn).ExecuteNonQuery()
           thaythe = False
         End If
         ' Val turns empty or non-numeric flag cells into 0. The duplicate-code and single-default
         ' checks of Lưu are not applied to imported rows.
         query = "insert into tbl_loaihang values(N'" & SqlStr(Trim(m_Colms.Cells(i, 1).value)) & "',N'" & SqlStr(Trim(m_Colms.Cells(i, 2).value)) & "'," & Val(m_Colms.Cells(i, 3).value) & "," & Val(m_Colms.Cells(i, 4).value) & ")"
-        cls.ExeCuteNonquery(query)
+        If cn Is Nothing Then cls.ExeCuteNonquery(query) Else Call New SqlCommand(query, cn).ExecuteNonQuery()
       Next
       If thaythe = True Then
         query = "delete from tbl_loaihang"
@@ -767,9 +776,17 @@ Public Class frmLoaiHang
       releaseObject(m_xlBook)
       releaseObject(m_xlBooks)
       releaseObject(m_XlApp)
+      If cn IsNot Nothing Then
+        Call New SqlCommand("commit tran", cn).ExecuteNonQuery()
+        cn.Close()
+      End If
     Catch
       frmFlash.Close()
       Application.DoEvents()
+      If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open Then
+        Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
+        cn.Close()
+      End If
       releaseObject(m_Cell)
       releaseObject(m_Rows)
       releaseObject(m_Colms)

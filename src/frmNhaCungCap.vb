@@ -987,6 +987,8 @@ Public Class frmNhaCungCap
         Application.DoEvents()
         Dim dl As New ClsDuLieu
         Dim s As String
+        ' Open only with Yes: the delete and the inserts then run on it in one transaction.
+        Dim cn As SqlConnection = Nothing
         Dim xls As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim dtb As Microsoft.Office.Interop.Excel.Workbook
         Dim wbs As Microsoft.Office.Interop.Excel.Workbooks
@@ -1014,18 +1016,26 @@ Public Class frmNhaCungCap
             wsh = wshs("Nha_cung_cap")
             rowRng = wsh.UsedRange.CurrentRegion
             ' Yes deletes every supplier before the import. No appends the file's rows after the
-            ' existing ones.
+            ' existing ones. With Yes the delete and the inserts are committed only after the last
+            ' row, so a row that stops the import or fails leaves the old suppliers as they were.
             Dim thaythe As Boolean = False
             If MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo) Then
                 thaythe = True
+                cn = dl.GetConnect()
+                cn.Open()
+                Call New SqlCommand("begin tran", cn).ExecuteNonQuery()
             End If
             For i = 2 To rowRng.Rows.Count
                 ' Columns 1 to 3 (code, name, address) are required, as in TextRong. The first row
-                ' with one of them blank stops the import. Rows inserted before it stay, because
-                ' each insert runs on its own.
+                ' with one of them blank stops the import. With No, rows inserted before it stay,
+                ' because each insert runs on its own.
                 If rowRng.Cells(i, 1).Value = Nothing Or rowRng.Cells(i, 2).Value = Nothing Or rowRng.Cells(i, 3).Value = Nothing Then
                     Call frmFlash.Close()
                     Application.DoEvents()
+                    If cn IsNot Nothing Then
+                        Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
+                        cn.Close()
+                    End If
                     MsgBox("Dữ liệu cột 1, 2, 3, 11 trong file dữ liệu không thể rổng")
                     Call releaseObject(cellRng)
                     Call releaseObject(colRng)
@@ -1044,14 +1054,14 @@ Public Class frmNhaCungCap
                 Else
                     If thaythe = True Then
                         s = "delete from tbl_nhacungcap"
-                        dl.ExeCuteNonquery(s)
+                        Call New SqlCommand(s, cn).ExecuteNonQuery()
                         thaythe = False
                     End If
                     ' File columns 1 to 10 are taken in table column order. Column 11 goes through
                     ' Val, so a blank or non-numeric cell stores 0 and "1" stores 1.
                     s = "insert into tbl_nhacungcap values(N'" & SqlStr(Trim(rowRng.Cells(i, 1).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 2).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 3).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 4).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 5).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 6).value)) _
                 & "',N'" & SqlStr(Trim(rowRng.Cells(i, 7).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 8).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 9).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 10).value)) & "'," & Val(rowRng.Cells(i, 11).value) & ")"
-                    dl.ExeCuteNonquery(s)
+                    If cn Is Nothing Then dl.ExeCuteNonquery(s) Else Call New SqlCommand(s, cn).ExecuteNonQuery()
                 End If
             Next
             If thaythe = True Then
@@ -1068,9 +1078,17 @@ Public Class frmNhaCungCap
             Call releaseObject(dtb)
             Call releaseObject(wbs)
             Call releaseObject(xls)
+            If cn IsNot Nothing Then
+                Call New SqlCommand("commit tran", cn).ExecuteNonQuery()
+                cn.Close()
+            End If
         Catch er As Exception
             Call frmFlash.Close()
             Application.DoEvents()
+            If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open Then
+                Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
+                cn.Close()
+            End If
             Call releaseObject(cellRng)
             Call releaseObject(colRng)
             Call releaseObject(rowRng)

@@ -709,8 +709,8 @@ Public Class frmNhaSanXuat
     End Sub
     ''' <summary>
     ''' Imports from sheet "Nha_SX". Row 1 is a header. Columns 1, 2 and 3 are code, name and
-    ''' default flag, and Val turns a non-numeric flag into 0. Each row is a separate insert, so
-    ''' rows before a failure stay in the table.
+    ''' default flag, and Val turns a non-numeric flag into 0. With No, each row is a separate
+    ''' insert, so rows before a failure stay in the table.
     ''' </summary>
     Private Sub DocExcel(ByVal path As String)
         nhanflash = "Đang nạp dữ liệu..."
@@ -719,6 +719,8 @@ Public Class frmNhaSanXuat
         Dim du As New ClsDuLieu
         Dim str As String
         Dim cotrong As Boolean
+        ' Open only with Yes: the delete and the inserts then run on it in one transaction.
+        Dim cn As SqlClient.SqlConnection = Nothing
         '____Khai báo onjject để đọc excel
         Dim m_objExcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim m_objRange As Microsoft.Office.Interop.Excel.Range = Nothing
@@ -741,11 +743,15 @@ Public Class frmNhaSanXuat
             m_objSheets = m_objBook.Sheets
             m_objSheet = CType(m_objSheets("Nha_SX"), Microsoft.Office.Interop.Excel.Worksheet) 'Chỉ định tên Sheeet lấy dữ liệu
             m_Rng2 = m_objSheet.UsedRange.CurrentRegion 'gán vùng dữ liệu excel cho range
-            ' Yes empties tbl_nhasanxuat once the first row has passed the check, so the old list
-            ' is gone if the import then stops at a later row.
+            ' Yes empties tbl_nhasanxuat once the first row has passed the check. The delete and
+            ' the inserts are committed only after the last row, so the old list stays if the
+            ' import then stops or fails at a later row.
             Dim thaythe As Boolean = False
             If MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo) Then
                 thaythe = True
+                cn = du.GetConnect()
+                cn.Open()
+                Call New SqlClient.SqlCommand("begin tran", cn).ExecuteNonQuery()
             End If
 
             For i = 2 To m_Rng2.Rows.Count
@@ -758,6 +764,10 @@ Public Class frmNhaSanXuat
                 If cotrong = True Then
                     frmFlash.Close()
                     Application.DoEvents()
+                    If cn IsNot Nothing Then
+                        Call New SqlClient.SqlCommand("rollback tran", cn).ExecuteNonQuery()
+                        cn.Close()
+                    End If
                     MsgBox("Dữ liệu cột 1, 2, 3 trong file dữ liệu không thể rổng")
                     releaseObject(m_rng)
                     releaseObject(m_Rng1)
@@ -776,12 +786,12 @@ Public Class frmNhaSanXuat
                 Else
                     If thaythe = True Then
                         str = "delete from tbl_nhasanxuat"
-                        du.ExeCuteNonquery(str)
+                        Call New SqlClient.SqlCommand(str, cn).ExecuteNonQuery()
                         thaythe = False
                     End If
                     '_____________Thực hiện Import dữ liệu
                     str = "insert into tbl_nhasanxuat values(N'" & ChuoiSql(Trim(m_Rng2.Cells(i, 1).value)) & "',N'" & ChuoiSql(Trim(m_Rng2.Cells(i, 2).value)) & "'," & Val(m_Rng2.Cells(i, 3).value) & ")"
-                    du.ExeCuteNonquery(str)
+                    If cn Is Nothing Then du.ExeCuteNonquery(str) Else Call New SqlClient.SqlCommand(str, cn).ExecuteNonQuery()
                 End If
 
             Next
@@ -799,9 +809,17 @@ Public Class frmNhaSanXuat
             releaseObject(m_objBook)
             releaseObject(m_objBooks)
             releaseObject(m_objExcel)
+            If cn IsNot Nothing Then
+                Call New SqlClient.SqlCommand("commit tran", cn).ExecuteNonQuery()
+                cn.Close()
+            End If
         Catch
             frmFlash.Close()
             Application.DoEvents()
+            If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open Then
+                Call New SqlClient.SqlCommand("rollback tran", cn).ExecuteNonQuery()
+                cn.Close()
+            End If
             releaseObject(m_rng)
             releaseObject(m_Rng1)
             releaseObject(m_Rng2)

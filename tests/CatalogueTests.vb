@@ -332,6 +332,35 @@ Public Class CatalogueTests
         Exec("delete from tbl_khachhang where makh=N'C-KR1'")
     End Sub
 
+    ' Import with Yes (replace) whose second row is refused for a blank code leaves every catalogue as it was:
+    ' its old rows kept and the first row not inserted.
+    <Fact> Public Sub ImportWithReplaceKeepsTheTableWhenALaterRowIsRefused()
+        Dim rows = {New Object() {"C-RL1", "C dòng một", "C ba", "C bốn", 0, 0, 0, 0, 0, "C mười", "C mười một", "C mười hai"},
+                    New Object() {Nothing, "C dòng thiếu mã", "C ba", "C bốn", 0, 0, 0, 0, 0, "C mười", "C mười một", "C mười hai"}}
+        For Each c In {New With {.Form = CType(New frmKhachHang, Form), .Sheet = "Khach_hang", .Table = "tbl_khachhang where makh"},
+                       New With {.Form = CType(New frmNhaCungCap, Form), .Sheet = "Nha_cung_cap", .Table = "tbl_nhacungcap where mancc"},
+                       New With {.Form = CType(New frmLoaiHang, Form), .Sheet = "Loai_mat_hang", .Table = "tbl_loaihang where maloai"},
+                       New With {.Form = CType(New frmNhaSanXuat, Form), .Sheet = "Nha_SX", .Table = "tbl_nhasanxuat where manhasx"},
+                       New With {.Form = CType(New frmNuocSanXuat, Form), .Sheet = "Nuoc_SX", .Table = "tbl_nuocsanxuat where manuocsx"},
+                       New With {.Form = CType(New frmMatHang, Form), .Sheet = "Mat_hang", .Table = "tbl_mathang where mamh"}}
+            Dim table = c.Table.Split(" "c)(0), code = c.Table.Split(" "c)(2)
+            Exec("insert into " & table & "(" & code & ") values(N'C-RK1')")
+            Dim path = ImportFile(c.Sheet, rows)
+            Try
+                Support.Open(c.Form)
+                Support.Messages.Clear()
+                Import(c.Form, path, DialogResult.Yes)
+                Assert.Contains(Support.Messages, Function(m) m.EndsWith("trong file dữ liệu không thể rổng"))
+                Assert.Equal(1, Count("select count(*) from " & c.Table & "=N'C-RK1'"))
+                Assert.Equal(0, Count("select count(*) from " & c.Table & "=N'C-RL1'"))
+                c.Form.Close()
+            Finally
+                Exec("delete from " & c.Table & " in (N'C-RK1',N'C-RL1')")
+                IO.File.Delete(path)
+            End Try
+        Next
+    End Sub
+
     ' Mẫu chuẩn opens the Import.xlsx template beside the program on the form's sheet, through the Excel
     ' stand-in, and puts the user's culture back.
     <Fact> Public Sub TemplateOpensFromBesideTheProgram()
