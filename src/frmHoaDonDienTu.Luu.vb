@@ -97,7 +97,7 @@ Partial Public Class frmHoaDonDienTu
             frmFlash.Show()
             Application.DoEvents()
 
-            ' The reply is either an "ERR:" code or text whose part after the last "_" is the
+            ' The reply is either an "ERR:" code or "OK:" text whose part after the last "_" is the
             ' invoice number.
             Dim sign = phathanhhoadon()
             If sign = "ERR:1" Then
@@ -137,10 +137,16 @@ Partial Public Class frmHoaDonDienTu
                 Exit Sub
             End If
             ' SignTokenCore returns "ERR:-3 " followed by the exception text for any failure of the
-            ' token or the call. Only the listed replies stop the save. Any other reply is
-            ' parsed for a number below.
+            ' token or the call. Any other reply that does not start with "OK:" is an error the list
+            ' does not name, and it stops the save too.
             If sign.StartsWith("ERR:-3") Then
                 MsgBox("Lỗi phát hành hoá đơn: Hoá đơn chưa được ký điện tử bởi USB Token")
+                frmFlash.Close()
+                Application.DoEvents()
+                Exit Sub
+            End If
+            If Not sign.StartsWith("OK:") Then
+                MsgBox("Lỗi phát hành hoá đơn: " & sign)
                 frmFlash.Close()
                 Application.DoEvents()
                 Exit Sub
@@ -327,6 +333,12 @@ Partial Public Class frmHoaDonDienTu
                         Application.DoEvents()
                         Exit Sub
                     End If
+                    If Not sign.StartsWith("OK:") Then
+                        MsgBox("Lỗi phát hành hoá đơn: " & sign)
+                        frmFlash.Close()
+                        Application.DoEvents()
+                        Exit Sub
+                    End If
 
                     Dim M As Integer = sign.LastIndexOf("_")
                     Dim A As Integer = Len(sign)
@@ -454,6 +466,12 @@ Partial Public Class frmHoaDonDienTu
                 End If
                 If sign.StartsWith("ERR:-3") Then
                     MsgBox("Lỗi phát hành hoá đơn: Hoá đơn chưa được ký điện tử bởi USB Token")
+                    frmFlash.Close()
+                    Application.DoEvents()
+                    Exit Sub
+                End If
+                If Not sign.StartsWith("OK:") Then
+                    MsgBox("Lỗi phát hành hoá đơn: " & sign)
                     frmFlash.Close()
                     Application.DoEvents()
                     Exit Sub

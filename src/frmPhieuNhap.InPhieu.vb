@@ -119,11 +119,11 @@ Partial Public Class frmPhieuNhap
         If rd.Read = True Then
             xrpt.lblDonViBan.Text = "Đơn vị bán hàng: " & rd.GetString(0)
             xrpt.lblDiaChiBan.Text = "Địa chỉ: " & rd(1).ToString()
-            xrpt.lblDienThoai.Text = "Điện thoại: " & rd(2).ToString()
+            xrpt.lblDT.Text = "Điện thoại: " & rd(2).ToString()
         Else
             xrpt.lblDonViBan.Text = "Đơn vị bán hàng:"
             xrpt.lblDiaChiBan.Text = "Địa chỉ:"
-            xrpt.lblDienThoai.Text = ""
+            xrpt.lblDT.Text = ""
         End If
         rd.Close()
 

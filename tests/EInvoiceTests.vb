@@ -117,6 +117,8 @@ Public Class EInvoiceTests
         Public ReadOnly Url As String
         Public ReadOnly Requests As New List(Of String)
         Public ReadOnly Replies As New List(Of String)
+        ' What the program gets instead of the stand-in's answer; by default the answer itself.
+        Public Changed As Func(Of String, String) = Function(a) a
         Private ReadOnly listener As New Net.HttpListener
 
         Public Sub New()
@@ -157,6 +159,7 @@ Public Class EInvoiceTests
                     answer = rd.ReadToEnd()
                 End Using
             End Try
+            answer = Changed(answer)
             SyncLock Requests
                 Requests.Add(body)
                 Replies.Add(answer)
@@ -244,6 +247,17 @@ Public Class EInvoiceTests
         Refused(f, Sub() ts_servicepublish = "http://127.0.0.1:9/publishservice.asmx", "chưa được ký điện tử")
         Assert.Equal(before, Num("select count(*) from tbl_hoadondientu"))
         Assert.Equal(100.0, Num("select toncuoi+choxuat from tbl_tonkhohd where mamh=N'EMH1'"))
+    End Sub
+
+    ' An error reply whose code the form does not list (here ERR:21) is refused too, not taken for invoice number 0.
+    <Fact> Public Sub PublishErrorOfAnUnlistedCodeIsRefusedAndStoresNothing()
+        Dim f = OpenForm()
+        Dim before = Num("select count(*) from tbl_hoadondientu")
+        Using rec As New Recorder
+            rec.Changed = Function(a) Text.RegularExpressions.Regex.Replace(a, ">OK:[^<]*<", ">ERR:21<")
+            Refused(f, Sub() ts_servicepublish = rec.Url & "publishservice.asmx", "ERR:21")
+        End Using
+        Assert.Equal(before, Num("select count(*) from tbl_hoadondientu"))
     End Sub
 
     <Fact> Public Sub EditOfPaidInvoiceCancelsAndReissuesAndDeleteCancels()

@@ -426,6 +426,18 @@ Public Class PurchaseTests
         Return id
     End Function
 
+    ' The A5 goods receipt prints the supplier's phone on the supplier's line, and the company's phone stays.
+    <Fact> Public Sub GoodsReceiptA5PrintsTheSupplierPhoneOnTheSupplierLine()
+        Exec("delete from tbl_nhacungcap where mancc=N'PNCC9'")
+        Exec("insert into tbl_nhacungcap (mancc, tenncc, dienthoai) values (N'PNCC9', N'Nhà cung cấp P9', N'0900000009')")
+        Dim f = Open(Of frmPhieuNhap)()
+        NewReceipt(f, "PNCC9", "Tiền mặt", "PMH3", 1, 3000)
+        f.cmdInA5.PerformClick()
+        Dim rp = ShownReport(Of rpPhieuNhapA5)()
+        Assert.Equal("Điện thoại: 0900000009", rp.lblDT.Text)
+        Assert.Equal("Điện thoại: " & ts_dienthoaidv, rp.lblDienThoai.Text)
+    End Sub
+
     ' Writes the reason into the request box (frmInButBox, shown modally) as soon as it opens, and sends it.
     Private Shared Sub AnswerRequest(reason As String)
         Dim t As New Timer With {.Interval = 100}
