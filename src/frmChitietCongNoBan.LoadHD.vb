@@ -66,22 +66,22 @@ Partial Public Class frmChitietCongNoBan
             If indext >= 0 And indext <= Me.GridView3.RowCount - 1 Then
                 Me.GridView3.Focus()
                 Me.GridView3.FocusedRowHandle = indext
-                idphieu = Me.GridView3.GetRowCellValue(indext, "ID")
-                sophieu = Me.GridView3.GetRowCellValue(indext, "Số HĐ")
-                ngaylap = Me.GridView3.GetRowCellValue(indext, "Ngày HĐ")
-                httt = Me.GridView3.GetRowCellValue(indext, "Hình thức TT")
-                nguoimua = Me.GridView3.GetRowCellValue(indext, "Người mua")
-                makh = Me.GridView3.GetRowCellValue(indext, "Mã KH")
-                tennv = Me.GridView3.GetRowCellValue(indext, "Tên nhân viên")
-                manv = Me.GridView3.GetRowCellValue(indext, "Mã NV")
-                vat = Me.GridView3.GetRowCellValue(indext, "VAT")
-                tienvat = Me.GridView3.GetRowCellValue(indext, "Tiền VAT")
-                tiencov = Me.GridView3.GetRowCellValue(indext, "Tổng tiền")
             Else
                 Me.GridView3.Focus()
                 Me.GridView3.FocusedRowHandle = 0
                 indext = 0
             End If
+            idphieu = Me.GridView3.GetRowCellValue(indext, "ID")
+            sophieu = Me.GridView3.GetRowCellValue(indext, "Số HĐ")
+            ngaylap = Me.GridView3.GetRowCellValue(indext, "Ngày HĐ")
+            httt = Me.GridView3.GetRowCellValue(indext, "Hình thức TT")
+            nguoimua = Me.GridView3.GetRowCellValue(indext, "Người mua")
+            makh = Me.GridView3.GetRowCellValue(indext, "Mã KH")
+            tennv = Me.GridView3.GetRowCellValue(indext, "Tên nhân viên")
+            manv = Me.GridView3.GetRowCellValue(indext, "Mã NV")
+            vat = Me.GridView3.GetRowCellValue(indext, "VAT")
+            tienvat = Me.GridView3.GetRowCellValue(indext, "Tiền VAT")
+            tiencov = Me.GridView3.GetRowCellValue(indext, "Tổng tiền")
             ' Val reads the ID cell as a number for the detail query.
             LoadCTHD(Val(Me.GridView3.GetRowCellValue(indext, "ID")))
 

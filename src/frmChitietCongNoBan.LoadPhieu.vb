@@ -197,25 +197,25 @@ Partial Public Class frmChitietCongNoBan
 
         If GridView1.RowCount > 0 Then
             ' indext is the row index kept across loads. If it still falls inside the list, that
-            ' row is refocused and its slip fields are read. Otherwise the first row is focused
-            ' and indext is reset to 0.
+            ' row is refocused. Otherwise the first row is focused and indext is reset to 0.
+            ' Either way the slip fields are read from the focused row.
             If indext >= 0 And indext <= GridView1.RowCount - 1 Then
                 GridView1.Focus()
                 GridView1.FocusedRowHandle = indext
-                idphieu = CInt(GridView1.GetRowCellValue(indext, "ID"))
-                sophieu = CStr(GridView1.GetRowCellValue(indext, "Số phiếu"))
-                ngaylap = CStr(GridView1.GetRowCellValue(indext, "Ngày lập"))
-                httt = CStr(GridView1.GetRowCellValue(indext, "Hình thức TT"))
-                nguoimua = CStr(GridView1.GetRowCellValue(indext, "Người mua"))
-                makh = CStr(GridView1.GetRowCellValue(indext, "Mã KH"))
-                tennv = CStr(GridView1.GetRowCellValue(indext, "Tên nhân viên"))
-                manv = CStr(GridView1.GetRowCellValue(indext, "Mã NV"))
-                manvsell = CStr(GridView1.GetRowCellValue(indext, "Mã NV Sell"))
             Else
                 GridView1.Focus()
                 GridView1.FocusedRowHandle = 0
                 indext = 0
             End If
+            idphieu = CInt(GridView1.GetRowCellValue(indext, "ID"))
+            sophieu = CStr(GridView1.GetRowCellValue(indext, "Số phiếu"))
+            ngaylap = CStr(GridView1.GetRowCellValue(indext, "Ngày lập"))
+            httt = CStr(GridView1.GetRowCellValue(indext, "Hình thức TT"))
+            nguoimua = CStr(GridView1.GetRowCellValue(indext, "Người mua"))
+            makh = CStr(GridView1.GetRowCellValue(indext, "Mã KH"))
+            tennv = CStr(GridView1.GetRowCellValue(indext, "Tên nhân viên"))
+            manv = CStr(GridView1.GetRowCellValue(indext, "Mã NV"))
+            manvsell = CStr(GridView1.GetRowCellValue(indext, "Mã NV Sell"))
             ' The item lines shown always belong to the slip at indext.
             LoadCTP(CInt(Val(GridView1.GetRowCellValue(indext, "ID"))))
         Else

@@ -221,22 +221,22 @@ Partial Public Class frmChitietCongNoMua
             If indext >= 0 And indext <= GridView1.RowCount - 1 Then
                 GridView1.Focus()
                 GridView1.FocusedRowHandle = indext
-                ' Hidden columns are still read by field name, so ID and Mã NCC stay available to
-                ' the rest of the form.
-                idphieu = GridView1.GetRowCellValue(indext, "ID")
-                sophieu = GridView1.GetRowCellValue(indext, "Số phiếu")
-                ngaylap = GridView1.GetRowCellValue(indext, "Ngày lập")
-                httt = GridView1.GetRowCellValue(indext, "Hình thức TT")
-                nguoiban = GridView1.GetRowCellValue(indext, "Người bán")
-                mancc = GridView1.GetRowCellValue(indext, "Mã NCC")
-                tennv = GridView1.GetRowCellValue(indext, "Tên nhân viên")
-                manv = GridView1.GetRowCellValue(indext, "Mã NV")
-                manvsell = GridView1.GetRowCellValue(indext, "Mã NV Sell")
             Else
                 GridView1.Focus()
                 GridView1.FocusedRowHandle = 0
                 indext = 0
             End If
+            ' Hidden columns are still read by field name, so ID and Mã NCC stay available to
+            ' the rest of the form.
+            idphieu = GridView1.GetRowCellValue(indext, "ID")
+            sophieu = GridView1.GetRowCellValue(indext, "Số phiếu")
+            ngaylap = GridView1.GetRowCellValue(indext, "Ngày lập")
+            httt = GridView1.GetRowCellValue(indext, "Hình thức TT")
+            nguoiban = GridView1.GetRowCellValue(indext, "Người bán")
+            mancc = GridView1.GetRowCellValue(indext, "Mã NCC")
+            tennv = GridView1.GetRowCellValue(indext, "Tên nhân viên")
+            manv = GridView1.GetRowCellValue(indext, "Mã NV")
+            manvsell = GridView1.GetRowCellValue(indext, "Mã NV Sell")
             ' Item lines always follow the focused receipt.
             LoadCTP(Val(GridView1.GetRowCellValue(indext, "ID")))
         Else
@@ -344,25 +344,25 @@ Partial Public Class frmChitietCongNoMua
             If indext >= 0 And indext <= GridView3.RowCount - 1 Then
                 GridView3.Focus()
                 GridView3.FocusedRowHandle = indext
-                idphieu = GridView3.GetRowCellValue(indext, "ID")
-                sophieu = GridView3.GetRowCellValue(indext, "Số HĐ")
-                khhd = GridView3.GetRowCellValue(indext, "Ký hiệu")
-                ngaylap = GridView3.GetRowCellValue(indext, "Ngày HĐ")
-                ngaynhap = GridView3.GetRowCellValue(indext, "Ngày nhập")
-
-                httt = GridView3.GetRowCellValue(indext, "Hình thức TT")
-                nguoiban = GridView3.GetRowCellValue(indext, "Người bán")
-                mancc = GridView3.GetRowCellValue(indext, "Mã NCC")
-                tennv = GridView3.GetRowCellValue(indext, "Tên nhân viên")
-                manv = GridView3.GetRowCellValue(indext, "Mã NV")
-                vat = GridView3.GetRowCellValue(indext, "VAT")
-                tienvat = GridView3.GetRowCellValue(indext, "Tiền VAT")
-                tiencov = GridView3.GetRowCellValue(indext, "Tổng tiền")
             Else
                 GridView3.Focus()
                 GridView3.FocusedRowHandle = 0
                 indext = 0
             End If
+            idphieu = GridView3.GetRowCellValue(indext, "ID")
+            sophieu = GridView3.GetRowCellValue(indext, "Số HĐ")
+            khhd = GridView3.GetRowCellValue(indext, "Ký hiệu")
+            ngaylap = GridView3.GetRowCellValue(indext, "Ngày HĐ")
+            ngaynhap = GridView3.GetRowCellValue(indext, "Ngày nhập")
+
+            httt = GridView3.GetRowCellValue(indext, "Hình thức TT")
+            nguoiban = GridView3.GetRowCellValue(indext, "Người bán")
+            mancc = GridView3.GetRowCellValue(indext, "Mã NCC")
+            tennv = GridView3.GetRowCellValue(indext, "Tên nhân viên")
+            manv = GridView3.GetRowCellValue(indext, "Mã NV")
+            vat = GridView3.GetRowCellValue(indext, "VAT")
+            tienvat = GridView3.GetRowCellValue(indext, "Tiền VAT")
+            tiencov = GridView3.GetRowCellValue(indext, "Tổng tiền")
             ' LoadCTHD gets the focused invoice's ID, or 0 when there are no invoices.
             LoadCTHD(Val(GridView3.GetRowCellValue(indext, "ID")))
         Else

@@ -57,8 +57,8 @@ Partial Public Class frmChitietCongNoMua
         ' "CustomSqlQuery" must equal the query name and DataMember set below. ts_sole sets the
         ' decimals, so 2 gives "{0:n2}" and shows 1234.5 as 1,234.50.
         MyReport.txtSL.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "CustomSqlQuery.Đơn giá", "{0:n" & ts_sole & "}")})
-        MyReport.txtTongTien.Text = GridView3.Columns(4).SummaryItem.SummaryValue
-        Dim str_tienchu As String = Math.Round(GridView3.Columns(4).SummaryItem.SummaryValue, 0)
+        MyReport.txtTongTien.Text = tiencov
+        Dim str_tienchu As String = Math.Round(tiencov, 0)
         MyReport.lblBangChu.Text = "Số tiền bằng chữ: " & DoiDonVi.vndABC(str_tienchu)
         Dim ngayIn As Date = Now
         MyReport.lblNgay.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year

@@ -322,6 +322,45 @@ Public Class PurchaseTests
         Assert.Contains("|600|Tiền thuế GTGT:|", invoice)
     End Sub
 
+    ' The day's detail opened again after its third receipt was picked: the first of its two invoices is
+    ' focused, and its print shows that invoice's number and its own total.
+    <Fact> Public Sub SupplierDebtDetailReopenedPrintsTheFocusedInvoice()
+        Exec("insert into tbl_nhacungcap (mancc, tenncc) values (N'PNCC9', N'Nhà cung cấp P9')")
+        Dim p = Open(Of frmPhieuNhap)()
+        For sl = 1 To 3
+            NewReceipt(p, "PNCC9", "Công nợ", "PMH7", sl, 1000)
+        Next
+        Dim sopn = p.txtSoPhieu.Text
+        p.Close()
+        Exec("insert into tbl_hoadonnhap (id, sohd, ngayhd, ngaynhap, mancc, httt, manv, tiencov) values (8909, N'P0008909', getdate(), getdate(), N'PNCC9', N'Công nợ', N'PNV1', 5000)")
+        Exec("insert into tbl_hoadonnhap (id, sohd, ngayhd, ngaynhap, mancc, httt, manv, tiencov) values (8910, N'P0008910', getdate(), getdate(), N'PNCC9', N'Công nợ', N'PNV1', 7000)")
+        Dim f = Open(Of frmNoNhaCungCap)()
+        f.cobLoai.Text = "Tháng"
+        f.cobThang.Text = CStr(Now.Month)
+        f.cobNam.Text = CStr(Now.Year)
+        Click(f.cmdXem)
+        PickRow(f.GridView1, "Mã NCC", "PNCC9")
+        WhenShown(Of frmChitietCongNoMua)(Sub(d)
+                                               PickRow(d.GridView1, "Số phiếu", sopn)
+                                               d.Close()
+                                           End Sub)
+        PickRow(f.GridView2, "Phát sinh nợ", 6000)
+        Dim invoice = ""
+        WhenShown(Of frmChitietCongNoMua)(Sub(d)
+                                               d.XtraTabControl1.SelectedTabPageIndex = 1
+                                               WhenShown(Of frmIn)(Sub(v)
+                                                                       invoice = ReportText(v.DocumentViewer1.DocumentSource)
+                                                                       v.Close()
+                                                                   End Sub)
+                                               d.cmdIn1.PerformClick()
+                                               d.Close()
+                                           End Sub)
+        PickRow(f.GridView2, "Phát sinh nợ", 6000)
+        If DialogError IsNot Nothing Then Throw DialogError
+        Assert.Contains("Số hóa đơn: P0008909", invoice)
+        Assert.Contains("Số tiền bằng chữ: " & DoiDonVi.vndABC(5000), invoice)
+    End Sub
+
     ' A supplier debt above the integer range (3 billion) is listed for a day range, and the
     ' supplier's ledger carries it on, instead of the list or the ledger failing on the amount.
     <Fact> Public Sub SupplierDebtOfADayRangeListsAndDetailsADebtAboveTwoBillion()
@@ -428,13 +467,12 @@ Public Class PurchaseTests
 
     ' The A5 goods receipt prints the supplier's phone on the supplier's line, and the company's phone stays.
     <Fact> Public Sub GoodsReceiptA5PrintsTheSupplierPhoneOnTheSupplierLine()
-        Exec("delete from tbl_nhacungcap where mancc=N'PNCC9'")
-        Exec("insert into tbl_nhacungcap (mancc, tenncc, dienthoai) values (N'PNCC9', N'Nhà cung cấp P9', N'0900000009')")
+        Exec("insert into tbl_nhacungcap (mancc, tenncc, dienthoai) values (N'PNCC10', N'Nhà cung cấp P10', N'0900000010')")
         Dim f = Open(Of frmPhieuNhap)()
-        NewReceipt(f, "PNCC9", "Tiền mặt", "PMH3", 1, 3000)
+        NewReceipt(f, "PNCC10", "Tiền mặt", "PMH3", 1, 3000)
         f.cmdInA5.PerformClick()
         Dim rp = ShownReport(Of rpPhieuNhapA5)()
-        Assert.Equal("Điện thoại: 0900000009", rp.lblDT.Text)
+        Assert.Equal("Điện thoại: 0900000010", rp.lblDT.Text)
         Assert.Equal("Điện thoại: " & ts_dienthoaidv, rp.lblDienThoai.Text)
     End Sub
 

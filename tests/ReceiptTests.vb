@@ -374,6 +374,42 @@ Public Class ReceiptTests
         End Try
     End Sub
 
+    ' The day's detail opened again after its second slip was picked: the one invoice is focused, and its
+    ' print shows that invoice's lines.
+    <Fact> Public Sub CustomerDebtDetailReopenedPrintsTheFocusedInvoice()
+        Dim sdhddt = ts_sdhddt
+        Try
+            ts_sdhddt = 0
+            Khach("RK15")
+            Slip("RPX151", "RK15", 100000)
+            Slip("RPX152", "RK15", 200000)
+            Exec("insert into tbl_hoadonxuat (id, sohd, ngayhd, makh, httt, tiencov, thang, nam, manv) values (9151, N'R0009151', @p0, N'RK15', N'Công nợ', 70000, @p1, @p2, N'00001')", Now, Now.Month, Now.Year)
+            Exec("insert into tbl_cthdxuat (id, mamh, dvt, sl, dg, tt, stt) values (9151, N'RM1', N'Cái', 7, 10000, 70000, 1)")
+            Dim n = Support.Open(My.Forms.frmNoKhachHang)
+            n.cmdXem.PerformClick()
+            ClickRow(n.GridView1, RowOf(n.GridView1, "Mã KH", "RK15"))
+            WhenShown(Of frmChitietCongNoBan)(Sub(c)
+                                                   ClickRow(c.GridView1, 1)
+                                                   c.Close()
+                                               End Sub)
+            ClickRow(n.GridView2, 0)
+            Dim invoice = ""
+            WhenShown(Of frmChitietCongNoBan)(Sub(c)
+                                                   WhenShown(Of frmIn)(Sub(v)
+                                                                           invoice = ReportText(v.DocumentViewer1.DocumentSource)
+                                                                           v.Close()
+                                                                       End Sub)
+                                                   c.XtraTabControl1.SelectedTabPageIndex = 1
+                                                   c.cmdIn1.PerformClick()
+                                                   c.Close()
+                                               End Sub)
+            ClickRow(n.GridView2, 0)
+            Assert.Contains("|Hàng R|", invoice)
+        Finally
+            ts_sdhddt = sdhddt
+        End Try
+    End Sub
+
     ' ---------- rules the jobs rest on ----------
 
     ' A debt receipt may not exceed the customer's closing debt; deleting one gives the debt, the slip and
