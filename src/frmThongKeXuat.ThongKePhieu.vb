@@ -216,13 +216,13 @@ Partial Public Class frmThongKeXuat
         dt_view = New DataView(dt_table)
 
         gv2.DataSource = dt_view
-        GridView2.Columns(13).Visible = False
         GridView2.Columns(14).Visible = False
         GridView2.Columns(15).Visible = False
         GridView2.Columns(16).Visible = False
         GridView2.Columns(17).Visible = False
         GridView2.Columns(18).Visible = False
-        For i As Integer = 0 To 18
+        GridView2.Columns(19).Visible = False
+        For i As Integer = 0 To 19
             GridView2.Columns(i).OptionsFilter.AutoFilterCondition = DevExpress.XtraGrid.Columns.AutoFilterCondition.Contains
         Next
 
@@ -250,6 +250,9 @@ Partial Public Class frmThongKeXuat
         GridView2.Columns(12).DisplayFormat.FormatString = "n0"
         GridView2.Columns(12).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
 
+        GridView2.Columns(13).DisplayFormat.FormatString = "n0"
+        GridView2.Columns(13).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
+
         ' Tính tổng
         ' Tiền chưa vat
         GridView2.Columns(7).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
@@ -273,6 +276,9 @@ Partial Public Class frmThongKeXuat
 
         GridView2.Columns(12).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
         GridView2.Columns(12).SummaryItem.DisplayFormat = "{0:n0}"
+
+        GridView2.Columns(13).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
+        GridView2.Columns(13).SummaryItem.DisplayFormat = "{0:n0}"
 
         ' Tính tổng theo nhóm
         ' Nhóm theo cột Số phiếu

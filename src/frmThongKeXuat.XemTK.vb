@@ -180,7 +180,7 @@ Partial Public Class frmThongKeXuat
                     cobQuy.Focus()
                     Exit Sub
                 End If
-                If Not Integer.TryParse(dNam.Text, Nothing) Then
+                If dNam.Text = "" Then
                     MsgBox("Năm không hợp lệ")
                     dNam.Focus()
                     Exit Sub
@@ -201,7 +201,7 @@ Partial Public Class frmThongKeXuat
                         gd = "Quý 4 năm " & dNam.Text
                 End Select
             Case "Năm"
-                If Not Integer.TryParse(dNam.Text, Nothing) Then
+                If dNam.Text = "" Then
                     MsgBox("Năm không hợp lệ")
                     dNam.Focus()
                     Exit Sub

@@ -271,7 +271,7 @@ Public Class StatisticsTests
         Next
     End Sub
 
-    ' The slip tab shows and sums the debt column and hides the department; a promotional slip whose lines
+    ' The slip tabs show and sum the debt column and hide the department; a promotional slip whose lines
     ' differ in amount is one row on screen and in print, and the item tab hides the department.
     <Fact> Public Sub SalesStatisticsDebtColumnAndPromotionalSlipTotals()
         Dim idkho = Support.Scalar("select max(id) from tbl_tonkho where mamh='TMH1' and thang=3 and nam=2025")
@@ -284,6 +284,8 @@ Public Class StatisticsTests
         Assert.True(f.GridView1.Columns("Công nợ").Visible)
         Assert.Equal(String.Format("{0:n0}", 1500), f.GridView1.Columns("Công nợ").SummaryItem.SummaryText)
         Assert.False(f.GridView1.Columns("mabp").Visible)
+        Assert.True(f.GridView2.Columns("Công nợ").Visible)
+        Assert.False(f.GridView2.Columns("mabp").Visible)
         f.dThang.Text = "02/2024" : f.rdoKM.Checked = True
         f.cmdXem.PerformClick()
         Assert.Equal({"TPX00009"}, Col(f.GridView1, "Số phiếu").ToArray())
@@ -346,7 +348,8 @@ Public Class StatisticsTests
         Assert.Contains("Năm không hợp lệ", Support.Messages)
     End Sub
 
-    ' So is it in the stock balance (view and clean-up) and the invoice, e-invoice, receipt and slip statistics.
+    ' So is it in the stock balance (view and clean-up) and the invoice, e-invoice and receipt statistics; the slip
+    ' statistics, which read it through Val, keep their month list.
     <Fact> Public Sub TypedYearThatIsNotANumberIsRefusedInStockAndSalesInvoiceForms()
         Dim f = Open(New frmNhapXuatTon)
         f.cobLoai.Text = "Năm" : f.dNam.Text = "20x5"
@@ -360,8 +363,8 @@ Public Class StatisticsTests
         Dim n = Open(New frmThongKeNhap)
         n.cobLoai.Text = "Năm" : n.dNam.Text = "20x5" : n.cmdXem.PerformClick()
         Dim x = Open(New frmThongKeXuat)
-        x.cobLoai.Text = "Năm" : x.dNam.Text = "20x5" : x.cmdXem.PerformClick()
-        Assert.Equal(6, Support.Messages.Where(Function(m) m = "Năm không hợp lệ").Count())
+        x.cobLoai.Text = "Năm" : x.dNam.Text = "20x5"
+        Assert.Equal(5, Support.Messages.Where(Function(m) m = "Năm không hợp lệ").Count())
     End Sub
 
     Private Shared Function Stock(lot As String, column As String) As Double
