@@ -3,7 +3,8 @@
 ' cách các form gọi nó.
 ''' <summary>
 ''' Mỗi lần gọi dùng một kết nối riêng, vì nơi gọi thường còn giữ một reader đang mở trong khi gọi
-''' tiếp ExeCuteReader hoặc ExeCuteNonquery trên cùng đối tượng.
+''' tiếp ExeCuteReader hoặc ExeCuteNonquery trên cùng đối tượng. Riêng ExeCuteNonquery giữa
+''' BatDauGiaoDich và KetThucGiaoDich chạy trên kết nối của giao dịch.
 ''' </summary>
 Public Class ClsDuLieu
 
@@ -77,6 +78,11 @@ Public Class ClsDuLieu
     End Function
 
     Public Function ExeCuteNonquery(ByVal sql As String) As Integer
+        If cnGiaoDich IsNot Nothing Then
+            Using cm As New SqlClient.SqlCommand(sql, cnGiaoDich)
+                Return cm.ExecuteNonQuery()
+            End Using
+        End If
         Using cn As SqlClient.SqlConnection = GetConnect()
             cn.Open()
             Using cm As New SqlClient.SqlCommand(sql, cn)
@@ -84,6 +90,34 @@ Public Class ClsDuLieu
             End Using
         End Using
     End Function
+
+    ' Kết nối của giao dịch đang mở; khi có, ExeCuteNonquery của đối tượng này chạy trên nó.
+    Private cnGiaoDich As SqlClient.SqlConnection
+
+    ''' <summary>
+    ''' Mở một kết nối riêng và bắt đầu giao dịch (begin tran bằng T-SQL): các ExeCuteNonquery sau đó
+    ''' của đối tượng này chỉ được ghi hẳn khi KetThucGiaoDich(True).
+    ''' </summary>
+    Public Sub BatDauGiaoDich()
+        Dim cn As SqlClient.SqlConnection = GetConnect()
+        cn.Open()
+        cnGiaoDich = cn
+        ExeCuteNonquery("begin tran")
+    End Sub
+
+    ''' <summary>
+    ''' Ghi hẳn (luu = True) hoặc huỷ giao dịch đang mở rồi đóng kết nối của nó; không có giao dịch
+    ''' nào đang mở thì không làm gì.
+    ''' </summary>
+    Public Sub KetThucGiaoDich(ByVal luu As Boolean)
+        If cnGiaoDich Is Nothing Then Exit Sub
+        Try
+            ExeCuteNonquery(If(luu, "commit tran", "rollback tran"))
+        Finally
+            cnGiaoDich.Close()
+            cnGiaoDich = Nothing
+        End Try
+    End Sub
 
     Private Function LayGiaTriDau(ByVal sql As String) As Object
         Using cn As SqlClient.SqlConnection = GetConnect()

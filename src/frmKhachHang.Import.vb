@@ -19,8 +19,6 @@ Partial Public Class frmKhachHang
         Application.DoEvents()
         Dim clsNs As New clsDuLieu
         Dim sSql As String
-        ' Open only with Yes: the delete and the inserts then run on it in one transaction.
-        Dim cn As SqlConnection = Nothing
         Dim oExcel As New Excel.Application
         Dim oBooks As Excel.Workbooks
         Dim oBook As Excel.Workbook
@@ -54,9 +52,7 @@ Partial Public Class frmKhachHang
             Dim thaythe As Boolean = False
             If MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo) Then
                 thaythe = True
-                cn = clsNs.GetConnect()
-                cn.Open()
-                Call New SqlCommand("begin tran", cn).ExecuteNonQuery()
+                clsNs.BatDauGiaoDich()
             End If
             Dim i As Integer
             ' Row 1 of the region is the header row, so data starts at row 2.
@@ -66,10 +62,7 @@ Partial Public Class frmKhachHang
                 If oRange2.Cells(i, 1).Value = Nothing Or oRange2.Cells(i, 2).Value = Nothing Or oRange2.Cells(i, 3).Value = Nothing Then
                     frmFlash.Close()
                     Application.DoEvents()
-                    If cn IsNot Nothing Then
-                        Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
-                        cn.Close()
-                    End If
+                    clsNs.KetThucGiaoDich(False)
                     MsgBox("Dữ liệu cột 1, 2, 3, 11 trong file dữ liệu không thể rổng")
                     Call releaseObject(oRange1)
                     Call releaseObject(oRange3)
@@ -89,14 +82,14 @@ Partial Public Class frmKhachHang
                 End If
                 If thaythe = True Then
                     sSql = "delete from tbl_khachhang"
-                    Call New SqlCommand(sSql, cn).ExecuteNonQuery()
+                    clsNs.ExeCuteNonquery(sSql)
                     thaythe = False
                 End If
                 ' The insert has no column list, so the 11 values must follow tbl_khachhang's
                 ' column order. Column 11 goes through Val, so "12abc" gives 12 and plain text
                 ' gives 0.
                 sSql = "insert into tbl_khachhang values(N'" + SqlText(oRange2.Cells(i, 1).value) + "',N'" + SqlText(oRange2.Cells(i, 2).value) + "',N'" + SqlText(oRange2.Cells(i, 3).value) + "',N'" + SqlText(oRange2.Cells(i, 4).value) + "',N'" + SqlText(oRange2.Cells(i, 5).value) + "',N'" + SqlText(oRange2.Cells(i, 6).value) + "',N'" + SqlText(oRange2.Cells(i, 7).value) + "',N'" + SqlText(oRange2.Cells(i, 8).value) + "',N'" + SqlText(oRange2.Cells(i, 9).value) + "',N'" + SqlText(oRange2.Cells(i, 10).value) + "'," & Val(oRange2.Cells(i, 11).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
-                If cn Is Nothing Then clsNs.ExeCuteNonquery(sSql) Else Call New SqlCommand(sSql, cn).ExecuteNonQuery()
+                clsNs.ExeCuteNonquery(sSql)
             Next
             If thaythe = True Then
                 sSql = "delete from tbl_khachhang"
@@ -112,17 +105,11 @@ Partial Public Class frmKhachHang
             Call releaseObject(oBook)
             Call releaseObject(oBooks)
             Call releaseObject(oExcel)
-            If cn IsNot Nothing Then
-                Call New SqlCommand("commit tran", cn).ExecuteNonQuery()
-                cn.Close()
-            End If
+            clsNs.KetThucGiaoDich(True)
         Catch
             frmFlash.Close()
             Application.DoEvents()
-            If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open Then
-                Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
-                cn.Close()
-            End If
+            clsNs.KetThucGiaoDich(False)
             Call releaseObject(oRange1)
             Call releaseObject(oRange3)
             Call releaseObject(oRange2)

@@ -689,8 +689,6 @@ Public Class frmLoaiHang
     frmFlash.Show()
     Application.DoEvents()
     Dim cls As New ClsDuLieu
-    ' Open only with Yes: the delete and the inserts then run on it in one transaction.
-    Dim cn As SqlConnection = Nothing
     Dim records As List(Of List(Of Object))
     Dim m_XlApp As Microsoft.Office.Interop.Excel.Application = Nothing
     Dim m_xlBooks As Microsoft.Office.Interop.Excel.Workbooks = Nothing
@@ -719,9 +717,7 @@ Public Class frmLoaiHang
       Dim thaythe As Boolean = False
       If Microsoft.VisualBasic.MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo) Then
         thaythe = True
-        cn = cls.GetConnect()
-        cn.Open()
-        Call New SqlCommand("begin tran", cn).ExecuteNonQuery()
+        cls.BatDauGiaoDich()
       End If
       'Lặp đến hết cột có trị
       Dim i, SCL As Integer
@@ -733,10 +729,7 @@ Public Class frmLoaiHang
         If m_Colms.Cells(i, 1).Value = Nothing Or m_Colms.Cells(i, 2).Value = Nothing Then
           frmFlash.Close()
           Application.DoEvents()
-          If cn IsNot Nothing Then
-            Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
-            cn.Close()
-          End If
+          cls.KetThucGiaoDich(False)
           MsgBox("Dữ liệu cột 1, 2 trong file dữ liệu không thể rổng")
           releaseObject(m_Cell)
           releaseObject(m_Rows)
@@ -754,13 +747,13 @@ Public Class frmLoaiHang
         End If
         If thaythe = True Then
           query = "delete from tbl_loaihang"
-          Call New SqlCommand(query, cn).ExecuteNonQuery()
+          cls.ExeCuteNonquery(query)
           thaythe = False
         End If
         ' Val turns empty or non-numeric flag cells into 0. The duplicate-code and single-default
         ' checks of Lưu are not applied to imported rows.
         query = "insert into tbl_loaihang values(N'" & SqlStr(Trim(m_Colms.Cells(i, 1).value)) & "',N'" & SqlStr(Trim(m_Colms.Cells(i, 2).value)) & "'," & Val(m_Colms.Cells(i, 3).value) & "," & Val(m_Colms.Cells(i, 4).value) & ")"
-        If cn Is Nothing Then cls.ExeCuteNonquery(query) Else Call New SqlCommand(query, cn).ExecuteNonQuery()
+        cls.ExeCuteNonquery(query)
       Next
       If thaythe = True Then
         query = "delete from tbl_loaihang"
@@ -776,17 +769,11 @@ Public Class frmLoaiHang
       releaseObject(m_xlBook)
       releaseObject(m_xlBooks)
       releaseObject(m_XlApp)
-      If cn IsNot Nothing Then
-        Call New SqlCommand("commit tran", cn).ExecuteNonQuery()
-        cn.Close()
-      End If
+      cls.KetThucGiaoDich(True)
     Catch
       frmFlash.Close()
       Application.DoEvents()
-      If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open Then
-        Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
-        cn.Close()
-      End If
+      cls.KetThucGiaoDich(False)
       releaseObject(m_Cell)
       releaseObject(m_Rows)
       releaseObject(m_Colms)

@@ -12,8 +12,6 @@ Partial Public Class frmMatHang
         Dim Dua_Du_Lieu As New ClsDuLieu
         Dim alstmh As List(Of List(Of Object))
         Dim sql As String
-        ' Open only with Yes: the delete and the inserts then run on it in one transaction.
-        Dim cn As SqlClient.SqlConnection = Nothing
         'mở tài liệu excel
         Dim oExcel As Excel.Application = Nothing
         Dim oBooks As Excel.Workbooks = Nothing
@@ -42,9 +40,7 @@ Partial Public Class frmMatHang
             UsRage4 = oSheet.UsedRange.CurrentRegion
             Dim luachonmh As Boolean = (MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo))
             If luachonmh = True Then
-                cn = Dua_Du_Lieu.GetConnect()
-                cn.Open()
-                Call New SqlClient.SqlCommand("begin tran", cn).ExecuteNonQuery()
+                Dua_Du_Lieu.BatDauGiaoDich()
             End If
             ' Yes deletes every existing product once the first spreadsheet row has passed the check.
             ' Row 1 holds the column headers, so data starts at row 2; the row count comes from
@@ -63,10 +59,7 @@ Partial Public Class frmMatHang
                 If kiemtra1 = True Then
                     frmFlash.Close()
                     Application.DoEvents()
-                    If cn IsNot Nothing Then
-                        Call New SqlClient.SqlCommand("rollback tran", cn).ExecuteNonQuery()
-                        cn.Close()
-                    End If
+                    Dua_Du_Lieu.KetThucGiaoDich(False)
                     MsgBox("Dữ liệu cột 1, 2, 4, 10, 11, 12 trong file dữ liệu không thể rổng")
                     releaseObject(oRng)
                     releaseObject(UsRage3)
@@ -85,7 +78,7 @@ Partial Public Class frmMatHang
                 End If
                 If luachonmh = True Then
                     sql = "delete from tbl_mathang"
-                    Call New SqlClient.SqlCommand(sql, cn).ExecuteNonQuery()
+                    Dua_Du_Lieu.ExeCuteNonquery(sql)
                     luachonmh = False
                 End If
                 ' Single quotes are doubled so text ends its SQL literal only where intended. N
@@ -95,7 +88,7 @@ Partial Public Class frmMatHang
                         Replace(Trim(UsRage4.Cells(i, 3).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 4).value), "'", "''") & "'," & Val(UsRage4.Cells(i, 5).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
                         Val(UsRage4.Cells(i, 6).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Val(UsRage4.Cells(i, 7).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Val(UsRage4.Cells(i, 8).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
                         Val(UsRage4.Cells(i, 9).value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",N'" & Replace(Trim(UsRage4.Cells(i, 10).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 11).value), "'", "''") & "',N'" & Replace(Trim(UsRage4.Cells(i, 12).value), "'", "''") & "')"
-                If cn Is Nothing Then Dua_Du_Lieu.ExeCuteNonquery(sql) Else Call New SqlClient.SqlCommand(sql, cn).ExecuteNonQuery()
+                Dua_Du_Lieu.ExeCuteNonquery(sql)
                 'insert du lieu vao bang bang vat hang
             Next
             If luachonmh = True Then
@@ -115,18 +108,12 @@ Partial Public Class frmMatHang
             releaseObject(oBook)
             releaseObject(oBooks)
             releaseObject(oExcel)
-            If cn IsNot Nothing Then
-                Call New SqlClient.SqlCommand("commit tran", cn).ExecuteNonQuery()
-                cn.Close()
-            End If
+            Dua_Du_Lieu.KetThucGiaoDich(True)
 
         Catch
             frmFlash.Close()
             Application.DoEvents()
-            If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open Then
-                Call New SqlClient.SqlCommand("rollback tran", cn).ExecuteNonQuery()
-                cn.Close()
-            End If
+            Dua_Du_Lieu.KetThucGiaoDich(False)
             releaseObject(oRng)
             releaseObject(UsRage3)
             releaseObject(UsRage4)

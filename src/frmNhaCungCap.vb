@@ -987,8 +987,6 @@ Public Class frmNhaCungCap
         Application.DoEvents()
         Dim dl As New ClsDuLieu
         Dim s As String
-        ' Open only with Yes: the delete and the inserts then run on it in one transaction.
-        Dim cn As SqlConnection = Nothing
         Dim xls As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim dtb As Microsoft.Office.Interop.Excel.Workbook
         Dim wbs As Microsoft.Office.Interop.Excel.Workbooks
@@ -1021,9 +1019,7 @@ Public Class frmNhaCungCap
             Dim thaythe As Boolean = False
             If MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo) Then
                 thaythe = True
-                cn = dl.GetConnect()
-                cn.Open()
-                Call New SqlCommand("begin tran", cn).ExecuteNonQuery()
+                dl.BatDauGiaoDich()
             End If
             For i = 2 To rowRng.Rows.Count
                 ' Columns 1 to 3 (code, name, address) are required, as in TextRong. The first row
@@ -1032,10 +1028,7 @@ Public Class frmNhaCungCap
                 If rowRng.Cells(i, 1).Value = Nothing Or rowRng.Cells(i, 2).Value = Nothing Or rowRng.Cells(i, 3).Value = Nothing Then
                     Call frmFlash.Close()
                     Application.DoEvents()
-                    If cn IsNot Nothing Then
-                        Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
-                        cn.Close()
-                    End If
+                    dl.KetThucGiaoDich(False)
                     MsgBox("Dữ liệu cột 1, 2, 3, 11 trong file dữ liệu không thể rổng")
                     Call releaseObject(cellRng)
                     Call releaseObject(colRng)
@@ -1054,14 +1047,14 @@ Public Class frmNhaCungCap
                 Else
                     If thaythe = True Then
                         s = "delete from tbl_nhacungcap"
-                        Call New SqlCommand(s, cn).ExecuteNonQuery()
+                        dl.ExeCuteNonquery(s)
                         thaythe = False
                     End If
                     ' File columns 1 to 10 are taken in table column order. Column 11 goes through
                     ' Val, so a blank or non-numeric cell stores 0 and "1" stores 1.
                     s = "insert into tbl_nhacungcap values(N'" & SqlStr(Trim(rowRng.Cells(i, 1).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 2).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 3).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 4).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 5).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 6).value)) _
                 & "',N'" & SqlStr(Trim(rowRng.Cells(i, 7).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 8).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 9).value)) & "',N'" & SqlStr(Trim(rowRng.Cells(i, 10).value)) & "'," & Val(rowRng.Cells(i, 11).value) & ")"
-                    If cn Is Nothing Then dl.ExeCuteNonquery(s) Else Call New SqlCommand(s, cn).ExecuteNonQuery()
+                    dl.ExeCuteNonquery(s)
                 End If
             Next
             If thaythe = True Then
@@ -1078,17 +1071,11 @@ Public Class frmNhaCungCap
             Call releaseObject(dtb)
             Call releaseObject(wbs)
             Call releaseObject(xls)
-            If cn IsNot Nothing Then
-                Call New SqlCommand("commit tran", cn).ExecuteNonQuery()
-                cn.Close()
-            End If
+            dl.KetThucGiaoDich(True)
         Catch er As Exception
             Call frmFlash.Close()
             Application.DoEvents()
-            If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open Then
-                Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
-                cn.Close()
-            End If
+            dl.KetThucGiaoDich(False)
             Call releaseObject(cellRng)
             Call releaseObject(colRng)
             Call releaseObject(rowRng)

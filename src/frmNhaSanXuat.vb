@@ -719,8 +719,6 @@ Public Class frmNhaSanXuat
         Dim du As New ClsDuLieu
         Dim str As String
         Dim cotrong As Boolean
-        ' Open only with Yes: the delete and the inserts then run on it in one transaction.
-        Dim cn As SqlClient.SqlConnection = Nothing
         '____Khai báo onjject để đọc excel
         Dim m_objExcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim m_objRange As Microsoft.Office.Interop.Excel.Range = Nothing
@@ -749,9 +747,7 @@ Public Class frmNhaSanXuat
             Dim thaythe As Boolean = False
             If MsgBoxResult.Yes = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo) Then
                 thaythe = True
-                cn = du.GetConnect()
-                cn.Open()
-                Call New SqlClient.SqlCommand("begin tran", cn).ExecuteNonQuery()
+                du.BatDauGiaoDich()
             End If
 
             For i = 2 To m_Rng2.Rows.Count
@@ -764,10 +760,7 @@ Public Class frmNhaSanXuat
                 If cotrong = True Then
                     frmFlash.Close()
                     Application.DoEvents()
-                    If cn IsNot Nothing Then
-                        Call New SqlClient.SqlCommand("rollback tran", cn).ExecuteNonQuery()
-                        cn.Close()
-                    End If
+                    du.KetThucGiaoDich(False)
                     MsgBox("Dữ liệu cột 1, 2, 3 trong file dữ liệu không thể rổng")
                     releaseObject(m_rng)
                     releaseObject(m_Rng1)
@@ -786,12 +779,12 @@ Public Class frmNhaSanXuat
                 Else
                     If thaythe = True Then
                         str = "delete from tbl_nhasanxuat"
-                        Call New SqlClient.SqlCommand(str, cn).ExecuteNonQuery()
+                        du.ExeCuteNonquery(str)
                         thaythe = False
                     End If
                     '_____________Thực hiện Import dữ liệu
                     str = "insert into tbl_nhasanxuat values(N'" & ChuoiSql(Trim(m_Rng2.Cells(i, 1).value)) & "',N'" & ChuoiSql(Trim(m_Rng2.Cells(i, 2).value)) & "'," & Val(m_Rng2.Cells(i, 3).value) & ")"
-                    If cn Is Nothing Then du.ExeCuteNonquery(str) Else Call New SqlClient.SqlCommand(str, cn).ExecuteNonQuery()
+                    du.ExeCuteNonquery(str)
                 End If
 
             Next
@@ -809,17 +802,11 @@ Public Class frmNhaSanXuat
             releaseObject(m_objBook)
             releaseObject(m_objBooks)
             releaseObject(m_objExcel)
-            If cn IsNot Nothing Then
-                Call New SqlClient.SqlCommand("commit tran", cn).ExecuteNonQuery()
-                cn.Close()
-            End If
+            du.KetThucGiaoDich(True)
         Catch
             frmFlash.Close()
             Application.DoEvents()
-            If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open Then
-                Call New SqlClient.SqlCommand("rollback tran", cn).ExecuteNonQuery()
-                cn.Close()
-            End If
+            du.KetThucGiaoDich(False)
             releaseObject(m_rng)
             releaseObject(m_Rng1)
             releaseObject(m_Rng2)

@@ -706,8 +706,6 @@ Public Class frmNuocSanXuat
         Application.DoEvents()
         Dim dl As New ClsDuLieu
         Dim cmdText As String
-        ' Open only with Yes: the delete and the inserts then run on it in one transaction.
-        Dim cn As SqlConnection = Nothing
         Dim xlApp As Excel.Application = Nothing
         Dim xlRange2, xlRange1, xlRange, xlRange3 As Excel.Range
         Dim xlWorkBook As Excel.Workbook
@@ -738,9 +736,7 @@ Public Class frmNuocSanXuat
             ' the existing entries.
             traloi = MsgBox("Chọn Yes để thay thế dữ liệu đang có, chọn No để thêm vào cuối danh sách dữ liệu đang có", MsgBoxStyle.YesNo)
             If traloi = MsgBoxResult.Yes Then
-                cn = dl.GetConnect()
-                cn.Open()
-                Call New SqlCommand("begin tran", cn).ExecuteNonQuery()
+                dl.BatDauGiaoDich()
             End If
             ' Row 1 of the region is taken as the header, so data starts at row 2. Each row is
             ' inserted as soon as it is read, so an empty cell in column 1 or 2 stops the import
@@ -751,10 +747,7 @@ Public Class frmNuocSanXuat
                 If xlRange.Cells(so_dong, 1).Value = Nothing Or xlRange.Cells(so_dong, 2).Value = Nothing Then
                     frmFlash.Close()
                     Application.DoEvents()
-                    If cn IsNot Nothing Then
-                        Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
-                        cn.Close()
-                    End If
+                    dl.KetThucGiaoDich(False)
                     MsgBox("Dữ liệu cột 1, 2, 3 trong file dữ liệu không thể rổng")
                     ' Release order is ranges first, then close the workbook and quit Excel, then
                     ' release the remaining wrappers. The same sequence repeats on success and in
@@ -774,14 +767,14 @@ Public Class frmNuocSanXuat
                 End If
                 If traloi = MsgBoxResult.Yes Then
                     cmdText = "delete from tbl_nuocsanxuat"
-                    Call New SqlCommand(cmdText, cn).ExecuteNonQuery()
+                    dl.ExeCuteNonquery(cmdText)
                     traloi = MsgBoxResult.No
                 End If
                 ' Val turns an empty or non-numeric third cell into 0, so only a numeric cell such
                 ' as 1 marks the default. Unlike Save, these rows get no duplicate-code check, no
                 ' single-default check and no log entry.
                 cmdText = "insert into tbl_nuocsanxuat values(N'" & ChuanSQL(Trim(xlRange.Cells(so_dong, 1).value)) & "',N'" & ChuanSQL(Trim(xlRange.Cells(so_dong, 2).value)) & "'," & Val(xlRange.Cells(so_dong, 3).value) & ")"
-                If cn Is Nothing Then dl.ExeCuteNonquery(cmdText) Else Call New SqlCommand(cmdText, cn).ExecuteNonQuery()
+                dl.ExeCuteNonquery(cmdText)
             Next
             If traloi = MsgBoxResult.Yes Then
                 cmdText = "delete from tbl_nuocsanxuat"
@@ -797,17 +790,11 @@ Public Class frmNuocSanXuat
             releaseObject(xlWorkBook)
             releaseObject(xlWorkBooks)
             releaseObject(xlApp)
-            If cn IsNot Nothing Then
-                Call New SqlCommand("commit tran", cn).ExecuteNonQuery()
-                cn.Close()
-            End If
+            dl.KetThucGiaoDich(True)
         Catch ex As Exception
             frmFlash.Close()
             Application.DoEvents()
-            If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open Then
-                Call New SqlCommand("rollback tran", cn).ExecuteNonQuery()
-                cn.Close()
-            End If
+            dl.KetThucGiaoDich(False)
             releaseObject(xlRange2)
             releaseObject(xlRange3)
             releaseObject(xlRange)
