@@ -674,7 +674,7 @@ Public Class frmNhapXuatTon
                         data.ExeCuteNonquery(sql)
                         sql = "update tbl_tonkho set choxuat=0, xuattam=0 where thang=" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4))
                         data.ExeCuteNonquery(sql)
-                        sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang=" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4))
+                        sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*dongia where thang=" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4))
                         data.ExeCuteNonquery(sql)
                         sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá tháng " & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & "/" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4)) & "',N'',N'')"
                         data.ExeCuteNonquery(sql)
@@ -685,7 +685,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkho set choxuat=0, xuattam=0 where thang>=1 and thang<= 3 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=1 and thang<= 3 and nam=" & dNam.Text
+                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*dongia where thang>=1 and thang<= 3 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 1 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
@@ -694,7 +694,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkho set choxuat=0, xuattam=0 where thang>=4 and thang<= 6 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=4 and thang<= 6 and nam=" & dNam.Text
+                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*dongia where thang>=4 and thang<= 6 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 2 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
@@ -703,7 +703,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkho set choxuat=0, xuattam=0 where thang>=7 and thang<= 9 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=7 and thang<= 9 and nam=" & dNam.Text
+                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*dongia where thang>=7 and thang<= 9 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 3 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
@@ -712,7 +712,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkho set choxuat=0, xuattam=0 where thang>=10 and thang<= 12 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=10 and thang<= 12 and nam=" & dNam.Text
+                                sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*dongia where thang>=10 and thang<= 12 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá quý 4 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
@@ -722,7 +722,7 @@ Public Class frmNhapXuatTon
                         data.ExeCuteNonquery(sql)
                         sql = "update tbl_tonkho set choxuat=0, xuattam=0 where nam=" & dNam.Text
                         data.ExeCuteNonquery(sql)
-                        sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where nam=" & dNam.Text
+                        sql = "update tbl_tonkho set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*dongia where nam=" & dNam.Text
                         data.ExeCuteNonquery(sql)
                         sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hàng hoá năm " & dNam.Text & "',N'',N'')"
                         data.ExeCuteNonquery(sql)
@@ -735,7 +735,7 @@ Public Class frmNhapXuatTon
                         data.ExeCuteNonquery(sql)
                         sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where thang=" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4))
                         data.ExeCuteNonquery(sql)
-                        sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang=" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4))
+                        sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*dongia where thang=" & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & " and nam=" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4))
                         data.ExeCuteNonquery(sql)
                         sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn tháng " & Val(Microsoft.VisualBasic.Left(dThang.Text, 2)) & "/" & Val(Microsoft.VisualBasic.Right(dThang.Text, 4)) & "',N'',N'')"
                         data.ExeCuteNonquery(sql)
@@ -746,7 +746,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where thang>=1 and thang<= 3 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=1 and thang<= 3 and nam=" & dNam.Text
+                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*dongia where thang>=1 and thang<= 3 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 1 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
@@ -755,7 +755,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where thang>=4 and thang<= 6 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=4 and thang<= 6 and nam=" & dNam.Text
+                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*dongia where thang>=4 and thang<= 6 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 2 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
@@ -764,7 +764,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where thang>=7 and thang<= 9 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=7 and thang<= 9 and nam=" & dNam.Text
+                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*dongia where thang>=7 and thang<= 9 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 3 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
@@ -773,7 +773,7 @@ Public Class frmNhapXuatTon
                                 data.ExeCuteNonquery(sql)
                                 sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where thang>=10 and thang<= 12 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
-                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where thang>=10 and thang<= 12 and nam=" & dNam.Text
+                                sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia, tientoncuoi=(tondau+nhap-xuat)*dongia where thang>=10 and thang<= 12 and nam=" & dNam.Text
                                 data.ExeCuteNonquery(sql)
                                 sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn quý 4 năm " & dNam.Text & "',N'',N'')"
                                 data.ExeCuteNonquery(sql)
@@ -783,7 +783,7 @@ Public Class frmNhapXuatTon
                         data.ExeCuteNonquery(sql)
                         sql = "update tbl_tonkhohd set choxuat=0, xuattam=0 where nam=" & dNam.Text
                         data.ExeCuteNonquery(sql)
-                        sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*giatoncuoi where nam=" & dNam.Text
+                        sql = "update tbl_tonkhohd set toncuoi=tondau+nhap-xuat,giatoncuoi=dongia,tientoncuoi=(tondau+nhap-xuat)*dongia where nam=" & dNam.Text
                         data.ExeCuteNonquery(sql)
                         sql = "insert into tbl_nhatky values('" & Now.ToString("MM/dd/yyyy HH:mm:ss") & "','" & Replace(taikhoan, "'", "''") & "',N'" & "Dọn dẹp số liệu kho hoá đơn năm " & dNam.Text & "',N'',N'')"
                         data.ExeCuteNonquery(sql)

@@ -425,6 +425,23 @@ Public Class StatisticsTests
         Assert.Contains("Hàng T hai", ReportText(TakeReport()))
     End Sub
 
+    ' Clean-up on rows whose closing price is not the unit price: the closing price becomes the unit price
+    ' and the closing value is the closing quantity at that price (warehouse and invoice stock).
+    <Fact> Public Sub StockCleanUpValuesTheClosingBalanceAtTheUnitPrice()
+        Exec("insert into tbl_tonkho (thang, nam, mamh, dongia, solo, tondau, nhap, xuat, toncuoi, giatoncuoi, tientoncuoi) values (2, 2025, 'TMH2', 2500, 'G2', 2, 3, 1, 4, 2000, 8000)")
+        Exec("insert into tbl_tonkhohd (thang, nam, mamh, dongia, tondau, nhap, xuat, toncuoi, giatoncuoi, tientoncuoi) values (2, 2025, 'TMH2', 2500, 2, 3, 1, 4, 2000, 8000)")
+        Dim f = Open(New frmNhapXuatTon)
+        f.cobLoai.Text = "Tháng" : f.dThang.Text = "02/2025"
+        Support.AnswerBoxes(DialogResult.Yes)
+        f.cmdDonSoLieu.PerformClick()
+        Assert.Equal(2500.0, Stock("G2", "giatoncuoi"))
+        Assert.Equal(10000.0, Stock("G2", "tientoncuoi"))
+        f.XtraTabControl1.SelectedTabPageIndex = 1
+        Support.AnswerBoxes(DialogResult.Yes)
+        f.cmdDonSoLieu.PerformClick()
+        Assert.Equal(10000.0, CDbl(Support.Scalar("select tientoncuoi from tbl_tonkhohd where mamh='TMH2' and thang=2 and nam=2025")))
+    End Sub
+
     ' Fix negative stock: the issue lines of the negative lot are moved onto a lot with stock.
     <Fact> Public Sub NegativeStockIsMovedToALotWithStock()
         Dim f = Open(New frmNhapXuatTon)
