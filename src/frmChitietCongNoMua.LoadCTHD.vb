@@ -260,10 +260,10 @@ Partial Public Class frmChitietCongNoMua
             ' the view's column name, or the price prints blank. The price is shown with ts_sole
             ' decimals.
             Reportpn.txtDongia.DataBindings.AddRange(New XRBinding() {New XRBinding("Text", Nothing, "CustomSqlQuery.Đơn giá", "{0:n" & ts_sole & "}")})
-            ' The amount in words comes from GridView1 column 2's summary, rounded to whole units
-            ' before conversion (1234567.6 becomes 1234568). Math.Round defaults to banker's
-            ' rounding, so an exact .5 goes to the even neighbour (2.5 becomes 2).
-            strtien = Math.Round(GridView1.Columns(2).SummaryItem.SummaryValue, 0)
+            ' The amount in words comes from the printed receipt's own Tổng tiền (row indext),
+            ' rounded to whole units before conversion (1234567.6 becomes 1234568). Math.Round
+            ' defaults to banker's rounding, so an exact .5 goes to the even neighbour (2.5 becomes 2).
+            strtien = Math.Round(GridView1.GetRowCellValue(indext, "Tổng tiền"), 0)
             Reportpn.lblBangchu.Text = "Số tiền bằng chữ: " & DoiDonVi.vndABC(strtien)
             Dim ngayIn As Date = Now
             ' This prints the current date, not the voucher's own date, which appears in
@@ -334,7 +334,7 @@ Partial Public Class frmChitietCongNoMua
             Reportpn.lblHTTT.Text = "Hình thức thanh toán: " & httt
             Reportpn.lblTaikhoan.Text = "Nhân viên sell: " & clsdulieu.Laytendangnhap(manvsell)
             Reportpn.txtDongia.DataBindings.AddRange(New XRBinding() {New XRBinding("Text", Nothing, "CustomSqlQuery.Đơn giá", "{0:n" & ts_sole & "}")})
-            strtien = Math.Round(GridView1.Columns(2).SummaryItem.SummaryValue, 0)
+            strtien = Math.Round(GridView1.GetRowCellValue(indext, "Tổng tiền"), 0)
             Reportpn.lblBangChu.Text = "Số tiền bằng chữ: " & DoiDonVi.vndABC(strtien)
             Dim ngayIn As Date = Now
             Reportpn.lblNgayin.Text = ts_diadanh & ", ngày " & ngayIn.Day & " tháng " & ngayIn.Month & " năm " & ngayIn.Year

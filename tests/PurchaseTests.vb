@@ -361,6 +361,44 @@ Public Class PurchaseTests
         Assert.Contains("Số tiền bằng chữ: " & DoiDonVi.vndABC(5000), invoice)
     End Sub
 
+    ' Two credit receipts of one day (2,000 and 3,000) listed in the day's detail: the first one, printed A4
+    ' and A5, gives its own total in words, not the 5,000 of the grid's footer.
+    <Fact> Public Sub SupplierDebtDetailPrintsTheAmountInWordsOfThePrintedReceipt()
+        Exec("insert into tbl_nhacungcap (mancc, tenncc) values (N'PNCC11', N'Nhà cung cấp P11')")
+        Dim p = Open(Of frmPhieuNhap)()
+        NewReceipt(p, "PNCC11", "Công nợ", "PMH5", 2, 1000)
+        Dim sopn = p.txtSoPhieu.Text
+        NewReceipt(p, "PNCC11", "Công nợ", "PMH5", 3, 1000)
+        p.Close()
+        Dim f = Open(Of frmNoNhaCungCap)()
+        f.cobLoai.Text = "Tháng"
+        f.cobThang.Text = CStr(Now.Month)
+        f.cobNam.Text = CStr(Now.Year)
+        Click(f.cmdXem)
+        PickRow(f.GridView1, "Mã NCC", "PNCC11")
+        Dim a4 = "", a5 = "", rows = 0
+        WhenShown(Of frmChitietCongNoMua)(Sub(d)
+                                               rows = d.GridView1.RowCount
+                                               PickRow(d.GridView1, "Số phiếu", sopn)
+                                               WhenShown(Of frmIn)(Sub(v)
+                                                                       a4 = CType(v.DocumentViewer1.DocumentSource, rpPhieuNhap).lblBangChu.Text
+                                                                       v.Close()
+                                                                   End Sub)
+                                               d.cmdInA4.PerformClick()
+                                               WhenShown(Of frmIn)(Sub(v)
+                                                                       a5 = CType(v.DocumentViewer1.DocumentSource, rpPhieuNhapA5).lblBangChu.Text
+                                                                       v.Close()
+                                                                   End Sub)
+                                               d.cmdInA5.PerformClick()
+                                               d.Close()
+                                           End Sub)
+        PickRow(f.GridView2, "Phát sinh nợ", 5000)
+        If DialogError IsNot Nothing Then Throw DialogError
+        Assert.Equal(2, rows)
+        Assert.Equal("Số tiền bằng chữ: " & DoiDonVi.vndABC(2000), a4)
+        Assert.Equal("Số tiền bằng chữ: " & DoiDonVi.vndABC(2000), a5)
+    End Sub
+
     ' A supplier debt above the integer range (3 billion) is listed for a day range, and the
     ' supplier's ledger carries it on, instead of the list or the ledger failing on the amount.
     <Fact> Public Sub SupplierDebtOfADayRangeListsAndDetailsADebtAboveTwoBillion()
