@@ -636,12 +636,12 @@ Public Class frmTonDauKy
             End If
         End If
 
-        If CDbl(txtDonGia.Text) <= 0 Then
+        If txtDonGia.Text = "" OrElse CDbl(txtDonGia.Text) <= 0 Then
             MsgBox("Đơn giá không hợp lệ")
             txtDonGia.Focus()
             Exit Sub
         End If
-        If CDbl(txtSL.Text) <= 0 Then
+        If txtSL.Text = "" OrElse CDbl(txtSL.Text) <= 0 Then
             MsgBox("Số lượng không hợp lệ")
             txtSL.Focus()
             Exit Sub
@@ -700,12 +700,12 @@ Public Class frmTonDauKy
                 End If
             End If
 
-            If CDbl(txtDonGia.Text) <= 0 Then
+            If txtDonGia.Text = "" OrElse CDbl(txtDonGia.Text) <= 0 Then
                 MsgBox("Đơn giá không hợp lệ")
                 txtDonGia.Focus()
                 Exit Sub
             End If
-            If CDbl(txtSL.Text) <= 0 Then
+            If txtSL.Text = "" OrElse CDbl(txtSL.Text) <= 0 Then
                 MsgBox("Số lượng không hợp lệ")
                 txtSL.Focus()
                 Exit Sub

@@ -340,6 +340,26 @@ Public Class OpeningTests
         End Try
     End Sub
 
+    ' A line with its code and quantity but an empty price is refused with the form's own message, and no
+    ' line is added.
+    <Fact> Public Sub StockLineWithAnEmptyPriceIsRefused()
+        Dim f = Support.Open(New frmTonDauKy)
+        Try
+            f.dThang.Text = "11/" & Nam
+            f.cmdXem.PerformClick()
+            Dim rows = f.GridView2.RowCount
+            EnterCode(f.txtMaMH, "OMHA", f.txtSL)
+            f.txtSL.Text = "5"
+            f.txtDonGia.Text = ""
+            f.cmdAdd.PerformClick()
+            Assert.Equal("Đơn giá không hợp lệ", Support.Messages.Last())
+            Assert.Equal(rows, f.GridView2.RowCount)
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
     ' Saving on leaving the month is refused while the grid is filtered (the hidden rows would be lost): the
     ' month's saved opening stock must then stay as it was.
     <Fact> Public Sub SavingAFilteredStockGridOnLeavingTheMonthKeepsTheSavedStock()
