@@ -93,50 +93,62 @@ Partial Public Class frmPhieuGiaoHang
                     "',N'", ChuoiSQL(txtNhanVien2.Text), "',", Replace(GridView2.Columns(6).SummaryItem.SummaryValue, ",", "."), _
                     ",", Replace(GridView2.Columns(7).SummaryItem.SummaryValue, ",", "."), ")"}
             QrySQL = String.Concat(mang)
-            HamSQL.ExeCuteNonquery(QrySQL)
-            ' Keeps the saved state as the old text, so it is in place for an edit made right
-            ' after saving.
-            strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; ngày lập: " & _
-                        dNgayLap.Text & "; Mã xe: " & _
-                        txtMaXe.Text & "; Tài xế: " & txtTaixe.Text & "; Nhân viên 1: " & txtNhanVien1.Text & _
-                        "; Nhân viên 2: " & txtNhanVien2.Text & "; Tổng tiền: " & _
-                        Replace(GridView2.Columns(6).SummaryItem.SummaryValue, ",", ".") & "; TL: " & _
-                        Replace(GridView2.Columns(7).SummaryItem.SummaryValue, ",", ".") & " ["
-            'them CTphieu
-            For i = 0 To GridView2.RowCount - 1
-                ngaythangnam = GridView2.GetRowCellValue(i, "Ngày lập")
-                kt = ngaythangnam.Date.Day < 10
-                If kt = True Then
-                    ngay = "0" & ngaythangnam.Date.Day
-                Else
-                    ngay = ngaythangnam.Date.Day
-                End If
-                kt = ngaythangnam.Date.Month < 10
-                If kt = True Then
-                    thang = "0" & ngaythangnam.Date.Month
-                Else
-                    thang = ngaythangnam.Date.Month
-                End If
-                mang2(0) = thang
-                mang2(1) = "/"
-                mang2(2) = ngay
-                mang2(3) = "/"
-                mang2(4) = ngaythangnam.Date.Year
-                ngaylap = String.Concat(mang2)
-                ' Line numbers are 1-based and follow the current grid order.
-                QrySQL = "insert into tbl_ctpgiaohang values(" & i + 1 & ",N'" & ChuoiSQL(txtSoPhieu.Text) & "'," & _
-                    SoSQL(GridView2.GetRowCellValue(i, "ID phiếu")) & ",N'" & ChuoiSQL(GridView2.GetRowCellValue(i, "Số phiếu")) & "',N'" & _
-                    ngaylap & "',N'" & ChuoiSQL(GridView2.GetRowCellValue(i, "Khách hàng")) & "',N'" & _
-                    ChuoiSQL(GridView2.GetRowCellValue(i, "Địa chỉ")) & "',N'" & _
-                    ChuoiSQL(GridView2.GetRowCellValue(i, "Điện thoại")) & "'," & _
-                    SoSQL(GridView2.GetRowCellValue(i, "Tổng tiền")) & "," & SoSQL(GridView2.GetRowCellValue(i, "TL")) & ")"
+            ' The header and the lines are committed together, so a failing line leaves no
+            ' half-saved slip and the form stays in new mode for another try.
+            Try
+                HamSQL.BatDauGiaoDich()
                 HamSQL.ExeCuteNonquery(QrySQL)
-                strcapnhatcu = strcapnhatcu & " ID phiếu: " & GridView2.GetRowCellValue(i, "ID phiếu") & "; Số phiếu: " & _
-                            GridView2.GetRowCellValue(i, "Số phiếu") & "; Ngày lập: " & ngaylap & "; Khách hàng: " & _
-                            GridView2.GetRowCellValue(i, "Khách hàng") & "; Địa chỉ: " & GridView2.GetRowCellValue(i, "Địa chỉ") & _
-                            "; Điện thoại: " & GridView2.GetRowCellValue(i, "Điện thoại") & _
-                            "; Tổng tiền: " & GridView2.GetRowCellValue(i, "Tổng tiền") & "; TL: " & GridView2.GetRowCellValue(i, "TL")
-            Next
+                ' Keeps the saved state as the old text, so it is in place for an edit made right
+                ' after saving.
+                strcapnhatcu = "Số phiếu: " & txtSoPhieu.Text & "; ngày lập: " & _
+                            dNgayLap.Text & "; Mã xe: " & _
+                            txtMaXe.Text & "; Tài xế: " & txtTaixe.Text & "; Nhân viên 1: " & txtNhanVien1.Text & _
+                            "; Nhân viên 2: " & txtNhanVien2.Text & "; Tổng tiền: " & _
+                            Replace(GridView2.Columns(6).SummaryItem.SummaryValue, ",", ".") & "; TL: " & _
+                            Replace(GridView2.Columns(7).SummaryItem.SummaryValue, ",", ".") & " ["
+                'them CTphieu
+                For i = 0 To GridView2.RowCount - 1
+                    ngaythangnam = GridView2.GetRowCellValue(i, "Ngày lập")
+                    kt = ngaythangnam.Date.Day < 10
+                    If kt = True Then
+                        ngay = "0" & ngaythangnam.Date.Day
+                    Else
+                        ngay = ngaythangnam.Date.Day
+                    End If
+                    kt = ngaythangnam.Date.Month < 10
+                    If kt = True Then
+                        thang = "0" & ngaythangnam.Date.Month
+                    Else
+                        thang = ngaythangnam.Date.Month
+                    End If
+                    mang2(0) = thang
+                    mang2(1) = "/"
+                    mang2(2) = ngay
+                    mang2(3) = "/"
+                    mang2(4) = ngaythangnam.Date.Year
+                    ngaylap = String.Concat(mang2)
+                    ' Line numbers are 1-based and follow the current grid order.
+                    QrySQL = "insert into tbl_ctpgiaohang values(" & i + 1 & ",N'" & ChuoiSQL(txtSoPhieu.Text) & "'," & _
+                        SoSQL(GridView2.GetRowCellValue(i, "ID phiếu")) & ",N'" & ChuoiSQL(GridView2.GetRowCellValue(i, "Số phiếu")) & "',N'" & _
+                        ngaylap & "',N'" & ChuoiSQL(GridView2.GetRowCellValue(i, "Khách hàng")) & "',N'" & _
+                        ChuoiSQL(GridView2.GetRowCellValue(i, "Địa chỉ")) & "',N'" & _
+                        ChuoiSQL(GridView2.GetRowCellValue(i, "Điện thoại")) & "'," & _
+                        SoSQL(GridView2.GetRowCellValue(i, "Tổng tiền")) & "," & SoSQL(GridView2.GetRowCellValue(i, "TL")) & ")"
+                    HamSQL.ExeCuteNonquery(QrySQL)
+                    strcapnhatcu = strcapnhatcu & " ID phiếu: " & GridView2.GetRowCellValue(i, "ID phiếu") & "; Số phiếu: " & _
+                                GridView2.GetRowCellValue(i, "Số phiếu") & "; Ngày lập: " & ngaylap & "; Khách hàng: " & _
+                                GridView2.GetRowCellValue(i, "Khách hàng") & "; Địa chỉ: " & GridView2.GetRowCellValue(i, "Địa chỉ") & _
+                                "; Điện thoại: " & GridView2.GetRowCellValue(i, "Điện thoại") & _
+                                "; Tổng tiền: " & GridView2.GetRowCellValue(i, "Tổng tiền") & "; TL: " & GridView2.GetRowCellValue(i, "TL")
+                Next
+                HamSQL.KetThucGiaoDich(True)
+            Catch ex As Exception
+                frmFlash.Close()
+                Application.DoEvents()
+                HamSQL.KetThucGiaoDich(False)
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
             strcapnhatcu = strcapnhatcu & "]"
             frmFlash.Close()
             Application.DoEvents()
@@ -158,68 +170,79 @@ Partial Public Class frmPhieuGiaoHang
             cmdMoi.Focus()
         End If
         ' The lines are deleted before the header update and reinsert, so the saved set fully
-        ' replaces the old one and numbering restarts at 1.
+        ' replaces the old one and numbering restarts at 1. All of it and the log are committed
+        ' together, so a failing statement leaves the slip as it was and the form in edit mode.
         If sua = True Then
             nhanflash = "Đang thực hiện..."
             frmFlash.Show()
             Application.DoEvents()
-            'Sua phieu: xoa tat ca ct phieu, update phieu, them lai
-            'xoa ct phieu
-            QrySQL = "delete tbl_ctpgiaohang where sophieugiaohang=N'" & ChuoiSQL(txtSoPhieu.Text) & "'"
-            HamSQL.ExeCuteNonquery(QrySQL)
-            'cập nhật phieu
-            mang = {"update tbl_phieugiaohang set ngaylap='", ngaylap, "',maxe=N'", _
-                    ChuoiSQL(txtMaXe.Text), "',taixe=N'", ChuoiSQL(txtTaixe.Text), "',nhanvien1=N'", _
-                    ChuoiSQL(txtNhanVien1.Text), "',nhanvien2=N'", ChuoiSQL(txtNhanVien2.Text), "',trongluong=", Replace(GridView2.Columns(7).SummaryItem.SummaryValue, ",", "."), ",tongtien=", _
-                    Replace(GridView2.Columns(6).SummaryItem.SummaryValue, ",", "."), " where sophieu=N'", ChuoiSQL(txtSoPhieu.Text), "'"}
-            QrySQL = String.Concat(mang)
-            HamSQL.ExeCuteNonquery(QrySQL)
-            strcapnhatmoi = "Số phiếu: " & txtSoPhieu.Text & "; ngày lập: " & _
-                        dNgayLap.Text & "; Mã xe: " & _
-                        txtMaXe.Text & "; Tài xế: " & _
-                        txtTaixe.Text & "; Nhân viên 1: " & txtNhanVien1.Text & "; Nhân viên 2: " & _
-                        txtNhanVien2.Text & "; Tổng tiền: " & Replace(GridView2.Columns(6).SummaryItem.SummaryValue, ",", ".") & _
-                        "; TL: " & Replace(GridView2.Columns(7).SummaryItem.SummaryValue, ",", ".") & " ["
-            'them Ctphieu
-            For i = 0 To GridView2.RowCount - 1
-                ngaythangnam = GridView2.GetRowCellValue(i, "Ngày lập")
-                kt = ngaythangnam.Date.Day < 10
-                If kt = True Then
-                    ngay = "0" & ngaythangnam.Date.Day
-                Else
-                    ngay = ngaythangnam.Date.Day
-                End If
-                kt = ngaythangnam.Date.Month < 10
-                If kt = True Then
-                    thang = "0" & ngaythangnam.Date.Month
-                Else
-                    thang = ngaythangnam.Date.Month
-                End If
-                mang2(0) = thang
-                mang2(1) = "/"
-                mang2(2) = ngay
-                mang2(3) = "/"
-                mang2(4) = ngaythangnam.Date.Year
-                ngaylap = String.Concat(mang2)
-                QrySQL = "insert into tbl_ctpgiaohang values(" & i + 1 & ",N'" & ChuoiSQL(txtSoPhieu.Text) & "'," & _
-                    SoSQL(GridView2.GetRowCellValue(i, "ID phiếu")) & ",N'" & ChuoiSQL(GridView2.GetRowCellValue(i, "Số phiếu")) & "',N'" & _
-                    ngaylap & "',N'" & ChuoiSQL(GridView2.GetRowCellValue(i, "Khách hàng")) & "',N'" & _
-                    ChuoiSQL(GridView2.GetRowCellValue(i, "Địa chỉ")) & _
-                    "',N'" & ChuoiSQL(GridView2.GetRowCellValue(i, "Điện thoại")) & "'," & _
-                    SoSQL(GridView2.GetRowCellValue(i, "Tổng tiền")) & "," & SoSQL(GridView2.GetRowCellValue(i, "TL")) & ")"
+            Try
+                HamSQL.BatDauGiaoDich()
+                'Sua phieu: xoa tat ca ct phieu, update phieu, them lai
+                'xoa ct phieu
+                QrySQL = "delete tbl_ctpgiaohang where sophieugiaohang=N'" & ChuoiSQL(txtSoPhieu.Text) & "'"
                 HamSQL.ExeCuteNonquery(QrySQL)
-                strcapnhatmoi = strcapnhatmoi & " ID phiếu: " & GridView2.GetRowCellValue(i, "ID phiếu") & "; Số phiếu: " & _
-                            GridView2.GetRowCellValue(i, "Số phiếu") & "; Ngày lập: " & ngaylap & "; Khách hàng: " & _
-                            GridView2.GetRowCellValue(i, "Khách hàng") & "; Địa chỉ: " & GridView2.GetRowCellValue(i, "Địa chỉ") & _
-                            "; Điện thoại: " & GridView2.GetRowCellValue(i, "Điện thoại") & _
-                            "; Tổng tiền: " & GridView2.GetRowCellValue(i, "Tổng tiền") & "; TL: " & GridView2.GetRowCellValue(i, "TL")
-            Next
-            strcapnhatmoi = strcapnhatmoi & "]"
-            ' The log timestamp is month first, like the other date strings built here.
-            bien = String.Concat("insert into tbl_nhatky values('", Now.ToString("MM/dd/yyyy HH:mm:ss"), "','", _
-                                    ChuoiSQL(taikhoan), "',N'Cập nhật phiếu giao hàng',N'", ChuoiSQL(strcapnhatcu), "',N'", _
-                                    ChuoiSQL(strcapnhatmoi), "')")
-            HamSQL.ExeCuteNonquery(bien)
+                'cập nhật phieu
+                mang = {"update tbl_phieugiaohang set ngaylap='", ngaylap, "',maxe=N'", _
+                        ChuoiSQL(txtMaXe.Text), "',taixe=N'", ChuoiSQL(txtTaixe.Text), "',nhanvien1=N'", _
+                        ChuoiSQL(txtNhanVien1.Text), "',nhanvien2=N'", ChuoiSQL(txtNhanVien2.Text), "',trongluong=", Replace(GridView2.Columns(7).SummaryItem.SummaryValue, ",", "."), ",tongtien=", _
+                        Replace(GridView2.Columns(6).SummaryItem.SummaryValue, ",", "."), " where sophieu=N'", ChuoiSQL(txtSoPhieu.Text), "'"}
+                QrySQL = String.Concat(mang)
+                HamSQL.ExeCuteNonquery(QrySQL)
+                strcapnhatmoi = "Số phiếu: " & txtSoPhieu.Text & "; ngày lập: " & _
+                            dNgayLap.Text & "; Mã xe: " & _
+                            txtMaXe.Text & "; Tài xế: " & _
+                            txtTaixe.Text & "; Nhân viên 1: " & txtNhanVien1.Text & "; Nhân viên 2: " & _
+                            txtNhanVien2.Text & "; Tổng tiền: " & Replace(GridView2.Columns(6).SummaryItem.SummaryValue, ",", ".") & _
+                            "; TL: " & Replace(GridView2.Columns(7).SummaryItem.SummaryValue, ",", ".") & " ["
+                'them Ctphieu
+                For i = 0 To GridView2.RowCount - 1
+                    ngaythangnam = GridView2.GetRowCellValue(i, "Ngày lập")
+                    kt = ngaythangnam.Date.Day < 10
+                    If kt = True Then
+                        ngay = "0" & ngaythangnam.Date.Day
+                    Else
+                        ngay = ngaythangnam.Date.Day
+                    End If
+                    kt = ngaythangnam.Date.Month < 10
+                    If kt = True Then
+                        thang = "0" & ngaythangnam.Date.Month
+                    Else
+                        thang = ngaythangnam.Date.Month
+                    End If
+                    mang2(0) = thang
+                    mang2(1) = "/"
+                    mang2(2) = ngay
+                    mang2(3) = "/"
+                    mang2(4) = ngaythangnam.Date.Year
+                    ngaylap = String.Concat(mang2)
+                    QrySQL = "insert into tbl_ctpgiaohang values(" & i + 1 & ",N'" & ChuoiSQL(txtSoPhieu.Text) & "'," & _
+                        SoSQL(GridView2.GetRowCellValue(i, "ID phiếu")) & ",N'" & ChuoiSQL(GridView2.GetRowCellValue(i, "Số phiếu")) & "',N'" & _
+                        ngaylap & "',N'" & ChuoiSQL(GridView2.GetRowCellValue(i, "Khách hàng")) & "',N'" & _
+                        ChuoiSQL(GridView2.GetRowCellValue(i, "Địa chỉ")) & _
+                        "',N'" & ChuoiSQL(GridView2.GetRowCellValue(i, "Điện thoại")) & "'," & _
+                        SoSQL(GridView2.GetRowCellValue(i, "Tổng tiền")) & "," & SoSQL(GridView2.GetRowCellValue(i, "TL")) & ")"
+                    HamSQL.ExeCuteNonquery(QrySQL)
+                    strcapnhatmoi = strcapnhatmoi & " ID phiếu: " & GridView2.GetRowCellValue(i, "ID phiếu") & "; Số phiếu: " & _
+                                GridView2.GetRowCellValue(i, "Số phiếu") & "; Ngày lập: " & ngaylap & "; Khách hàng: " & _
+                                GridView2.GetRowCellValue(i, "Khách hàng") & "; Địa chỉ: " & GridView2.GetRowCellValue(i, "Địa chỉ") & _
+                                "; Điện thoại: " & GridView2.GetRowCellValue(i, "Điện thoại") & _
+                                "; Tổng tiền: " & GridView2.GetRowCellValue(i, "Tổng tiền") & "; TL: " & GridView2.GetRowCellValue(i, "TL")
+                Next
+                strcapnhatmoi = strcapnhatmoi & "]"
+                ' The log timestamp is month first, like the other date strings built here.
+                bien = String.Concat("insert into tbl_nhatky values('", Now.ToString("MM/dd/yyyy HH:mm:ss"), "','", _
+                                        ChuoiSQL(taikhoan), "',N'Cập nhật phiếu giao hàng',N'", ChuoiSQL(strcapnhatcu), "',N'", _
+                                        ChuoiSQL(strcapnhatmoi), "')")
+                HamSQL.ExeCuteNonquery(bien)
+                HamSQL.KetThucGiaoDich(True)
+            Catch ex As Exception
+                frmFlash.Close()
+                Application.DoEvents()
+                HamSQL.KetThucGiaoDich(False)
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
             ' After logging, the saved state becomes the old text for the next edit.
             strcapnhatcu = strcapnhatmoi
             frmFlash.Close()

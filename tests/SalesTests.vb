@@ -418,6 +418,45 @@ Public Class SalesTests
         f.Close()
     End Sub
 
+    ' An edit whose save fails on a line the database refuses leaves the note and all its old lines as they
+    ' were, says why and stays in edit mode; once the line is accepted again the same save goes through.
+    <Fact> Public Sub DeliveryNoteEditKeepsItsLinesWhenALineIsRefused()
+        Dim so = "XPGH-SUA"
+        Exec("insert into tbl_phieugiaohang(sophieu,ngaylap,maxe,taixe,tongtien,trongluong) values(@p0,@p1,N'XXE1',N'Tài xế X',1000,4)", so, Now.Date)
+        For Each px In {9721, 9722}
+            Exec("insert into tbl_ctpgiaohang(stt,sophieugiaohang,idphieuxuat,sophieu,ngaylap,khachhang,tongtien,tl) values(@p0,@p1,@p2,@p3,@p4,N'Khách XK6',500,2)", px - 9720, so, px, "XPX" & px, Now.Date)
+        Next
+        ' From now on the database refuses the second line; NOT VALID (PostgreSQL, behind the stand-in) spares
+        ' the line already stored.
+        Exec("alter table tbl_ctpgiaohang add constraint xck_ctpgiaohang check (sophieu <> N'XPX9722') not valid")
+        Try
+            Dim f = Support.Open(DefaultForm(Of frmPhieuGiaoHang)())
+            ClickRow(f.GridView1, RowOf(f.GridView1, "Số phiếu", so))
+            f.cmdSua.PerformClick()
+            f.txtTaixe.Text = "Tài xế Y"
+            Support.Messages.Clear()
+            f.cmdLuu.PerformClick()
+            Assert.Equal(1, Support.Messages.Count)
+            Assert.Contains("xck_ctpgiaohang", Support.Messages(0))
+            Assert.False(My.Forms.frmFlash.Visible)
+            Assert.Equal(1.0, Num("select count(*) from tbl_ctpgiaohang where sophieugiaohang=N'" & so & "' and sophieu=N'XPX9721' and stt=1"))
+            Assert.Equal(1.0, Num("select count(*) from tbl_ctpgiaohang where sophieugiaohang=N'" & so & "' and sophieu=N'XPX9722' and stt=2"))
+            Assert.Equal(2.0, Num("select count(*) from tbl_ctpgiaohang where sophieugiaohang=N'" & so & "'"))
+            Assert.Equal("Tài xế X", CStr(Support.Scalar("select taixe from tbl_phieugiaohang where sophieu=N'" & so & "'")))
+            Assert.True(f.cmdLuu.Enabled)
+            Exec("alter table tbl_ctpgiaohang drop constraint xck_ctpgiaohang")
+            f.cmdLuu.PerformClick()
+            Assert.Contains("Sửa thành công", Support.Messages)
+            Assert.Equal("Tài xế Y", CStr(Support.Scalar("select taixe from tbl_phieugiaohang where sophieu=N'" & so & "'")))
+            Assert.Equal(2.0, Num("select count(*) from tbl_ctpgiaohang where sophieugiaohang=N'" & so & "'"))
+            f.Close()
+        Finally
+            Exec("alter table tbl_ctpgiaohang drop constraint if exists xck_ctpgiaohang")
+            Exec("delete from tbl_ctpgiaohang where sophieugiaohang=N'" & so & "'")
+            Exec("delete from tbl_phieugiaohang where sophieu=N'" & so & "'")
+        End Try
+    End Sub
+
     ' ---------- rules the jobs rest on ----------
 
     <Fact> Public Sub SalesSlipChecksFieldsAndStockAndReleasesTheReservationOnCancel()
