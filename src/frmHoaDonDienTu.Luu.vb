@@ -299,9 +299,31 @@ Partial Public Class frmHoaDonDienTu
 
                     strsql = "update tbl_hoadondientu set phathanh=0,thanhtoan=0, xoa=1 where id=" & VB.Val(idsua)
                     cm.ExeCuteNonquery(strsql)
+                    ' The previous credit amount is taken out of the detail row for the old date
+                    ' and customer and out of that month's summary, as when an issued invoice is
+                    ' deleted. This uses the values remembered at the last save, so it must run
+                    ' before those values are overwritten below.
+                    If nos = 1 Then
+                        strsql = "update tbl_ctcnban set psno=psno-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & ngayps_s & "' and makh=N'" & Replace(makhs, "'", "''") & "'"
+                        cm.ExeCuteNonquery(strsql)
+                        strsql = "update tbl_congnoban set psno=psno-" & Replace(tiennos, ",", ".") & ",cuoiky=cuoiky-" & Replace(tiennos, ",", ".") & " where makh=N'" & Replace(makhs, "'", "''") & "' and thang=" & ts & " and nam=" & ns
+                        cm.ExeCuteNonquery(strsql)
+                        ' These deletes clear every all-zero debt row, not just this customer's.
+                        strsql = "delete tbl_ctcnban where psno=0 and psco=0"
+                        cm.ExeCuteNonquery(strsql)
+                        strsql = "delete tbl_congnoban where psno=0 and psco=0 and dauky=0 and cuoiky=0"
+                        cm.ExeCuteNonquery(strsql)
+                    End If
+
+                    ' From here on the edit is a new invoice with the next ID: if the publish below
+                    ' fails, saving again issues it through the new-invoice path.
+                    moi = True
+                    sua = False
+                    txtID.Text = cm.NextIdNum("tbl_hoadondientu", "id")
 
                     ' By this point the old invoice is already cancelled both at the provider and
-                    ' locally. An error reply exits and leaves it that way.
+                    ' locally. An error reply exits and leaves it that way, with the edit on the form
+                    ' as a new invoice, to be saved again or dropped.
                     Dim sign = phathanhhoadon()
                     If sign = "ERR:1" Then
                         MsgBox("Lỗi phát hành hoá đơn: Tài khoản đăng nhập sai hoặc không có quyền thêm khách hàng")
@@ -377,22 +399,6 @@ Partial Public Class frmHoaDonDienTu
                     cm.ExeCuteNonquery(strsql)
                     strcapnhatcu = strcapnhatmoi
 
-                    ' The previous credit amount is taken out of the detail row for the old date
-                    ' and customer and out of that month's summary. This uses the values
-                    ' remembered at the last save, so it must run before those values are
-                    ' overwritten below.
-                    If nos = 1 Then
-                        strsql = "update tbl_ctcnban set psno=psno-" & Replace(tiennos, ",", ".") & " where CONVERT (VARCHAR(10), ngayps, 101)='" & ngayps_s & "' and makh=N'" & Replace(makhs, "'", "''") & "'"
-                        cm.ExeCuteNonquery(strsql)
-                        strsql = "update tbl_congnoban set psno=psno-" & Replace(tiennos, ",", ".") & ",cuoiky=cuoiky-" & Replace(tiennos, ",", ".") & " where makh=N'" & Replace(makhs, "'", "''") & "' and thang=" & ts & " and nam=" & ns
-                        cm.ExeCuteNonquery(strsql)
-                        ' These deletes clear every all-zero debt row, not just this customer's.
-                        strsql = "delete tbl_ctcnban where psno=0 and psco=0"
-                        cm.ExeCuteNonquery(strsql)
-                        strsql = "delete tbl_congnoban where psno=0 and psco=0 and dauky=0 and cuoiky=0"
-                        cm.ExeCuteNonquery(strsql)
-                    End If
-
                     ' The new debt is added only after the old amount has been reversed, so the
                     ' same customer and month net correctly.
                     If ttcongno = 1 Then
@@ -414,6 +420,7 @@ Partial Public Class frmHoaDonDienTu
                     LoadPhieu()
 
                     MsgBox("Sửa thành công")
+                    moi = False
                     sua = False
                     suact = False
                     MoTextP(False)

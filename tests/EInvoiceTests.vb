@@ -310,6 +310,40 @@ Public Class EInvoiceTests
         Exec("delete from tbl_hoadondientu where id=@p0", oldId)
     End Sub
 
+    ' An edit whose reissue the service refuses once the old invoice is cancelled: the old invoice is cancelled here
+    ' too, its debt with it, and the edit stays on the form as a new invoice, which saving again issues.
+    <Fact> Public Sub ReissueRefusedAfterTheCancelKeepsTheEditAsANewInvoice()
+        Dim f = OpenForm()
+        Dim id = CreateInvoice(f)
+        Dim oldNo = f.txtSoHD.Text
+        f.cmdSua.PerformClick()
+        AddLine(f, "EMH2", 2, 50000)
+        Using rec As New Recorder
+            rec.Changed = Function(a) Text.RegularExpressions.Regex.Replace(a, ">OK:[^<]*<", ">ERR:5<")
+            ts_servicepublish = rec.Url & "publishservice.asmx"
+            Support.Messages.Clear()
+            f.cmdLuu.PerformClick()
+        End Using
+        Assert.Contains("Lỗi phát hành hoá đơn: Không phát hành được hóa đơn", Support.Messages)
+        Assert.Contains("ĐÃ BỊ HỦY", PortalPage(oldNo))
+        Assert.Equal(1.0, Num("select xoa from tbl_hoadondientu where id=" & id))
+        Assert.Equal(0.0, Num("select count(*) from tbl_congnoban where makh=N'EKH1' and cuoiky<>0"))
+        ts_servicepublish = "http://127.0.0.1:8090/publishservice.asmx"
+        Support.Messages.Clear()
+        f.cmdLuu.PerformClick()
+        Assert.Contains("Lưu thành công", Support.Messages)
+        Dim newId = CInt(f.txtID.Text)
+        Assert.NotEqual(id, newId)
+        Assert.Equal(0.0, Num("select xoa from tbl_hoadondientu where id=" & newId))
+        Assert.Equal(660000.0, Num("select tiencov from tbl_hoadondientu where id=" & newId))
+        Assert.Equal(3.0, Num("select count(*) from tbl_cthddientu where id=" & newId))
+        Assert.Equal(97.0, Num("select toncuoi from tbl_tonkhohd where mamh=N'EMH1'"))
+        Assert.Equal(44.0, Num("select toncuoi from tbl_tonkhohd where mamh=N'EMH2'"))
+        Assert.Equal(0.0, Num("select sum(choxuat+xuattam) from tbl_tonkhohd where mamh in (N'EMH1', N'EMH2')"))
+        Assert.Equal(660000.0, Num("select sum(cuoiky) from tbl_congnoban where makh=N'EKH1'"))
+        Assert.DoesNotContain("ĐÃ BỊ HỦY", PortalPage(f.txtSoHD.Text))
+    End Sub
+
     <Fact> Public Sub PrintFetchesThePortalPageAlsoFromCustomerDebt()
         Dim f = OpenForm()
         CreateInvoice(f)
