@@ -143,9 +143,9 @@ Partial Public Class frmPhieuGiaoHang
                 Next
                 HamSQL.KetThucGiaoDich(True)
             Catch ex As Exception
+                HamSQL.KetThucGiaoDich(False)
                 frmFlash.Close()
                 Application.DoEvents()
-                HamSQL.KetThucGiaoDich(False)
                 MsgBox(ex.Message)
                 Exit Sub
             End Try
@@ -237,9 +237,9 @@ Partial Public Class frmPhieuGiaoHang
                 HamSQL.ExeCuteNonquery(bien)
                 HamSQL.KetThucGiaoDich(True)
             Catch ex As Exception
+                HamSQL.KetThucGiaoDich(False)
                 frmFlash.Close()
                 Application.DoEvents()
-                HamSQL.KetThucGiaoDich(False)
                 MsgBox(ex.Message)
                 Exit Sub
             End Try
