@@ -341,8 +341,9 @@ Public Class OpeningTests
     End Sub
 
     ' A line with its code and quantity but an empty price is refused with the form's own message, and no
-    ' line is added.
-    <Fact> Public Sub StockLineWithAnEmptyPriceIsRefused()
+    ' line is added; a grid line edited ("Sửa", then "Lưu") to an empty quantity is refused the same way and
+    ' keeps its quantity.
+    <Fact> Public Sub StockLineWithAnEmptyPriceOrQuantityIsRefused()
         Dim f = Support.Open(New frmTonDauKy)
         Try
             f.dThang.Text = "11/" & Nam
@@ -354,6 +355,17 @@ Public Class OpeningTests
             f.cmdAdd.PerformClick()
             Assert.Equal("Đơn giá không hợp lệ", Support.Messages.Last())
             Assert.Equal(rows, f.GridView2.RowCount)
+            f.txtDonGia.Text = "12000"
+            f.cmdAdd.PerformClick()
+            f.GridView2.FocusedRowHandle = rows
+            Dim ev = CType(GetType(DevExpress.XtraGrid.Views.Grid.GridView).GetField("RowClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f.GridView2), [Delegate])
+            ev.DynamicInvoke(f.GridView2, New DevExpress.XtraGrid.Views.Grid.RowClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), rows, Nothing))
+            f.cmdUpdate.PerformClick()
+            f.txtSL.Text = ""
+            f.cmdDelete.PerformClick()
+            Assert.Equal("Số lượng không hợp lệ", Support.Messages.Last())
+            Assert.Equal(5.0, CDbl(f.GridView2.GetRowCellValue(rows, "Tồn đầu")))
+            Support.AnswerBoxes(DialogResult.No) ' the added line is not saved on closing
         Finally
             f.Close()
             f.Dispose()

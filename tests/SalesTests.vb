@@ -419,9 +419,15 @@ Public Class SalesTests
     End Sub
 
     ' An edit whose save fails on a line the database refuses leaves the note and all its old lines as they
-    ' were, says why and stays in edit mode; once the line is accepted again the same save goes through.
-    <Fact> Public Sub DeliveryNoteEditKeepsItsLinesWhenALineIsRefused()
+    ' were, says why and stays in edit mode; a new note whose second line is refused leaves neither header nor
+    ' lines and stays in new mode. Once the line is accepted again the same save goes through.
+    <Fact> Public Sub DeliveryNoteSaveKeepsItsLinesWhenALineIsRefused()
         Dim so = "XPGH-SUA"
+        Hang("XD2", 100, 50) : Khach("XK10")
+        For Each px In {9722, 9723}
+            Exec("insert into tbl_phieuxuat(id,sophieu,ngaylap,makh,httt,tongtien,thang,nam,manv) values(@p0,@p1,@p2,N'XK10',N'Tiền mặt',500,@p3,@p4,N'00001')", px, "XPX" & px, Now, Now.Month, Now.Year)
+            Exec("insert into tbl_ctpxuat(id,mamh,dvt,sl,dg,tt,stt) values(@p0,N'XD2',N'Cái',5,100,500,1)", px)
+        Next
         Exec("insert into tbl_phieugiaohang(sophieu,ngaylap,maxe,taixe,tongtien,trongluong) values(@p0,@p1,N'XXE1',N'Tài xế X',1000,4)", so, Now.Date)
         For Each px In {9721, 9722}
             Exec("insert into tbl_ctpgiaohang(stt,sophieugiaohang,idphieuxuat,sophieu,ngaylap,khachhang,tongtien,tl) values(@p0,@p1,@p2,@p3,@p4,N'Khách XK6',500,2)", px - 9720, so, px, "XPX" & px, Now.Date)
@@ -449,6 +455,29 @@ Public Class SalesTests
             Assert.Contains("Sửa thành công", Support.Messages)
             Assert.Equal("Tài xế Y", CStr(Support.Scalar("select taixe from tbl_phieugiaohang where sophieu=N'" & so & "'")))
             Assert.Equal(2.0, Num("select count(*) from tbl_ctpgiaohang where sophieugiaohang=N'" & so & "'"))
+
+            ' A new note of sales slips XPX9723 and XPX9722 (the grid lists them by id, highest first).
+            Exec("alter table tbl_ctpgiaohang add constraint xck_ctpgiaohang check (sophieu <> N'XPX9722') not valid")
+            f.cmdMoi.PerformClick()
+            f.txtMaXe.Text = "XXE1" : f.txtTaixe.Text = "Tài xế X"
+            WhenShown(Of frmChonPhieuXuat)(Sub(d)
+                                                d.GridView1.SelectRow(RowOf(d.GridView1, "ID phiếu", 9722))
+                                                d.GridView1.SelectRow(RowOf(d.GridView1, "ID phiếu", 9723))
+                                                d.cmdChapNhan.PerformClick()
+                                            End Sub)
+            f.cmdChonPhieu.PerformClick()
+            Assert.Equal("XPX9722", CStr(f.GridView2.GetRowCellValue(1, "Số phiếu")))
+            Dim somoi = f.txtSoPhieu.Text
+            Support.Messages.Clear()
+            f.cmdLuu.PerformClick()
+            Assert.Contains("xck_ctpgiaohang", Support.Messages.Single())
+            Assert.Equal(0.0, Num("select count(*) from tbl_phieugiaohang where sophieu=N'" & somoi & "'"))
+            Assert.Equal(0.0, Num("select count(*) from tbl_ctpgiaohang where sophieugiaohang=N'" & somoi & "'"))
+            Assert.True(f.cmdLuu.Enabled)
+            Exec("alter table tbl_ctpgiaohang drop constraint xck_ctpgiaohang")
+            f.cmdLuu.PerformClick()
+            Assert.Contains("Lưu thành công", Support.Messages)
+            Assert.Equal(2.0, Num("select count(*) from tbl_ctpgiaohang where sophieugiaohang=N'" & somoi & "'"))
             f.Close()
         Finally
             Exec("alter table tbl_ctpgiaohang drop constraint if exists xck_ctpgiaohang")
