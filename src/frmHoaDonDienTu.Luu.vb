@@ -315,10 +315,12 @@ Partial Public Class frmHoaDonDienTu
                         cm.ExeCuteNonquery(strsql)
                     End If
 
-                    ' From here on the edit is a new invoice with the next ID: if the publish below
-                    ' fails, saving again issues it through the new-invoice path.
+                    ' From here on the edit is a new invoice: if the publish below fails, saving
+                    ' again issues it through the new-invoice path.
                     moi = True
                     sua = False
+                    ' The reissued invoice gets a fresh ID. The cancelled row stays under its old
+                    ' ID.
                     txtID.Text = cm.NextIdNum("tbl_hoadondientu", "id")
 
                     ' By this point the old invoice is already cancelled both at the provider and
@@ -365,9 +367,6 @@ Partial Public Class frmHoaDonDienTu
                     Dim M As Integer = sign.LastIndexOf("_")
                     Dim A As Integer = Len(sign)
                     txtSoHD.Text = Ghepsohoadon(Val(VB.Right(sign, A - M - 1)))
-                    ' The reissued invoice gets a fresh ID. The cancelled row stays under its old
-                    ' ID.
-                    txtID.Text = cm.NextIdNum("tbl_hoadondientu", "id")
                     Dim tienv As Double = GridView2.Columns(5).SummaryItem.SummaryValue
                     ' The dates are the ngayps_c and ngays_c built at the top from the form and
                     ' from today, not the old saved date.
