@@ -41,14 +41,6 @@ Public Class ApprovalTests
         Return -1
     End Function
 
-    ' A click on a grid row: focuses it and raises the view's RowClick as the table does.
-    Private Shared Sub ClickRow(v As DevExpress.XtraGrid.Views.Grid.GridView, handle As Integer)
-        v.FocusedRowHandle = handle
-        Dim ev = CType(GetType(DevExpress.XtraGrid.Views.Grid.GridView).GetField("RowClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(v), [Delegate])
-        ev.DynamicInvoke(v, New DevExpress.XtraGrid.Views.Grid.RowClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), handle, Nothing))
-        Application.DoEvents()
-    End Sub
-
     ' Writes the reason into the request box (frmInButBox, shown modally) once it shows, and sends it.
     Private Shared Sub AnswerRequest(reason As String)
         Dim t As New Timer With {.Interval = 100}

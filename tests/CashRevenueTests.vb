@@ -93,14 +93,6 @@ Public Class CashRevenueTests
         Return names.Select(Function(n) CDbl(view.GetRowCellValue(r, n))).ToArray()
     End Function
 
-    ' Raises a grid's RowClick on a row, as a mouse click does.
-    Private Shared Sub ClickRow(view As DevExpress.XtraGrid.Views.Grid.GridView, row As Integer)
-        view.FocusedRowHandle = row
-        Dim ev = CType(GetType(DevExpress.XtraGrid.Views.Grid.GridView).GetField("RowClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(view), [Delegate])
-        If ev IsNot Nothing Then ev.DynamicInvoke(view, New DevExpress.XtraGrid.Views.Grid.RowClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), row, Nothing))
-        Application.DoEvents()
-    End Sub
-
     ' Cash book of 04/2023 by month: both money types listed; the cash row's vouchers in date order with
     ' the running balance from the opening 1,000,000; the list and the detail printed.
     <Fact> Public Sub CashBookOfAMonthWithVoucherDetailAndPrint()

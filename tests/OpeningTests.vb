@@ -357,9 +357,7 @@ Public Class OpeningTests
             Assert.Equal(rows, f.GridView2.RowCount)
             f.txtDonGia.Text = "12000"
             f.cmdAdd.PerformClick()
-            f.GridView2.FocusedRowHandle = rows
-            Dim ev = CType(GetType(DevExpress.XtraGrid.Views.Grid.GridView).GetField("RowClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f.GridView2), [Delegate])
-            ev.DynamicInvoke(f.GridView2, New DevExpress.XtraGrid.Views.Grid.RowClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), rows, Nothing))
+            ClickRow(f.GridView2, rows)
             f.cmdUpdate.PerformClick()
             f.txtSL.Text = ""
             f.cmdDelete.PerformClick()

@@ -53,14 +53,6 @@ Public Class SalesTests
         Application.DoEvents()
     End Sub
 
-    ' A click on a grid row: focuses it and raises the view's RowClick as the table does.
-    Private Shared Sub ClickRow(v As DevExpress.XtraGrid.Views.Grid.GridView, handle As Integer)
-        v.FocusedRowHandle = handle
-        Dim ev = CType(GetType(DevExpress.XtraGrid.Views.Grid.GridView).GetField("RowClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(v), [Delegate])
-        If ev IsNot Nothing Then ev.DynamicInvoke(v, New DevExpress.XtraGrid.Views.Grid.RowClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), handle, Nothing))
-        Application.DoEvents()
-    End Sub
-
     Private Shared Function RowOf(v As DevExpress.XtraGrid.Views.Grid.GridView, col As String, value As Object) As Integer
         For i = 0 To v.RowCount - 1
             If CStr(v.GetRowCellValue(i, col)) = CStr(value) Then Return i

@@ -371,14 +371,6 @@ Public Class StatisticsTests
         Return CDbl(Support.Scalar("select " & column & " from tbl_tonkho where mamh='TMH2' and solo='" & lot & "'"))
     End Function
 
-    ' Raises a grid's RowClick on a row, as a mouse click does.
-    Private Shared Sub ClickRow(view As DevExpress.XtraGrid.Views.Grid.GridView, row As Integer)
-        view.FocusedRowHandle = row
-        Dim ev = CType(GetType(DevExpress.XtraGrid.Views.Grid.GridView).GetField("RowClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(view), [Delegate])
-        If ev IsNot Nothing Then ev.DynamicInvoke(view, New DevExpress.XtraGrid.Views.Grid.RowClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), row, Nothing))
-        Application.DoEvents()
-    End Sub
-
     ' Stock in/out/balance: show a month, clean up and recompute, negative stock only, counted stock saved,
     ' print; the read-only report form shows the same rows.
     <Fact> Public Sub StockBalanceCleanUpNegativeCountedAndPrint()

@@ -23,6 +23,14 @@ Public Module Support
         End Get
     End Property
 
+    ' A click on a grid row: focuses it and raises the view's RowClick as the table does.
+    Public Sub ClickRow(view As DevExpress.XtraGrid.Views.Grid.GridView, row As Integer)
+        view.FocusedRowHandle = row
+        Dim ev = CType(GetType(DevExpress.XtraGrid.Views.Grid.GridView).GetField("RowClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(view), [Delegate])
+        If ev IsNot Nothing Then ev.DynamicInvoke(view, New DevExpress.XtraGrid.Views.Grid.RowClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), row, Nothing))
+        Application.DoEvents()
+    End Sub
+
     ' Connects the program to a new test database (once per run).
     Public Sub Init()
         ' Report viewers left open by an earlier test would be taken for the next test's viewer.
