@@ -274,11 +274,7 @@ Public Class PurchaseTests
         Exec("insert into tbl_hoadonnhap (id, sohd, ngayhd, ngaynhap, mancc, httt, manv, vat, tienv) values (8901, N'P0008901', getdate(), getdate(), N'PNCC5', N'Công nợ', N'PNV1', 10, 600)")
         Exec("insert into tbl_cthdnhap (id, mamh, sl, dg, tt) values (8901, N'PMH6', 3, 2000, 6000)")
 
-        Dim f = Open(Of frmNoNhaCungCap)()
-        f.cobLoai.Text = "Tháng"
-        f.cobThang.Text = CStr(Now.Month)
-        f.cobNam.Text = CStr(Now.Year)
-        Click(f.cmdXem)
+        Dim f = SupplierDebtOfThisMonth()
         Dim h = Enumerable.Range(0, f.GridView1.RowCount).First(Function(r) "" & f.GridView1.GetRowCellValue(r, "Mã NCC") = "PNCC5")
         Assert.Equal(7000, CDbl(f.GridView1.GetRowCellValue(h, "Phát sinh nợ")))
         Assert.Equal(7000, CDbl(f.GridView1.GetRowCellValue(h, "Cuối kỳ")))
@@ -334,11 +330,7 @@ Public Class PurchaseTests
         p.Close()
         Exec("insert into tbl_hoadonnhap (id, sohd, ngayhd, ngaynhap, mancc, httt, manv, tiencov) values (8909, N'P0008909', getdate(), getdate(), N'PNCC9', N'Công nợ', N'PNV1', 5000)")
         Exec("insert into tbl_hoadonnhap (id, sohd, ngayhd, ngaynhap, mancc, httt, manv, tiencov) values (8910, N'P0008910', getdate(), getdate(), N'PNCC9', N'Công nợ', N'PNV1', 7000)")
-        Dim f = Open(Of frmNoNhaCungCap)()
-        f.cobLoai.Text = "Tháng"
-        f.cobThang.Text = CStr(Now.Month)
-        f.cobNam.Text = CStr(Now.Year)
-        Click(f.cmdXem)
+        Dim f = SupplierDebtOfThisMonth()
         PickRow(f.GridView1, "Mã NCC", "PNCC9")
         WhenShown(Of frmChitietCongNoMua)(Sub(d)
                                                PickRow(d.GridView1, "Số phiếu", sopn)
@@ -370,11 +362,7 @@ Public Class PurchaseTests
         Dim sopn = p.txtSoPhieu.Text
         NewReceipt(p, "PNCC11", "Công nợ", "PMH5", 3, 1000)
         p.Close()
-        Dim f = Open(Of frmNoNhaCungCap)()
-        f.cobLoai.Text = "Tháng"
-        f.cobThang.Text = CStr(Now.Month)
-        f.cobNam.Text = CStr(Now.Year)
-        Click(f.cmdXem)
+        Dim f = SupplierDebtOfThisMonth()
         PickRow(f.GridView1, "Mã NCC", "PNCC11")
         Dim a4 = "", a5 = "", rows = 0
         WhenShown(Of frmChitietCongNoMua)(Sub(d)
@@ -692,6 +680,16 @@ Public Class PurchaseTests
 
     ' Shows the program's own instance of a form (the one its menu item opens and the other forms reach), on
     ' its own: the main window, the MDI parent, stays hidden behind the licence check.
+    ' The supplier debt list of this month, shown.
+    Private Shared Function SupplierDebtOfThisMonth() As frmNoNhaCungCap
+        Dim f = Open(Of frmNoNhaCungCap)()
+        f.cobLoai.Text = "Tháng"
+        f.cobThang.Text = CStr(Now.Month)
+        f.cobNam.Text = CStr(Now.Year)
+        Click(f.cmdXem)
+        Return f
+    End Function
+
     Private Shared Function Open(Of T As Form)() As T
         ' frmMain_Load makes the main window the MDI parent the forms' previews open in.
         DefaultForm(Of frmMain)().IsMdiContainer = True
