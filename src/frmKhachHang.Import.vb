@@ -60,9 +60,9 @@ Partial Public Class frmKhachHang
                 ' A row missing any of cells 1 to 3 stops the import; with No, rows inserted before
                 ' it stay in the table.
                 If oRange2.Cells(i, 1).Value = Nothing Or oRange2.Cells(i, 2).Value = Nothing Or oRange2.Cells(i, 3).Value = Nothing Then
+                    clsNs.KetThucGiaoDich(False)
                     frmFlash.Close()
                     Application.DoEvents()
-                    clsNs.KetThucGiaoDich(False)
                     MsgBox("Dữ liệu cột 1, 2, 3, 11 trong file dữ liệu không thể rổng")
                     Call releaseObject(oRange1)
                     Call releaseObject(oRange3)
@@ -107,9 +107,9 @@ Partial Public Class frmKhachHang
             Call releaseObject(oExcel)
             clsNs.KetThucGiaoDich(True)
         Catch
+            clsNs.KetThucGiaoDich(False)
             frmFlash.Close()
             Application.DoEvents()
-            clsNs.KetThucGiaoDich(False)
             Call releaseObject(oRange1)
             Call releaseObject(oRange3)
             Call releaseObject(oRange2)

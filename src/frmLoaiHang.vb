@@ -727,9 +727,9 @@ Public Class frmLoaiHang
         record = New List(Of Object)
         ' An empty code or name ends the import at that row; with No, earlier rows stay in the table.
         If m_Colms.Cells(i, 1).Value = Nothing Or m_Colms.Cells(i, 2).Value = Nothing Then
+          cls.KetThucGiaoDich(False)
           frmFlash.Close()
           Application.DoEvents()
-          cls.KetThucGiaoDich(False)
           MsgBox("Dữ liệu cột 1, 2 trong file dữ liệu không thể rổng")
           releaseObject(m_Cell)
           releaseObject(m_Rows)
@@ -771,9 +771,9 @@ Public Class frmLoaiHang
       releaseObject(m_XlApp)
       cls.KetThucGiaoDich(True)
     Catch
+      cls.KetThucGiaoDich(False)
       frmFlash.Close()
       Application.DoEvents()
-      cls.KetThucGiaoDich(False)
       releaseObject(m_Cell)
       releaseObject(m_Rows)
       releaseObject(m_Colms)

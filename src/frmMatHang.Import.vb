@@ -57,9 +57,9 @@ Partial Public Class frmMatHang
                                         (UsRage4.Cells(i, 11).Value = Nothing) Or _
                                         (UsRage4.Cells(i, 12).Value = Nothing)
                 If kiemtra1 = True Then
+                    Dua_Du_Lieu.KetThucGiaoDich(False)
                     frmFlash.Close()
                     Application.DoEvents()
-                    Dua_Du_Lieu.KetThucGiaoDich(False)
                     MsgBox("Dữ liệu cột 1, 2, 4, 10, 11, 12 trong file dữ liệu không thể rổng")
                     releaseObject(oRng)
                     releaseObject(UsRage3)
@@ -111,9 +111,9 @@ Partial Public Class frmMatHang
             Dua_Du_Lieu.KetThucGiaoDich(True)
 
         Catch
+            Dua_Du_Lieu.KetThucGiaoDich(False)
             frmFlash.Close()
             Application.DoEvents()
-            Dua_Du_Lieu.KetThucGiaoDich(False)
             releaseObject(oRng)
             releaseObject(UsRage3)
             releaseObject(UsRage4)

@@ -1026,9 +1026,9 @@ Public Class frmNhaCungCap
                 ' with one of them blank stops the import. With No, rows inserted before it stay,
                 ' because each insert runs on its own.
                 If rowRng.Cells(i, 1).Value = Nothing Or rowRng.Cells(i, 2).Value = Nothing Or rowRng.Cells(i, 3).Value = Nothing Then
+                    dl.KetThucGiaoDich(False)
                     Call frmFlash.Close()
                     Application.DoEvents()
-                    dl.KetThucGiaoDich(False)
                     MsgBox("Dữ liệu cột 1, 2, 3, 11 trong file dữ liệu không thể rổng")
                     Call releaseObject(cellRng)
                     Call releaseObject(colRng)
@@ -1073,9 +1073,9 @@ Public Class frmNhaCungCap
             Call releaseObject(xls)
             dl.KetThucGiaoDich(True)
         Catch er As Exception
+            dl.KetThucGiaoDich(False)
             Call frmFlash.Close()
             Application.DoEvents()
-            dl.KetThucGiaoDich(False)
             Call releaseObject(cellRng)
             Call releaseObject(colRng)
             Call releaseObject(rowRng)

@@ -758,9 +758,9 @@ Public Class frmNhaSanXuat
                     cotrong = True
                 End If
                 If cotrong = True Then
+                    du.KetThucGiaoDich(False)
                     frmFlash.Close()
                     Application.DoEvents()
-                    du.KetThucGiaoDich(False)
                     MsgBox("Dữ liệu cột 1, 2, 3 trong file dữ liệu không thể rổng")
                     releaseObject(m_rng)
                     releaseObject(m_Rng1)
@@ -804,9 +804,9 @@ Public Class frmNhaSanXuat
             releaseObject(m_objExcel)
             du.KetThucGiaoDich(True)
         Catch
+            du.KetThucGiaoDich(False)
             frmFlash.Close()
             Application.DoEvents()
-            du.KetThucGiaoDich(False)
             releaseObject(m_rng)
             releaseObject(m_Rng1)
             releaseObject(m_Rng2)

@@ -745,9 +745,9 @@ Public Class frmNuocSanXuat
             ' the old entries as they were.
             For so_dong = 2 To xlRange.Rows.Count
                 If xlRange.Cells(so_dong, 1).Value = Nothing Or xlRange.Cells(so_dong, 2).Value = Nothing Then
+                    dl.KetThucGiaoDich(False)
                     frmFlash.Close()
                     Application.DoEvents()
-                    dl.KetThucGiaoDich(False)
                     MsgBox("Dữ liệu cột 1, 2, 3 trong file dữ liệu không thể rổng")
                     ' Release order is ranges first, then close the workbook and quit Excel, then
                     ' release the remaining wrappers. The same sequence repeats on success and in
@@ -792,9 +792,9 @@ Public Class frmNuocSanXuat
             releaseObject(xlApp)
             dl.KetThucGiaoDich(True)
         Catch ex As Exception
+            dl.KetThucGiaoDich(False)
             frmFlash.Close()
             Application.DoEvents()
-            dl.KetThucGiaoDich(False)
             releaseObject(xlRange2)
             releaseObject(xlRange3)
             releaseObject(xlRange)
